@@ -1,0 +1,52 @@
+Partial Class DTX2IPanel
+    Inherits GraphicPanel
+
+    Friend WithEvents lblCPLD As Label
+    Friend WithEvents pnlRouter As MyControls.MyPanel
+    Friend WithEvents trPanel As Label
+    Friend WithEvents AswIn3Port As InputPort
+    Friend WithEvents AswIn2Port As InputPort
+    Friend WithEvents AswIn1Port As InputPort
+    Friend WithEvents IntTx2Port As InputPort
+    Friend WithEvents IntTx1Port As InputPort
+    Friend WithEvents IntRx2Port As OutputPort
+    Friend WithEvents IntRx1Port As OutputPort
+    Friend WithEvents SfpTx2Port As InputPort
+    Friend WithEvents SfpRx2Port As OutputPort
+    Friend WithEvents SfpTx1Port As InputPort
+    Friend WithEvents SfpRx1Port As OutputPort
+    Friend WithEvents lblRamDisk As Label
+    Friend WithEvents lblDSP As Label
+    Friend WithEvents lblBoardTemp As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents lblFPGA As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Sfp1InputPortInterface As InputPortInterface
+    Friend WithEvents Sfp2InputPortInterface As InputPortInterface
+    Friend WithEvents Int1InputPortInterface As InputPortInterface
+    Friend WithEvents Int2InputPortInterface As InputPortInterface
+    Friend WithEvents Sfp1OutputPortInterface As OutputPortInterface
+    Friend WithEvents Sfp2OutputPortInterface As OutputPortInterface
+    Friend WithEvents Int1OutputPortInterface As OutputPortInterface
+    Friend WithEvents Int2OutputPortInterface As OutputPortInterface
+    Friend WithEvents lblMpaIn6 As Label
+    Friend WithEvents lblMpaIn5 As Label
+    Friend WithEvents lblMpaIn4 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents InputPort4 As InputPort
+    Friend WithEvents InputPort3 As InputPort
+    Friend WithEvents InputPort2 As InputPort
+    Friend WithEvents InputPort1 As InputPort
+    Friend WithEvents lblAswIn3 As StateLabel
+    Friend WithEvents lblAswIn2 As StateLabel
+    Friend WithEvents lblAswIn1 As StateLabel
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents pnlSFN As MyControls.MyPanel
+    Friend WithEvents lblDynDly As StateLabel
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class DTX2T2PanelRev11
+    Inherits GraphicPanel
+
+End Class

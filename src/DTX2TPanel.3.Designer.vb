@@ -1,0 +1,4 @@
+Partial Class DTX2TPanel
+    Inherits MiveTro.GraphicPanel
+
+End Class

@@ -1,0 +1,143 @@
+Imports MiveTro.MyClasses
+
+Partial Public Class MuxPanel
+    Inherits System.Windows.Forms.UserControl
+
+    ''' <summary>
+    ''' For one input's remap table, turns off packet output for each PID that no output PMT or
+    ''' ghost uses, or whose tag points at another input.
+    ''' </summary>
+    Private Sub RemoveEnableFromRemapTableForUnusedPids(ByVal InputIndex As Integer)
+        ' Covers all 8192 values of the 13-bit PID space.
+        For i As Integer = 0 To &H1FFF
+            Dim PidFound As Boolean = False
+            Dim CustomTag As String = Nothing
+
+            If Remap(InputIndex)(i).EnablePacketOut Then
+                Dim PID As UInt16 = Remap(InputIndex)(i).PID
+                For Each PMT As DTVStream.MPEGTables.PMT In OutputSW.OutputStream.PMTs
+                    If PMT.PCR.PID = PID Then
+                        PidFound = True
+                        ' A component with an empty tag falls back to its PMT's tag.
+                        If String.IsNullOrEmpty(PMT.PCR.Tag.From) Then
+                            CustomTag = PMT.Tag.From
+                        Else
+                            CustomTag = PMT.PCR.Tag.From
+                        End If
+                        ' The first match ends the search, so its tag is the one checked below.
+                        GoTo PidSearchDone
+                    End If
+
+                    For Each PD As DTVStream.MPEGTables.PMT.ProgramDefinition In PMT.ProgramDefinitions
+                        If PD.ElementaryPID = PID Then
+                            PidFound = True
+                            If String.IsNullOrEmpty(PD.Tag.From) Then
+                                CustomTag = PMT.Tag.From
+                            Else
+                                CustomTag = PD.Tag.From
+                            End If
+                            GoTo PidSearchDone
+                        End If
+
+                        Dim cad As DTVStream.Descriptors.ConditionalAccessDescriptor
+                        For Each Descriptor As DTVStream.Descriptors.Descriptor In PD.Descriptors
+                            If TypeOf Descriptor Is DTVStream.Descriptors.ConditionalAccessDescriptor Then
+                                cad = Descriptor
+                                If cad.CA_PID = PID Then
+                                    PidFound = True
+                                    CustomTag = PMT.Tag.From
+                                    GoTo PidSearchDone
+                                End If
+                            End If
+                        Next
+                    Next
+
+                    For Each ECM As DTVStream.MPEGTables.PMT.ECM In PMT.ECMs
+                        If ECM.PID = PID Then
+                            PidFound = True
+                            If String.IsNullOrEmpty(ECM.Tag.From) Then
+                                CustomTag = PMT.Tag.From
+                            Else
+                                CustomTag = ECM.Tag.From
+                            End If
+                            GoTo PidSearchDone
+                        End If
+                    Next
+                Next
+
+                For Each Ghost As DTVStream.Ghost In OutputSW.OutputStream.Ghosts
+                    If Ghost.PID = PID Then
+                        PidFound = True
+                        CustomTag = Ghost.Tag
+                        GoTo PidSearchDone
+                    End If
+                Next
+
+PidSearchDone:
+                If Not PidFound Then
+                    Remap(InputIndex)(i).EnablePacketOut = False
+                End If
+
+                ' This can also turn off a PID that was found. A found PID with an empty tag stays
+                ' enabled.
+                If Not String.IsNullOrEmpty(CustomTag) Then
+                    If GetIndexOfInput(CustomTag) <> InputIndex Then
+                        Remap(InputIndex)(i).EnablePacketOut = False
+                    End If
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Sub SetStandard(ByVal Standard As DTVStream.DTVStandard)
+        ' Inputs 0 to 5 are switched with the output view so all seven views share one standard.
+        For i As Integer = 0 To 5
+            GetInputSW(i).Standard = Standard
+        Next
+        OutputSW.Standard = Standard
+
+        ' LCN and provider buttons show only for DVB; source ID and channel number buttons show
+        ' only for ATSC.
+        tsbEditLCN.Visible = Standard = DTVStream.DTVStandard.DVB
+        tsbEditSourceId.Visible = Standard = DTVStream.DTVStandard.ATSC
+        tsbEditMjrChannel.Visible = Standard = DTVStream.DTVStandard.ATSC
+        tsbEditMnrChannel.Visible = Standard = DTVStream.DTVStandard.ATSC
+
+        Select Case Standard
+            Case DTVStream.DTVStandard.DVB
+                tsbEditService.ToolTipText = "Edit Service Name value"
+            Case DTVStream.DTVStandard.ATSC ' ATSC
+                tsbEditService.ToolTipText = "Edit Short Name value"
+        End Select
+        tsbEditProvider.Visible = Standard = DTVStream.DTVStandard.DVB
+    End Sub
+
+    Private Sub GetMuxManagerVersion()
+        Dim VersionFileContents() As Byte
+        Dim VersionNumbers As String
+        Dim VersionByLine As String()
+        Dim MainVersion As String
+        Dim counter As Integer
+
+        ' For example, board location 3 reads "/mnt/slot3/version".
+        VersionFileContents = MFR.DownloadFile("/mnt/slot" & _ParentSlotPanel.BoardLocation & "/version")
+        VersionNumbers = ""
+        For Each Letter As Byte In VersionFileContents
+            VersionNumbers += Chr(Letter)
+        Next
+
+        ' A trailing line feed leaves empty entries at the end, which the loop skips. The file
+        ' needs at least one non-empty line, or the index drops below zero and throws.
+        VersionByLine = VersionNumbers.Split(vbLf)
+        counter = VersionByLine.Length - 1
+        Do While VersionByLine(counter).Length = 0
+            counter -= 1
+        Loop
+        MainVersion = VersionByLine(counter).Split(" ")(0)
+        ' Drops the first four characters, so a token "xxxx1_2_3" gives "1.2.3".
+        MainVersion = MainVersion.Substring(4).Replace("_", ".")
+        MuxManagerVersion = New FirmwareRevision(MainVersion)
+    End Sub
+
+
+End Class

@@ -1,0 +1,12 @@
+''' <summary>
+''' Member order sets the stored integer values, so add new members only at the end to keep saved
+''' data readable.
+''' </summary>
+<Serializable()> _
+Public Enum ThirdPartsIntegerAlarmConditionOperator
+    LessThen
+    LessOrEqualTo
+    EqualTo
+    GreaterThan
+    GraterOrEqualTo
+End Enum

@@ -1,0 +1,4 @@
+Partial Class UserControl1
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,88 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+
+Imports System.Threading
+Imports System.Math
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Deployment.Application
+Imports SnmpManager.SnmpObject
+Imports System.ComponentModel
+Imports CompiledPackageDownloader
+
+Partial Public Class frmMain
+    Inherits Form
+
+#Region "Declarations"
+
+    'ALARM MENU
+
+    'ReadOnly property that gets all the Mainframes in the Project, returning an array of Mainframe
+    Public ReadOnly Property SAMainframes() As GraphicMainframe()
+        Get
+            ' Starts as a zero-length array so a panel without mainframes returns an empty array,
+            ' not Nothing.
+            Dim Result As GraphicMainframe() = CType(Array.CreateInstance(GetType(GraphicMainframe), 0), GraphicMainframe())
+            ' Only direct children of pnlProject are scanned, and results keep their Controls
+            ' order.
+            For Each Ctrl As Control In pnlProject.Controls
+                If TypeOf Ctrl Is GraphicMainframe Then
+                    Array.Resize(Result, Result.Length + 1)
+                    Result(Result.Length - 1) = CType(Ctrl, GraphicMainframe)
+                End If
+            Next
+            Return Result
+        End Get
+    End Property
+
+#End Region
+
+
+#Region "Dialog Boxes Properties Wrappers"
+#End Region
+
+    Public ReadOnly Property SiteWidth() As Integer
+        Get
+            Using g As Graphics = Me.CreateGraphics
+                ' Width is the larger of dotted address text plus 87 px and 23 characters plus 30
+                ' px. If they measure 100 and 150 px, w2 = 187 and w1 = 180, so 187 is used.
+                Dim w2 As Integer = CInt(87 + g.MeasureString("000.000.000.000", Me.Font).Width)
+                Dim w1 As Integer = CInt(30 + g.MeasureString(StrDup(23, "0"), Me.Font).Width)
+                Return Max(w2, w1)
+            End Using
+        End Get
+    End Property
+
+    'ENABLE SHORTCUT KEY
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        ' &H400 is WM_USER; only its LParam goes to BS, and this message is never passed to the
+        ' base WndProc.
+        If m.Msg = &H400 Then
+            BS.s(m.LParam)
+        Else
+            MyBase.WndProc(m)
+        End If
+    End Sub
+    Private Sub BS_StringOK(ByVal Result As String) Handles BS.StringOK
+        Dim GraphicFrame As New GraphicMainframe(New Site(SiteWidth), New NetAddress(Result), False)
+        GraphicFrame.GraphProperties.Label = ""
+        Dim manager As New frmManager(Me, GraphicFrame, False)
+
+        ' The description download must succeed before the manager is shown.
+        Try
+            manager.ParentMainframe.AssociatedFrame.MainBoard.DownloadTextFile()
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            ' A failed download closes this main window and the manager is never shown.
+            Me.Close()
+            Exit Sub
+        End Try
+
+        ' The handler is attached before Show so the close of the manager is always seen.
+        AddHandler manager.FormClosed, AddressOf manager_Closed
+        manager.Show()
+    End Sub
+
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl As MyControls.MyTabControl
+    Friend WithEvents lblAcq As System.Windows.Forms.Label
+    Friend WithEvents lblFtpControlPort As System.Windows.Forms.Label
+    Friend WithEvents lblFtpDataPort As System.Windows.Forms.Label
+    Friend WithEvents lblSnmpPort As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbControlPanel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSignalRouting As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabStripButton1 As TabStripButton
+    Friend WithEvents TabStripButton2 As TabStripButton
+    Friend WithEvents tsbBackup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRestore As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbUpdate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents vbarMemoryState As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblMemoryState As System.Windows.Forms.Label
+    Friend WithEvents tsbLog As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsspAlarms As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents tsmiViewLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEraseLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sfdBackup As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ofdRestore As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ofdUpdate As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents tsbReboot As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tmrMenu As System.Windows.Forms.Timer
+    Friend WithEvents lblIpAddress As System.Windows.Forms.Label
+    Friend WithEvents tsbKeyLicenseManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbShowAdvancedTools As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblUsername As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSMSConfig As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbConditionBuilder As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbMIBCompiler As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPPPConfig As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbNTPServerSetup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbUsersManagement As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbShellTerminal As System.Windows.Forms.ToolStripButton
+    Friend WithEvents bgwDownloadTextFile As System.ComponentModel.BackgroundWorker
+    Friend WithEvents tsbFirmwareManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents tsbAntiTheftManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbNotes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssbCaptureView As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents tsmiCaptureView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCaptureAllViews As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbDebugMode As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSlotClearingTool As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,4 +1,4 @@
-Imports MiveTro.MyControls
+Imports MyControls
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class DTX2IPanel

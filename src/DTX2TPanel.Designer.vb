@@ -19,12 +19,12 @@ Partial Class DTX2TPanel
 
     Friend WithEvents _ShapeControl42 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl41 As MiveTro.MyShapeControl
-    Friend WithEvents MyPanel2 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel2 As MyControls.MyPanel
     Friend WithEvents _ShapeControl40 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl39 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl38 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl37 As MiveTro.MyShapeControl
-    Friend WithEvents pnlGPS As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlGPS As MyControls.MyPanel
     Friend WithEvents StateLabel24 As MiveTro.StateLabel
     Friend WithEvents Label33 As System.Windows.Forms.Label
     Friend WithEvents StateLabel25 As MiveTro.StateLabel
@@ -32,16 +32,16 @@ Partial Class DTX2TPanel
     Friend WithEvents StateLabel26 As MiveTro.StateLabel
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Friend WithEvents _ShapeControl36 As MiveTro.MyShapeControl
-    Friend WithEvents MyPanel9 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel9 As MyControls.MyPanel
     Friend WithEvents _ShapeControl33 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl34 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl9 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl10 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl6 As MiveTro.MyShapeControl
-    Friend WithEvents pnlPort As MiveTro.MyControls.MyPanel
-    Friend WithEvents pnlRfPart As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlPort As MyControls.MyPanel
+    Friend WithEvents pnlRfPart As MyControls.MyPanel
     Friend WithEvents _ShapeControl35 As MiveTro.MyShapeControl
-    Friend WithEvents pnlPrecorrector As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlPrecorrector As MyControls.MyPanel
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents StateLabel21 As MiveTro.StateLabel
     Friend WithEvents Label28 As System.Windows.Forms.Label
@@ -52,7 +52,7 @@ Partial Class DTX2TPanel
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents StateLabel20 As MiveTro.StateLabel
     Friend WithEvents Label22 As System.Windows.Forms.Label
-    Friend WithEvents pnlModulator As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlModulator As MyControls.MyPanel
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
@@ -70,7 +70,7 @@ Partial Class DTX2TPanel
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents StateLabel2 As MiveTro.StateLabel
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents pnlSFN As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlSFN As MyControls.MyPanel
     Friend WithEvents StateLabel12 As MiveTro.StateLabel
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents lblDynDly As MiveTro.StateLabel

@@ -58,11 +58,11 @@ Partial Class LoggerPanel
         Me.tsmiCopy = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmiSelectColumn = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmiSelectAll = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TabStripButton1 = New TabStripButton()
-        Me.TabStripButton2 = New TabStripButton()
-        Me.TabStripButton3 = New TabStripButton()
-        Me.tsbCaptureFields = New TabStripButton()
-        Me.TabStripButton4 = New TabStripButton()
+        Me.TabStripButton1 = New MyControls.TabStripButton()
+        Me.TabStripButton2 = New MyControls.TabStripButton()
+        Me.TabStripButton3 = New MyControls.TabStripButton()
+        Me.tsbCaptureFields = New MyControls.TabStripButton()
+        Me.TabStripButton4 = New MyControls.TabStripButton()
         Me.PrintPreviewDialog = New System.Windows.Forms.PrintPreviewDialog()
         Me.PageSetupDialog = New System.Windows.Forms.PageSetupDialog()
         Me.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
@@ -606,11 +606,11 @@ Partial Class LoggerPanel
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents Graph As ZedGraph.ZedGraphControl
     Friend WithEvents MyPanel23 As MyControls.MyPanel
-    Friend WithEvents tsbCaptureFields As TabStripButton
-    Friend WithEvents TabStripButton1 As TabStripButton
-    Friend WithEvents TabStripButton2 As TabStripButton
-    Friend WithEvents TabStripButton3 As TabStripButton
-    Friend WithEvents TabStripButton4 As TabStripButton
+    Friend WithEvents tsbCaptureFields As MyControls.TabStripButton
+    Friend WithEvents TabStripButton1 As MyControls.TabStripButton
+    Friend WithEvents TabStripButton2 As MyControls.TabStripButton
+    Friend WithEvents TabStripButton3 As MyControls.TabStripButton
+    Friend WithEvents TabStripButton4 As MyControls.TabStripButton
     Friend WithEvents MyToolStrip1 As MyToolStrip
     Friend WithEvents tsbCaptureList As MyToolStrip.MyToolStripButton
     Friend WithEvents ImageButton1 As MyControls.ImageButton

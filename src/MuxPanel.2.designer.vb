@@ -3,13 +3,13 @@ Partial Class MuxPanel
 
     Friend WithEvents SplitContainer1 As SplitContainer
     Friend WithEvents lblMuxManagerState As Label
-    Friend WithEvents TabStrip1 As TabStripControl
-    Friend WithEvents tsbASI1 As MiveTro.TabStripButton
-    Friend WithEvents tsbASI2 As MiveTro.TabStripButton
-    Friend WithEvents tsbASI3 As MiveTro.TabStripButton
-    Friend WithEvents tsbASI4 As MiveTro.TabStripButton
-    Friend WithEvents tsbInt1 As MiveTro.TabStripButton
-    Friend WithEvents tsbInt2 As MiveTro.TabStripButton
+    Friend WithEvents TabStrip1 As MyControls.TabStripControl
+    Friend WithEvents tsbASI1 As MyControls.TabStripButton
+    Friend WithEvents tsbASI2 As MyControls.TabStripButton
+    Friend WithEvents tsbASI3 As MyControls.TabStripButton
+    Friend WithEvents tsbASI4 As MyControls.TabStripButton
+    Friend WithEvents tsbInt1 As MyControls.TabStripButton
+    Friend WithEvents tsbInt2 As MyControls.TabStripButton
     Friend WithEvents tstInputs As System.Windows.Forms.ToolStrip
     Friend WithEvents tsbInputCollapsePMTs As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbInputPidAscending As System.Windows.Forms.ToolStripButton

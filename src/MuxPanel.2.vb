@@ -217,7 +217,7 @@ Partial Public Class MuxPanel
     ''' Tab index n shows input view n and hides the rest. An index of -1 means no tab is selected,
     ''' and nothing changes.
     ''' </summary>
-    Private Sub TabStrip1_SelectedTabChanged(ByVal sender As Object, ByVal e As SelectedTabChangedEventArgs) Handles TabStrip1.SelectedTabChanged
+    Private Sub TabStrip1_SelectedTabChanged(ByVal sender As Object, ByVal e As MyControls.SelectedTabChangedEventArgs) Handles TabStrip1.SelectedTabChanged
         If TabStrip1.SelectedIndex <> -1 Then
             Select Case TabStrip1.SelectedIndex
                 Case 0 'ASI 1

@@ -941,13 +941,13 @@ Partial Public Class SfpPanel
     End Sub
 
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents StateLabel8 As MyControls.StateLabel
+    Friend WithEvents StateLabel8 As StateLabel
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents pnlEthStatistics As MyControls.MyPanel
     Friend WithEvents MyPanel3 As MyControls.MyPanel
-    Friend WithEvents sbtEth As MyControls.StateButton
-    Friend WithEvents sbtMPA As MyControls.StateButton
-    Friend WithEvents sbtAsiSwitch As MyControls.StateButton
+    Friend WithEvents sbtEth As SetButton
+    Friend WithEvents sbtMPA As SetButton
+    Friend WithEvents sbtAsiSwitch As SetButton
     Friend WithEvents pnlTxGbE1 As MyControls.MyPanel
     Friend WithEvents pnlRxGbE1 As MyControls.MyPanel
     Friend WithEvents Label8 As System.Windows.Forms.Label
@@ -956,12 +956,12 @@ Partial Public Class SfpPanel
     Friend WithEvents _ShapeControl41 As MyControls.ShapeControl
     Friend WithEvents MyPanel18 As MyControls.MyPanel
     Friend WithEvents pnlGPS As MyControls.MyPanel
-    Friend WithEvents sbtGPS As MyControls.StateButton
-    Friend WithEvents StateLabel24 As MyControls.StateLabel
+    Friend WithEvents sbtGPS As SetButton
+    Friend WithEvents StateLabel24 As StateLabel
     Friend WithEvents Label33 As Label
-    Friend WithEvents StateLabel25 As MyControls.StateLabel
+    Friend WithEvents StateLabel25 As StateLabel
     Friend WithEvents Label34 As Label
-    Friend WithEvents StateLabel26 As MyControls.StateLabel
+    Friend WithEvents StateLabel26 As StateLabel
     Friend WithEvents Label35 As Label
     Friend WithEvents _ShapeControl21 As MyControls.ShapeControl
     Friend WithEvents _ShapeControl20 As MyControls.ShapeControl
@@ -983,16 +983,16 @@ Partial Public Class SfpPanel
     Friend WithEvents _ShapeControl37 As MyControls.ShapeControl
     Friend WithEvents _ShapeControl36 As MyControls.ShapeControl
     Friend WithEvents pnlASW As MyControls.MyPanel
-    Friend WithEvents lblLatencyIn3 As MyControls.StateLabel
+    Friend WithEvents lblLatencyIn3 As StateLabel
     Friend WithEvents Label14 As System.Windows.Forms.Label
-    Friend WithEvents lblLatencyIn2 As MyControls.StateLabel
-    Friend WithEvents lblAswIn3State As MyControls.StateLabel
-    Friend WithEvents lblLatencyIn1 As MyControls.StateLabel
+    Friend WithEvents lblLatencyIn2 As StateLabel
+    Friend WithEvents lblAswIn3State As StateLabel
+    Friend WithEvents lblLatencyIn1 As StateLabel
     Friend WithEvents lblLatency As System.Windows.Forms.Label
     Friend WithEvents lblAswIn1 As System.Windows.Forms.Label
-    Friend WithEvents lblAswIn2State As MyControls.StateLabel
+    Friend WithEvents lblAswIn2State As StateLabel
     Friend WithEvents lblAswIn2 As System.Windows.Forms.Label
-    Friend WithEvents lblAswIn1State As MyControls.StateLabel
+    Friend WithEvents lblAswIn1State As StateLabel
     Friend WithEvents lblAswIn3 As System.Windows.Forms.Label
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents pnlGbE As MyControls.MyPanel

@@ -1,7 +1,7 @@
 Partial Class UNM3Panel
     Inherits MiveTro.GraphicPanel
 
-    Friend WithEvents MyPanel1 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel1 As MyControls.MyPanel
     Friend WithEvents lblRamDisk As MiveTro.StateLabel
     Friend WithEvents lblDSP As MiveTro.StateLabel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
@@ -12,7 +12,7 @@ Partial Class UNM3Panel
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lblCPLD As MiveTro.StateLabel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents pnlBbRouter As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlBbRouter As MyControls.MyPanel
     Friend WithEvents trBbPanel As System.Windows.Forms.Label
     Friend WithEvents lblIntOut1State As MiveTro.StateLabel
     Friend WithEvents lblAsiOut2State As MiveTro.StateLabel
@@ -40,7 +40,7 @@ Partial Class UNM3Panel
     Friend WithEvents lblLanBrOut As MiveTro.StateLabel
     Friend WithEvents EthOutRouterPort As MiveTro.InputPort
     Friend WithEvents EthInRouterPort As MiveTro.OutputPort
-    Friend WithEvents pnlMPX As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlMPX As MyControls.MyPanel
     Friend WithEvents lblMpaIn6 As System.Windows.Forms.Label
     Friend WithEvents lblMpaIn5 As System.Windows.Forms.Label
     Friend WithEvents lblMpaIn4 As System.Windows.Forms.Label

@@ -12,9 +12,9 @@ Partial Class Unm4Panel
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lblCPLD As MiveTro.StateLabel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents pnlModulator As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlModulator As MyControls.MyPanel
     Friend WithEvents sbtModulator As MiveTro.SetButton
-    Friend WithEvents pnlDemodulatorM As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlDemodulatorM As MyControls.MyPanel
     Friend WithEvents slblGI As MiveTro.StateLabel
     Friend WithEvents lblGI As System.Windows.Forms.Label
     Friend WithEvents slblViterbi As MiveTro.StateLabel
@@ -25,13 +25,13 @@ Partial Class Unm4Panel
     Friend WithEvents slblDemodStateM As MiveTro.StateLabel
     Friend WithEvents slbMod As MiveTro.StateLabel
     Friend WithEvents _ShapeControl65 As MiveTro.MyShapeControl
-    Friend WithEvents MyPanel8 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel8 As MyControls.MyPanel
     Friend WithEvents _ShapeControl64 As MiveTro.MyShapeControl
-    Friend WithEvents pnlInterface As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlInterface As MyControls.MyPanel
     Friend WithEvents _ShapeControl63 As MiveTro.MyShapeControl
-    Friend WithEvents MyPanel2 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel2 As MyControls.MyPanel
     Friend WithEvents MyShapeControl2 As MiveTro.MyShapeControl
-    Friend WithEvents pnlIfRouter As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlIfRouter As MyControls.MyPanel
     Friend WithEvents MyShapeControl1 As MiveTro.MyShapeControl
     Friend WithEvents _ShapeControl35 As MiveTro.MyShapeControl
     Friend WithEvents MyShapeControl3 As MiveTro.MyShapeControl
@@ -39,8 +39,8 @@ Partial Class Unm4Panel
     Friend WithEvents MyShapeControl5 As MiveTro.MyShapeControl
     Friend WithEvents MyShapeControl6 As MiveTro.MyShapeControl
     Friend WithEvents VerticalLabel1 As randz.CustomControls.VerticalLabel
-    Friend WithEvents pnlIpSwitch As MiveTro.MyControls.MyPanel
-    Friend WithEvents pnlSTM1 As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlIpSwitch As MyControls.MyPanel
+    Friend WithEvents pnlSTM1 As MyControls.MyPanel
     Friend WithEvents BkgPanel8 As MiveTro.BkgPanel
     Friend WithEvents MyShapeControl14 As MiveTro.MyShapeControl
     Friend WithEvents sbtIpSwitch As MiveTro.SetButton
@@ -51,7 +51,7 @@ Partial Class Unm4Panel
     Friend WithEvents MyShapeControl34 As MiveTro.MyShapeControl
     Friend WithEvents StateLabel18 As MiveTro.StateLabel
     Friend WithEvents StateLabel17 As MiveTro.StateLabel
-    Friend WithEvents pnlDemodulatorD As MiveTro.MyControls.MyPanel
+    Friend WithEvents pnlDemodulatorD As MyControls.MyPanel
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents StateLabel1 As MiveTro.StateLabel
     Friend WithEvents Label7 As System.Windows.Forms.Label
@@ -62,7 +62,7 @@ Partial Class Unm4Panel
     Friend WithEvents sbtDemodulatorD As MiveTro.SetButton
     Friend WithEvents slblDemodStateD As MiveTro.StateLabel
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents MyPanel7 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel7 As MyControls.MyPanel
     Friend WithEvents StateLabel5 As MiveTro.StateLabel
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents StateLabel6 As MiveTro.StateLabel
@@ -72,7 +72,7 @@ Partial Class Unm4Panel
     Friend WithEvents StateLabel8 As MiveTro.StateLabel
     Friend WithEvents MyShapeControl20 As MiveTro.MyShapeControl
     Friend WithEvents MyShapeControl23 As MiveTro.MyShapeControl
-    Friend WithEvents MyPanel6 As MiveTro.MyControls.MyPanel
+    Friend WithEvents MyPanel6 As MyControls.MyPanel
     Friend WithEvents MyShapeControl7 As MiveTro.MyShapeControl
     Friend WithEvents Unm4PanelPort8 As MiveTro.Unm4PanelIpPort
 End Class

@@ -9,8 +9,8 @@ Partial Class frmManager
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents tsbControlPanel As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbSignalRouting As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TabStripButton1 As TabStripButton
-    Friend WithEvents TabStripButton2 As TabStripButton
+    Friend WithEvents TabStripButton1 As MyControls.TabStripButton
+    Friend WithEvents TabStripButton2 As MyControls.TabStripButton
     Friend WithEvents tsbBackup As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbRestore As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbUpdate As System.Windows.Forms.ToolStripButton

@@ -3214,41 +3214,41 @@ Partial Class DTX2IPanel
     Friend WithEvents sbtGPS As SetButton
     Friend WithEvents sbtRfPart As SetButton
     Friend WithEvents sbtAsiSwitch As SetButton
-    Dim WithEvents _ShapeControl42 As ShapeControl
-    Dim WithEvents _ShapeControl41 As ShapeControl
+    Dim WithEvents _ShapeControl42 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl41 As MyControls.ShapeControl
     Dim WithEvents MyPanel2 As MyControls.MyPanel
-    Dim WithEvents _ShapeControl40 As ShapeControl
-    Dim WithEvents _ShapeControl39 As ShapeControl
-    Dim WithEvents _ShapeControl38 As ShapeControl
-    Dim WithEvents _ShapeControl37 As ShapeControl
+    Dim WithEvents _ShapeControl40 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl39 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl38 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl37 As MyControls.ShapeControl
     Dim WithEvents pnlGPS As MyControls.MyPanel
     Dim WithEvents StateLabel24 As StateLabel
     Dim WithEvents StateLabel25 As StateLabel
     Dim WithEvents StateLabel26 As StateLabel
-    Dim WithEvents _ShapeControl36 As ShapeControl
+    Dim WithEvents _ShapeControl36 As MyControls.ShapeControl
     Dim WithEvents MyPanel9 As MyControls.MyPanel
-    Dim WithEvents _ShapeControl33 As ShapeControl
-    Dim WithEvents _ShapeControl34 As ShapeControl
-    Dim WithEvents _ShapeControl14 As ShapeControl
-    Dim WithEvents _ShapeControl13 As ShapeControl
-    Dim WithEvents _ShapeControl9 As ShapeControl
-    Dim WithEvents _ShapeControl10 As ShapeControl
-    Dim WithEvents _ShapeControl8 As ShapeControl
-    Dim WithEvents _ShapeControl7 As ShapeControl
-    Dim WithEvents _ShapeControl6 As ShapeControl
-    Dim WithEvents _ShapeControl5 As ShapeControl
+    Dim WithEvents _ShapeControl33 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl34 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl14 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl13 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl9 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl10 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl8 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl7 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl6 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl5 As MyControls.ShapeControl
     Dim WithEvents pnlPort As MyControls.MyPanel
-    Dim WithEvents _ShapeControl32 As ShapeControl
-    Dim WithEvents _ShapeControl31 As ShapeControl
-    Dim WithEvents _ShapeControl30 As ShapeControl
-    Dim WithEvents _ShapeControl29 As ShapeControl
-    Dim WithEvents _ShapeControl28 As ShapeControl
-    Dim WithEvents _ShapeControl27 As ShapeControl
-    Dim WithEvents _ShapeControl24 As ShapeControl
-    Dim WithEvents _ShapeControl26 As ShapeControl
-    Dim WithEvents _ShapeControl25 As ShapeControl
+    Dim WithEvents _ShapeControl32 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl31 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl30 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl29 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl28 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl27 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl24 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl26 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl25 As MyControls.ShapeControl
     Dim WithEvents pnlRfPart As MyControls.MyPanel
-    Dim WithEvents _ShapeControl35 As ShapeControl
+    Dim WithEvents _ShapeControl35 As MyControls.ShapeControl
     Dim WithEvents pnlPrecorrector As MyControls.MyPanel
     Friend WithEvents sbtPrecorrector As SetButton
     Dim WithEvents StateLabel21 As StateLabel
@@ -3256,31 +3256,31 @@ Partial Class DTX2IPanel
     Dim WithEvents StateLabel18 As StateLabel
     Dim WithEvents StateLabel19 As StateLabel
     Dim WithEvents StateLabel20 As StateLabel
-    Dim WithEvents _ShapeControl23 As ShapeControl
-    Dim WithEvents _ShapeControl22 As ShapeControl
-    Dim WithEvents _ShapeControl21 As ShapeControl
-    Dim WithEvents _ShapeControl20 As ShapeControl
-    Dim WithEvents _ShapeControl19 As ShapeControl
-    Dim WithEvents _ShapeControl17 As ShapeControl
-    Dim WithEvents _ShapeControl18 As ShapeControl
-    Dim WithEvents _ShapeControl16 As ShapeControl
-    Dim WithEvents _ShapeControl15 As ShapeControl
+    Dim WithEvents _ShapeControl23 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl22 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl21 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl20 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl19 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl17 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl18 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl16 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl15 As MyControls.ShapeControl
     Dim WithEvents pnlModulator As MyControls.MyPanel
     Friend WithEvents sbtModulator As SetButton
-    Dim WithEvents BtsArrow As ShapeControl
+    Dim WithEvents BtsArrow As MyControls.ShapeControl
     Dim WithEvents pnlLayerC As MyControls.MyPanel
     Friend WithEvents sbtLayerC As SetButton
     Dim WithEvents lblEmergency As StateLabel
-    Dim WithEvents BtsLine As ShapeControl
+    Dim WithEvents BtsLine As MyControls.ShapeControl
     Dim WithEvents pnlLayerB As MyControls.MyPanel
     Friend WithEvents sbtLayerB As SetButton
     Friend WithEvents sbtSFN As SetButton
-    Dim WithEvents Ts1Arrow As ShapeControl
-    Dim WithEvents Ts1Line As ShapeControl
-    Dim WithEvents Ts2Arrow As ShapeControl
-    Dim WithEvents Ts2Line As ShapeControl
-    Dim WithEvents Ts3Arrow As ShapeControl
-    Dim WithEvents Ts3Line As ShapeControl
+    Dim WithEvents Ts1Arrow As MyControls.ShapeControl
+    Dim WithEvents Ts1Line As MyControls.ShapeControl
+    Dim WithEvents Ts2Arrow As MyControls.ShapeControl
+    Dim WithEvents Ts2Line As MyControls.ShapeControl
+    Dim WithEvents Ts3Arrow As MyControls.ShapeControl
+    Dim WithEvents Ts3Line As MyControls.ShapeControl
     Dim WithEvents pnlLayerA As MyControls.MyPanel
     Friend WithEvents sbtLayerA As SetButton
     Dim WithEvents lblTS3 As StateLabel
@@ -3288,12 +3288,12 @@ Partial Class DTX2IPanel
     Dim WithEvents lblModulatorState As StateLabel
     Dim WithEvents lblTS1 As StateLabel
     Dim WithEvents lblBTS As StateLabel
-    Dim WithEvents _ShapeControl3 As ShapeControl
-    Dim WithEvents _ShapeControl4 As ShapeControl
-    Dim WithEvents _ShapeControl1 As ShapeControl
-    Dim WithEvents _ShapeControl2 As ShapeControl
-    Dim WithEvents _ShapeControl12 As ShapeControl
-    Dim WithEvents _ShapeControl11 As ShapeControl
+    Dim WithEvents _ShapeControl3 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl4 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl1 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl2 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl12 As MyControls.ShapeControl
+    Dim WithEvents _ShapeControl11 As MyControls.ShapeControl
     Dim WithEvents pnlASW As MyControls.MyPanel
     Dim WithEvents lblSfpTx2State As StateLabel
     Dim WithEvents MyPanel1 As MyControls.MyPanel
@@ -3304,7 +3304,7 @@ Partial Class DTX2IPanel
     Dim WithEvents lblInt1StateRx As StateLabel
     Dim WithEvents lblSfpRx2State As StateLabel
     Dim WithEvents lblSfpRx1State As StateLabel
-    Dim WithEvents _ShapeControl59 As ShapeControl
+    Dim WithEvents _ShapeControl59 As MyControls.ShapeControl
     Friend WithEvents Label30 As Label
     Friend WithEvents tmrPaintConnections As Timer
     Friend WithEvents Panel1 As Panel

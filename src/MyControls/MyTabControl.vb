@@ -367,7 +367,7 @@ Namespace Global.MyControls
 
         Friend Sub PageAdded(ByVal page As MyTabPage)
             page.Owner = Me
-            page.Dock = DockStyle.None
+            page.Dock = DockStyle.Fill
             Me.Controls.Add(page)
             LayoutTabs()
             If page.SelectedFlag AndAlso page.Visible Then SelectPage(page)
@@ -431,10 +431,7 @@ Namespace Global.MyControls
                 p.IsDrawn = pos <= If(Horizontal, Me.Width, Me.Height)
                 p.CloseBounds = New Rectangle(p.TabBounds.Right - pad - 12, p.TabBounds.Top + (p.TabBounds.Height - 10) \ 2, 10, 10)
             Next
-            Dim page As Rectangle = Me.PageRectangle
-            For Each p As MyTabPage In _Items
-                p.Bounds = page
-            Next
+            Me.PerformLayout()
             Invalidate()
         End Sub
 
@@ -448,6 +445,13 @@ Namespace Global.MyControls
                     Case MyTabControlAlignment.Left : Return New Rectangle(_BarHeight + b, b, Math.Max(0, Me.Width - _BarHeight - 2 * b), Me.Height - 2 * b)
                     Case Else : Return New Rectangle(b, b, Math.Max(0, Me.Width - _BarHeight - 2 * b), Me.Height - 2 * b)
                 End Select
+            End Get
+        End Property
+
+        ''' <summary>Docked pages fill the page area only, never the bar.</summary>
+        Public Overrides ReadOnly Property DisplayRectangle() As Rectangle
+            Get
+                Return Me.PageRectangle
             End Get
         End Property
 

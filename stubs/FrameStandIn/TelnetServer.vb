@@ -18,11 +18,16 @@ Public Module TelnetServer
 
     ''' <summary>Reads one line, skipping Telnet negotiation; echoes typed characters when echo is on.
     ''' Returns Nothing when the connection closes; Ctrl-C gives an empty line.</summary>
-    Private Function ReadLine(s As NetworkStream, echo As Boolean) As String
+    Private Function ReadLine(s As NetworkStream, echo As Boolean, ByRef afterCr As Boolean) As String
         Dim line As New List(Of Byte)
         Do
             Dim b As Integer = s.ReadByte()
             If b < 0 Then Return Nothing
+            ' CR is followed by LF or NUL in the Telnet protocol: that byte ends nothing.
+            If afterCr Then
+                afterCr = False
+                If b = 10 OrElse b = 0 Then Continue Do
+            End If
             If b = IAC Then
                 Dim c As Integer = s.ReadByte()
                 If c >= 251 AndAlso c <= 254 Then
@@ -40,10 +45,7 @@ Public Module TelnetServer
                 Continue Do
             End If
             If b = 13 OrElse b = 10 Then
-                If b = 13 AndAlso s.DataAvailable Then
-                    ' CR is followed by LF or NUL in the Telnet protocol.
-                    Dim n As Integer = s.ReadByte()
-                End If
+                afterCr = b = 13
                 If echo Then Send(s, vbCrLf)
                 Return Encoding.UTF8.GetString(line.ToArray())
             End If
@@ -67,12 +69,13 @@ Public Module TelnetServer
         ' WILL ECHO, WILL SUPPRESS-GO-AHEAD: the server echoes, as the frame's telnetd does.
         s.Write({IAC, 251, 1, IAC, 251, 3}, 0, 6)
         Dim gid As Integer = -1
+        Dim afterCr As Boolean
         For attempt As Integer = 1 To 3
             Send(s, vbLf & "frame login: ")
-            Dim user As String = ReadLine(s, True)
+            Dim user As String = ReadLine(s, True, afterCr)
             If user Is Nothing Then Return
             Send(s, "Password: ")
-            Dim pw As String = ReadLine(s, False)
+            Dim pw As String = ReadLine(s, False, afterCr)
             If pw Is Nothing Then Return
             Send(s, vbLf)
             gid = Frame.CheckLogin(user.Trim(), pw)
@@ -84,7 +87,7 @@ Public Module TelnetServer
         Dim sh As New Shell(gid = 0)
         Do
             Send(s, "# ")
-            Dim line As String = ReadLine(s, True)
+            Dim line As String = ReadLine(s, True, afterCr)
             If line Is Nothing OrElse Frame.Boots <> boots Then Return
             If line.Trim() = "exit" OrElse line.Trim() = "logout" Then Return
             If line.Trim().Length > 0 Then Send(s, sh.Run(line))

@@ -125,6 +125,18 @@ Public Module Menu
             fl(8) = value
             lines(v.LineIndex) = String.Join(vbTab, fl.Select(Function(s) If(s, "")))
             IO.File.WriteAllText(v.File, String.Join(vbLf, lines) & vbLf)
+            ' The main board's "Save to " stores the live menu files as a configuration, "Get from " recalls one.
+            If v.Location = "-1" AndAlso (v.Name = "Save to " OrElse v.Name = "Get from ") Then
+                Dim live As String = Frame.Local(LiveFolder), stored As String = Frame.Local("/user_flash/menu/" & value)
+                Dim src As String = If(v.Name = "Save to ", live, stored), dst As String = If(v.Name = "Save to ", stored, live)
+                Directory.CreateDirectory(dst)
+                If Directory.Exists(src) Then
+                    For Each f In Directory.GetFiles(src, "*.txt")
+                        If v.Name = "Get from " AndAlso Path.GetFileName(f) = "ekmfr.txt" Then Continue For
+                        IO.File.Copy(f, Path.Combine(dst, Path.GetFileName(f)), True)
+                    Next
+                End If
+            End If
         End SyncLock
         Return 0
     End Function

@@ -254,13 +254,18 @@ Public Class Shell
                     If Not File.Exists(f) Then Return "slot " & slot & ": empty" & vbLf & "end" & vbLf
                     Return "slot " & slot & ": " & File.ReadLines(f).First().Replace(vbTab, " ") & vbLf & "end" & vbLf
                 Case "read_dsp_flash"
-                    ' read_dsp_flash -f <file> <slot>: copies the slot's DSP flash (/dev/qspi_slot<N>_0) into the file.
+                    ' read_dsp_flash -f <file> <slot>: copies the DSP's key table (8 KB at 0xFF8000 of /dev/qspi_slot<N>_0) into the file.
                     Dim target As String = OptionValue(args, "-f")
                     Dim slot As String = files.Last()
                     Dim dev As String = Frame.Local("/dev/qspi_slot" & slot & "_0")
-                    If Not File.Exists(dev) Then ok = False : Return "read_dsp_flash: slot " & slot & ": no DSP flash" & vbLf
-                    File.Copy(dev, L(target), True)
-                    Return "DSP flash of slot " & slot & " read" & vbLf
+                    If Not File.Exists(dev) OrElse New FileInfo(dev).Length < LutOffset + LutSize Then ok = False : Return "read_dsp_flash: slot " & slot & ": no DSP flash" & vbLf
+                    Dim lut(LutSize - 1) As Byte
+                    Using fs As FileStream = File.OpenRead(dev)
+                        fs.Position = LutOffset
+                        fs.ReadExactly(lut, 0, LutSize)
+                    End Using
+                    File.WriteAllBytes(L(target), lut)
+                    Return LutSize & " bytes written to " & target & vbLf
                 Case "spiflash"
                     Return SpiFlash(args, ok)
                 Case "flashcp"
@@ -298,6 +303,10 @@ Public Class Shell
         End Try
     End Function
 
+    Private Const LutOffset As Integer = &HFF8000, LutSize As Integer = 8192
+    ''' <summary>Length of the last spiflash -w per device and offset: -r at that offset reads as much back.</summary>
+    Private Shared ReadOnly _Written As New Dictionary(Of String, Long)
+
     Private Shared Function ParseSize(s As String) As Integer
         If s.EndsWith("k") Then Return CInt(s.TrimEnd("k"c)) * 1024
         If s.EndsWith("M") Then Return CInt(s.TrimEnd("M"c)) * 1024 * 1024
@@ -305,7 +314,8 @@ Public Class Shell
     End Function
 
     ''' <summary>spiflash [-o 0xOFS] [-i] (-w file | -r file) device; -v prints the version. A flash device is
-    ''' a file: -w writes the file at the offset, -r reads from the offset to the device's end.</summary>
+    ''' a file: -w writes the file at the offset; -r reads from the offset as many bytes as the last -w there
+    ''' wrote, or up to the device's end.</summary>
     Private Function SpiFlash(args As List(Of String), ByRef ok As Boolean) As String
         If args.Count = 0 OrElse args.Contains("-v") Then Return "spiflash version 1.4" & vbLf
         Dim ofs As Long = 0
@@ -322,11 +332,22 @@ Public Class Shell
                 s.Position = ofs
                 s.Write(data, 0, data.Length)
             End Using
+            SyncLock _Written
+                _Written(dev & "@" & ofs) = data.Length
+            End SyncLock
             Return ""
         ElseIf r IsNot Nothing Then
             If Not File.Exists(dev) Then ok = False : Return "spiflash: can't open " & args.Last() & vbLf
-            Dim all() As Byte = File.ReadAllBytes(dev)
-            File.WriteAllBytes(L(r), all.Skip(CInt(Math.Min(ofs, all.Length))).ToArray())
+            Dim len As Long = New FileInfo(dev).Length - ofs
+            SyncLock _Written
+                If _Written.ContainsKey(dev & "@" & ofs) Then len = Math.Min(len, _Written(dev & "@" & ofs))
+            End SyncLock
+            Dim buf(CInt(Math.Max(0, len)) - 1) As Byte
+            Using fs As FileStream = File.OpenRead(dev)
+                fs.Position = ofs
+                fs.ReadExactly(buf, 0, buf.Length)
+            End Using
+            File.WriteAllBytes(L(r), buf)
             Return ""
         End If
         ok = False

@@ -1,6 +1,6 @@
 ' Stands in for a frame (a mainframe with boards): the program's entry point and the frame's state.
 ' Usage: FrameStandIn <folder> <ftp port> <telnet port> <snmp port> <emp port>
-' The folder holds the frame's file tree (/etc, /user_flash, /tmp/user_ram, ...); every service listens
+' A port of 0 leaves that service off (e.g. EMP 0 plays a frame of the older generation). The folder holds the frame's file tree (/etc, /user_flash, /tmp/user_ram, ...); every service listens
 ' on 127.0.0.1 and works on that folder.
 Imports System.IO
 Imports System.Net
@@ -17,10 +17,10 @@ Public Module Program
         End If
         Frame.Root = Path.GetFullPath(args(0))
         Frame.Started = Now
-        FtpServer.Start(CInt(args(1)))
-        TelnetServer.Start(CInt(args(2)))
-        SnmpAgent.Start(CInt(args(3)))
-        EmpServer.Start(CInt(args(4)))
+        If CInt(args(1)) > 0 Then FtpServer.Start(CInt(args(1)))
+        If CInt(args(2)) > 0 Then TelnetServer.Start(CInt(args(2)))
+        If CInt(args(3)) > 0 Then SnmpAgent.Start(CInt(args(3)))
+        If CInt(args(4)) > 0 Then EmpServer.Start(CInt(args(4)))
         Console.WriteLine("frame stand-in on 127.0.0.1: ftp " & args(1) & ", telnet " & args(2) & ", snmp " & args(3) & ", emp " & args(4) & ", folder " & Frame.Root)
         Thread.Sleep(Timeout.Infinite)
     End Sub

@@ -127,7 +127,7 @@ Namespace Global.MyClasses
 
                 Public Sub New(ByVal Line As String, ByVal Index As Integer)
                     Dim f As String() = Line.TrimEnd(vbCr).Split(vbTab)
-                    If f.Length < 10 Then Throw New FormatException("Bad variable line: " & Line)
+                    If f.Length < 9 Then Throw New FormatException("Bad variable line: " & Line)
                     Path = f(1).Replace("/", "\")
                     Name = f(2)
                     Dim t As Integer = Array.IndexOf(TypeNames, f(3).ToUpperInvariant)
@@ -149,7 +149,7 @@ Namespace Global.MyClasses
                     ElseIf Type = TextFileVariableType.Discrete Then
                         DiscreteProperties.ValuesList = f(7).Split("|"c)
                     End If
-                    CurrentValue = f(9)
+                    CurrentValue = f(8)
                 End Sub
 
                 Public Function ToLine() As String

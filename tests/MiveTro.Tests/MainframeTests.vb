@@ -76,21 +76,26 @@ Public Class MainframeTests
     End Sub
 
     <Fact>
-    Public Sub SetWritesTheFrameAndGetReadsItBack()
-        Dim f As Mainframe = StandInFrameFixture.NewFrame()
-        f.Slots.Board(0).DownloadTextFile()
-        Dim v As Board.MenuVariable = f.Slots.Board(0).Variables("Tx Freq")
-        ' A continuous value is written with the variable's decimal places.
-        v.Set(612.24, False)
-        Assert.Equal("612.2", v.CurrentValue)
-        Dim other As Mainframe = StandInFrameFixture.NewFrame()
-        other.Slots.Board(0).DownloadTextFile()
-        Assert.Equal("612.2", other.Slots.Board(0).Variables("Tx Freq").CurrentValue)
-        Assert.Equal("612.2", other.Slots.Board(0).Variables("Tx Freq").Get(False))
-        ' A read-only variable is refused and keeps its value.
-        f.MainBoard.DownloadTextFile()
-        Assert.ThrowsAny(Of Exception)(Sub() f.MainBoard.Variables("Sw Rev").Set("9.99", False))
-        Assert.Equal("2.05", f.MainBoard.Variables("Sw Rev").Get(False))
+    Public Sub SetWritesTheFrameAndGetReadsItBackOverSnmpAndOverEmp()
+        For Each UseEmp As Boolean In {False, True}
+            Dim f As Mainframe = StandInFrameFixture.NewFrame()
+            f.UseEmp = UseEmp
+            f.Slots.Board(0).DownloadTextFile()
+            Dim v As Board.MenuVariable = f.Slots.Board(0).Variables("Tx Freq")
+            ' A continuous value is written with the variable's decimal places.
+            Dim Value As Double = If(UseEmp, 613.44, 612.24)
+            Dim Expected As String = If(UseEmp, "613.4", "612.2")
+            v.Set(Value, False)
+            Assert.Equal(Expected, v.CurrentValue)
+            Dim other As Mainframe = StandInFrameFixture.NewFrame()
+            other.Slots.Board(0).DownloadTextFile()
+            Assert.Equal(Expected, other.Slots.Board(0).Variables("Tx Freq").CurrentValue)
+            Assert.Equal(Expected, other.Slots.Board(0).Variables("Tx Freq").Get(False))
+            ' A read-only variable is refused and keeps its value.
+            f.MainBoard.DownloadTextFile()
+            Assert.ThrowsAny(Of Exception)(Sub() f.MainBoard.Variables("Sw Rev").Set("9.99", False))
+            Assert.Equal("2.05", f.MainBoard.Variables("Sw Rev").Get(False))
+        Next
     End Sub
 
     <Fact>

@@ -30,7 +30,10 @@ Partial Public Class DvbOutputTables
         End Get
     End Property
 
-    Public Property GenerateNIT As Boolean
+    ''' <summary>
+    ''' Starts True, so a new panel has this on until it is set otherwise.
+    ''' </summary>
+    Public Property GenerateNIT As Boolean = True
 
     ''' <summary>
     ''' When neither radio button is checked, the getter reports NotYetDefined.

@@ -55,10 +55,6 @@ Partial Public Class DvbOutputTables
     ''' </summary>
     Private ColourMap(6) As List(Of String)
     ''' <summary>
-    ''' Starts True, so a new panel has this on until it is set otherwise.
-    ''' </summary>
-    Private _GenerateNIT As Boolean = True
-    ''' <summary>
     ''' The Old fields hold the previous values, so changes can be reported or undone.
     ''' </summary>
     Private OldSystemType As SystemTypes

@@ -124,7 +124,6 @@ Partial Public Class MuxPanel
     Me.dlgStatus.pBar.Value = percentage
   End Sub
 
-  Private Delegate Sub RefreshRatesDelegate()
   Private Sub RefreshRates()
     ' BeginInvoke queues the refresh on the UI thread and returns at once, so the caller does not
     ' wait for the refresh to finish.

@@ -24,8 +24,6 @@ Partial Public Class MuxPanel
 
     Private Const AitPassword As String = "aaitf"
 
-    Private Const ADDRESS_OLD As UInt32 = &H82000000UI
-    Private Const ADDRESS_NEW As UInt32 = &H83000000UI
 
 #Enable Warning IDE1006 ' Naming Conventions
 #Enable Warning IDE1006 ' Naming Conventions

@@ -90,7 +90,7 @@ Module SMI
             ' The OID here comes from row.OID. The MIB file uses OIDPart or Index + 3 instead, and
             ' nothing here derives one from the other. Names, units and descriptions are written
             ' without XML escaping, so they must not contain "&" or "<".
-            sw.WriteLine("    <scalar name=""" & GetMibVarName(deviceName & "\" & sourceVar.Name) & """ oid=""1.3.6.1.4.1.19222.1.9." & row.OID & """ status=""current"">")
+            sw.WriteLine("    <scalar name=""" & MIB.GetMibVarName(deviceName & "\" & sourceVar.Name) & """ oid=""1.3.6.1.4.1.19222.1.9." & row.OID & """ status=""current"">")
             sw.WriteLine("      <syntax>")
             Dim syntaxType As String
             If row.Format = "OCTET STRING" Then
@@ -116,7 +116,7 @@ Module SMI
                 sw.WriteLine("      <units>" & sourceVar.Unit & "</units>")
             End If
 
-            Dim description As String = GetDescription(slotNode.Tag.SourceVar)
+            Dim description As String = MIB.GetDescription(slotNode.Tag.SourceVar)
             ' An empty description leaves out the element entirely, whereas the MIB file always
             ' writes a quoted string.
             If description.Length > 0 Then

@@ -61,33 +61,7 @@ Partial Public Class frmMain
     ''' These signatures let a worker thread marshal control and form updates onto the interface
     ''' thread through Invoke.
     ''' </summary>
-    Private Delegate Sub HideFormCallback(ByVal form As Form)
-    Private Delegate Sub CloseFormCallbak(ByVal form As Form)
-    Private Delegate Sub DisposeFormCallback(ByVal form As Form)
     Private Delegate Sub ActivateFormCallback(ByVal form As Form)
-
-    Private Delegate Sub SetVisibleCallback(ByVal ctrl As Control, ByVal visible As Boolean)
-    Private Delegate Sub SetLeftCallback(ByVal ctrl As Control, ByVal left As Integer)
-    Private Delegate Sub SetTopCallback(ByVal ctrl As Control, ByVal top As Integer)
-    Private Delegate Sub SetTextCallback(ByVal ctrl As Control, ByVal text As String)
-    Private Delegate Sub ShowModalCallback(ByVal form As Form, ByVal owner As IWin32Window)
-    Private Delegate Sub SetEnableCallback(ByVal ctrl As Object, ByVal enabled As Boolean)
-    Private Delegate Sub SetImageCallback(ByVal ctrl As PictureBox, ByVal image As Image)
-
-    Private Delegate Sub SetProgressBarMaximumCallback(ByVal ctrl As ProgressBar, ByVal maximum As Integer)
-    Private Delegate Sub SetProgressBarStyleCallback(ByVal ctrl As ProgressBar, ByVal style As ProgressBarStyle)
-    Private Delegate Sub SetProgressBarValueCallback(ByVal ctrl As ProgressBar, ByVal value As Integer)
-
-
-    Private Delegate Sub ShowUpdateDialogCallback(ByVal dlgUpdate As Form)
-
-    Delegate Sub frmSchedulerSetEnabledCallback(ByRef ctrl As ConfigurationItem, ByVal enabled As Boolean)
-
-    Private Delegate Sub SetNothingCallback(ByVal obj As Object)
-
-    Private Delegate Sub AddCharToTerminalCallback(terminal As TerminalPane, c As Char)
-    Private Delegate Sub AddLineToTerminalCallback(terminal As TerminalPane, line As String)
-    Private Delegate Sub SetLastLineOnTerminalCallback(terminal As TerminalPane, lastLine As String)
 
     Private Delegate Sub mfr_SetLedColorCallback(ByVal mfr As GraphicMainframe, ByVal LedColor As Common.LedColor)
     Public Delegate Sub mfr_SetOnlineCallback(ByVal mfr As GraphicMainframe, ByVal IsOnline As Boolean)

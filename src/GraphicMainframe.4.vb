@@ -592,6 +592,20 @@ Partial Public Class GraphicMainframe
         _Rebooting = False
     End Sub
 
+    Private Sub bgwGetAlarms_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwGetAlarms.RunWorkerCompleted
+        ' The waiting loops read the result once bgwComplete is set.
+        bgwResult = If(e.Error Is Nothing AndAlso Not e.Cancelled, e.Result, "")
+        bgwComplete = True
+    End Sub
+
+    Private Sub bgwWaitBooting_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwWaitBooting.DoWork
+        WaitBooting(CType(e.Argument, MyClasses.Mainframe))
+    End Sub
+
+    Private Sub bgwWaitBooting_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwWaitBooting.RunWorkerCompleted
+        bWaitBooting = True
+    End Sub
+
     Private Sub bgwGetAlarms_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwGetAlarms.DoWork
         Dim QuickRefresh As Boolean = CBool(e.Argument)
 

@@ -16,7 +16,7 @@ Partial Public Class frmMain
     ''' event fire twice.
     ''' </summary>
     Public Sub AddGraphicEquipmentHandlers(ByVal gEquipment As GraphicEquipment)
-        AddHandler gEquipment.ManageClick, AddressOf gEquipment_ManageClick
+        AddHandler gEquipment.ManageClick, AddressOf gEquipment_Manage
         AddHandler gEquipment.MouseOver, AddressOf gEquipment_MouseOver
         AddHandler gEquipment.MouseLeave, AddressOf gEquipment_MouseLeave
         AddHandler gEquipment.Removing, AddressOf gEquipment_Removing

@@ -81,7 +81,7 @@ Partial Public Class WayPoint
     Public Event LatLonChanged()
 
     Public Function Clone() As WayPoint
-        Return Me.IClone
+        Return ICloneable_Clone()
     End Function
 
     Private Function ICloneable_Clone() As Object Implements ICloneable.Clone

@@ -175,6 +175,7 @@ Namespace WalburySoftware
         ''' <summary>Typed keys go to the host, which echoes what should be shown.</summary>
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             e.Handled = True
+            MyBase.OnKeyPress(e)
             If _Stream Is Nothing Then Return
             Dim s As String = If(e.KeyChar = vbCr, vbCrLf, CStr(e.KeyChar))
             Try

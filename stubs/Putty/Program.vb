@@ -29,8 +29,22 @@ Public Module Program
         Return True
     End Function
 
+    ''' <summary>
+    ''' Started as "...\Terminal\putty.exe" under Mono, the program's base folder is taken from the last
+    ''' "/" and misses Terminal, so the libraries beside the program are found here by name.
+    ''' </summary>
     <STAThread>
     Public Sub Main(ByVal args() As String)
+        Dim folder As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(s, e)
+                                                                Dim file As String = IO.Path.Combine(folder, New Reflection.AssemblyName(e.Name).Name & ".dll")
+                                                                Return If(IO.File.Exists(file), Reflection.Assembly.LoadFrom(file), Nothing)
+                                                            End Function
+        Run(args)
+    End Sub
+
+    <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Sub Run(ByVal args() As String)
         Application.EnableVisualStyles()
         Dim ssh As Boolean, host As String = Nothing, port As Integer
         If Not ParseArguments(args, ssh, host, port) Then

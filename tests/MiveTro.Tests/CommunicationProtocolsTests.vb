@@ -6,7 +6,7 @@ Imports MyClasses.CommunicationProtocols.SnmpManager.Manager
 Public Class SnmpdFixture
     Implements IDisposable
 
-    Public Const Port As Integer = 16199
+    Public Shared ReadOnly Port As Integer = FreeUdpPort()
     Private ReadOnly _Process As Process
     Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-snmpd-" & Guid.NewGuid.ToString("N"))
 
@@ -31,6 +31,12 @@ Public Class SnmpdFixture
             End Try
         Next
     End Sub
+
+    Private Shared Function FreeUdpPort() As Integer
+        Using u As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 0))
+            Return CType(u.Client.LocalEndPoint, Net.IPEndPoint).Port
+        End Using
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not _Process.HasExited Then _Process.Kill()
@@ -94,6 +100,137 @@ Public Class SnmpManagerTests
         Assert.Contains("unknown user name", ex.Message)
         ex = Assert.ThrowsAny(Of Exception)(Function() m.GetV3(SysDescr, "127.0.0.1", "shauser", AuthorizationProtocol.SHA, "wrongpass99", PrivacyProtocol.AES, "privpass123", SnmpdFixture.Port, False, 2000))
         Assert.Contains("wrong digest", ex.Message)
+    End Sub
+
+End Class
+
+''' <summary>The frame stand-in (stubs/frame/start) on loopback ports, over a fresh copy of the sample frame.</summary>
+Public Class FrameStandInFixture
+    Implements IDisposable
+
+    Public Shared ReadOnly FtpPort As Integer = FreePort(), TelnetPort As Integer = FreePort(), SnmpPort As Integer = FreePort(), EmpPort As Integer = FreePort()
+    Private ReadOnly _Process As Process
+    Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-frame-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        Dim psi As New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, FtpPort, TelnetPort, SnmpPort, EmpPort)) With {.UseShellExecute = False}
+        _Process = Process.Start(psi)
+        ' The script may build the stand-in first: wait until the EMP port answers.
+        Dim emp As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "root") With {.Host = "127.0.0.1", .Port = EmpPort}
+        For i = 1 To 240
+            If emp.AreYouThere(500) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        emp.Disconnect()
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Process.HasExited Then _Process.Kill()
+        _Process.WaitForExit()
+        If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
+    End Sub
+End Class
+
+Public Class FrameClientsTests
+    Implements IClassFixture(Of FrameStandInFixture)
+
+    Public Sub New(fixture As FrameStandInFixture)
+    End Sub
+
+    Private Shared Function NewFtp(user As String, password As String) As MyClasses.CommunicationProtocols.FtpClient.FtpClient
+        Return New MyClasses.CommunicationProtocols.FtpClient.FtpClient("127.0.0.1") With {
+            .ControlPort = FrameStandInFixture.FtpPort, .Credentials = New Net.NetworkCredential(user, password)}
+    End Function
+
+    <Fact>
+    Public Sub FtpUploadIsListedAndDownloadsTheSameBytes()
+        Dim ftp = NewFtp("root", "root")
+        Dim data() As Byte = Text.Encoding.UTF8.GetBytes("line 1" & vbLf & "line 2" & vbLf)
+        ftp.UploadStream(data, "/tmp/protocols_test.txt", True)
+        Dim item = ftp.GetList("/tmp", True).Single(Function(i) i.Name = "protocols_test.txt")
+        Assert.Equal("/tmp/protocols_test.txt", item.FullName)
+        Assert.Equal(MyClasses.CommunicationProtocols.FtpClient.FtpFileSystemObjectType.File, item.Type)
+        Assert.Equal(data, ftp.DownloadStream("/tmp/protocols_test.txt", False))
+        Assert.False(ftp.IsConnected)
+    End Sub
+
+    <Fact>
+    Public Sub FtpAsyncDownloadOfMissingFileEndsWith550()
+        Dim ftp = NewFtp("root", "root")
+        ftp.DownloadStreamAsync("/user_flash/no_such_file")
+        Dim limit As Date = Now.AddSeconds(20)
+        Do While ftp.ProgressPercentage <> 100 AndAlso ftp.AsyncException Is Nothing AndAlso Now < limit
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.NotNull(ftp.AsyncException)
+        Assert.Contains("[550]", ftp.AsyncException.Message)
+        ftp.Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub FtpWrongPasswordGives530()
+        Dim ex = Assert.ThrowsAny(Of Exception)(Function() NewFtp("root", "wrong").GetList("/", False))
+        Assert.Contains("[530]", ex.Message)
+    End Sub
+
+    <Fact>
+    Public Sub TelnetCommandReturnsItsOutputUpToThePrompt()
+        Dim t As New Telnet.TelnetClient("127.0.0.1", FrameStandInFixture.TelnetPort)
+        t.Connect("root", "root")
+        Assert.True(t.Connected)
+        Dim output As String = t.Write("echo hello frame", 5000)
+        Assert.Equal("hello frame" & vbLf & "# ", output)
+        t.WriteAsync("cat /user_flash/ek_mfr2_revision", 5000)
+        Dim limit As Date = Now.AddSeconds(10)
+        Do Until t.AsyncComplete OrElse t.AsyncErrorMessage.Length > 0 OrElse Now > limit
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.Equal("", t.AsyncErrorMessage)
+        Assert.Equal(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "frame", "sample", "user_flash", "ek_mfr2_revision")).Trim, t.AsyncResponse.TrimEnd("#"c, " "c).Trim)
+        t.Disconnect()
+        Assert.False(t.Connected)
+    End Sub
+
+    <Fact>
+    Public Sub TelnetWrongPasswordIsRefused()
+        Dim t As New Telnet.TelnetClient("127.0.0.1", FrameStandInFixture.TelnetPort)
+        Assert.ThrowsAny(Of Exception)(Sub() t.Connect("root", "wrong"))
+        Assert.False(t.Connected)
+    End Sub
+
+    <Fact>
+    Public Sub EmpFileAndVariableRoundTrip()
+        Dim emp As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "root") With {.Host = "127.0.0.1", .Port = FrameStandInFixture.EmpPort}
+        Assert.True(emp.AreYouThere(2000))
+        emp.PutFile("/tmp/emp_dir/a.bin", {1, 2, 0, 255})
+        Assert.Equal(New Byte() {1, 2, 0, 255}, emp.GetFile("/tmp/emp_dir/a.bin"))
+        Assert.True(emp.FileExists("/tmp/emp_dir/a.bin"))
+        Assert.Contains(emp.List("/tmp/emp_dir"), Function(i) i.Name = "a.bin" AndAlso Not i.IsDirectory AndAlso i.Size = 4)
+        emp.DeleteFile("/tmp/emp_dir/a.bin")
+        Assert.False(emp.FileExists("/tmp/emp_dir/a.bin"))
+        Assert.Equal("rw", emp.Access)
+        ' Frame Name: main board (node 1), 2nd VAR line, oidpart -1 -> part 1 + 3.
+        emp.SetVariable("1.3.6.1.4.1.19222.1.1.4", "Tower A")
+        Assert.Equal("Tower A", emp.GetVariable("1.3.6.1.4.1.19222.1.1.4"))
+        emp.Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub EmpWrongPasswordIsRefusedAndAbsentFrameIsNotThere()
+        Dim emp As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "wrong") With {.Host = "127.0.0.1", .Port = FrameStandInFixture.EmpPort}
+        Assert.True(emp.AreYouThere(2000))
+        Assert.ThrowsAny(Of Exception)(Function() emp.GetFile("/etc/group"))
+        emp.Disconnect()
+        Dim absent As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "root") With {.Host = "127.0.0.1", .Port = 1}
+        Assert.False(absent.AreYouThere(1000))
     End Sub
 
 End Class

@@ -158,6 +158,9 @@ Public Class FrameClientsTests
         Dim item = ftp.GetList("/tmp", True).Single(Function(i) i.Name = "protocols_test.txt")
         Assert.Equal("/tmp/protocols_test.txt", item.FullName)
         Assert.Equal(MyClasses.CommunicationProtocols.FtpClient.FtpFileSystemObjectType.File, item.Type)
+        ' A recursive listing reaches the menu files, each with the folder that holds it.
+        Dim menu = ftp.GetList("/tmp", MyClasses.CommunicationProtocols.FtpClient.FtpListOption.Recursive, True).Single(Function(i) i.Name = "ekmfr.txt")
+        Assert.Equal("/tmp/user_ram/menu/Current", menu.Path)
         Assert.Equal(data, ftp.DownloadStream("/tmp/protocols_test.txt", False))
         Assert.False(ftp.IsConnected)
     End Sub

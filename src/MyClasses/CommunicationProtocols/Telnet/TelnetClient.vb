@@ -107,7 +107,7 @@ Namespace Global.Telnet
         Public Function Write(ByVal command As String, ByVal timeout As Integer) As String
             SendCommand(command)
             If timeout <= 0 Then Return ""
-            Return Clean(ReadUntil(AddressOf IsPrompt, timeout, "the answer to " & command), command)
+            Return Clean(ReadUntil(Function(s) IsPrompt(AfterEcho(s, command)), timeout, "the answer to " & command), command)
         End Function
 
         ''' <summary>Write on a worker: AsyncComplete, AsyncResponse and AsyncErrorMessage tell the outcome.</summary>
@@ -120,7 +120,7 @@ Namespace Global.Telnet
             Task.Run(Sub()
                          Try
                              SendCommand(command)
-                             Dim raw As String = ReadUntil(AddressOf IsPrompt, timeout, "the answer to " & command,
+                             Dim raw As String = ReadUntil(Function(s) IsPrompt(AfterEcho(s, command)), timeout, "the answer to " & command,
                                                            Sub(s)
                                                                _AsyncRaw = s
                                                                AsyncResponse = s
@@ -153,6 +153,11 @@ Namespace Global.Telnet
             ' A lone control character (Ctrl+C) goes without a line end.
             Send(If(command.Length = 1 AndAlso command(0) < " "c, command, command & vbCrLf))
         End Sub
+
+        ''' <summary>The text after the echo of the command, so that a command ending in "#" is not taken for the prompt.</summary>
+        Private Shared Function AfterEcho(ByVal text As String, ByVal command As String) As String
+            Return If(text.StartsWith(command), text.Substring(command.Length), text)
+        End Function
 
         ''' <summary>Drops the echoed command line and the CRs.</summary>
         Private Shared Function Clean(ByVal raw As String, ByVal command As String) As String

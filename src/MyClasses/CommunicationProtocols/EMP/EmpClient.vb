@@ -20,6 +20,8 @@ Namespace Global.MyClasses.CommunicationProtocols.EMP
     ''' </summary>
     Public Class EmpClient
 
+        ''' <summary>ms allowed for connecting and for each reply, unless the call names its own.</summary>
+        Private Const DefaultTimeout As Integer = 15000
         Private ReadOnly _User As String
         Private ReadOnly _Password As String
         Private ReadOnly _Lock As New Object
@@ -30,8 +32,6 @@ Namespace Global.MyClasses.CommunicationProtocols.EMP
         Public Property Host As String
         Public Property Port As Integer = 8888
         Public Property Secured As Boolean = True
-        ''' <summary>ms allowed for connecting and for each reply.</summary>
-        Public Property Timeout As Integer = 15000
         ''' <summary>"rw" or "ro", as the login answered.</summary>
         Public ReadOnly Property Access As String = ""
         ''' <summary>The frame's software revision, as HELLO answered.</summary>
@@ -114,11 +114,11 @@ Namespace Global.MyClasses.CommunicationProtocols.EMP
         End Sub
 
         ''' <summary>Sends one request and returns the payload of its OK reply.</summary>
-        Public Function Request(ByVal verb As String, ByVal args() As String, Optional ByVal payload() As Byte = Nothing, Optional ByVal timeout As Integer = 0) As Byte()
+        Private Function Request(ByVal verb As String, ByVal args() As String, Optional ByVal payload() As Byte = Nothing, Optional ByVal timeout As Integer = 0) As Byte()
             If args.Any(Function(a) a Is Nothing OrElse a.IndexOfAny({ChrW(9), ChrW(10), ChrW(13)}) >= 0) Then
                 Throw New ArgumentException("An EMP argument of " & verb & " is missing or holds a TAB or line break.")
             End If
-            If timeout <= 0 Then timeout = Me.Timeout
+            If timeout <= 0 Then timeout = DefaultTimeout
             SyncLock _Lock
                 Try
                     If _Tcp Is Nothing Then

@@ -26,8 +26,6 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         Public Property Path As String
         ''' <summary>Nothing unless the entry is a symbolic link.</summary>
         Public Property LinkTarget As String
-        Public Property Size As Long
-        Public Property Modified As Date
         ''' <summary>Octal digit (4 read, 2 write, 1 execute), so the three concatenated read like "755".</summary>
         Public Property OwnerPermissions As Integer
         Public Property GroupPermissions As Integer
@@ -43,6 +41,8 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
     ''' </summary>
     Public Class FtpClient
 
+        ''' <summary>Connect and read timeout in ms.</summary>
+        Private Const Timeout As Integer = 15000
         Private _Client As FluentFTP.FtpClient
 
         Public Property Host As String
@@ -51,8 +51,6 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         Public Property DataPort As UShort
         Public Property UsePassive As Boolean = True
         Public Property Credentials As NetworkCredential = New NetworkCredential("anonymous", "")
-        ''' <summary>Connect and read timeout in ms.</summary>
-        Public Property Timeout As Integer = 15000
 
         Public Property ProgressPercentage As Integer
         Public Property AsyncException As Exception
@@ -142,7 +140,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
             Return New FtpListItem With {
                 .Type = If(i.Type = FtpObjectType.Directory, FtpFileSystemObjectType.Directory, If(i.Type = FtpObjectType.Link, FtpFileSystemObjectType.Link, FtpFileSystemObjectType.File)),
                 .Name = i.Name, .FullName = i.FullName, .Path = If(slash > 0, i.FullName.Substring(0, slash), "/"),
-                .LinkTarget = i.LinkTarget, .Size = i.Size, .Modified = i.Modified,
+                .LinkTarget = i.LinkTarget,
                 .OwnerPermissions = i.OwnerPermissions, .GroupPermissions = i.GroupPermissions, .OthersPermissions = i.OthersPermissions}
         End Function
 

@@ -3,12 +3,8 @@ Namespace Global.MyClasses.CommunicationProtocols.Snmp.Enums
     ''' <summary>Context tags of the SNMP PDUs (RFC 3416).</summary>
     Public Enum PduType As Byte
         GetRequest = &HA0
-        GetNextRequest = &HA1
         Response = &HA2
         SetRequest = &HA3
-        GetBulkRequest = &HA5
-        InformRequest = &HA6
-        Trap = &HA7
         Report = &HA8
     End Enum
 

@@ -68,7 +68,6 @@ Namespace Global.MyClasses.CommunicationProtocols.SnmpManager
         End Enum
 
         Public Class SnmpVariable
-            Public Property OID As String
             ''' <summary>Long for the integer types, String for OCTET STRING, IpAddress and OIDs, Byte() for Opaque.</summary>
             Public Property Value As Object
             Public Property ValueType As SnmpValueType
@@ -195,7 +194,7 @@ Namespace Global.MyClasses.CommunicationProtocols.SnmpManager
             If pdu.ErrorStatus <> ErrorStatus.noError Then
                 Throw New Exception("SNMP error " & pdu.ErrorStatus.ToString & " (" & CInt(pdu.ErrorStatus) & ") for " & pdu.Oid & ".")
             End If
-            Dim v As New SnmpVariable With {.OID = pdu.Oid, .ValueType = CType(pdu.ValueTag, SnmpValueType)}
+            Dim v As New SnmpVariable With {.ValueType = CType(pdu.ValueTag, SnmpValueType)}
             Select Case v.ValueType
                 Case SnmpValueType.Integer
                     v.Value = Ber.DecodeInteger(pdu.Value)

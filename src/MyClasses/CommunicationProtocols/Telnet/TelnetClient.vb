@@ -11,6 +11,8 @@ Namespace Global.Telnet
     ''' </summary>
     Public Class TelnetClient
 
+        ''' <summary>ms allowed for each step of the login.</summary>
+        Private Const LoginTimeout As Integer = 10000
         Private _Tcp As TcpClient
         Private _Stream As NetworkStream
         Private ReadOnly _Pending As New StringBuilder
@@ -22,8 +24,6 @@ Namespace Global.Telnet
 
         Public Property Host As String
         Public Property Port As UShort = 23
-        ''' <summary>ms allowed for each step of the login.</summary>
-        Public Property LoginTimeout As Integer = 10000
 
         Public Property AsyncComplete As Boolean
         Public Property AsyncErrorMessage As String = ""

@@ -336,6 +336,11 @@ Namespace Global.MyControls
             ymid = h / 2
         End Sub
 
+        Protected Overrides Sub OnResize(e As EventArgs)
+            MyBase.OnResize(e)
+            CalcCircle()
+        End Sub
+
         Private Sub Redraw()
             If Background IsNot Nothing Then Background.Dispose()
             Background = Nothing

@@ -1,0 +1,251 @@
+Imports MyClasses.DTVStream.Collections
+Imports MyClasses.DTVStream.MPEGTables
+Imports MyClasses.DTVStream.DVBTables
+Imports MyClasses.DTVStream.ATSCTables
+
+Namespace Global.MyClasses.DTVStream
+
+    ''' <summary>The PSI/SI tables of a transport stream, and their decoding from packets.</summary>
+    <Serializable()>
+    Public MustInherit Class StreamTables
+        Public Property Standard As DTVStandard = DTVStandard.DVB
+        Public Property PAT As PAT
+        Public Property PMTs As PMTCollection
+        Public Property CAT As CAT
+        Public Property NIT As NIT
+        Public Property SDT As SDT
+        Public Property TOT As TOT
+        Public Property MGT As MGT
+        Public Property TVCT As TVCT
+        Public Property CVCT As CVCT
+        Public Property Ghosts As New List(Of Ghost)
+        Public Property Packets As New PacketCollection
+
+        Public Sub New()
+            Clear()
+        End Sub
+
+        ''' <summary>Empties every table.</summary>
+        Public Overridable Sub Clear()
+            PAT = New PAT
+            PMTs = New PMTCollection
+            CAT = New CAT
+            NIT = New NIT
+            SDT = New SDT
+            TOT = New TOT
+            MGT = Nothing
+            TVCT = Nothing
+            CVCT = Nothing
+            Ghosts.Clear()
+            Packets = New PacketCollection
+        End Sub
+
+        ''' <summary>Every ECM of every program, program level and stream level.</summary>
+        Public Function GetAllECMs() As PMT.ECMCollection
+            Dim ret As New PMT.ECMCollection
+            For Each p As PMT In PMTs
+                ret.AddRange(p.ECMs)
+                For Each d As PMT.ProgramDefinition In p.ProgramDefinitions
+                    ret.AddRange(d.ECMs)
+                Next
+            Next
+            Return ret
+        End Function
+
+        ''' <summary>True when a program, stream, PCR, ECM, EMM or ghost uses the PID.</summary>
+        Public Function IsPIDPresent(ByVal pid As UInt16) As Boolean
+            Return UsedPIDs.Contains(pid)
+        End Function
+
+        Friend Function UsedPIDs() As HashSet(Of UInt16)
+            Dim h As New HashSet(Of UInt16)
+            For Each p As PMT In PMTs
+                h.Add(p.PID)
+                If p.PCR.PID <> 0 Then h.Add(p.PCR.PID)
+                For Each d As PMT.ProgramDefinition In p.ProgramDefinitions
+                    h.Add(d.ElementaryPID)
+                Next
+            Next
+            For Each e As PMT.ECM In GetAllECMs()
+                h.Add(e.PID)
+            Next
+            If CAT IsNot Nothing Then
+                For Each e As CAT.EMM In CAT.AccessTable
+                    h.Add(e.CA_PID)
+                Next
+            End If
+            For Each g As Ghost In Ghosts
+                h.Add(g.PID)
+            Next
+            Return h
+        End Function
+
+        ''' <summary>Reads every table the packets carry.</summary>
+        Protected Sub Decode(ByVal packets As PacketCollection)
+            Clear()
+            Packets = packets
+            For Each pid As UInt16 In packets.Select(Function(p) p.PID).Distinct.ToList
+                For Each sec As Byte() In Section.Collect(packets, pid)
+                    Select Case sec(0)
+                        Case &H0 : If pid = 0 Then PAT.Parse(sec)
+                        Case &H1 : If pid = 1 Then CAT.Parse(sec)
+                        Case &H2
+                            Dim p As PMT = PMT.Parse(pid, sec)
+                            If PMTs.Find(Function(x) x.PID = p.PID AndAlso x.ProgramNumber = p.ProgramNumber) Is Nothing Then PMTs.Add(p)
+                        Case &H40 : NIT.Parse(sec)
+                        Case &H42 : SDT.Parse(sec)
+                        Case &H73 : TOT.Parse(sec)
+                        Case &HC7
+                            If MGT Is Nothing Then MGT = New MGT
+                            MGT.Parse(sec)
+                        Case &HC8
+                            If TVCT Is Nothing Then TVCT = New TVCT
+                            TVCT.Parse(sec)
+                        Case &HC9
+                            If CVCT Is Nothing Then CVCT = New CVCT
+                            CVCT.Parse(sec)
+                    End Select
+                Next
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>A stream received on an input: its tables and the measured rate of every PID.</summary>
+    Public Class InputStream
+        Inherits StreamTables
+
+        Private _Rates(8191) As UInt32
+
+        ''' <summary>Name of the input (e.g. "ASI 1").</summary>
+        Public Property Tag As Object
+
+        ''' <summary>Rate of each PID 0..8191 in bit/s.</summary>
+        Public ReadOnly Property Rates As UInt32()
+            Get
+                Return _Rates
+            End Get
+        End Property
+
+        ''' <summary>Every ECM of the stream.</summary>
+        Public ReadOnly Property ECMs As PMT.ECMCollection
+            Get
+                Return GetAllECMs()
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Loads the table packets; with decode False the tables are left empty. Rates, when given,
+        ''' are applied to the programs, and every PID with a rate that no table names becomes a ghost.
+        ''' </summary>
+        Public Sub [Set](ByVal tablePackets As PacketCollection, ByVal decode As Boolean, Optional ByVal pidRates As UInt32() = Nothing)
+            If decode Then
+                Me.Decode(tablePackets)
+            Else
+                Clear()
+                Packets = tablePackets
+            End If
+            If pidRates IsNot Nothing Then
+                _Rates = New UInt32(8191) {}
+                Array.Copy(pidRates, _Rates, Math.Min(8192, pidRates.Length))
+            End If
+            For Each p As PMT In PMTs
+                p.Rate = _Rates(p.PID)
+                p.PCR.Rate = If(p.ProgramDefinitions.GetByPID(p.PCR.PID) Is Nothing AndAlso p.PCR.PID <> 0, _Rates(p.PCR.PID), 0UI)
+                For Each d As PMT.ProgramDefinition In p.ProgramDefinitions
+                    d.Rate = _Rates(d.ElementaryPID)
+                Next
+            Next
+            For Each e As PMT.ECM In GetAllECMs()
+                e.Rate = _Rates(e.PID)
+            Next
+            For Each e As CAT.EMM In CAT.AccessTable
+                e.Rate = _Rates(e.CA_PID)
+            Next
+            Dim used As HashSet(Of UInt16) = UsedPIDs()
+            For pid As Integer = &H20 To &H1FFE
+                If _Rates(pid) > 0 AndAlso Not used.Contains(CUShort(pid)) AndAlso (MGT Is Nothing OrElse pid <> &H1FFB) Then
+                    Ghosts.Add(New Ghost(CUShort(pid), _Rates(pid)) With {.Tag = Tag})
+                End If
+            Next
+        End Sub
+
+        ''' <summary>An output stream that carries this input's tables.</summary>
+        Public Function ExportTablesToOutputDVBStream() As OutputStream
+            Dim ret As New OutputStream With {.Standard = Standard, .PAT = PAT, .PMTs = PMTs, .CAT = CAT, .NIT = NIT, .SDT = SDT, .TOT = TOT, .MGT = MGT, .TVCT = TVCT, .CVCT = CVCT}
+            ret.Packets = Packets
+            Return ret
+        End Function
+    End Class
+
+    ''' <summary>The stream the multiplexer sends: tables built here and written to packets.</summary>
+    <Serializable()>
+    Public Class OutputStream
+        Inherits StreamTables
+
+        ''' <summary>True when the board adds an EIT to the output.</summary>
+        Public Property EITPresent As Boolean
+        ''' <summary>Rate the EIT takes, bit/s.</summary>
+        Public Property EITRate As UInt32
+
+        Public Overrides Sub Clear()
+            MyBase.Clear()
+            EITPresent = False
+            EITRate = 0
+        End Sub
+
+        ''' <summary>Replaces the tables with those the packets carry.</summary>
+        Public Sub FillFromPackets(ByVal tablePackets As PacketCollection)
+            Decode(tablePackets)
+        End Sub
+
+        ''' <summary>
+        ''' Writes the tables to Packets: the TOT first (when it has a local time offset), then the
+        ''' PAT, each PMT with its AIT packet, the CAT, and the NIT and SDT (DVB) or MGT and VCT (ATSC).
+        ''' </summary>
+        Public Sub BuildPacketsStream()
+            Dim dvb As Boolean = Standard <> DTVStandard.ATSC
+            Dim atsc As Boolean = Standard <> DTVStandard.DVB
+            Dim p As New PacketCollection
+            If dvb AndAlso TOT IsNot Nothing AndAlso TOT.LocalOffsetTimeDescriptor IsNot Nothing Then
+                TOT.UTCTime = Date.UtcNow
+                p.AddRange(Section.Packetize(&H14, TOT.GetSection))
+            End If
+            If PAT IsNot Nothing AndAlso (PAT.NitReference OrElse PAT.AssociationTable.Count > 0) Then p.AddRange(Section.Packetize(0, PAT.GetSection))
+            For Each pmt As PMT In PMTs
+                p.AddRange(Section.Packetize(pmt.PID, pmt.GetSection))
+                If pmt.AITPacket IsNot Nothing Then p.Add(pmt.AITPacket)
+            Next
+            If CAT IsNot Nothing AndAlso CAT.AccessTable.Count > 0 Then p.AddRange(Section.Packetize(1, CAT.GetSection))
+            If dvb Then
+                If NIT IsNot Nothing AndAlso Not NIT.IsEmpty Then p.AddRange(Section.Packetize(&H10, NIT.GetSection))
+                If SDT IsNot Nothing AndAlso SDT.Services.Count > 0 Then
+                    For Each s As SDT.ServiceDescriptionCls In SDT.Services
+                        s.EITPresentFollowingFlag = EITPresent
+                    Next
+                    p.AddRange(Section.Packetize(&H11, SDT.GetSection))
+                End If
+            End If
+            If atsc Then
+                Dim vct As Byte() = Nothing, vctType As UInt16
+                If TVCT IsNot Nothing Then
+                    vct = TVCT.GetSection : vctType = 0
+                ElseIf CVCT IsNot Nothing Then
+                    vct = CVCT.GetSection : vctType = 2
+                End If
+                If vct IsNot Nothing Then
+                    If MGT Is Nothing Then MGT = New MGT
+                    Dim t As MGT.MGTTable = MGT.MGTTables.GetByTableType(vctType)
+                    If t Is Nothing Then
+                        t = New MGT.MGTTable With {.TableType = vctType, .TableTypePID = &H1FFB}
+                        MGT.MGTTables.Add(t)
+                    End If
+                    t.NumberBytes = CUInt(vct.Length)
+                End If
+                If MGT IsNot Nothing Then p.AddRange(Section.Packetize(&H1FFB, MGT.GetSection))
+                If vct IsNot Nothing Then p.AddRange(Section.Packetize(&H1FFB, vct))
+            End If
+            Packets = p
+        End Sub
+    End Class
+
+End Namespace

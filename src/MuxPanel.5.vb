@@ -1,6 +1,6 @@
-Imports MiveTro.MyClasses.DTVStream
-Imports MiveTro.MyClasses.DTVStream.MPEGTables
-Imports MiveTro.MyControls.StreamView
+Imports MyClasses.DTVStream
+Imports MyClasses.DTVStream.MPEGTables
+Imports MyControls.StreamView
 
 Partial Public Class MuxPanel
   Inherits System.Windows.Forms.UserControl

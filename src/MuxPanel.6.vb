@@ -1,4 +1,4 @@
-Imports MiveTro.MyClasses
+Imports MyClasses
 
 Partial Public Class MuxPanel
     Inherits System.Windows.Forms.UserControl

@@ -1,11 +1,11 @@
-Imports MiveTro.MyClasses.DTVStream
-Imports MiveTro.MyClasses.DTVStream.MPEGTables.PAT
-Imports MiveTro.MyClasses.DTVStream.DVBTables.NIT
-Imports MiveTro.MyClasses.DTVStream.DVBTables.SDT
-Imports MiveTro.MyClasses.MyDateType
-Imports MiveTro.MyClasses.DTVStream.Descriptors
-Imports MiveTro.MyClasses.DTVStream.MPEGTables
-Imports MiveTro.MyClasses.DTVStream.Collections
+Imports MyClasses.DTVStream
+Imports MyClasses.DTVStream.MPEGTables.PAT
+Imports MyClasses.DTVStream.DVBTables.NIT
+Imports MyClasses.DTVStream.DVBTables.SDT
+Imports MyClasses.MyDateType
+Imports MyClasses.DTVStream.Descriptors
+Imports MyClasses.DTVStream.MPEGTables
+Imports MyClasses.DTVStream.Collections
 Imports EGIS.ShapeFileLib
 
 Partial Public Class SiTablePanel

@@ -1,8 +1,8 @@
 Imports System.IO
-Imports MiveTro.MyClasses.DTVStream
-Imports MiveTro.MyClasses.DTVStream.Collections
+Imports MyClasses.DTVStream
+Imports MyClasses.DTVStream.Collections
 Imports MiveTro.Common
-Imports MiveTro.MyClasses
+Imports MyClasses
 
 Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
 

@@ -1,4 +1,4 @@
-Imports MiveTro.MyClasses
+Imports MyClasses
 
 Partial Public Class SiTablePanel
     Inherits System.Windows.Forms.UserControl

@@ -489,7 +489,7 @@ mux:
 
         ' The From column is auto-sized only when the view has rows.
         If OutputSW.Nodes.Count Then
-            OutputSW.PerformeAutoSizeOfColumn(StreamView.OutputStreamView.FromColumnIndex)
+            OutputSW.PerformeAutoSizeOfColumn(OutputStreamView.FromColumnIndex)
         End If
     End Sub
 

@@ -113,7 +113,7 @@ Namespace Global.MyClasses.DTVStream.Descriptors
         ''' <summary>Writes value as n BCD digits (value already scaled to an integer).</summary>
         Protected Shared Function ToBCD(ByVal value As Decimal, ByVal digits As Integer) As Byte()
             Dim s As String = CLng(Math.Max(0, Math.Round(value))).ToString.PadLeft(digits, "0"c)
-            s = s.Substring(s.Length - digits).PadRight((digits + 1) \ 2 * 2, "0"c)
+            s = s.Substring(s.Length - digits).PadRight(((digits + 1) \ 2) * 2, "0"c)
             Dim ret(s.Length \ 2 - 1) As Byte
             For i As Integer = 0 To ret.Length - 1
                 ret(i) = CByte((AscW(s(2 * i)) - 48) * 16 + (AscW(s(2 * i + 1)) - 48))
@@ -420,7 +420,7 @@ Namespace Global.MyClasses.DTVStream.Descriptors
     Public Class ServiceDescriptor
         Inherits Descriptor
         Public Property ServiceType As Byte
-        Public Property ProviderName As String = ""
+        Public Property ServiceProviderName As String = ""
         Public Property ServiceName As String = ""
 
         Public Sub New()
@@ -430,14 +430,14 @@ Namespace Global.MyClasses.DTVStream.Descriptors
         Public Sub New(ByVal serviceType As Byte, ByVal providerName As String, ByVal serviceName As String)
             Me.New()
             Me.ServiceType = serviceType
-            Me.ProviderName = providerName
+            Me.ServiceProviderName = providerName
             Me.ServiceName = serviceName
         End Sub
 
         Protected Overrides Function GetPayload() As Byte()
             Dim l As New List(Of Byte)
             l.Add(ServiceType)
-            Dim p As Byte() = TextBytes(ProviderName), s As Byte() = TextBytes(ServiceName)
+            Dim p As Byte() = TextBytes(ServiceProviderName), s As Byte() = TextBytes(ServiceName)
             l.Add(CByte(p.Length)) : l.AddRange(p)
             l.Add(CByte(s.Length)) : l.AddRange(s)
             Return l.ToArray
@@ -445,7 +445,7 @@ Namespace Global.MyClasses.DTVStream.Descriptors
 
         Protected Overrides Sub SetPayload(ByVal data As Byte())
             ServiceType = data(0)
-            ProviderName = ReadText(data, 2, data(1))
+            ServiceProviderName = ReadText(data, 2, data(1))
             ServiceName = ReadText(data, 3 + data(1), data(2 + data(1)))
         End Sub
     End Class

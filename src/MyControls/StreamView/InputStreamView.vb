@@ -125,7 +125,7 @@ Namespace Global.MyControls.StreamView
             If sdt IsNot Nothing Then
                 For Each s As SDT.ServiceDescriptionCls In _InputStream.SDT.Services
                     Dim sd As ServiceDescriptor = CType(s.Descriptors.Find(Function(d) TypeOf d Is ServiceDescriptor), ServiceDescriptor)
-                    sdt.Nodes.Add(NewNode("Service", s, "S" & s.ServiceId, "", s.ServiceId.ToString, "", If(sd Is Nothing, "", sd.ServiceName & " (" & sd.ProviderName & ")")))
+                    sdt.Nodes.Add(NewNode("Service", s, "S" & s.ServiceId, "", s.ServiceId.ToString, "", If(sd Is Nothing, "", sd.ServiceName & " (" & sd.ServiceProviderName & ")")))
                 Next
             End If
             EndUpdate()

@@ -392,7 +392,7 @@ Namespace Global.MyControls.StreamView
                     If sd IsNot Nothing Then
                         t.ServiceName = sd.ServiceName
                         t.OriginalServiceName = sd.ServiceName
-                        t.ProviderName = sd.ProviderName
+                        t.ProviderName = sd.ServiceProviderName
                     End If
                 End If
                 For Each ts As NIT.TransportStream In input.NIT.TransportStreams
@@ -529,7 +529,7 @@ Namespace Global.MyControls.StreamView
                     Dim sd As ServiceDescriptor = CType(sv.Descriptors.Find(Function(d) TypeOf d Is ServiceDescriptor), ServiceDescriptor)
                     If sd IsNot Nothing AndAlso p.Tag IsNot Nothing Then
                         If p.Tag.ServiceName IsNot Nothing Then sd.ServiceName = p.Tag.ServiceName
-                        If p.Tag.ProviderName IsNot Nothing Then sd.ProviderName = p.Tag.ProviderName
+                        If p.Tag.ProviderName IsNot Nothing Then sd.ServiceProviderName = p.Tag.ProviderName
                     End If
                 Next
             End If

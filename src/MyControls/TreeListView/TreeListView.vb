@@ -70,6 +70,16 @@ Namespace Global.MyControls.TreeListView
             End Set
         End Property
 
+        ''' <summary>How a click activates a row (ListView.Activation).</summary>
+        Public Property ActivationType As ItemActivation
+            Get
+                Return Activation
+            End Get
+            Set(ByVal value As ItemActivation)
+                Activation = value
+            End Set
+        End Property
+
         Public Property ColumnTrackingColor As Color = Color.Gainsboro
         Public Property RowTrackingColor As Color = Color.Gainsboro
         Public Property VisualStyles As Boolean

@@ -167,7 +167,7 @@ Partial Public Class MuxPanel
             OutputSW.Refresh(Nothing)
           End If
         End If
-      Case OutputStreamView.EditedItemType.SourceId
+      Case OutputStreamView.EditedItemType.LCN
         If tsbIndex <> -1 Then
           Dim SourceId As UShort = CType(Item, PMT).Tag.LCN
           ' LCN changes are recorded only when the table for this input already has entries. An

@@ -566,6 +566,7 @@ Namespace Global.MyControls.StreamView
                     e.LogicalChannelNumber = p.Tag.LCN
                 Next
                 If lcd IsNot Nothing Then lcd.Services.RemoveAll(Function(x) TypeOf x.Tag Is PMT AndAlso Not s.PMTs.Contains(CType(x.Tag, PMT)))
+                ts.Descriptors.RemoveAll(Function(d) (TypeOf d Is ServiceListDescriptor AndAlso CType(d, ServiceListDescriptor).Services.Count = 0) OrElse (TypeOf d Is LogicalChannelDescriptor AndAlso CType(d, LogicalChannelDescriptor).Services.Count = 0))
             End If
             If s.TVCT IsNot Nothing Then s.TVCT.Channels.RemoveAll(Function(x) TypeOf x.Tag Is PMT AndAlso Not s.PMTs.Contains(CType(x.Tag, PMT)))
             If s.CVCT IsNot Nothing Then s.CVCT.Channels.RemoveAll(Function(x) TypeOf x.Tag Is PMT AndAlso Not s.PMTs.Contains(CType(x.Tag, PMT)))
@@ -584,15 +585,17 @@ Namespace Global.MyControls.StreamView
         ''' <summary>Removes a program with its PAT entry and service entries.</summary>
         Public Sub RemovePMT(ByVal pmt As PMT)
             If pmt Is Nothing Then Exit Sub
-            If _OutputStream.SDT IsNot Nothing Then
-                Dim sv As SDT.ServiceDescriptionCls = FindService(pmt)
-                If sv IsNot Nothing Then _OutputStream.SDT.Services.Remove(sv)
-            End If
-            For Each c As VirtualChannel In Channels.ToList
-                If c.Tag Is pmt Then
-                    If _OutputStream.TVCT IsNot Nothing Then _OutputStream.TVCT.Channels.Remove(CType(c, TVCT.TVCTChannel))
-                    If _OutputStream.CVCT IsNot Nothing Then _OutputStream.CVCT.Channels.Remove(CType(c, CVCT.CVCTChannel))
-                End If
+            ' Entries read from a stream carry no tag yet: they are matched by program number.
+            Dim sv As SDT.ServiceDescriptionCls = FindService(pmt)
+            If sv IsNot Nothing Then sv.Tag = pmt
+            For Each ts As NIT.TransportStream In _OutputStream.NIT.TransportStreams.Take(1)
+                For Each d As Descriptor In ts.Descriptors
+                    If TypeOf d Is ServiceListDescriptor Then CType(d, ServiceListDescriptor).Services.FindAll(Function(x) x.Tag Is Nothing AndAlso x.ServiceId = pmt.ProgramNumber).ForEach(Sub(x) x.Tag = pmt)
+                    If TypeOf d Is LogicalChannelDescriptor Then CType(d, LogicalChannelDescriptor).Services.FindAll(Function(x) x.Tag Is Nothing AndAlso x.ServiceId = pmt.ProgramNumber).ForEach(Sub(x) x.Tag = pmt)
+                Next
+            Next
+            For Each c As VirtualChannel In Channels()
+                If c.Tag Is Nothing AndAlso c.ProgramNumber = pmt.ProgramNumber Then c.Tag = pmt
             Next
             _OutputStream.PAT.AssociationTable.RemoveAll(Function(a) a.ProgramNumber = pmt.ProgramNumber AndAlso a.PID = pmt.PID)
             _OutputStream.PMTs.Remove(pmt)

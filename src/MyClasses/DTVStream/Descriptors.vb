@@ -71,7 +71,7 @@ Namespace Global.MyClasses.DTVStream.Descriptors
             End Select
             Try
                 d.SetPayload(data)
-            Catch ex As IndexOutOfRangeException
+            Catch ex As Exception                                            ' a payload too short for its tag
                 d = New Descriptor(tag)
                 d.SetPayload(data)
             End Try

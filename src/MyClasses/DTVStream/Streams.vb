@@ -86,27 +86,35 @@ Namespace Global.MyClasses.DTVStream
             Packets = packets
             For Each pid As UInt16 In packets.Select(Function(p) p.PID).Distinct.ToList
                 For Each sec As Byte() In Section.Collect(packets, pid)
-                    Select Case sec(0)
-                        Case &H0 : If pid = 0 Then PAT.Parse(sec)
-                        Case &H1 : If pid = 1 Then CAT.Parse(sec)
-                        Case &H2
-                            Dim p As PMT = PMT.Parse(pid, sec)
-                            If PMTs.Find(Function(x) x.PID = p.PID AndAlso x.ProgramNumber = p.ProgramNumber) Is Nothing Then PMTs.Add(p)
-                        Case &H40 : NIT.Parse(sec)
-                        Case &H42 : SDT.Parse(sec)
-                        Case &H73 : TOT.Parse(sec)
-                        Case &HC7
-                            If MGT Is Nothing Then MGT = New MGT
-                            MGT.Parse(sec)
-                        Case &HC8
-                            If TVCT Is Nothing Then TVCT = New TVCT
-                            TVCT.Parse(sec)
-                        Case &HC9
-                            If CVCT Is Nothing Then CVCT = New CVCT
-                            CVCT.Parse(sec)
-                    End Select
+                    Try
+                        DecodeSection(pid, sec)
+                    Catch ex As Exception                                    ' a section too short for its table is skipped
+                    End Try
                 Next
             Next
+        End Sub
+
+
+        Private Sub DecodeSection(ByVal pid As UInt16, ByVal sec As Byte())
+            Select Case sec(0)
+                Case &H0 : If pid = 0 Then PAT.Parse(sec)
+                Case &H1 : If pid = 1 Then CAT.Parse(sec)
+                Case &H2
+                    Dim p As PMT = PMT.Parse(pid, sec)
+                    If PMTs.Find(Function(x) x.PID = p.PID AndAlso x.ProgramNumber = p.ProgramNumber) Is Nothing Then PMTs.Add(p)
+                Case &H40 : NIT.Parse(sec)
+                Case &H42 : SDT.Parse(sec)
+                Case &H73 : TOT.Parse(sec)
+                Case &HC7
+                    If MGT Is Nothing Then MGT = New MGT
+                    MGT.Parse(sec)
+                Case &HC8
+                    If TVCT Is Nothing Then TVCT = New TVCT
+                    TVCT.Parse(sec)
+                Case &HC9
+                    If CVCT Is Nothing Then CVCT = New CVCT
+                    CVCT.Parse(sec)
+            End Select
         End Sub
     End Class
 

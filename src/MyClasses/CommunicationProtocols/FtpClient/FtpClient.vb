@@ -10,6 +10,12 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         Link = 2
     End Enum
 
+    ''' <summary>AutoPassive: the server picks the data port (UsePassive); SpecifiedPortPassive: the session's fixed DataPort, in active mode.</summary>
+    Public Enum FtpDataConnectionType
+        AutoPassive = 0
+        SpecifiedPortPassive = 1
+    End Enum
+
     <Flags()>
     Public Enum FtpListOption
         None = 0
@@ -40,6 +46,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
     ''' download), or AsyncException is set.
     ''' </summary>
     Public Class FtpClient
+        Implements IDisposable
 
         ''' <summary>Connect and read timeout in ms.</summary>
         Private Const Timeout As Integer = 15000
@@ -50,6 +57,26 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         ''' <summary>Active mode only: the local port the server connects to (0 = any).</summary>
         Public Property DataPort As UShort
         Public Property UsePassive As Boolean = True
+
+        ''' <summary>The same port as ControlPort.</summary>
+        Public Property Port As UShort
+            Get
+                Return ControlPort
+            End Get
+            Set(value As UShort)
+                ControlPort = value
+            End Set
+        End Property
+
+        ''' <summary>The same choice as UsePassive.</summary>
+        Public Property DataConnectionType As FtpDataConnectionType
+            Get
+                Return If(UsePassive, FtpDataConnectionType.AutoPassive, FtpDataConnectionType.SpecifiedPortPassive)
+            End Get
+            Set(value As FtpDataConnectionType)
+                UsePassive = value = FtpDataConnectionType.AutoPassive
+            End Set
+        End Property
         Public Property Credentials As NetworkCredential = New NetworkCredential("anonymous", "")
 
         Public Property ProgressPercentage As Integer
@@ -80,13 +107,17 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
                     .ReadTimeout = Timeout
                     .DataConnectionConnectTimeout = Timeout
                     .DataConnectionReadTimeout = Timeout
-                    .DataConnectionType = If(UsePassive, FtpDataConnectionType.AutoPassive, FtpDataConnectionType.AutoActive)
+                    .DataConnectionType = If(UsePassive, FluentFTP.FtpDataConnectionType.AutoPassive, FluentFTP.FtpDataConnectionType.AutoActive)
                     If Not UsePassive AndAlso DataPort <> 0 Then .ActivePorts = {CInt(DataPort)}
                 End With
                 _Client.Connect()
             Catch ex As Exception
                 Throw WithReplyCode(ex)
             End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Disconnect()
         End Sub
 
         Public Sub Disconnect()

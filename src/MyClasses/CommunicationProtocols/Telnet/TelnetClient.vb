@@ -133,10 +133,10 @@ Namespace Global.Telnet
                      End Sub)
         End Sub
 
-        ''' <summary>Returns what has arrived (waiting up to 100 ms for something), or Nothing.</summary>
+        ''' <summary>Returns what has arrived (waiting up to 100 ms for something), or "".</summary>
         Public Function Read() As String
             If _Pending.Length = 0 Then Receive(100)
-            If _Pending.Length = 0 Then Return Nothing
+            If _Pending.Length = 0 Then Return ""
             Dim s As String = _Pending.ToString
             _Pending.Clear()
             Return s

@@ -185,6 +185,16 @@ Public Class FrameClientsTests
     End Sub
 
     <Fact>
+    Public Sub FtpSessionLogsInAgainWhenCredentialsChange()
+        Dim ftp = NewFtp("operator", "operator")
+        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() ftp.UploadStream({1}, "/tmp/by_operator", True))
+        Assert.Contains("[550]", ex.Message)
+        ftp.Credentials = New Net.NetworkCredential("root", "root")
+        ftp.UploadStream({1}, "/tmp/by_root", True)
+        Assert.True(ftp.FileExists("/tmp/by_root", False))
+    End Sub
+
+    <Fact>
     Public Sub TelnetCommandReturnsItsOutputUpToThePrompt()
         Dim t As New Telnet.TelnetClient("127.0.0.1", FrameStandInFixture.TelnetPort)
         t.Connect("root", "root")

@@ -51,6 +51,8 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         ''' <summary>Connect and read timeout in ms.</summary>
         Private Const Timeout As Integer = 15000
         Private _Client As FluentFTP.FtpClient
+        ''' <summary>Host, ports, mode and user the open connection was made with.</summary>
+        Private _ConnectedWith As String
 
         Public Property Host As String
         Public Property ControlPort As UShort = 21
@@ -77,7 +79,8 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
                 UsePassive = value = FtpDataConnectionType.AutoPassive
             End Set
         End Property
-        Public Property Credentials As NetworkCredential = New NetworkCredential("anonymous", "")
+        ''' <summary>Set by the owner of the session, from the program's device credentials.</summary>
+        Public Property Credentials As NetworkCredential = New NetworkCredential()
 
         Public Property ProgressPercentage As Integer
         Public Property AsyncException As Exception
@@ -97,9 +100,11 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         End Property
 
 #Region "Session"
+        ''' <summary>Connects and logs in, unless a connection made with the same settings is open.</summary>
         Public Sub Connect()
+            Dim settings As String = String.Join(vbTab, Host, ControlPort, DataPort, UsePassive, Credentials.UserName, Credentials.Password)
             Try
-                If IsConnected Then Exit Sub
+                If IsConnected AndAlso settings = _ConnectedWith Then Exit Sub
                 Disconnect()
                 _Client = New FluentFTP.FtpClient(Host, Credentials.UserName, Credentials.Password, ControlPort)
                 With _Client.Config
@@ -111,6 +116,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
                     If Not UsePassive AndAlso DataPort <> 0 Then .ActivePorts = {CInt(DataPort)}
                 End With
                 _Client.Connect()
+                _ConnectedWith = settings
             Catch ex As Exception
                 Throw WithReplyCode(ex)
             End Try

@@ -1,5 +1,5 @@
 Imports System.Text.RegularExpressions
-Imports MiveTro.MyClasses
+Imports MyClasses
 Imports MyControls
 
 Public Class dlgNewMainframe

@@ -2,8 +2,8 @@ Imports System.Net.NetworkInformation
 Imports System.Security.AccessControl
 Imports System.Threading
 Imports MiveTro.CommonCommunicationProtocols
-Imports MiveTro.MyClasses.Mainframe
-Imports MiveTro.MyClasses.CommunicationProtocols
+Imports MyClasses.Mainframe
+Imports MyClasses.CommunicationProtocols
 Imports ImageButton
 Imports MyControls
 Imports MyControls.ReadOnlyComboBox

@@ -5,9 +5,9 @@ Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports System.Threading.Thread
 Imports Syremex_Chart
-Imports MiveTro.MyClasses
-Imports MiveTro.MyClasses.CommunicationProtocols
-Imports MiveTro.MyClasses.MultiLanguage
+Imports MyClasses
+Imports MyClasses.CommunicationProtocols
+Imports MyClasses.MultiLanguage
 Imports MyClasses
 Imports MyControls
 

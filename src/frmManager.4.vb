@@ -1,4 +1,4 @@
-Imports MiveTro.MyClasses.Mainframe.Common
+Imports MyClasses.Mainframe.Common
 Imports MiveTro.Common
 Imports Renci.SshNet
 Imports System.Net
@@ -6,7 +6,7 @@ Imports System.Net.Sockets
 Imports System.IO
 Imports System.Threading
 Imports System.ComponentModel
-Imports MiveTro.MyClasses.Mainframe
+Imports MyClasses.Mainframe
 Imports MyControls
 
 Partial Public Class frmManager

@@ -178,4 +178,47 @@ Public Class DTVStreamTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TableVersionMovesOnlyWhenItsContentChanges()
+        Dim s As OutputStream = SampleStream()
+        s.BuildPacketsStream()
+        Dim version = Function(pid As Integer) (s.Packets.Find(Function(p) p.PID = pid).Byte(10) >> 1) And &H1F
+        Assert.Equal(0, version(&H11))
+        s.BuildPacketsStream()
+        Assert.Equal(0, version(&H11))
+        CType(s.SDT.Services(0).Descriptors(0), ServiceDescriptor).ServiceName = "Renamed"
+        s.BuildPacketsStream()
+        Assert.Equal(1, version(&H11))
+        Assert.Equal(0, version(0))
+
+        ' The stream read back and rebuilt keeps the version; a change moves it on from there.
+        Dim back As New OutputStream
+        back.FillFromPackets(s.Packets)
+        back.Clear()
+        back.FillFromPackets(s.Packets)
+        CType(back.SDT.Services(1).Descriptors(0), ServiceDescriptor).ServiceName = "Again"
+        back.BuildPacketsStream()
+        Assert.Equal(2, (back.Packets.Find(Function(p) p.PID = &H11).Byte(10) >> 1) And &H1F)
+    End Sub
+
+    <Fact>
+    Public Sub AtscChannelsReadBackWithTheirMgtEntry()
+        Dim s As New OutputStream With {.Standard = DTVStandard.ATSC}
+        s.PAT.TransportStreamId = 9
+        s.PAT.AssociationTable.Add(3, 48)
+        s.TVCT = New ATSCTables.TVCT With {.TransportStreamId = 9}
+        s.TVCT.Channels.Add(New ATSCTables.TVCT.TVCTChannel With {.ShortName = "KABC", .MajorChannelNumber = 7, .MinorChannelNumber = 2, .ProgramNumber = 3, .SourceId = 77, .ServiceType = 2, .ModulationMode = 4, .ChannelTSID = 9})
+        s.BuildPacketsStream()
+        Assert.True(Packet.IsFirstPacketOfMGT(s.Packets.Find(Function(p) p.PID = &H1FFB)))
+
+        Dim back As New OutputStream With {.Standard = DTVStandard.ATSC}
+        back.FillFromPackets(s.Packets)
+        Dim c As ATSCTables.TVCT.TVCTChannel = back.TVCT.Channels.Single
+        Assert.Equal("KABC 7.2 p3 s77", c.ShortName & " " & c.MajorChannelNumber & "." & c.MinorChannelNumber & " p" & c.ProgramNumber & " s" & c.SourceId)
+        Dim entry = back.MGT.MGTTables.GetByTableType(0)
+        Assert.Equal(&H1FFB, CInt(entry.TableTypePID))
+        Dim vct As Byte() = s.Packets.Find(Function(p) Packet.IsFirstPacketOfTVCT(p)).GetBytes
+        Assert.Equal(CUInt(((vct(6) And &HF) << 8) + vct(7) + 3), entry.NumberBytes)
+    End Sub
+
 End Class

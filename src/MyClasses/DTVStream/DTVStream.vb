@@ -137,7 +137,7 @@ Namespace Global.MyClasses.DTVStream
     ''' <summary>Builds and splits PSI/SI sections (ISO/IEC 13818-1, 2.4.4).</summary>
     Friend NotInheritable Class Section
 
-        ''' <summary>A long-form section: header, body and CRC32.</summary>
+        ''' <summary>A long-form section: header, body and CRC32. The bit after section_syntax_indicator is 1 in DVB SI (reserved_future_use) and ATSC PSIP (private_indicator), 0 in MPEG PSI.</summary>
         Public Shared Function Build(ByVal tableId As Byte, ByVal extension As UInt16, ByVal version As Byte, ByVal body As Byte(), Optional ByVal privateIndicator As Boolean = False) As Byte()
             Dim len As Integer = body.Length + 9
             Dim s As New List(Of Byte)

@@ -44,7 +44,7 @@ Namespace Global.MyClasses.DTVStream.DVBTables
                 Section.AddLoop(ts, t.Descriptors.GetBytes)
             Next
             Section.AddLoop(l, ts.ToArray)
-            Return Section.Build(&H40, NetworkId, Version, l.ToArray)
+            Return Section.Build(&H40, NetworkId, Version, l.ToArray, True)
         End Function
 
         Friend Sub Parse(ByVal sec As Byte())
@@ -101,7 +101,7 @@ Namespace Global.MyClasses.DTVStream.DVBTables
                 Section.AddU16(l, ((s.RunningStatus And 7) << 13) Or If(s.FreeCAMode, &H1000, 0) Or (d.Length And &HFFF))
                 l.AddRange(d)
             Next
-            Return Section.Build(&H42, TransportStreamId, Version, l.ToArray)
+            Return Section.Build(&H42, TransportStreamId, Version, l.ToArray, True)
         End Function
 
         Friend Sub Parse(ByVal sec As Byte())

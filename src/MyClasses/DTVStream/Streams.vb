@@ -20,6 +20,8 @@ Namespace Global.MyClasses.DTVStream
         Public Property CVCT As CVCT
         Public Property Ghosts As New List(Of Ghost)
         Public Property Packets As New PacketCollection
+        ''' <summary>The last section of each sub-table read or written, by table and id.</summary>
+        <NonSerialized()> Friend LastSections As New Dictionary(Of String, Byte())
 
         Public Sub New()
             Clear()
@@ -83,6 +85,7 @@ Namespace Global.MyClasses.DTVStream
         ''' <summary>Reads every table the packets carry.</summary>
         Protected Sub Decode(ByVal packets As PacketCollection)
             Clear()
+            If LastSections Is Nothing Then LastSections = New Dictionary(Of String, Byte())
             Packets = packets
             For Each pid As UInt16 In packets.Select(Function(p) p.PID).Distinct.ToList
                 For Each sec As Byte() In Section.Collect(packets, pid)
@@ -96,6 +99,7 @@ Namespace Global.MyClasses.DTVStream
 
 
         Private Sub DecodeSection(ByVal pid As UInt16, ByVal sec As Byte())
+            If sec.Length > 8 AndAlso (sec(1) And &H80) <> 0 Then LastSections(sec(0) & ":" & pid & ":" & Section.Extension(sec)) = sec
             Select Case sec(0)
                 Case &H0 : If pid = 0 Then PAT.Parse(sec)
                 Case &H1 : If pid = 1 Then CAT.Parse(sec)
@@ -181,6 +185,7 @@ Namespace Global.MyClasses.DTVStream
         Public Function ExportTablesToOutputDVBStream() As OutputStream
             Dim ret As New OutputStream With {.Standard = Standard, .PAT = PAT, .PMTs = PMTs, .CAT = CAT, .NIT = NIT, .SDT = SDT, .TOT = TOT, .MGT = MGT, .TVCT = TVCT, .CVCT = CVCT}
             ret.Packets = Packets
+            ret.LastSections = New Dictionary(Of String, Byte())(LastSections)
             Return ret
         End Function
     End Class
@@ -201,6 +206,32 @@ Namespace Global.MyClasses.DTVStream
             EITRate = 0
         End Sub
 
+        ''' <summary>
+        ''' Packets of a sub-table. Its version_number is that of the section last read or written
+        ''' for it, plus one (modulo 32) when the content changed.
+        ''' </summary>
+        Private Function Versioned(ByVal pid As UInt16, ByVal build As Func(Of Byte()), ByVal setVersion As Action(Of Byte)) As List(Of Packet)
+            If LastSections Is Nothing Then LastSections = New Dictionary(Of String, Byte())
+            Dim sec As Byte() = build()
+            Dim key As String = sec(0) & ":" & pid & ":" & Section.Extension(sec)
+            Dim old As Byte() = Nothing
+            If LastSections.TryGetValue(key, old) Then
+                Dim same As Boolean = old.Length = sec.Length
+                For i As Integer = 0 To sec.Length - 5
+                    If Not same Then Exit For
+                    same = i = 5 OrElse old(i) = sec(i)
+                Next
+                Dim v As Byte = CByte((old(5) >> 1) And &H1F)
+                If Not same Then v = CByte((v + 1) Mod 32)
+                If v <> ((sec(5) >> 1) And &H1F) Then
+                    setVersion(v)
+                    sec = build()
+                End If
+            End If
+            LastSections(key) = sec
+            Return Section.Packetize(pid, sec)
+        End Function
+
         ''' <summary>Replaces the tables with those the packets carry.</summary>
         Public Sub FillFromPackets(ByVal tablePackets As PacketCollection)
             Decode(tablePackets)
@@ -218,27 +249,28 @@ Namespace Global.MyClasses.DTVStream
                 TOT.UTCTime = Date.UtcNow
                 p.AddRange(Section.Packetize(&H14, TOT.GetSection))
             End If
-            If PAT IsNot Nothing AndAlso (PAT.NitReference OrElse PAT.AssociationTable.Count > 0) Then p.AddRange(Section.Packetize(0, PAT.GetSection))
+            If PAT IsNot Nothing AndAlso (PAT.NitReference OrElse PAT.AssociationTable.Count > 0) Then p.AddRange(Versioned(0, AddressOf PAT.GetSection, Sub(v) PAT.Version = v))
             For Each pmt As PMT In PMTs
-                p.AddRange(Section.Packetize(pmt.PID, pmt.GetSection))
+                p.AddRange(Versioned(pmt.PID, AddressOf pmt.GetSection, Sub(v) pmt.Version = v))
                 If pmt.AITPacket IsNot Nothing Then p.Add(pmt.AITPacket)
             Next
-            If CAT IsNot Nothing AndAlso CAT.AccessTable.Count > 0 Then p.AddRange(Section.Packetize(1, CAT.GetSection))
+            If CAT IsNot Nothing AndAlso CAT.AccessTable.Count > 0 Then p.AddRange(Versioned(1, AddressOf CAT.GetSection, Sub(v) CAT.Version = v))
             If dvb Then
-                If NIT IsNot Nothing AndAlso Not NIT.IsEmpty Then p.AddRange(Section.Packetize(&H10, NIT.GetSection))
+                If NIT IsNot Nothing AndAlso Not NIT.IsEmpty Then p.AddRange(Versioned(&H10, AddressOf NIT.GetSection, Sub(v) NIT.Version = v))
                 If SDT IsNot Nothing AndAlso SDT.Services.Count > 0 Then
                     For Each s As SDT.ServiceDescriptionCls In SDT.Services
                         s.EITPresentFollowingFlag = EITPresent
                     Next
-                    p.AddRange(Section.Packetize(&H11, SDT.GetSection))
+                    p.AddRange(Versioned(&H11, AddressOf SDT.GetSection, Sub(v) SDT.Version = v))
                 End If
             End If
             If atsc Then
-                Dim vct As Byte() = Nothing, vctType As UInt16
+                ' The VCT is written first so that its MGT entry carries its size and version.
+                Dim vct As List(Of Packet) = Nothing, vctType As UInt16, vctVersion As Byte
                 If TVCT IsNot Nothing Then
-                    vct = TVCT.GetSection : vctType = 0
+                    vct = Versioned(&H1FFB, AddressOf TVCT.GetSection, Sub(v) TVCT.Version = v) : vctType = 0 : vctVersion = TVCT.Version
                 ElseIf CVCT IsNot Nothing Then
-                    vct = CVCT.GetSection : vctType = 2
+                    vct = Versioned(&H1FFB, AddressOf CVCT.GetSection, Sub(v) CVCT.Version = v) : vctType = 2 : vctVersion = CVCT.Version
                 End If
                 If vct IsNot Nothing Then
                     If MGT Is Nothing Then MGT = New MGT
@@ -247,10 +279,12 @@ Namespace Global.MyClasses.DTVStream
                         t = New MGT.MGTTable With {.TableType = vctType, .TableTypePID = &H1FFB}
                         MGT.MGTTables.Add(t)
                     End If
-                    t.NumberBytes = CUInt(vct.Length)
+                    Dim b As Byte() = vct(0).GetBytes
+                    t.NumberBytes = CUInt(((b(6) And &HF) << 8) + b(7) + 3)
+                    t.TableTypeVersionNumber = vctVersion
                 End If
-                If MGT IsNot Nothing Then p.AddRange(Section.Packetize(&H1FFB, MGT.GetSection))
-                If vct IsNot Nothing Then p.AddRange(Section.Packetize(&H1FFB, vct))
+                If MGT IsNot Nothing Then p.AddRange(Versioned(&H1FFB, AddressOf MGT.GetSection, Sub(v) MGT.Version = v))
+                If vct IsNot Nothing Then p.AddRange(vct)
             End If
             Packets = p
         End Sub

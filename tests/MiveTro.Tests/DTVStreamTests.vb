@@ -54,8 +54,9 @@ Public Class DTVStreamTests
         Assert.True(Packet.IsFirstPacketOfNITActual(s.Packets.Find(Function(p) p.PID = &H10)))
 
         Dim back As New OutputStream
+        ' The tables as a board file holds them, each one twice.
         Dim raw As New PacketCollection
-        For Each p As Packet In s.Packets
+        For Each p As Packet In s.Packets.Concat(s.Packets)
             raw.Add(New Packet(p.GetBytes))
         Next
         back.FillFromPackets(raw)

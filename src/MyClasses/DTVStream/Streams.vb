@@ -87,8 +87,11 @@ Namespace Global.MyClasses.DTVStream
             Clear()
             If LastSections Is Nothing Then LastSections = New Dictionary(Of String, Byte())
             Packets = packets
+            Dim seen As New HashSet(Of String)
             For Each pid As UInt16 In packets.Select(Function(p) p.PID).Distinct.ToList
                 For Each sec As Byte() In Section.Collect(packets, pid)
+                    ' A section repeated in the packets is read once (table, PID, id, section number).
+                    If sec.Length > 8 AndAlso Not seen.Add(sec(0) & ":" & pid & ":" & Section.Extension(sec) & ":" & sec(6)) Then Continue For
                     Try
                         DecodeSection(pid, sec)
                     Catch ex As Exception                                    ' a section too short for its table is skipped

@@ -222,4 +222,21 @@ Public Class DTVStreamTests
         Assert.Equal(CUInt(((vct(6) And &HF) << 8) + vct(7) + 3), entry.NumberBytes)
     End Sub
 
+    <Fact>
+    Public Sub ServiceListLongerThanOneSectionIsSplitAndReadBackWhole()
+        Dim s As New OutputStream
+        For i As Integer = 1 To 40
+            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = CUShort(i)}
+            sv.Descriptors.Add(New ServiceDescriptor(1, "A provider name", "A service name number " & i))
+            s.SDT.Services.Add(sv)
+        Next
+        s.BuildPacketsStream()
+        Dim starts As List(Of Packet) = s.Packets.FindAll(Function(p) Packet.IsFirstPacketOfSDTActual(p))
+        Assert.Equal(2, starts.Count)
+        Assert.Equal({"0/1", "1/1"}, starts.Select(Function(p) p.Byte(11) & "/" & p.Byte(12)).ToArray)
+        Dim back As New OutputStream
+        back.FillFromPackets(s.Packets)
+        Assert.Equal(Enumerable.Range(1, 40).ToArray, back.SDT.Services.Select(Function(x) CInt(x.ServiceId)).ToArray)
+    End Sub
+
 End Class

@@ -138,7 +138,33 @@ Namespace Global.MyClasses.DTVStream
     Friend NotInheritable Class Section
 
         ''' <summary>A long-form section: header, body and CRC32. The bit after section_syntax_indicator is 1 in DVB SI (reserved_future_use) and ATSC PSIP (private_indicator), 0 in MPEG PSI.</summary>
-        Public Shared Function Build(ByVal tableId As Byte, ByVal extension As UInt16, ByVal version As Byte, ByVal body As Byte(), Optional ByVal privateIndicator As Boolean = False) As Byte()
+        Public Const MAX_BODY As Integer = 1012                                 ' 1024-byte section less header and CRC
+
+        ''' <summary>
+        ''' The sections of a sub-table whose loop entries do not all fit in one: each section
+        ''' takes as many entries as fit, in order; bodyOf builds a body from entries (first tells
+        ''' the first section, which carries the loops that are not split).
+        ''' </summary>
+        Public Shared Function BuildAll(ByVal tableId As Byte, ByVal extension As UInt16, ByVal version As Byte, ByVal entries As IEnumerable(Of Byte()), ByVal bodyOf As Func(Of List(Of Byte()), Boolean, Byte()), Optional ByVal privateIndicator As Boolean = False) As List(Of Byte())
+            Dim bodies As New List(Of Byte())
+            Dim cur As New List(Of Byte())
+            For Each e As Byte() In entries
+                cur.Add(e)
+                If cur.Count > 1 AndAlso bodyOf(cur, bodies.Count = 0).Length > MAX_BODY Then
+                    cur.RemoveAt(cur.Count - 1)
+                    bodies.Add(bodyOf(cur, bodies.Count = 0))
+                    cur = New List(Of Byte()) From {e}
+                End If
+            Next
+            bodies.Add(bodyOf(cur, bodies.Count = 0))
+            Dim ret As New List(Of Byte())
+            For i As Integer = 0 To bodies.Count - 1
+                ret.Add(Build(tableId, extension, version, bodies(i), privateIndicator, CByte(i), CByte(bodies.Count - 1)))
+            Next
+            Return ret
+        End Function
+
+        Public Shared Function Build(ByVal tableId As Byte, ByVal extension As UInt16, ByVal version As Byte, ByVal body As Byte(), Optional ByVal privateIndicator As Boolean = False, Optional ByVal sectionNumber As Byte = 0, Optional ByVal lastSectionNumber As Byte = 0) As Byte()
             Dim len As Integer = body.Length + 9
             Dim s As New List(Of Byte)
             s.Add(tableId)
@@ -146,7 +172,7 @@ Namespace Global.MyClasses.DTVStream
             s.Add(CByte(len And &HFF))
             s.Add(CByte(extension >> 8)) : s.Add(CByte(extension And &HFF))
             s.Add(CByte(&HC1 Or ((version And &H1F) << 1)))
-            s.Add(0) : s.Add(0)
+            s.Add(sectionNumber) : s.Add(lastSectionNumber)
             s.AddRange(body)
             s.AddRange(PacketCollection.GetCRC32(s.ToArray))
             Return s.ToArray

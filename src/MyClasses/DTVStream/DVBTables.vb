@@ -34,17 +34,23 @@ Namespace Global.MyClasses.DTVStream.DVBTables
             End Get
         End Property
 
-        Friend Function GetSection() As Byte()
-            Dim l As New List(Of Byte)
-            Section.AddLoop(l, NetworkDescriptors.GetBytes)
-            Dim ts As New List(Of Byte)
+        ''' <summary>The network loop goes in the first section; the transport streams are spread over as many as needed.</summary>
+        Friend Function GetSections() As List(Of Byte())
+            Dim entries As New List(Of Byte())
             For Each t As TransportStream In TransportStreams
+                Dim ts As New List(Of Byte)
                 Section.AddU16(ts, t.TransportStreamId)
                 Section.AddU16(ts, t.OriginalNetworkId)
                 Section.AddLoop(ts, t.Descriptors.GetBytes)
+                entries.Add(ts.ToArray)
             Next
-            Section.AddLoop(l, ts.ToArray)
-            Return Section.Build(&H40, NetworkId, Version, l.ToArray, True)
+            Return Section.BuildAll(&H40, NetworkId, Version, entries,
+                Function(l, first)
+                    Dim b As New List(Of Byte)
+                    Section.AddLoop(b, If(first, NetworkDescriptors.GetBytes, New Byte() {}))
+                    Section.AddLoop(b, l.SelectMany(Function(x) x).ToArray)
+                    Return b.ToArray
+                End Function, True)
         End Function
 
         Friend Sub Parse(ByVal sec As Byte())
@@ -90,18 +96,25 @@ Namespace Global.MyClasses.DTVStream.DVBTables
         Public ReadOnly Property Services As New List(Of ServiceDescriptionCls)
         Public Property IsCompleted As Boolean
 
-        Friend Function GetSection() As Byte()
-            Dim l As New List(Of Byte)
-            Section.AddU16(l, OriginalNetworkId)
-            l.Add(&HFF)
+        Friend Function GetSections() As List(Of Byte())
+            Dim entries As New List(Of Byte())
             For Each s As ServiceDescriptionCls In Services
+                Dim l As New List(Of Byte)
                 Section.AddU16(l, s.ServiceId)
                 l.Add(CByte(&HFC Or If(s.EITScheduleFlag, 2, 0) Or If(s.EITPresentFollowingFlag, 1, 0)))
                 Dim d As Byte() = s.Descriptors.GetBytes
                 Section.AddU16(l, ((s.RunningStatus And 7) << 13) Or If(s.FreeCAMode, &H1000, 0) Or (d.Length And &HFFF))
                 l.AddRange(d)
+                entries.Add(l.ToArray)
             Next
-            Return Section.Build(&H42, TransportStreamId, Version, l.ToArray, True)
+            Return Section.BuildAll(&H42, TransportStreamId, Version, entries,
+                Function(l, first)
+                    Dim b As New List(Of Byte)
+                    Section.AddU16(b, OriginalNetworkId)
+                    b.Add(&HFF)
+                    b.AddRange(l.SelectMany(Function(x) x))
+                    Return b.ToArray
+                End Function, True)
         End Function
 
         Friend Sub Parse(ByVal sec As Byte())

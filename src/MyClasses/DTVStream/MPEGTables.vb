@@ -61,14 +61,13 @@ Namespace Global.MyClasses.DTVStream.MPEGTables
             NitReference = False
         End Sub
 
-        Friend Function GetSection() As Byte()
-            Dim l As New List(Of Byte)
-            If NitReference Then Section.AddU16(l, 0) : Section.AddU16(l, &HE000 Or NIT_PID)
+        Friend Function GetSections() As List(Of Byte())
+            Dim entries As New List(Of Byte())
+            If NitReference Then entries.Add(New Byte() {0, 0, CByte(&HE0 Or (NIT_PID >> 8)), CByte(NIT_PID And &HFF)})
             For Each a As ProgramAssociationCls In AssociationTable
-                Section.AddU16(l, a.ProgramNumber)
-                Section.AddU16(l, &HE000 Or (a.PID And &H1FFF))
+                entries.Add(New Byte() {CByte(a.ProgramNumber >> 8), CByte(a.ProgramNumber And &HFF), CByte(&HE0 Or ((a.PID >> 8) And &H1F)), CByte(a.PID And &HFF)})
             Next
-            Return Section.Build(&H0, TransportStreamId, Version, l.ToArray)
+            Return Section.BuildAll(&H0, TransportStreamId, Version, entries, Function(l, first) l.SelectMany(Function(x) x).ToArray)
         End Function
 
         Friend Sub Parse(ByVal sec As Byte())

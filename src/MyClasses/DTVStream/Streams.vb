@@ -102,7 +102,7 @@ Namespace Global.MyClasses.DTVStream
 
 
         Private Sub DecodeSection(ByVal pid As UInt16, ByVal sec As Byte())
-            If sec.Length > 8 AndAlso (sec(1) And &H80) <> 0 Then LastSections(sec(0) & ":" & pid & ":" & Section.Extension(sec)) = sec
+            If sec.Length > 8 AndAlso (sec(1) And &H80) <> 0 Then LastSections(sec(0) & ":" & pid & ":" & Section.Extension(sec) & ":" & sec(6)) = sec
             Select Case sec(0)
                 Case &H0 : If pid = 0 Then PAT.Parse(sec)
                 Case &H1 : If pid = 1 Then CAT.Parse(sec)
@@ -214,25 +214,37 @@ Namespace Global.MyClasses.DTVStream
         ''' for it, plus one (modulo 32) when the content changed.
         ''' </summary>
         Private Function Versioned(ByVal pid As UInt16, ByVal build As Func(Of Byte()), ByVal setVersion As Action(Of Byte)) As List(Of Packet)
+            Return Versioned(pid, Function() New List(Of Byte()) From {build()}, setVersion)
+        End Function
+
+        Private Function Versioned(ByVal pid As UInt16, ByVal build As Func(Of List(Of Byte())), ByVal setVersion As Action(Of Byte)) As List(Of Packet)
             If LastSections Is Nothing Then LastSections = New Dictionary(Of String, Byte())
-            Dim sec As Byte() = build()
-            Dim key As String = sec(0) & ":" & pid & ":" & Section.Extension(sec)
+            Dim secs As List(Of Byte()) = build()
+            Dim key As String = secs(0)(0) & ":" & pid & ":" & Section.Extension(secs(0)) & ":"
             Dim old As Byte() = Nothing
-            If LastSections.TryGetValue(key, old) Then
-                Dim same As Boolean = old.Length = sec.Length
-                For i As Integer = 0 To sec.Length - 5
-                    If Not same Then Exit For
-                    same = i = 5 OrElse old(i) = sec(i)
+            If LastSections.TryGetValue(key & "0", old) Then
+                Dim same As Boolean = old(7) = secs.Count - 1
+                For n As Integer = 0 To secs.Count - 1
+                    Dim o As Byte() = Nothing
+                    same = same AndAlso LastSections.TryGetValue(key & n, o) AndAlso o.Length = secs(n).Length
+                    For i As Integer = 0 To secs(n).Length - 5
+                        If Not same Then Exit For
+                        same = i = 5 OrElse o(i) = secs(n)(i)
+                    Next
                 Next
                 Dim v As Byte = CByte((old(5) >> 1) And &H1F)
                 If Not same Then v = CByte((v + 1) Mod 32)
-                If v <> ((sec(5) >> 1) And &H1F) Then
+                If v <> ((secs(0)(5) >> 1) And &H1F) Then
                     setVersion(v)
-                    sec = build()
+                    secs = build()
                 End If
             End If
-            LastSections(key) = sec
-            Return Section.Packetize(pid, sec)
+            Dim ret As New List(Of Packet)
+            For n As Integer = 0 To secs.Count - 1
+                LastSections(key & n) = secs(n)
+                ret.AddRange(Section.Packetize(pid, secs(n)))
+            Next
+            Return ret
         End Function
 
         ''' <summary>Replaces the tables with those the packets carry.</summary>
@@ -252,19 +264,19 @@ Namespace Global.MyClasses.DTVStream
                 TOT.UTCTime = Date.UtcNow
                 p.AddRange(Section.Packetize(&H14, TOT.GetSection))
             End If
-            If PAT IsNot Nothing AndAlso (PAT.NitReference OrElse PAT.AssociationTable.Count > 0) Then p.AddRange(Versioned(0, AddressOf PAT.GetSection, Sub(v) PAT.Version = v))
+            If PAT IsNot Nothing AndAlso (PAT.NitReference OrElse PAT.AssociationTable.Count > 0) Then p.AddRange(Versioned(0, AddressOf PAT.GetSections, Sub(v) PAT.Version = v))
             For Each pmt As PMT In PMTs
                 p.AddRange(Versioned(pmt.PID, AddressOf pmt.GetSection, Sub(v) pmt.Version = v))
                 If pmt.AITPacket IsNot Nothing Then p.Add(pmt.AITPacket)
             Next
             If CAT IsNot Nothing AndAlso CAT.AccessTable.Count > 0 Then p.AddRange(Versioned(1, AddressOf CAT.GetSection, Sub(v) CAT.Version = v))
             If dvb Then
-                If NIT IsNot Nothing AndAlso Not NIT.IsEmpty Then p.AddRange(Versioned(&H10, AddressOf NIT.GetSection, Sub(v) NIT.Version = v))
+                If NIT IsNot Nothing AndAlso Not NIT.IsEmpty Then p.AddRange(Versioned(&H10, AddressOf NIT.GetSections, Sub(v) NIT.Version = v))
                 If SDT IsNot Nothing AndAlso SDT.Services.Count > 0 Then
                     For Each s As SDT.ServiceDescriptionCls In SDT.Services
                         s.EITPresentFollowingFlag = EITPresent
                     Next
-                    p.AddRange(Versioned(&H11, AddressOf SDT.GetSection, Sub(v) SDT.Version = v))
+                    p.AddRange(Versioned(&H11, AddressOf SDT.GetSections, Sub(v) SDT.Version = v))
                 End If
             End If
             If atsc Then

@@ -176,6 +176,7 @@ Public Class DTVStreamTests
             outView.RemovePMT(outPmt)
             Assert.Empty(outView.OutputStream.PAT.AssociationTable)
             Assert.Empty(outView.OutputStream.SDT.Services)
+            Assert.Equal(0, outView.Nodes.Count)
         End Using
     End Sub
 

@@ -140,7 +140,8 @@ Namespace Global.MyControls.StreamView
                 SaveExpansion()
                 BeginUpdate()
                 Nodes.Clear()
-                If stream IsNot Nothing Then
+                ' A stream with no program, PAT entry, EMM or ghost shows no rows at all.
+                If stream IsNot Nothing AndAlso (stream.PMTs.Count > 0 OrElse stream.PAT.AssociationTable.Count > 0 OrElse stream.PAT.NitReference OrElse stream.Ghosts.Count > 0 OrElse (stream.CAT IsNot Nothing AndAlso stream.CAT.AccessTable.Count > 0)) Then
                     Dim pat As TreeListNode = NewNode("PAT", stream.PAT, "PAT", Cells(stream.PAT))
                     For Each p As PMT In programs
                         Dim pn As TreeListNode = NewNode("PMT", p, "PMT" & p.PID & "_" & p.ProgramNumber, Cells(p))

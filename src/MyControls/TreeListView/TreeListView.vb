@@ -198,6 +198,11 @@ Namespace Global.MyControls.TreeListView
             End If
         End Sub
 
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing AndAlso _Editor IsNot Nothing Then _Editor.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
         Private Sub _Editor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles _Editor.KeyDown
             If e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True

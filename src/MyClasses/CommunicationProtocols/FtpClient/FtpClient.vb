@@ -10,6 +10,12 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         Link = 2
     End Enum
 
+    ''' <summary>AutoPassive: the server picks the data port (UsePassive); SpecifiedPortPassive: the session's fixed DataPort, in active mode.</summary>
+    Public Enum FtpDataConnectionType
+        AutoPassive = 0
+        SpecifiedPortPassive = 1
+    End Enum
+
     <Flags()>
     Public Enum FtpListOption
         None = 0
@@ -26,8 +32,6 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         Public Property Path As String
         ''' <summary>Nothing unless the entry is a symbolic link.</summary>
         Public Property LinkTarget As String
-        Public Property Size As Long
-        Public Property Modified As Date
         ''' <summary>Octal digit (4 read, 2 write, 1 execute), so the three concatenated read like "755".</summary>
         Public Property OwnerPermissions As Integer
         Public Property GroupPermissions As Integer
@@ -42,17 +46,41 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
     ''' download), or AsyncException is set.
     ''' </summary>
     Public Class FtpClient
+        Implements IDisposable
 
+        ''' <summary>Connect and read timeout in ms.</summary>
+        Private Const Timeout As Integer = 15000
         Private _Client As FluentFTP.FtpClient
+        ''' <summary>Host, ports, mode and user the open connection was made with.</summary>
+        Private _ConnectedWith As String
 
         Public Property Host As String
         Public Property ControlPort As UShort = 21
         ''' <summary>Active mode only: the local port the server connects to (0 = any).</summary>
         Public Property DataPort As UShort
         Public Property UsePassive As Boolean = True
-        Public Property Credentials As NetworkCredential = New NetworkCredential("anonymous", "")
-        ''' <summary>Connect and read timeout in ms.</summary>
-        Public Property Timeout As Integer = 15000
+
+        ''' <summary>The same port as ControlPort.</summary>
+        Public Property Port As UShort
+            Get
+                Return ControlPort
+            End Get
+            Set(value As UShort)
+                ControlPort = value
+            End Set
+        End Property
+
+        ''' <summary>The same choice as UsePassive.</summary>
+        Public Property DataConnectionType As FtpDataConnectionType
+            Get
+                Return If(UsePassive, FtpDataConnectionType.AutoPassive, FtpDataConnectionType.SpecifiedPortPassive)
+            End Get
+            Set(value As FtpDataConnectionType)
+                UsePassive = value = FtpDataConnectionType.AutoPassive
+            End Set
+        End Property
+        ''' <summary>Set by the owner of the session, from the program's device credentials.</summary>
+        Public Property Credentials As NetworkCredential = New NetworkCredential()
 
         Public Property ProgressPercentage As Integer
         Public Property AsyncException As Exception
@@ -72,9 +100,11 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
         End Property
 
 #Region "Session"
+        ''' <summary>Connects and logs in, unless a connection made with the same settings is open.</summary>
         Public Sub Connect()
+            Dim settings As String = String.Join(vbTab, Host, ControlPort, DataPort, UsePassive, Credentials.UserName, Credentials.Password)
             Try
-                If IsConnected Then Exit Sub
+                If IsConnected AndAlso settings = _ConnectedWith Then Exit Sub
                 Disconnect()
                 _Client = New FluentFTP.FtpClient(Host, Credentials.UserName, Credentials.Password, ControlPort)
                 With _Client.Config
@@ -82,13 +112,18 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
                     .ReadTimeout = Timeout
                     .DataConnectionConnectTimeout = Timeout
                     .DataConnectionReadTimeout = Timeout
-                    .DataConnectionType = If(UsePassive, FtpDataConnectionType.AutoPassive, FtpDataConnectionType.AutoActive)
+                    .DataConnectionType = If(UsePassive, FluentFTP.FtpDataConnectionType.AutoPassive, FluentFTP.FtpDataConnectionType.AutoActive)
                     If Not UsePassive AndAlso DataPort <> 0 Then .ActivePorts = {CInt(DataPort)}
                 End With
                 _Client.Connect()
+                _ConnectedWith = settings
             Catch ex As Exception
                 Throw WithReplyCode(ex)
             End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Disconnect()
         End Sub
 
         Public Sub Disconnect()
@@ -142,7 +177,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
             Return New FtpListItem With {
                 .Type = If(i.Type = FtpObjectType.Directory, FtpFileSystemObjectType.Directory, If(i.Type = FtpObjectType.Link, FtpFileSystemObjectType.Link, FtpFileSystemObjectType.File)),
                 .Name = i.Name, .FullName = i.FullName, .Path = If(slash > 0, i.FullName.Substring(0, slash), "/"),
-                .LinkTarget = i.LinkTarget, .Size = i.Size, .Modified = i.Modified,
+                .LinkTarget = i.LinkTarget,
                 .OwnerPermissions = i.OwnerPermissions, .GroupPermissions = i.GroupPermissions, .OthersPermissions = i.OthersPermissions}
         End Function
 

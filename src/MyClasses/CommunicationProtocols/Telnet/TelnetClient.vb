@@ -11,6 +11,8 @@ Namespace Global.Telnet
     ''' </summary>
     Public Class TelnetClient
 
+        ''' <summary>ms allowed for each step of the login.</summary>
+        Private Const LoginTimeout As Integer = 10000
         Private _Tcp As TcpClient
         Private _Stream As NetworkStream
         Private ReadOnly _Pending As New StringBuilder
@@ -22,8 +24,6 @@ Namespace Global.Telnet
 
         Public Property Host As String
         Public Property Port As UShort = 23
-        ''' <summary>ms allowed for each step of the login.</summary>
-        Public Property LoginTimeout As Integer = 10000
 
         Public Property AsyncComplete As Boolean
         Public Property AsyncErrorMessage As String = ""
@@ -107,7 +107,7 @@ Namespace Global.Telnet
         Public Function Write(ByVal command As String, ByVal timeout As Integer) As String
             SendCommand(command)
             If timeout <= 0 Then Return ""
-            Return Clean(ReadUntil(AddressOf IsPrompt, timeout, "the answer to " & command), command)
+            Return Clean(ReadUntil(Function(s) IsPrompt(AfterEcho(s, command)), timeout, "the answer to " & command), command)
         End Function
 
         ''' <summary>Write on a worker: AsyncComplete, AsyncResponse and AsyncErrorMessage tell the outcome.</summary>
@@ -120,7 +120,7 @@ Namespace Global.Telnet
             Task.Run(Sub()
                          Try
                              SendCommand(command)
-                             Dim raw As String = ReadUntil(AddressOf IsPrompt, timeout, "the answer to " & command,
+                             Dim raw As String = ReadUntil(Function(s) IsPrompt(AfterEcho(s, command)), timeout, "the answer to " & command,
                                                            Sub(s)
                                                                _AsyncRaw = s
                                                                AsyncResponse = s
@@ -133,10 +133,10 @@ Namespace Global.Telnet
                      End Sub)
         End Sub
 
-        ''' <summary>Returns what has arrived (waiting up to 100 ms for something), or Nothing.</summary>
+        ''' <summary>Returns what has arrived (waiting up to 100 ms for something), or "".</summary>
         Public Function Read() As String
             If _Pending.Length = 0 Then Receive(100)
-            If _Pending.Length = 0 Then Return Nothing
+            If _Pending.Length = 0 Then Return ""
             Dim s As String = _Pending.ToString
             _Pending.Clear()
             Return s
@@ -153,6 +153,11 @@ Namespace Global.Telnet
             ' A lone control character (Ctrl+C) goes without a line end.
             Send(If(command.Length = 1 AndAlso command(0) < " "c, command, command & vbCrLf))
         End Sub
+
+        ''' <summary>The text after the echo of the command, so that a command ending in "#" is not taken for the prompt.</summary>
+        Private Shared Function AfterEcho(ByVal text As String, ByVal command As String) As String
+            Return If(text.StartsWith(command), text.Substring(command.Length), text)
+        End Function
 
         ''' <summary>Drops the echoed command line and the CRs.</summary>
         Private Shared Function Clean(ByVal raw As String, ByVal command As String) As String

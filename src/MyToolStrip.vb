@@ -151,6 +151,15 @@ Public Class MyToolStrip
             End Set
         End Property
 
+        ''' <summary>
+        ''' Vertical text makes the button tall rather than wide.
+        ''' </summary>
+        Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+            Dim s As Size = MyBase.GetPreferredSize(constrainingSize)
+            If TextDirection <> ToolStripTextDirection.Horizontal AndAlso s.Width > s.Height Then Return New Size(s.Height, s.Width)
+            Return s
+        End Function
+
         Public Property AlarmState As Boolean
             Get
                 Return _AlarmState
@@ -223,7 +232,8 @@ Public Class MyToolStrip
                 color = b.HotTextColor
             End If
             Dim g As Graphics = e.Graphics
-            Dim r As RectangleF = e.TextRectangle
+            ' The whole button, since vertical text is laid out across it.
+            Dim r As RectangleF = New RectangleF(PointF.Empty, e.Item.Size)
             Using br As New SolidBrush(color), sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
                 If e.TextDirection = ToolStripTextDirection.Horizontal Then
                     g.DrawString(e.Text, font, br, r, sf)

@@ -3,7 +3,7 @@ Namespace Global.MyControls
     ''' <summary>
     ''' Round dial: rings, arcs, ticks and text items drawn around the centre, with marker sets
     ''' (polygons turned to an angle) and limit lines on top. Lengths up to 1 are fractions of the
-    ''' radius; when the major ticks reach past 1 the control counts 50 units to the radius.
+    ''' radius; when the major ticks reach well past 1 the control counts 50 units to the radius.
     ''' Thicknesses are in pixels.
     ''' </summary>
     Public Class CircleControl
@@ -299,7 +299,7 @@ Namespace Global.MyControls
         ''' </summary>
         Private ReadOnly Property Unit As Single
             Get
-                Return If(_MajorTickStart + _MajorTickSize > 1, radius / 50, radius)
+                Return If(_MajorTickStart + _MajorTickSize > 1.5, radius / 50, radius)
             End Get
         End Property
 

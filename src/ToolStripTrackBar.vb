@@ -1,12 +1,18 @@
 ''' <summary>
-''' A TrackBar hosted in a tool strip or drop-down. Its mouse events reach the item's handlers.
+''' A TrackBar hosted in a tool strip or drop-down.
 ''' </summary>
 <System.Windows.Forms.Design.ToolStripItemDesignerAvailability(System.Windows.Forms.Design.ToolStripItemDesignerAvailability.ToolStrip Or System.Windows.Forms.Design.ToolStripItemDesignerAvailability.ContextMenuStrip)>
 Public Class ToolStripTrackBar
     Inherits ToolStripControlHost
 
+    ''' <summary>
+    ''' The slider's own MouseUp, raised here as not every runtime passes it on to the host.
+    ''' </summary>
+    Public Shadows Event MouseUp As MouseEventHandler
+
     Public Sub New()
         MyBase.New(New TrackBar With {.AutoSize = False, .TickStyle = TickStyle.None})
+        AddHandler Control.MouseUp, Sub(sender, e) RaiseEvent MouseUp(Me, e)
     End Sub
 
     Public ReadOnly Property TrackBar As TrackBar

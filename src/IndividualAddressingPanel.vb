@@ -117,30 +117,35 @@ Public Class IndividualAddressingPanel
 
     ''' <summary>Reads the labels from the frame (an FTP "[550]" error when there are none yet).</summary>
     Public Sub DownloadLabels()
-        _OriginalLabels = New Dictionary(Of UShort, String)
-        Dim text As String = System.Text.Encoding.UTF8.GetString(Frame.DownloadFile(LabelsPath))
-        For Each line As String In text.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-            Dim i As Integer = line.IndexOf("="c)
-            Dim id As UShort
-            If i > 0 AndAlso UShort.TryParse(line.Substring(0, i), id) Then _OriginalLabels(id) = line.Substring(i + 1)
-        Next
+        _OriginalLabels = ReadLabels(Frame.DownloadFile(LabelsPath))
         SetLabels(_OriginalLabels)
     End Sub
 
     ''' <summary>Writes the rows' labels to the frame.</summary>
     Public Sub UploadLabels()
         Dim labels As New Dictionary(Of UShort, String)
-        Dim sb As New System.Text.StringBuilder
         For Each item As GtwTxItem In Items
-            Dim id As UShort = CUShort(item.nudTxId.Value)
-            If labels.ContainsKey(id) Then Continue For
-            labels(id) = item.Label
-            sb.Append(id & "=" & item.Label & vbLf)
+            If Not labels.ContainsKey(CUShort(item.nudTxId.Value)) Then labels(CUShort(item.nudTxId.Value)) = item.Label
         Next
-        Frame.UploadData(System.Text.Encoding.UTF8.GetBytes(sb.ToString), LabelsPath, Nothing)
+        Frame.UploadData(WriteLabels(labels), LabelsPath, Nothing)
         _OriginalData = GetData()
         _OriginalLabels = labels
     End Sub
+
+    ''' <summary>Labels by TX id from a labels file ("id=label" lines; SfnPanel keeps its labels alike).</summary>
+    Friend Shared Function ReadLabels(ByVal data As Byte()) As Dictionary(Of UShort, String)
+        Dim labels As New Dictionary(Of UShort, String)
+        For Each line As String In System.Text.Encoding.UTF8.GetString(data).Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim i As Integer = line.IndexOf("="c)
+            Dim id As UShort
+            If i > 0 AndAlso UShort.TryParse(line.Substring(0, i), id) Then labels(id) = line.Substring(i + 1)
+        Next
+        Return labels
+    End Function
+
+    Friend Shared Function WriteLabels(ByVal labels As Dictionary(Of UShort, String)) As Byte()
+        Return System.Text.Encoding.UTF8.GetBytes(String.Concat(labels.Select(Function(l) l.Key & "=" & l.Value & vbLf)))
+    End Function
 
     Private Sub SetLabels(ByVal labels As Dictionary(Of UShort, String))
         Filling = True

@@ -1,0 +1,184 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports MyClasses
+Imports MyControls
+
+''' <summary>A frame stand-in of its own (stubs/frame/start), on other free ports than the model tests' one.</summary>
+Public Class PanelsFrameFixture
+    Implements IDisposable
+
+    Public ReadOnly Frame As Mainframe
+    Private ReadOnly _Process As Process
+    Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-panels-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Dim ftp As Integer = StandInFrameFixture.FreePort(), emp As Integer = StandInFrameFixture.FreePort()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, ftp, StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort(), emp)) With {.UseShellExecute = False})
+        Frame = New Mainframe("127.0.0.1") With {.EmpPort = emp, .UseEmp = True}
+        Frame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", "root")
+        Frame.Mfr2Compatibility.FTP.Port = ftp
+        For i As Integer = 1 To 240
+            If Frame.IsAlive(True) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Frame.MainBoard.DownloadTextFile()
+        Frame.Slots.Board(1).DownloadTextFile()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Process.HasExited Then _Process.Kill()
+        _Process.WaitForExit()
+        If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
+    End Sub
+End Class
+
+''' <summary>
+''' Plays, for the panels' late-bound parents, the frame manager (ParentMainframe), the mainframe on the
+''' map (AssociatedFrame) and the slot panel (ParentManager, BoardLocation) in one.
+''' </summary>
+Public Class ManagerChain
+    Public Property AssociatedFrame As Mainframe
+    Public Property BoardLocation As Integer = 1
+    Public ReadOnly Property ParentMainframe As ManagerChain
+        Get
+            Return Me
+        End Get
+    End Property
+    Public ReadOnly Property ParentManager As ManagerChain
+        Get
+            Return Me
+        End Get
+    End Property
+End Class
+
+''' <summary>Plays the TableOutPanel that holds an IndividualAddressingPanel.</summary>
+Public Class TableOutHost
+    Inherits Panel
+    Public Property ParentSlotPanel As ManagerChain
+End Class
+
+Public Class FramePanelsTests
+    Implements IClassFixture(Of PanelsFrameFixture)
+
+    Private ReadOnly _Frame As Mainframe
+
+    Public Sub New(fixture As PanelsFrameFixture)
+        _Frame = fixture.Frame
+    End Sub
+
+    <Fact>
+    Public Sub SnmpPanelReadsTheTrapDatabaseAndWritesItBackOnlyWithUniqueGroupAndNumber()
+        _Frame.UploadData(Text.Encoding.ASCII.GetBytes("Enable=yes" & vbLf & "#Main (EK-MFR/2)" & vbLf &
+            "[1.1]  [YES]  [Major]  [127.0.0.1]  [1]  [1]  [Alarm Status]" & vbLf & "#Slot1 (EK-DTX/2-T2)" & vbLf &
+            "[3.1]  [YES]  [Minor]  [127.0.0.1]  [1]  [2]  [Alarm Status]" & vbLf), SnmpPanel.TrapDataBasePath, Nothing)
+        Dim p As New SnmpPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        p.MakeMibTree()
+        p.Download()
+        Assert.True(p.chkTrapServiceEnable.Checked)
+        Assert.Equal({"127.0.0.1"}, p.lstIpAddresses.Items.Cast(Of String).ToArray)
+        Assert.Equal(2, p.dgvTraps.Rows.Count)
+        ' Two enabled traps may not share a group and number.
+        p.dgvTraps.Rows(1).Cells(p.colNumber.Index).Value = "1"
+        Assert.False(p.btnApply.Enabled)
+        p.dgvTraps.Rows(1).Cells(p.colNumber.Index).Value = "3"
+        Assert.True(p.btnApply.Enabled)
+        p.btnApply.PerformClick()
+        Dim written = Text.Encoding.ASCII.GetString(_Frame.DownloadFile(SnmpPanel.TrapDataBaseUploadPath)).Split(ControlChars.Lf)
+        Assert.Equal("Enable=yes", written(0))
+        Dim lines = written.Where(Function(l) l.StartsWith("[")).Select(Function(l) String.Join("|", l.Split("]"c).Select(Function(s) s.Trim.TrimStart("["c)))).ToArray
+        Assert.Equal({"1.1|YES|Major|127.0.0.1|1|1|Alarm Status|", "3.1|YES|Minor|127.0.0.1|1|3|Alarm Status|"}, lines)
+    End Sub
+
+    <Fact>
+    Public Sub IndividualAddressingKeepsTheTransmitterRecordsAndLabels()
+        Dim data(63) As Byte
+        ' TX 7: time offset -12.3 µs and MISO group 2; TX 9: power 43.5 dBm and cell id 300.
+        data(0) = 7 : data(2) = 1 Or 16 : data(3) = 1
+        BitConverter.GetBytes(CShort(-123)).CopyTo(data, 4)
+        data(32) = 9 : data(34) = 4 Or 8
+        BitConverter.GetBytes(CUShort(435)).CopyTo(data, 42)
+        BitConverter.GetBytes(CUShort(300)).CopyTo(data, 44)
+        Dim host As New TableOutHost With {.ParentSlotPanel = New ManagerChain With {.AssociatedFrame = _Frame}}
+        Dim p As New IndividualAddressingPanel
+        host.Controls.Add(p)
+        Dim changes As Integer = 0
+        AddHandler p.FieldChanged, Sub() changes += 1
+        p.SetPanel(2, data)
+        Assert.Equal(0, changes)
+        Assert.Equal(-12.3D, p.Items(0).nudTimeOffset.Value)
+        Assert.Equal("2", p.Items(0).cmbMisoGroup.Text)
+        Assert.Equal(data, p.GetData)
+
+        p.Items(1).Label = "Hilltop"
+        p.Items(1).nudCellId.Value = 301
+        Assert.True(changes > 0)
+        p.UploadLabels()
+        p.Items(1).Label = ""
+        p.DownloadLabels()
+        Assert.Equal("Hilltop", p.Items(1).Label)
+        ' Cancel goes back to what was last applied.
+        p.Items(1).nudCellId.Value = 400
+        p.CancelChanges()
+        Assert.Equal(301D, p.Items(1).nudCellId.Value)
+    End Sub
+
+    <Fact>
+    Public Sub SfnPanelShowsTheMipTransmittersAndWritesThemBack()
+        ' TX 258 with a time offset of -12.3 µs (tag 0) and a frequency offset of -2000 Hz (tag 1).
+        Dim mip As Byte() = {1, 2, 9, 0, 2, &HFF, &H85, 1, 3, &HFF, &HF8, &H30}
+        _Frame.UploadData(mip, "/user_flash/mux/slot1/MIP", Nothing)
+        Dim p As New SfnPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        p.Download()
+        Assert.True(p.TxsLoaded)
+        Dim row As SfpTxItem = p.pnlItems.Controls.Cast(Of SfpTxItem).Single
+        Assert.Equal(258D, row.nudTxId.Value)
+        Assert.Equal(-12.3D, row.nudTimeOffset.Value)
+        Assert.Equal(-2D, row.nudFrequencyOffset.Value)
+        Assert.False(row.chkERP.Checked)
+        row.Label = "North"
+        p.btnApply.PerformClick()
+        Assert.Equal(mip, _Frame.DownloadFile("/user_flash/mux/slot1/MIP"))
+        Assert.Equal("258=North" & vbLf, Text.Encoding.UTF8.GetString(_Frame.DownloadFile("/user_flash/mux/slot1/TxLabels")))
+    End Sub
+
+    ''' <summary>Clicks OK on a dialog, closing any message box it opens; returns the dialog's result.</summary>
+    Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).ToList
+                                   f.Close()
+                               Next
+                           End Sub
+        dlg.Show()
+        t.Start()
+        ok.PerformClick()
+        t.Stop()
+        ClickOk = dlg.DialogResult
+        dlg.Close()
+    End Function
+
+    <Fact>
+    Public Sub EditNetworkRefusesANetmaskWithAHole()
+        Dim dlg As New dlgEditNetwork
+        dlg.txtIpAddress.Text = "127.0.0.5" : dlg.txtNetmask.Text = "255.0.255.0" : dlg.txtGw.Text = "127.0.0.1"
+        Assert.Equal(DialogResult.None, ClickOk(dlg, dlg.OK_Button))
+        dlg = New dlgEditNetwork
+        dlg.txtIpAddress.Text = "127.0.0.5" : dlg.txtNetmask.Text = "255.255.240.0" : dlg.txtGw.Text = "127.0.0.1"
+        Assert.Equal(DialogResult.OK, ClickOk(dlg, dlg.OK_Button))
+    End Sub
+
+    <Fact>
+    Public Sub NewUserNeedsTwoEqualPasswordsAndANameWithoutColons()
+        Dim dlg As New dlgNewUser
+        dlg.txtUsername.Text = "op:1" : dlg.txtPassword1.Text = "pw" : dlg.txtPassword2.Text = "pw"
+        Assert.Equal(DialogResult.None, ClickOk(dlg, dlg.OK_Button))
+        dlg = New dlgNewUser
+        dlg.txtUsername.Text = "op1" : dlg.txtPassword1.Text = "pw" : dlg.txtPassword2.Text = "px"
+        Assert.Equal(DialogResult.None, ClickOk(dlg, dlg.OK_Button))
+        dlg = New dlgNewUser
+        dlg.txtUsername.Text = "op1" : dlg.txtPassword1.Text = "pw" : dlg.txtPassword2.Text = "pw"
+        Assert.Equal(DialogResult.OK, ClickOk(dlg, dlg.OK_Button))
+    End Sub
+
+End Class

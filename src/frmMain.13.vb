@@ -8,7 +8,6 @@ Imports Syremex_Chart
 Imports MyClasses
 Imports MyClasses.CommunicationProtocols
 Imports MyClasses.MultiLanguage
-Imports MyClasses
 Imports MyControls
 
 Partial Public Class frmMain

@@ -51,7 +51,7 @@ Partial Public Class frmMain
 
                 ' Combo positions 0, 1 and 2 map to SNMP v1, v2c and v3, so this must follow the
                 ' combo item order.
-                Select Case Me.dlgNewThirdPartsEquipment.cmbSnmpVersion.SelectedIndex
+                Select Case dlgNewThirdPartsEquipment.cmbSnmpVersion.SelectedIndex
                     Case 0
                         ApplianceSnmpVersion = Manager.SnmpVersion.Version1
                     Case 1

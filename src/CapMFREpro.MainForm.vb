@@ -153,7 +153,7 @@ Partial Public Class frmMain
         EnableManagingWhenDown = dlgAdvancedTools.chkNotCloseManagerOnDown.Checked
 
         For Each p As Site In Sites
-            For Each m As GraphicMainframe In p.GraphicEquipments
+            For Each m As Object In p.GraphicEquipments
                 ' Menus are only enabled here; turning the option off leaves them as they are.
                 If EnableManagingWhenDown Then m.EnableMenu()
                 m.tsmiRefreshDebug.Visible = dlgAdvancedTools.chkRefreshDebug.Checked

@@ -78,7 +78,7 @@ Partial Public Class frmMain
             ' error and returns 1; there is no silent first retry here.
             Do
                 Try
-                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
                 Catch ex As Exception
                     If MyControls.CMessageBox.Show("Error opening connection", UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = DialogResult.Retry Then
                         Continue Do

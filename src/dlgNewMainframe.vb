@@ -16,6 +16,8 @@ Public Class dlgNewMainframe
 
     Public Overloads Function ShowDialog(ByVal advanced As Boolean) As DialogResult
         Me.Advanced = advanced
+        ntbEmpPort.Text = "8888"
+        ntbSshPort.Text = "22"
         txtFtpControlPort.Text = "21"
         chkFtpPassive.Checked = True
         txtFtpDataPort.Text = "0"
@@ -284,7 +286,7 @@ Public Class dlgNewMainframe
         Dim bOk As Boolean = False
         ' The client is disposed on exit. Only a completed Connect marks the indicator green; any
         ' exception shows its message and marks it red.
-        Using sshClient As New Renci.SshNet.SshClient(txtIP.Text, ntbSshPort.Text, "root", SyremexPassword)
+        Using sshClient As New Renci.SshNet.SshClient(txtIP.Text, ntbSshPort.Text, SyremexUsername, SyremexPassword)
             Try
                 sshClient.Connect()
                 bOk = True
@@ -311,7 +313,7 @@ Public Class dlgNewMainframe
         btnFtpTest.Enabled = False
         Dim bOk As Boolean = False
         Using FtpClient As New CommunicationProtocols.FtpClient.FtpClient
-            FtpClient.Credentials = New System.Net.NetworkCredential("root", Mfr2SyremexPassword)
+            FtpClient.Credentials = New System.Net.NetworkCredential(SyremexUsername, Mfr2SyremexPassword)
             FtpClient.Host = txtIP.Text
             FtpClient.Port = txtFtpControlPort.Text
             ' In passive mode the server picks the data port. Otherwise txtFtpDataPort is used.
@@ -350,7 +352,7 @@ Public Class dlgNewMainframe
         Using telnetClient As New CommunicationProtocols.Telnet
             Try
                 ' Close is reached only after Open succeeds.
-                telnetClient.Open("root", Mfr2SyremexPassword, txtIP.Text, txtTelnetPort.Text)
+                telnetClient.Open(SyremexUsername, Mfr2SyremexPassword, txtIP.Text, txtTelnetPort.Text)
                 bOk = True
                 telnetClient.Close()
             Catch ex As Exception

@@ -119,7 +119,7 @@ Partial Public Class frmMain
                 Try
                     ' A session is opened only when none is connected. A failure ends the
                     ' update before anything is written to the unit.
-                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Mfr2SyremexPassword)
+                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Mfr2SyremexPassword)
 
                 Catch ex As Exception
                     'error opening session
@@ -1091,7 +1091,7 @@ GetNextSlot:
 
                                 Try
 
-                                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Mfr2SyremexPassword)
+                                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Mfr2SyremexPassword)
 
                                 Catch ex As Exception
                                     ' error opening session
@@ -1229,7 +1229,7 @@ ExitKernelCheck:
                             If Not UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
 
                                 Try
-                                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Mfr2SyremexPassword)
+                                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Mfr2SyremexPassword)
 
                                 Catch ex As Exception
                                     ' error opening session
@@ -1423,7 +1423,7 @@ ExitKernelCheck:
 
                         ' At this point RemoteIpAddress equals OriginalIpAddress.
                         UpdatingFrame.Equipment.IpAddress = RemoteIpAddress
-                        DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New NetworkCredential("root", Mfr2SyremexPassword)
+                        DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New NetworkCredential(Common.SyremexUsername, Mfr2SyremexPassword)
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort = currentFtpControlPort
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive = currentFtpUsePassive
                         ' A data port applies only in active mode.

@@ -87,7 +87,7 @@ Partial Public Class frmMain
 		Try
 			' A separate session is opened for polling and disconnected at the end; disconnect
 			' errors are ignored.
-			Session = mfr.Mfr2Compatibility.Telnet.OpenNewSession("root", Common.Mfr2SyremexPassword)
+			Session = mfr.Mfr2Compatibility.Telnet.OpenNewSession(Common.SyremexUsername, Common.Mfr2SyremexPassword)
 		Catch ex As Exception
 			Throw New Exception("Error opening new session: " & ex.Message)
 		End Try

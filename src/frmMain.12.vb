@@ -111,7 +111,7 @@ waittmp2:   Application.DoEvents()
                 ' asked only if the reconnect itself throws.
                 If Not mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
                     Try
-                        mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                        mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
                     Catch ex As Exception
                         If CMessageBox.Show("Error while requesting md5sum of " & f & ": " & ex.Message, mfr.GraphProperties.Label, _
                                 MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then GoTo toptmp2
@@ -327,7 +327,7 @@ waittmp4:   Application.DoEvents()
             If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                 If Not mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
                     Try
-                        mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                        mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
                     Catch ex As Exception
                         If CMessageBox.Show("Error requesting md5sum of " & f & " file: " & ex.Message, mfr.GraphProperties.Label, _
                                 MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then GoTo toptmp4

@@ -85,7 +85,7 @@ Partial Public Class frmMain
 
                                 If (Not eq.GraphProperties.ConnectedTo Is Nothing AndAlso eq.GraphProperties.ConnectedTo.Count) Then
                                     .ConnectedTo = New SerializationConnectionCollection
-                                    For Each frm As GraphicMainframe In eq.GraphProperties.ConnectedTo
+                                    For Each frm As GraphicEquipment In eq.GraphProperties.ConnectedTo
                                         Dim sc As New SerializationConnection
                                         sc.SiteIndex = CByte(Me.Sites.GetIndexOf(frm.GraphProperties.ParentSite.SiteName))
                                         sc.MainframeIndex = CByte(Me.Sites(sc.SiteIndex).GraphicEquipments.IndexOf(frm))
@@ -95,7 +95,7 @@ Partial Public Class frmMain
 
                                 If (Not eq.GraphProperties.ConnectionFrom Is Nothing AndAlso eq.GraphProperties.ConnectionFrom.Count) Then
                                     .ConnectionFrom = New SerializationConnectionCollection
-                                    For Each frm As GraphicMainframe In eq.GraphProperties.ConnectionFrom
+                                    For Each frm As GraphicEquipment In eq.GraphProperties.ConnectionFrom
                                         Dim sc As New SerializationConnection
                                         sc.SiteIndex = CByte(Me.Sites.GetIndexOf(frm.GraphProperties.ParentSite.SiteName))
                                         sc.MainframeIndex = CByte(Me.Sites(sc.SiteIndex).GraphicEquipments.IndexOf(frm))
@@ -132,7 +132,7 @@ Partial Public Class frmMain
             .Sites = siteArray
         End With
         'open file at given path
-        Dim fs As FileStream = File.Open(path, FileMode.OpenOrCreate)
+        Dim fs As FileStream = File.Open(path, FileMode.Create)
         'create a binary formatter to use when serializing
         Dim bin As New BinaryFormatter
         'save project to disk

@@ -366,6 +366,7 @@ Partial Public Class frmMain
     Private Sub StartAcousticAlert()
         If AcousticAlert_UsePcBuzzer Then
             DoBuzzerBeepThread = New Thread(AddressOf DoBuzzerBeep)
+            DoBuzzerBeepThread.IsBackground = True
             DoBuzzerBeepThread.Start()
         Else
             My.Computer.Audio.Play(Application.StartupPath & "\Sounds\pager.wav", AudioPlayMode.BackgroundLoop)
@@ -412,7 +413,12 @@ Partial Public Class frmMain
         ' Loops until the thread is aborted: a 500 ms tone followed by 1 s of silence, so one beep
         ' every 1.5 s.
         While True
-            Beep(2000, 500)
+            Try
+                Beep(2000, 500)
+            Catch ex As DllNotFoundException
+                ' No kernel32 here (Mono): the console bell stands in for the PC buzzer.
+                Console.Beep(2000, 500)
+            End Try
             Thread.Sleep(1000)
         End While
     End Sub

@@ -82,6 +82,7 @@ Partial Public Class frmMain
         ' The handler is attached before Show so the close of the manager is always seen.
         AddHandler manager.FormClosed, AddressOf manager_Closed
         manager.Show()
+        ManagerForms.Add(manager)
     End Sub
 
 

@@ -357,7 +357,7 @@ Partial Public Class frmMain
                     For Each Site As Site In Sites
                         ' Every equipment in each site is assigned to a GraphicMainframe variable
                         ' here.
-                        For Each mfr As GraphicMainframe In Site.GraphicEquipments
+                        For Each mfr As GraphicEquipment In Site.GraphicEquipments
                             mfr.AllowedSnmpFault = Common.DefaultAllowedFailedRequestes
 
                         Next

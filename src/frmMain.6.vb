@@ -346,7 +346,7 @@ NextSite:
 #Region "Acoustic Alert"
     Private Sub tsmiAcousticAlert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAcousticAlert.Click
         If String.IsNullOrEmpty(CurrentProjectFilePath) Then
-            MsgBox("The Email Alert functionality is not available on ""Unsaved Project""." & vbNewLine & "Please save your project.", vbInformation)
+            MsgBox("The Acoustic Alert functionality is not available on ""Unsaved Project""." & vbNewLine & "Please save your project.", vbInformation)
             tsmiSave.PerformClick()
             If CurrentProjectFilePath Is Nothing Then Exit Sub
         End If
@@ -405,7 +405,7 @@ NextSite:
         tsmiSaveAs.Enabled = False
         tsbSave.Enabled = False
 
-        CurrentProjectFilePath = ""
+        CurrentProjectFilePath = Nothing
         Text = "eNMS"
 
         ' Counting down keeps the remaining indices valid if closing a form removes it from

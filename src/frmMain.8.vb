@@ -194,12 +194,12 @@ Res:
             ' Drop this equipment from every peer's link lists so that no other equipment keeps a
             ' reference to it.
             If sender.GraphProperties.ConnectedTo IsNot Nothing Then
-                For Each m As GraphicMainframe In sender.GraphProperties.ConnectedTo
+                For Each m As GraphicEquipment In sender.GraphProperties.ConnectedTo
                     m.GraphProperties.ConnectionFrom.Remove(sender)
                 Next
             End If
             If sender.GraphProperties.ConnectionFrom IsNot Nothing Then
-                For Each m As GraphicMainframe In sender.GraphProperties.ConnectionFrom
+                For Each m As GraphicEquipment In sender.GraphProperties.ConnectionFrom
                     m.GraphProperties.ConnectedTo.Remove(sender)
                 Next
             End If

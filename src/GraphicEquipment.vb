@@ -418,6 +418,7 @@ Refresher:
                             ' Marks the alarm, so the next Green raises Ok once.
                             If _IsAlarmed = False Then
                                 _IsAlarmed = True
+                                InvokeMethod(AddressOf OnFault)
                             End If
                         ' The LED stays red but the device counts as offline. The alarm flag is
                         ' cleared here, so a later Green raises no Ok.
@@ -1010,7 +1011,7 @@ Refresher:
             End Set
         End Property
 
-        Friend Property LedState As Common.LedColor
+        Friend Property LedState As Common.LedColor Implements IGraphicProperties.LedState
             Get
                 Return _LedState
             End Get

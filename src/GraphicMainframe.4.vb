@@ -623,4 +623,48 @@ Partial Public Class GraphicMainframe
         e.Result = Result
     End Sub
 
+    ''' <summary>
+    ''' Called when the frame refuses the program's device login ("[530]"). Asks whether the frame's
+    ''' password of the device user should become the program's device password; if so, logs in
+    ''' with the frame's current password (asked from the user), writes that user's line of
+    ''' /etc/passwd with the new crypt and logs in again with the program's credentials.
+    ''' Returns True when the frame's password was updated.
+    ''' </summary>
+    Private Function RootUpdate() As Boolean
+        ' A declined update is not proposed again for this frame.
+        Static Declined As Boolean
+        If Declined Then Return False
+        _RootUpdateWorking = True
+        Dim Ftp As MyClasses.CommunicationProtocols.FtpClient.FtpClient = AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession
+        Try
+            If MsgBox(GetFormText() & " refuses the login of user '" & SyremexUsername & "'." & vbNewLine &
+                      "Update the frame's password of '" & SyremexUsername & "' to the one set in this program?",
+                      MsgBoxStyle.Question Or MsgBoxStyle.YesNo, GraphProperties.Label) <> MsgBoxResult.Yes Then
+                Declined = True
+                Return False
+            End If
+            Dim OldPassword As String = InputBox("Present password of '" & SyremexUsername & "' on " & AssociatedFrame.IpAddress & ":", GraphProperties.Label)
+            If OldPassword.Length = 0 Then Return False
+
+            Ftp.Credentials = New Net.NetworkCredential(SyremexUsername, OldPassword)
+            With AssociatedFrame.Mfr2Compatibility.Users
+                .Download()
+                .User(SyremexUsername).CryptedPassword = UnixCrypt.Crypt(Mfr2SyremexPassword)
+                .Upload()
+            End With
+            MsgBox(GraphProperties.Label & ": password of '" & SyremexUsername & "' updated.", MsgBoxStyle.Information)
+            Return True
+        Catch ex As Exception
+            MsgBox(GraphProperties.Label & ": password update failed: " & ex.Message, MsgBoxStyle.Exclamation)
+            Return False
+        Finally
+            Try
+                Ftp.Disconnect()
+            Catch ex As Exception
+            End Try
+            Ftp.Credentials = New Net.NetworkCredential(SyremexUsername, Mfr2SyremexPassword)
+            _RootUpdateWorking = False
+        End Try
+    End Function
+
 End Class

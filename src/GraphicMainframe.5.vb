@@ -135,7 +135,7 @@ Partial Public Class GraphicMainframe
                     fItems.Add(itemI)
                 Else
                     For Each filterI In folderI.Filters
-                        If filterI.Type = FilterType.Exact Then
+                        If filterI.Type = BackupFilter.FilterType.Exclude Then
                             If filterI.EntryType = itemI.Type AndAlso filterI.Name = itemI.Name Then Exit For
                         Else
                             If filterI.EntryType = FtpClient.FtpFileSystemObjectType.File Then

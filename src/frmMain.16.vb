@@ -559,7 +559,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -631,7 +631,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -815,7 +815,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -862,7 +862,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -1045,7 +1045,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -1092,7 +1092,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -1259,7 +1259,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -1306,7 +1306,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -1473,7 +1473,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -1518,7 +1518,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -1682,7 +1682,7 @@ Partial Public Class frmMain
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -1724,7 +1724,7 @@ Partial Public Class frmMain
                             NewEquipment.EmailAlertEnable = ProjectSites(i).Mainframes(j).EmailAlertEnabled
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))
@@ -1885,7 +1885,7 @@ Partial Public Class frmMain
                         For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, 8888, 22, 21, 0, 23, 161, True, DefaultAllowedFailedRequestes, False)
 
                                 If ProjectSites(i).Mainframes(j).FtpControlPort <> Nothing Then
@@ -1929,7 +1929,7 @@ Partial Public Class frmMain
 
 
                             AddGraphicEquipmentHandlers(NewEquipment)
-                            If ProjectSites(i).Mainframes(j).EquipmentType = EquipmentType.Mainframe Then
+                            If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
                                 AddGraphicMainframeHandlers(DirectCast(NewEquipment, GraphicMainframe))
                             Else
                                 AddGraphicThirdPartsEqipmentHandlers(DirectCast(NewEquipment, GraphicThirdPartsEquipment))

@@ -286,7 +286,7 @@ Public Class dlgNewMainframe
         Dim bOk As Boolean = False
         ' The client is disposed on exit. Only a completed Connect marks the indicator green; any
         ' exception shows its message and marks it red.
-        Using sshClient As New Renci.SshNet.SshClient(txtIP.Text, ntbSshPort.Text, SyremexUsername, SyremexPassword)
+        Using sshClient As New Renci.SshNet.SshClient(txtIP.Text, CInt(ntbSshPort.Text), SyremexUsername, SyremexPassword)
             Try
                 sshClient.Connect()
                 bOk = True

@@ -109,8 +109,8 @@ Partial Public Class frmMain
         End Try
 
         If Internal = False Then
-            Downloader.FtpAddress = "ftp.vendor.example"
-            Downloader.FtpPort = 21
+            Downloader.FtpAddress = My.Settings.UpdateFtpHost
+            Downloader.FtpPort = My.Settings.UpdateFtpPort
             Downloader.Username = "updates@vendor.example"
             Downloader.Password = "<FTP_PASSWORD>"
         Else
@@ -549,8 +549,8 @@ loginok:
             End If
 
             If Internal = False Then
-                Me.CompiledPackageDownloader.Host = "ftp.vendor.example"
-                Me.CompiledPackageDownloader.Port = 21
+                Me.CompiledPackageDownloader.Host = My.Settings.PackageFtpHost
+                Me.CompiledPackageDownloader.Port = My.Settings.PackageFtpPort
                 Me.CompiledPackageDownloader.Username = "swrevision@vendor.example"
                 Me.CompiledPackageDownloader.Password = "<PACKAGE_FTP_PASSWORD>"
             Else

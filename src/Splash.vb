@@ -4,14 +4,11 @@ Public NotInheritable Class Splash
         ' Pixels in the form's back color show through, so only the logo, title and panel appear.
         Me.TransparencyKey = SystemColors.Control
 
-        If Deployment.Application.ApplicationDeployment.IsNetworkDeployed Then
-            Me.Version.Text = "Version " & Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Major & "." & Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Minor & "." & Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Build & IIf(Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Revision <> 0, " Beta" & Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Revision, "")
+        ' No ClickOnce deployment here: the version is the assembly's.
+        If String.IsNullOrEmpty(My.Application.Info.Version.Revision) OrElse My.Application.Info.Version.Revision = 0 Then
+            Me.Version.Text = "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
         Else
-            If String.IsNullOrEmpty(My.Application.Info.Version.Revision) OrElse My.Application.Info.Version.Revision = 0 Then
-                Me.Version.Text = "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
-            Else
-                Me.Version.Text = "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build + 1 & " Beta" & My.Application.Info.Version.Revision
-            End If
+            Me.Version.Text = "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build + 1 & " Beta" & My.Application.Info.Version.Revision
         End If
     End Sub
 

@@ -16,7 +16,8 @@ Partial Public Class frmMain
 
         Dim Info As NetworkInformation = NetworkInformation.LocalComputer
         Internal = Info.Status = NetworkInformation.JoinStatus.Domain AndAlso Info.DomainName = "SYREMEXTEL"
-        IsSetupInstallation = Application.StartupPath.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles))
+        ' Where there is no Program Files folder (Mono on Linux gives ""), nothing is installed there.
+        IsSetupInstallation = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) <> "" AndAlso Application.StartupPath.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles))
         If IsSetupInstallation AndAlso IO.File.Exists(GetAppDataFolder() & "\USERS") Then
 
             'Patch for access denied
@@ -75,6 +76,8 @@ Partial Public Class frmMain
         Try
             If IO.Directory.Exists(GetAppDataFolder()) = False Then
                 Dim di As IO.DirectoryInfo = IO.Directory.CreateDirectory(GetAppDataFolder)
+                ' Folder rights are a Windows matter: elsewhere (Mono) the folder keeps its defaults.
+                If Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 Dim DirectoryAcl As DirectorySecurity = di.GetAccessControl()
                 Dim CurrentUsersSid As New SecurityIdentifier(WellKnownSidType.BuiltinUsersSid, Nothing)
                 Dim fsaRule As New FileSystemAccessRule(CurrentUsersSid, FileSystemRights.Modify, InheritanceFlags.ObjectInherit, PropagationFlags.InheritOnly, AccessControlType.Allow) 'Create File
@@ -84,6 +87,7 @@ Partial Public Class frmMain
                 fsaRule = New FileSystemAccessRule(CurrentUsersSid, FileSystemRights.Modify, AccessControlType.Allow) 'Create Sub-Directory
                 DirectoryAcl.AddAccessRule(fsaRule)
                 di.SetAccessControl(DirectoryAcl)
+                End If
             End If
 
             If System.IO.Directory.Exists(GetAppDataFolder() & "\tmp") = False Then

@@ -38,12 +38,14 @@ Partial Public Class frmMain
             If ProjectVer12.Password IsNot Nothing AndAlso ProjectVer12.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer12.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -267,12 +269,14 @@ Partial Public Class frmMain
             If ProjectVer11.Password IsNot Nothing AndAlso ProjectVer11.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer11.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -494,12 +498,14 @@ Partial Public Class frmMain
             If ProjectVer10.Password IsNot Nothing AndAlso ProjectVer10.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer10.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -750,12 +756,14 @@ Partial Public Class frmMain
             If ProjectVer9.Password IsNot Nothing AndAlso ProjectVer9.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer9.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -980,12 +988,14 @@ Partial Public Class frmMain
             If ProjectVer8.Password IsNot Nothing AndAlso ProjectVer8.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer8.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -1194,12 +1204,14 @@ Partial Public Class frmMain
             If ProjectVer7.Password IsNot Nothing AndAlso ProjectVer7.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer7.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -1407,12 +1419,14 @@ Partial Public Class frmMain
             If ProjectVer6.Password IsNot Nothing AndAlso ProjectVer6.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer6.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -1616,12 +1630,14 @@ Partial Public Class frmMain
             If ProjectVer5.Password IsNot Nothing AndAlso ProjectVer5.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer5.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -1822,12 +1838,14 @@ Partial Public Class frmMain
             If ProjectVer4.Password IsNot Nothing AndAlso ProjectVer4.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer4.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -2027,12 +2045,14 @@ Partial Public Class frmMain
             If ProjectVer3.Password IsNot Nothing AndAlso ProjectVer3.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer3.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True
@@ -2187,12 +2207,14 @@ Partial Public Class frmMain
             If ProjectVer2.Password IsNot Nothing AndAlso ProjectVer2.Password.Length <> 0 Then
                 dlgProjectLogin.txtPassword.Clear()
                 If dlgProjectLogin.ShowDialog = DialogResult.Cancel Then
+                    file.Close()
                     Sites.Clear()
                     Me.Enabled = True
                     Me.Activate()
                     Return False
                 Else
                     If dlgProjectLogin.txtPassword.Text <> ProjectVer2.Password Then
+                        file.Close()
                         MsgBox("Password not valid.", MsgBoxStyle.Exclamation)
                         Sites.Clear()
                         Me.Enabled = True

@@ -135,7 +135,12 @@ Partial Public Class frmMain
         If My.Application.CommandLineArgs.Count > 0 Then
             'If from Update Service
             If My.Application.CommandLineArgs(0) = "manager" Then
-                Dim h As Integer = FindWindow(vbNullString, "eNMS")
+                Dim h As Integer
+                Try
+                    h = FindWindow(vbNullString, "eNMS")
+                Catch ex As EntryPointNotFoundException
+                    ' No user32 window search here (Mono): this instance opens the manager itself.
+                End Try
                 If h = 0 Then
                     Dim SiteFrame As New GraphicMainframe(New Site(SiteWidth), New NetAddress(My.Application.CommandLineArgs(1)), False)
                     SiteFrame.GraphProperties.Label = ""

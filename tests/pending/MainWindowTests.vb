@@ -1,0 +1,289 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports MiveTro
+
+''' <summary>Answers the modal dialogs that the main window's handlers open, from a timer that ticks
+''' inside their modal loop. Message boxes are answered with the button named in Answer; their text
+''' is kept in Messages.</summary>
+Friend Module DialogDriver
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As String = "OK"
+    Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private Watcher As Timer
+    Private ReadOnly Seen As New HashSet(Of Form)
+
+    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(DirectCast(f, T))))
+        If Watcher Is Nothing Then
+            Watcher = New Timer With {.Interval = 100}
+            AddHandler Watcher.Tick, AddressOf Watch
+            Watcher.Start()
+        End If
+    End Sub
+
+    Private Sub Watch(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not f.Visible Then Continue For
+            If f.GetType.Name = "MessageBoxForm" Then
+                Dim t = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Messages.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
+                Dim b = AllControls(f).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
+                If b Is Nothing Then b = AllControls(f).OfType(Of Button).FirstOrDefault
+                If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                Exit Sub
+            End If
+            If f.GetType.Name = "DialogForm" Then
+                Messages.Add(f.Text)
+                f.Close()
+                Exit Sub
+            End If
+            Dim p = Pending.FirstOrDefault(Function(x) x.Key.IsInstanceOfType(f))
+            ' A dialog is answered once its modal loop runs (seen on two ticks).
+            If p.Key IsNot Nothing AndAlso Not Seen.Contains(f) Then
+                Seen.Add(f)
+            ElseIf p.Key IsNot Nothing AndAlso f.Modal Then
+                Seen.Remove(f)
+                Pending.Remove(p)
+                p.Value.Invoke(f)
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Lets the window's timers and invoked calls run for a while.</summary>
+    Public Sub Pump(ms As Integer)
+        Dim t = Now.AddMilliseconds(ms)
+        While Now < t
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+
+    Public Function Invoke(target As Object, method As String, ParamArray args() As Object) As Object
+        Return target.GetType.GetMethod(method, Any).Invoke(target, args)
+    End Function
+
+    Public Function Field(target As Object, name As String) As Object
+        Return target.GetType.GetField(name, Any).GetValue(target)
+    End Function
+
+    Public Sub SetField(target As Object, name As String, value As Object)
+        target.GetType.GetField(name, Any).SetValue(target, value)
+    End Sub
+End Module
+
+''' <summary>The main window as the program makes it (the default instance), started once, with the
+''' frame stand-in added through the start dialog's Advanced path.</summary>
+Public Class MainWindowFixture
+    Implements IDisposable
+
+    Public ReadOnly Frame As New FrameStandInFixture
+    Public ReadOnly Main As frmMain
+
+    Public Sub New()
+        Main = MiveTro.My.MyProject.Forms.frmMain
+        ' The test host's own arguments reach Load as a project to open: that fails with a message
+        ' and no start dialog, so the start timer's handler is run here.
+        DialogDriver.WhenShown(Of dlgStartDialog)(Sub(d) d.btnAdvanced.PerformClick())
+        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d) FillFrameDialog(d, True))
+        Main.Show()
+        DialogDriver.Pump(3000)
+        DialogDriver.Invoke(Main, "tmrShowAtStartup_Tick", Main, EventArgs.Empty)
+        DialogDriver.Pump(2000)
+    End Sub
+
+    Public Shared Sub FillFrameDialog(d As dlgNewMainframe, ok As Boolean)
+        d.txtIP.Text = "127.0.0.1"
+        d.rdbNewGen.Checked = True
+        d.ntbEmpPort.Text = FrameStandInFixture.EmpPort
+        d.txtFtpControlPort.Text = FrameStandInFixture.FtpPort
+        d.txtTelnetPort.Text = FrameStandInFixture.TelnetPort
+        d.txtSnmpPort.Text = FrameStandInFixture.SnmpPort
+        If ok Then d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.tsmiSave.Enabled = False
+        Main.Dispose()
+        Frame.Dispose()
+    End Sub
+End Class
+
+<CollectionDefinition("MainWindow")>
+Public Class MainWindowCollection
+    Implements ICollectionFixture(Of MainWindowFixture)
+End Class
+
+<Collection("MainWindow")>
+Public Class MainWindowTests
+    Private ReadOnly F As MainWindowFixture
+
+    Public Sub New(fixture As MainWindowFixture)
+        F = fixture
+    End Sub
+
+    <Fact>
+    Public Sub StartDialogAdvancedAddsTheStandInFrame()
+        Dim g = F.Main.Sites(0).GraphicEquipments(0)
+        Assert.IsType(Of GraphicMainframe)(g)
+        Assert.Equal("127.0.0.1", g.Equipment.IpAddress.ToString)
+    End Sub
+    ''' <summary>Adds a second frame on a new site through the File menu's New Mainframe.</summary>
+    Private Function AddFrameOnNewSite() As GraphicEquipment
+        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                        d.chkNewSite.Checked = True
+                                                        MainWindowFixture.FillFrameDialog(d, True)
+                                                    End Sub)
+        F.Main.tsmiNewMainframe.PerformClick()
+        Return F.Main.Sites(F.Main.Sites.Count - 1).GraphicEquipments(0)
+    End Function
+
+    <Fact>
+    Public Sub ProjectWithSitesFramesLinkAndPasswordSavesAndOpens()
+        Dim first = F.Main.Sites(0).GraphicEquipments(0)
+        Dim second = AddFrameOnNewSite()
+        Assert.NotSame(first.GraphProperties.ParentSite, second.GraphProperties.ParentSite)
+        ' A duplex link: the equipment menu starts it, a click on the other frame ends it.
+        DialogDriver.Invoke(F.Main, "mfr_BeginConnection", first, True)
+        DialogDriver.Invoke(F.Main, "mfr_EndingConnection", second)
+        Assert.True(first.GraphProperties.ConnectedTo.Contains(second))
+        Assert.True(first.GraphProperties.ConnectionFrom.Contains(second))
+        F.Main.pnlProject.Refresh()
+        DialogDriver.Pump(300)
+        Assert.Equal(1, F.Main.ConnectionInfo.Length)
+
+        ' Project Security sets the password and saves the project to the current file.
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        Common.CurrentProjectFilePath = path
+        DialogDriver.WhenShown(Of dlgProjectSecurity)(Sub(d)
+                                                          d.txtPassword1.Text = "s3cret"
+                                                          d.txtPassword2.Text = "s3cret"
+                                                          d.OK_Button.PerformClick()
+                                                      End Sub)
+        F.Main.tsmiProjectSecurity.PerformClick()
+        Assert.True(File.Exists(path))
+
+        F.Main.tsmiCloseProject.PerformClick()
+        Assert.Equal(0, F.Main.Sites.Count)
+        Common.ProjectPassword = Nothing
+
+        ' A wrong password opens nothing; the right one brings back sites, frames, ports and the link.
+        DialogDriver.WhenShown(Of dlgProjectLogin)(Sub(d)
+                                                       d.txtPassword.Text = "wrong"
+                                                       d.OK_Button.PerformClick()
+                                                   End Sub)
+        Assert.False(DialogDriver.Invoke(F.Main, "OpenProject", path))
+        Assert.Contains("Password not valid.", DialogDriver.Messages)
+        Assert.Equal(0, F.Main.Sites.Count)
+        DialogDriver.WhenShown(Of dlgProjectLogin)(Sub(d)
+                                                       d.txtPassword.Text = "s3cret"
+                                                       d.OK_Button.PerformClick()
+                                                   End Sub)
+        Assert.True(DialogDriver.Invoke(F.Main, "OpenProject", path))
+        Assert.Equal("s3cret", Common.ProjectPassword)
+        Assert.Equal(2, F.Main.Sites.Count)
+        Dim a = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        Dim b = F.Main.Sites(1).GraphicEquipments(0)
+        Assert.Equal(FrameStandInFixture.EmpPort, a.AssociatedFrame.EmpPort)
+        Assert.True(a.GraphProperties.ConnectedTo.Contains(b))
+        Assert.True(a.GraphProperties.ConnectionFrom.Contains(b))
+        File.Delete(path)
+    End Sub
+    <Fact>
+    Public Sub SiteIsRenamedFoundInTheBrowserAndRemoved()
+        If Common.Scheduler Is Nothing Then Common.Scheduler = New SchedulerCls
+        F.Main.Sites.Add(9, F.Main.SiteWidth)
+        Dim s = F.Main.Sites(F.Main.Sites.Count - 1)
+        Assert.Equal("SITE 9", s.SiteName)
+        DialogDriver.WhenShown(Of dlgEditSiteName)(Sub(d)
+                                                       d.TextBox1.Text = "NORTH"
+                                                       d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                   End Sub)
+        s.tsmitemEditSiteName.PerformClick()
+        Assert.Equal("NORTH", s.SiteName)
+        Assert.Contains("NORTH", F.Main.Sites.NameList)
+        DialogDriver.Invoke(F.Main, "pnlSiteBrowser_ItemClick", s)
+        DialogDriver.Answer = "Yes"
+        s.tsmitemDelete.PerformClick()
+        DialogDriver.Answer = "OK"
+        Assert.DoesNotContain("NORTH", F.Main.Sites.NameList)
+    End Sub
+
+    <Fact>
+    Public Sub FrameDialogTestButtonsReachTheStandInPorts()
+        Dim colors As New Dictionary(Of String, Drawing.Color)
+        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                        MainWindowFixture.FillFrameDialog(d, False)
+                                                        d.btnAdvanced.PerformClick()
+                                                        d.btnEmpTest.PerformClick()
+                                                        ' FTP, Telnet and SNMP are the older generation's ports.
+                                                        d.rdbOldGen.Checked = True
+                                                        d.btnFtpTest.PerformClick()
+                                                        d.btnTelnetTest.PerformClick()
+                                                        d.btnSnmpTest.PerformClick()
+                                                        colors("EMP") = d.pnlEmpTest.BackColor
+                                                        colors("FTP") = d.pnlFtpTest.BackColor
+                                                        colors("Telnet") = d.pnlTelnetTest.BackColor
+                                                        colors("SNMP") = d.pnlSnmpTest.BackColor
+                                                        d.BeginInvoke(New Action(AddressOf d.Cancel_Button.PerformClick))
+                                                    End Sub)
+        ' The site's own menu opens the dialog ("Add Mainframe").
+        F.Main.Sites(0).tsmitemAddMainframe.PerformClick()
+        Assert.Equal(4, colors.Count)
+        Assert.All(colors, Sub(c) Assert.Equal(Drawing.Color.SpringGreen, c.Value))
+    End Sub
+
+    <Fact>
+    Public Sub FrameFaultStartsTheAcousticAlertAndSendsTheEmailAlert()
+        ' A small SMTP server on a loopback port takes the alert mail.
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim mail As New Text.StringBuilder
+        Dim server = Threading.Tasks.Task.Run(Sub()
+                                                  Using c = listener.AcceptTcpClient(), st = c.GetStream(), r As New StreamReader(st), w As New StreamWriter(st) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                      w.WriteLine("220 test")
+                                                      Dim inData As Boolean
+                                                      Do
+                                                          Dim l = r.ReadLine()
+                                                          If l Is Nothing Then Exit Do
+                                                          mail.AppendLine(l)
+                                                          If inData Then
+                                                              If l = "." Then inData = False : w.WriteLine("250 queued")
+                                                          ElseIf l.StartsWith("DATA") Then
+                                                              inData = True : w.WriteLine("354 go")
+                                                          ElseIf l.StartsWith("QUIT") Then
+                                                              w.WriteLine("221 bye") : Exit Do
+                                                          Else
+                                                              w.WriteLine("250 ok")
+                                                          End If
+                                                      Loop
+                                                  End Using
+                                              End Sub)
+        Dim frame = F.Main.Sites(0).GraphicEquipments(0)
+        DialogDriver.SetField(F.Main, "EmailAlert_ServerHost", "127.0.0.1")
+        DialogDriver.SetField(F.Main, "EmailAlert_ServerPort", CUShort(CType(listener.LocalEndpoint, Net.IPEndPoint).Port))
+        DialogDriver.SetField(F.Main, "EmailAlert_SenderAddress", "mivetro@localhost")
+        DirectCast(DialogDriver.Field(F.Main, "EmailAlert_Recipients"), List(Of String)).Add("operator@localhost")
+        DialogDriver.SetField(F.Main, "EmailAlertGeneralEnable", True)
+        DialogDriver.Invoke(F.Main, "StartEmailAlertThread")
+        DialogDriver.SetField(F.Main, "AcousticAlertEnable", True)
+        DialogDriver.SetField(F.Main, "AcousticAlert_UsePcBuzzer", True)
+
+        DialogDriver.Invoke(F.Main, "gEquipment_Fault", frame)
+        DialogDriver.Invoke(F.Main, "gEquipment_SendEmail", frame, "Frame went down")
+        Assert.True(DialogDriver.Field(F.Main, "AcousticAlertActive"))
+        Assert.True(server.Wait(15000))
+        Assert.Contains("RCPT TO:<operator@localhost>", mail.ToString)
+        Assert.Contains("Frame went down", mail.ToString)
+        DialogDriver.Invoke(F.Main, "gEquipment_Ok", frame)
+        Assert.False(DialogDriver.Field(F.Main, "AcousticAlertActive"))
+        DialogDriver.SetField(F.Main, "EmailAlertWorkerExit", True)
+        listener.Stop()
+    End Sub
+End Class

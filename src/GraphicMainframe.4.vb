@@ -178,7 +178,7 @@ Partial Public Class GraphicMainframe
                         SnmpFaultCount = 0
 
                         ' Depending on which alarms are set, display the correct led color
-                        Select Case AlarmStatusValue
+                        Select Case AlarmStatusValue.TrimStart("!"c)
                             Case "None", "Stored"
                                 returnedValue = "Green"
                             Case "Actual"

@@ -48,6 +48,7 @@ Public Class GraphicThirdPartsEquipment
 
         'Init IEquipment.
         _Equipment = New ThirdPartsEquipment(CurrentIP.ToString)
+        _Equipment.SnmpVersion = SnmpVersion
         ' Values are copied field by field into the equipment's own security object.
         With _Equipment.SnmpSecFields
             .ReadCommunity = SnmpSecFields.ReadCommunity
@@ -170,6 +171,8 @@ Public Class GraphicThirdPartsEquipment
                 ' "Nothing" and the third returns the offline state.
                 Try
                     SnmpValue = SnmpGet(CurrentField.OID)
+                    ' Only consecutive failures count towards the offline indication.
+                    SnmpFaultCount = 0
                     Exit While
                 Catch ex As Exception
                     'There was no response -> increase the failed requests count and test the field again if the failed requests count has not reached the limit.
@@ -286,7 +289,7 @@ Public Class GraphicThirdPartsEquipment
                 Else
                     'There aren't any integer alarm conditions -> show a warning about the field type mismatch.
                     If FieldTypeMismatchWarningShown = False Then
-                        MyControls.CMessageBox.Show("OID " & CurrentField.OID & " is defined as OCTET STRING but it is of " & SnmpManager.Manager.ValueTypeToString(SnmpValue.ValueType) & " type.", _GraphProperties.Label)
+                        MyControls.CMessageBox.Show("OID " & CurrentField.OID & " is defined as INTEGER but it is of " & SnmpManager.Manager.ValueTypeToString(SnmpValue.ValueType) & " type.", _GraphProperties.Label)
                         FieldTypeMismatchWarning = True
                     End If
                 End If

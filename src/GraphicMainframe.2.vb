@@ -174,8 +174,8 @@ Partial Public Class GraphicMainframe
 
             BackupDirectories.Add(New BackupDirectory("/etc", True, Filters))
 
-            '   create the filters for the /usr/etc folder
-            Array.Resize(Filters, 6)
+            '   create the filters for the /usr/etc folder (a new array: /etc keeps its own six)
+            Filters = New BackupFilter(5) {}
 
             Filters(0) = New BackupFilter("dhcpd.conf", FtpFileSystemObjectType.File, BackupFilter.FilterType.Backup)
             Filters(1) = New BackupFilter("options.ttyS1", FtpFileSystemObjectType.File, BackupFilter.FilterType.Backup)

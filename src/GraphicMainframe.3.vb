@@ -207,7 +207,7 @@ Partial Public Class GraphicMainframe
             sMfrModel = "EK-MFR/2"
         Else
             For Each d In drs
-                If d.FullName.Contains("\user_flash") Then
+                If d.Name = "user_flash" Then
                     Dim ff2 As New MyClasses.Mainframe.TextFile(d.FullName & "\menu\Current\ekmfr.txt")
                     sMfrModel = ff2.BoardName
                     Exit For

@@ -273,7 +273,8 @@ Partial Public Class GraphicMainframe
                                 iLast -= 1
                             Loop
 
-                            If regSlot.IsMatch(item.Name) AndAlso fLines(iLast) <> "end" Then
+                            ' A file of the tab-separated menu format ends with a whole VAR line (9 fields).
+                            If regSlot.IsMatch(item.Name) AndAlso fLines(iLast) <> "end" AndAlso fLines(iLast).Split(vbTab).Length < 9 Then
                                 If OwnerForm IsNot Nothing Then CloseForm(dlgP)
                                 If MsgBox("Error: " & item.FullName & " is not valid (end marker missing).", MsgBoxStyle.Exclamation Or MsgBoxStyle.RetryCancel, GraphProperties.Label) = MsgBoxResult.Retry Then
                                     Continue Do
@@ -308,7 +309,7 @@ Partial Public Class GraphicMainframe
 
     Private Function IsLocalPathInside(baseFolder As String, remotePath As String) As Boolean
         Dim root As String = Path.GetFullPath(baseFolder).TrimEnd("\"c)
-        Dim rootPrefix As String = root & "\"
+        Dim rootPrefix As String = root & Path.DirectorySeparatorChar
         Dim toks() As String = remotePath.Split("/"c)
         Dim cLocPath As String = ""
 

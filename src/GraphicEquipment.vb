@@ -387,6 +387,8 @@ Refresher:
             Try
 
                 If Not SuspendRefresh Then
+                    ' Removal waits while a pass is under way.
+                    _Refreshing = True
                     'getto lo stato: fault,ok,fault/off,alarmed
                     Dim State As String = OnRefresh()
 
@@ -538,6 +540,7 @@ Refresher:
                     _Refreshing = False
                 End If
             Catch ex As Exception
+                _Refreshing = False
 
             End Try
 

@@ -460,7 +460,7 @@ Partial Public Class GraphicMainframe
         Dim OldFtpPassive As Boolean = AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive
         Dim ipChanged As Boolean = OldIp <> dlgNewMainframe.txtIP.Text
         ' The port boxes must hold whole numbers from 0 to 65535; the conversions throw otherwise.
-        Dim PortChanged As Boolean = OldFtpControlPort <> dlgNewMainframe.txtFtpControlPort.Text OrElse OldFtpDataPort <> CUShort(dlgNewMainframe.txtFtpDataPort.Text) OrElse OldTelnetPort <> CType(dlgNewMainframe.txtTelnetPort.Text, UShort) OrElse OldSnmpPort <> CType(dlgNewMainframe.txtSnmpPort.Text, UShort)
+        Dim PortChanged As Boolean = AssociatedFrame.EmpPort <> CInt(dlgNewMainframe.ntbEmpPort.Text) OrElse AssociatedFrame.SshPort <> CInt(dlgNewMainframe.ntbSshPort.Text) OrElse OldFtpControlPort <> dlgNewMainframe.txtFtpControlPort.Text OrElse OldFtpDataPort <> CUShort(dlgNewMainframe.txtFtpDataPort.Text) OrElse OldTelnetPort <> CType(dlgNewMainframe.txtTelnetPort.Text, UShort) OrElse OldSnmpPort <> CType(dlgNewMainframe.txtSnmpPort.Text, UShort)
 
         _OfflineAsAlarm = dlgNewMainframe.chkOfflineAsAlarm.Checked
         _AllowedSnmpFault = dlgNewMainframe.nudAllowedFailedRequestes.Value
@@ -472,6 +472,10 @@ Partial Public Class GraphicMainframe
         ' the next refresh detects the unit again.
         If CType(ipChanged Or PortChanged, Boolean) Then
             _Equipment = New MainframeEquipment(dlgNewMainframe.txtIP.Text)
+            AssociatedFrame.EmpPort = CInt(dlgNewMainframe.ntbEmpPort.Text)
+            AssociatedFrame.SshPort = CInt(dlgNewMainframe.ntbSshPort.Text)
+            ' The new equipment does not know its generation yet: the next refresh looks for EMP.
+            CheckForEmp = True
             AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential(SyremexUsername, Mfr2SyremexPassword)
             AssociatedFrame.Mfr2Compatibility.FTP.Port = CType(dlgNewMainframe.txtFtpControlPort.Text, UInt16)
             AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive = dlgNewMainframe.chkFtpPassive.Checked

@@ -238,7 +238,8 @@ Partial Public Class GraphicMainframe
                             If _ChildManager IsNot Nothing Then
                                 _ChildManager.StopRemoteMenuAcquisition()
                                 If _ChildManager.Refreshing Then
-                                    tmrWaitRefresh.Start()
+                                    ' The timer ticks only when started on the UI thread.
+                                    BeginInvoke(New MethodInvoker(AddressOf tmrWaitRefresh.Start))
                                 Else
                                     tmrWaitRefresh_Tick(Nothing, Nothing)
                                 End If

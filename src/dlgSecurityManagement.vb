@@ -16,10 +16,10 @@ Public Class dlgSecurityManagement
         Next
     End Sub
 
-    Private Sub dgvUsers_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgvUsers.RowsAdded
+    Private Sub dlgSecurityManagement_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The user types are spelled Admin/Operator as well as Full/Read; the grid offers Full/Read.
-        For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
-            Dim Cell As DataGridViewCell = dgvUsers.Rows(i).Cells("AccessType")
+        For Each row As DataGridViewRow In dgvUsers.Rows
+            Dim Cell As DataGridViewCell = row.Cells("AccessType")
             If CStr(Cell.Value) = "Admin" Then
                 Cell.Value = "Full"
             ElseIf CStr(Cell.Value) = "Operator" Then

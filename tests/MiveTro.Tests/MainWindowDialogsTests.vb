@@ -1,0 +1,197 @@
+Imports System.Windows.Forms
+Imports Manager = MyClasses.CommunicationProtocols.SnmpManager.Manager
+
+''' <summary>
+''' The main window's dialogs driven as a user does: the test's steps run inside the dialog's
+''' modal loop, and any message box it opens is counted and closed.
+''' </summary>
+Public Class MainWindowDialogsTests
+
+    Private _Messages As Integer
+
+    ''' <summary>
+    ''' Runs Steps once the dialog is up, then returns what ShowDialog gives. A second timer
+    ''' closes the message boxes (a timer does not tick again while its own handler waits in
+    ''' one) and, after ten seconds, every form, so a test never hangs.
+    ''' </summary>
+    Private Function RunModal(ByVal Show As Func(Of DialogResult), ByVal Steps As Action) As DialogResult
+        Dim Failure As Exception = Nothing
+        Dim Ticks As Integer
+        Dim StepTimer As New Timer With {.Interval = 50}
+        Dim CloseTimer As New Timer With {.Interval = 50}
+        AddHandler StepTimer.Tick, Sub()
+                                       StepTimer.Stop()
+                                       Try
+                                           Steps()
+                                       Catch ex As Exception
+                                           Failure = ex
+                                           Ticks = 200
+                                       End Try
+                                   End Sub
+        AddHandler CloseTimer.Tick, Sub()
+                                        Ticks += 1
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                            If f.GetType.Name.Contains("MessageBox") Then
+                                                _Messages += 1
+                                                f.Close()
+                                            ElseIf Ticks > 200 Then
+                                                f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+        StepTimer.Start()
+        CloseTimer.Start()
+        Try
+            Return Show()
+        Finally
+            StepTimer.Dispose()
+            CloseTimer.Dispose()
+            If Failure IsNot Nothing Then Throw Failure
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub NewThirdPartsEquipmentReturnsTheAlarmFieldsEntered()
+        Using d As New dlgNewThirdPartsEquipment
+            Dim r = RunModal(Function() d.ShowDialog(False),
+                             Sub()
+                                 d.txtIpAddress.Text = "127.0.0.1"
+                                 d.cmbSnmpVersion.SelectedIndex = 1
+                                 d.txtOid.Text = "1.3.6.1.4.1.8072.1.1.0"
+                                 d.cmbFieldType.SelectedIndex = ThirdPartsAlarmFieldType.Int
+                                 d.cmbOperator.SelectedIndex = ThirdPartsIntegerAlarmConditionOperator.GreaterThan
+                                 d.txtAlarmValue.Text = "50"
+                                 d.btnAddField.PerformClick()
+                                 ' A second condition on the same OID joins the same field.
+                                 d.cmbOperator.SelectedIndex = ThirdPartsIntegerAlarmConditionOperator.LessThen
+                                 d.txtAlarmValue.Text = "-5"
+                                 d.btnAddField.PerformClick()
+                                 d.txtOid.Text = "1.3.6.1.2.1.1.5.0"
+                                 d.cmbFieldType.SelectedIndex = ThirdPartsAlarmFieldType.OctetString
+                                 d.txtAlarmValue.Text = "FAULT"
+                                 d.btnAddField.PerformClick()
+                                 d.OK_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.OK, r)
+            Assert.Equal(0, _Messages)
+            Assert.Equal(2, d.AlarmFields.Count)
+            Dim f1 = d.AlarmFields(0)
+            Assert.Equal("1.3.6.1.4.1.8072.1.1.0", f1.OID)
+            Assert.Equal(ThirdPartsAlarmFieldType.Int, f1.Type)
+            Assert.Equal({"GreaterThan 50", "LessThen -5"}, f1.IntegerAlarmConditions.Select(Function(c) c.AlarmOperator.ToString & " " & c.AlarmValue).ToArray)
+            Assert.Equal({"FAULT"}, d.AlarmFields(1).OctetStringAlarmConditions.ToArray)
+            Assert.Equal("public", d.SnmpSecFields.ReadCommunity)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewThirdPartsEquipmentStaysOpenOnAnInvalidAddress()
+        Using d As New dlgNewThirdPartsEquipment
+            Dim r = RunModal(Function() d.ShowDialog(False),
+                             Sub()
+                                 d.txtIpAddress.Text = "127.0.0.300"
+                                 d.OK_Button.PerformClick()
+                                 ' Still open: the caller would build the address from this text.
+                                 Assert.True(d.Visible)
+                                 d.Cancel_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.Cancel, r)
+            Assert.Equal(1, _Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThirdPartsEquipmentSettingsCancelledLeaveTheFieldsAsTheyWere()
+        Dim Field As New ThirdPartsAlarmField("1.3.6.1.2.1.1.5.0", ThirdPartsAlarmFieldType.OctetString)
+        Field.OctetStringAlarmConditions.Add("FAULT")
+        Dim Fields As New List(Of ThirdPartsAlarmField) From {Field}
+        Using d As New dlgNewThirdPartsEquipment
+            Dim r = RunModal(Function() d.ShowDialog("127.0.0.1", 1161, Manager.SnmpVersion.Version3, New SnmpSecurityFields With {.User = "monitor"}, Fields, 2, True, 4, Nothing, Nothing),
+                             Sub()
+                                 Assert.Equal(2, d.cmbSnmpVersion.SelectedIndex)
+                                 Assert.Equal("1161", d.ntbSnmpPort.Text)
+                                 d.lvwAlarmFields.Items(0).Selected = True
+                                 d.btnRemoveField.PerformClick()
+                                 Assert.Equal(0, d.AlarmFields.Count)
+                                 d.Cancel_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.Cancel, r)
+        End Using
+        Assert.Equal({"FAULT"}, Fields.Single.OctetStringAlarmConditions.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectSecurityRefusesPasswordsThatDiffer()
+        Using d As New dlgProjectSecurity
+            Dim r = RunModal(Function() d.ShowDialog(),
+                             Sub()
+                                 d.txtPassword1.Text = "secret"
+                                 d.txtPassword2.Text = "secrte"
+                                 d.OK_Button.PerformClick()
+                                 Assert.True(d.Visible)
+                                 d.txtPassword2.Text = "secret"
+                                 d.OK_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.OK, r)
+            Assert.Equal(1, _Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SecurityManagementRefusesAUsernameTwice()
+        Using d As New dlgSecurityManagement
+            ' The caller fills the grid with each user's type name, in either spelling.
+            d.dgvUsers.Rows.Add(New String() {"operator1", "Operator", "pw1"})
+            Dim r = RunModal(Function() d.ShowDialog(),
+                             Sub()
+                                 d.btnAdd.PerformClick()
+                                 d.dgvUsers.Rows(1).Cells("Username").Value = "operator1"
+                                 d.dgvUsers.Rows(1).Cells("Password").Value = "pw2"
+                                 d.OK_Button.PerformClick()
+                                 Assert.True(d.Visible)
+                                 d.dgvUsers.Rows(1).Cells("Username").Value = "operator2"
+                                 d.OK_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.OK, r)
+            Assert.Equal(1, _Messages)
+            Assert.Equal("Read", d.dgvUsers.Rows(0).Cells("AccessType").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmailAlertAppliesOnlyWithAValidPort()
+        Using d As New dlgEmailAlert
+            Dim Applied As Integer
+            AddHandler d.ApplyClick, Sub() Applied += 1
+            RunModal(Function() d.ShowDialog(),
+                     Sub()
+                         ' The apply handler converts the port to a UInt16.
+                         d.ntbServerPort.Text = "70000"
+                         d.btnApply.PerformClick()
+                         Assert.Equal(0, Applied)
+                         d.ntbServerPort.Text = "587"
+                         d.btnApply.PerformClick()
+                         d.btnClose.PerformClick()
+                     End Sub)
+            Assert.Equal(1, Applied)
+            Assert.Equal(1, _Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetAllConfigConfirmsOnlyAChosenConfig()
+        Using d As New dlgGetAllConfig
+            d.cmbGetFrom.Items.AddRange({"Config 0", "Config 1"})
+            Dim r = RunModal(Function() d.ShowDialog(),
+                             Sub()
+                                 ' The caller reads SelectedIndex as the config number.
+                                 Assert.False(d.OK_Button.Enabled)
+                                 d.cmbGetFrom.SelectedIndex = 1
+                                 d.OK_Button.PerformClick()
+                             End Sub)
+            Assert.Equal(DialogResult.OK, r)
+            Assert.Equal(1, d.cmbGetFrom.SelectedIndex)
+        End Using
+    End Sub
+
+End Class

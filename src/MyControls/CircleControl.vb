@@ -85,6 +85,7 @@ Namespace Global.MyControls
             End Get
             Set(value As SizeAspect)
                 _SizeMode = value
+                ApplySize()
                 Redraw()
             End Set
         End Property
@@ -325,19 +326,26 @@ Namespace Global.MyControls
 
         Private Sub CalcCircle()
             Dim w As Single = ClientSize.Width, h As Single = ClientSize.Height
-            If _SizeMode = SizeAspect.AutoSquare AndAlso w <> h AndAlso Parent IsNot Nothing AndAlso Dock = DockStyle.None Then
-                ' The control itself is made square on the smaller side.
-                Dim s As Integer = CInt(Math.Min(w, h))
-                Size = New Size(s + Width - ClientSize.Width, s + Height - ClientSize.Height)
-                w = s : h = s
-            End If
             radius = (Math.Min(w, h) - 1) / 2
             xmid = w / 2
             ymid = h / 2
         End Sub
 
+        ''' <summary>
+        ''' AutoSquare makes the control, once on a parent, square on its smaller side; Square only
+        ''' draws the circle in the largest square that fits.
+        ''' </summary>
         Protected Overrides Sub OnResize(e As EventArgs)
             MyBase.OnResize(e)
+            ApplySize()
+        End Sub
+
+        Private Sub ApplySize()
+            Dim w As Integer = ClientSize.Width, h As Integer = ClientSize.Height
+            If _SizeMode = SizeAspect.AutoSquare AndAlso w <> h AndAlso Parent IsNot Nothing AndAlso Dock = DockStyle.None Then
+                Dim d As Integer = Math.Min(w, h)
+                Size = New Size(d + Width - w, d + Height - h)
+            End If
             CalcCircle()
         End Sub
 
@@ -351,7 +359,6 @@ Namespace Global.MyControls
 #Region "Painting"
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            CalcCircle()
             If radius <= 0 Then Return
             Dim g As Graphics = e.Graphics
             If _FixedBackground Then

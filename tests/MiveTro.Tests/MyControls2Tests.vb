@@ -58,7 +58,7 @@ Public Class MyControls2Tests
     End Sub
 
     <Fact>
-    Public Sub DialDragStopsAtAngleMax()
+    Public Sub DialDragStopsAtItsAngleLimits()
         Dim d As New DragDial With {.Size = New Size(100, 100), .CircleMode = CircleControl.ReferenceMode.Absolute, .AngleMin = -90, .AngleMax = 90, .AngleWraps = False}
         Dim s As New CircleControl.MarkerSet
         ' A handle square at half the radius along the set's angle.

@@ -1,4 +1,4 @@
-Imports MiveTro.MyClasses.Mainframe
+Imports MyClasses.Mainframe
 
 Public Class ConditionItem
 

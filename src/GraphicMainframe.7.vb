@@ -1,5 +1,5 @@
 Imports MiveTro.Common
-Imports MiveTro.MyClasses
+Imports MyClasses
 
 Partial Public Class GraphicMainframe
     Inherits GraphicEquipment

@@ -6,7 +6,7 @@ Imports System.Net.Sockets
 Imports System.IO
 Imports System.Threading
 Imports System.ComponentModel
-Imports MiveTro.MyClasses.Mainframe
+Imports MyClasses.Mainframe
 Imports MyControls
 
 Partial Public Class frmManager

@@ -63,8 +63,8 @@ Public Module EmpServer
                     Case "LOGIN"
                         Dim gid As Integer = Frame.CheckLogin(arg(1), arg(2))
                         If gid < 0 Then sh = Nothing : err("login incorrect") : Continue Do
-                        sh = New Shell(gid = 0)
-                        okText(If(gid = 0, "rw", "ro"))
+                        sh = New Shell(gid <> 200)
+                        okText(If(gid <> 200, "rw", "ro"))
                     Case "LIST"
                         If Not Directory.Exists(lp) Then err("no such directory: " & arg(1)) : Continue Do
                         Dim sb As New StringBuilder

@@ -1,6 +1,6 @@
 ' Stands in for a frame's FTP server: logins checked against /etc/passwd (530 on a wrong password),
 ' passive transfers (PASV/EPSV), LIST/NLST, RETR, STOR/APPE, DELE, MKD, RMD, RNFR/RNTO, SIZE, MDTM.
-' A missing path gives 550; a read-only user (gid other than 0) gets 550 on any change.
+' A missing path gives 550; a read-only user (gid 200, the program's restricted group) gets 550 on any change.
 Imports System.Globalization
 Imports System.IO
 Imports System.Net
@@ -35,7 +35,7 @@ Public Module FtpServer
             If gid < 0 AndAlso Not {"USER", "PASS", "QUIT", "FEAT", "SYST", "OPTS", "NOOP", "TYPE"}.Contains(verb) Then reply("530 Please login with USER and PASS.") : Continue Do
             Dim fp As String = Frame.Resolve(cwd, arg)
             Dim lp As String = Frame.Local(fp)
-            If gid > 0 AndAlso {"STOR", "APPE", "DELE", "MKD", "XMKD", "RMD", "XRMD", "RNFR", "RNTO"}.Contains(verb) Then reply("550 Permission denied.") : Continue Do
+            If gid = 200 AndAlso {"STOR", "APPE", "DELE", "MKD", "XMKD", "RMD", "XRMD", "RNFR", "RNTO"}.Contains(verb) Then reply("550 Permission denied.") : Continue Do
             Select Case verb
                 Case "USER"
                     user = arg : gid = -1 : reply("331 Please specify the password.")

@@ -46,8 +46,8 @@ Public Module Menu
         Dim n As String = fileName.ToLowerInvariant()
         Dim slot As Integer
         If n = "ekmfr.txt" Then location = "-1" : Return 1
-        If n = "psuhp.txt" Then location = "HP" : Return 12
-        If n = "psulp.txt" Then location = "LP" : Return 13
+        If n = "hp_psu.txt" Then location = "HP" : Return 12
+        If n = "lp_psu.txt" Then location = "LP" : Return 13
         If n.StartsWith("slot") AndAlso n.EndsWith(".txt") AndAlso Integer.TryParse(n.Substring(4, n.Length - 8), slot) AndAlso slot >= 0 AndAlso slot <= 9 Then
             location = slot.ToString() : Return slot + 2
         End If

@@ -84,7 +84,7 @@ Public Module TelnetServer
             Threading.Thread.Sleep(500)
         Next
         If gid < 0 Then Return
-        Dim sh As New Shell(gid = 0)
+        Dim sh As New Shell(gid <> 200)
         Do
             Send(s, "# ")
             Dim line As String = ReadLine(s, True, afterCr)

@@ -105,8 +105,8 @@ Namespace Global.MyClasses
                 Get
                     Select Case _Location
                         Case BoardLocation.card_Main : Return "ekmfr.txt"
-                        Case BoardLocation.HpPSU : Return "psuhp.txt"
-                        Case BoardLocation.LpPSU : Return "psulp.txt"
+                        Case BoardLocation.HpPSU : Return "hp_psu.txt"
+                        Case BoardLocation.LpPSU : Return "lp_psu.txt"
                         Case Else : Return "slot" & CInt(_Location) & ".txt"
                     End Select
                 End Get

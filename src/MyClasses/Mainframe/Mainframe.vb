@@ -233,9 +233,9 @@ Namespace Global.MyClasses
                     Dim Location As Board.BoardLocation
                     If FileName = "ekmfr.txt" Then
                         Location = Board.BoardLocation.card_Main
-                    ElseIf FileName = "psuhp.txt" Then
+                    ElseIf FileName = "hp_psu.txt" Then
                         Location = Board.BoardLocation.HpPSU
-                    ElseIf FileName = "psulp.txt" Then
+                    ElseIf FileName = "lp_psu.txt" Then
                         Location = Board.BoardLocation.LpPSU
                     ElseIf FileName.StartsWith("slot") AndAlso FileName.EndsWith(".txt") Then
                         Location = CInt(FileName.Substring(4, FileName.Length - 8))

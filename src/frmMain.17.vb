@@ -79,7 +79,7 @@ Partial Public Class frmMain
     ''' of 2^GetM addresses. The result is the first address of the first unused slot.
     ''' </summary>
     Private Function GetFirstFreeIPAddressOnNewSubNet() As NetAddress
-        Dim number As Integer = CModel.Common.GetM
+        Dim number As Integer = Common.GetM
         Dim freeIP As Boolean() = New Boolean(255) {}
         Dim curNetAddress As NetAddress
         For i As Byte = 0 To Sites.Count - 1

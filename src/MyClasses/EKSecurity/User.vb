@@ -6,13 +6,15 @@ Namespace Global.MyClasses.EKSecurity
 
         ''' <summary>
         ''' A user may change everything (Admin, also spelled Full) or only look (Operator, also
-        ''' spelled Read). Each pair is one value, so either spelling matches.
+        ''' spelled Read). Each pair is one value, so either spelling matches. Full and Read come
+        ''' second in their pairs: then ToString gives "Full", which the security dialog shows and
+        ''' reads back.
         ''' </summary>
         Public Enum UserType
-            Full = 0
             Admin = 0
-            Read = 1
+            Full = 0
             [Operator] = 1
+            Read = 1
         End Enum
 
         Public Username As String

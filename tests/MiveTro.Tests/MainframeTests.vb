@@ -115,6 +115,29 @@ Public Class MainframeTests
     End Sub
 
     <Fact>
+    Public Sub AUserAddedOnAnEmpFrameLogsInWithItsAccess()
+        Dim f As Mainframe = StandInFrameFixture.NewFrame()
+        f.UseEmp = True
+        Dim IsValid, CanChange As Boolean
+        f.ValidateUser("root", "wrong", IsValid, CanChange)
+        Assert.False(IsValid)
+        f.ValidateUser("root", "root", IsValid, CanChange)
+        Assert.True(IsValid)
+        Assert.True(CanChange)
+        f.Users.Download()
+        f.Users.Add("guest", "guest1", True)
+        Assert.True(f.Users.User("guest").ReadOnlyUser)
+        f.ValidateUser("guest", "guest1", IsValid, CanChange)
+        Assert.True(IsValid)
+        Assert.False(CanChange)
+        f.ValidateUser("root", "root", IsValid, CanChange)
+        f.Users.Download()
+        f.Users.Remove("guest")
+        f.ValidateUser("guest", "guest1", IsValid, CanChange)
+        Assert.False(IsValid)
+    End Sub
+
+    <Fact>
     Public Sub IsAliveTellsAnAnsweringFrameFromASilentOne()
         Dim f As Mainframe = StandInFrameFixture.NewFrame()
         Assert.True(f.IsAlive(True))

@@ -119,7 +119,7 @@ Namespace Global.MyClasses
 
 #Region "Backup, restore, update (EMP)"
         ''' <summary>The folders a backup of an EMP frame holds.</summary>
-        Public Shared ReadOnly BackupFolders As String() = {"/user_flash", "/etc"}
+        Private Shared ReadOnly BackupFolders As String() = {"/user_flash", "/etc"}
 
         ''' <summary>Saves the frame's backup folders in a zip file.</summary>
         Public Sub Backup(ByVal FilePath As String)

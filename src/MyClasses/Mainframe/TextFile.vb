@@ -49,12 +49,6 @@ Namespace Global.MyClasses
                 End Get
             End Property
 
-            Public ReadOnly Property Revision As String
-                Get
-                    Return _Revision
-                End Get
-            End Property
-
             Public ReadOnly Property Variables As TextFileVariableCollection
                 Get
                     Return _Variables
@@ -209,7 +203,7 @@ Namespace Global.MyClasses
             Inherits List(Of T)
 
             ''' <summary>Nothing when no variable has the name.</summary>
-            Default Public Overloads Property Item(ByVal Key As Object) As T
+            Default Public Overloads ReadOnly Property Item(ByVal Key As Object) As T
                 Get
                     If TypeOf Key Is String Then
                         Dim i As Integer = IndexOf(CStr(Key))
@@ -217,9 +211,6 @@ Namespace Global.MyClasses
                     End If
                     Return MyBase.Item(CInt(Key))
                 End Get
-                Set(value As T)
-                    MyBase.Item(If(TypeOf Key Is String, IndexOf(CStr(Key)), CInt(Key))) = value
-                End Set
             End Property
 
             Public Overloads Function IndexOf(ByVal Name As String) As Integer

@@ -154,6 +154,7 @@ Namespace Global.MyControls
             UseComboSize
             UseDropSize
             SizeChangeable
+            Windows8
         End Enum
 
         Private _DropDownSizeMode As SizeMode = SizeMode.UseComboSize
@@ -189,7 +190,7 @@ Namespace Global.MyControls
             End Set
         End Property
 
-        ''' <summary>With SizeChangeable, the list keeps DropSize only while this is True.</summary>
+        ''' <summary>With SizeChangeable or Windows8, the list takes DropSize only while this is True.</summary>
         Public Property AllowResizeDropDown() As Boolean
             Get
                 Return _AllowResizeDropDown
@@ -200,7 +201,7 @@ Namespace Global.MyControls
         End Property
 
         Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
-            If _DropDownSizeMode = SizeMode.UseDropSize OrElse (_DropDownSizeMode = SizeMode.SizeChangeable AndAlso _AllowResizeDropDown) Then
+            If _DropDownSizeMode = SizeMode.UseDropSize OrElse (_DropDownSizeMode >= SizeMode.SizeChangeable AndAlso _AllowResizeDropDown) Then
                 Me.DropDownWidth = Math.Max(Math.Max(_DropSize.Width, _ControlSize.Width), Me.Width)
                 Me.DropDownHeight = Math.Max(_DropSize.Height, Math.Max(_ControlSize.Height, 1))
             Else

@@ -8,6 +8,11 @@ Namespace Global.MyControls
         End Sub
     End Class
 
+    Public Class SelectedTabChangingEventArgs
+        Inherits EventArgs
+        Public Cancel As Boolean = False
+    End Class
+
     ''' <summary>
     ''' A tool strip whose TabStripButtons act as tabs: one is selected at a time, drawn in
     ''' SelectedTabBackColor with a SelectionColor mark, and each change raises SelectedTabChanged.

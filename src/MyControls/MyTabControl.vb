@@ -431,6 +431,10 @@ Namespace Global.MyControls
                 p.IsDrawn = pos <= If(Horizontal, Me.Width, Me.Height)
                 p.CloseBounds = New Rectangle(p.TabBounds.Right - pad - 12, p.TabBounds.Top + (p.TabBounds.Height - 10) \ 2, 10, 10)
             Next
+            ' Hidden pages take no part in docking, so they are sized here too.
+            For Each p As MyTabPage In _Items
+                If Not p.Selected Then p.Bounds = Me.PageRectangle
+            Next
             Me.PerformLayout()
             Invalidate()
         End Sub

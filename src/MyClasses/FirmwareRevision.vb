@@ -11,6 +11,9 @@ Namespace Global.MyClasses
         Private ReadOnly _Text As String
         Private ReadOnly _Parts As Integer()
 
+        ''' <summary>Whatever the caller keeps with the revision (e.g. the checksum of its file).</summary>
+        Public Tag As Object
+
         Public Sub New(ByVal revision As String)
             _Text = If(revision, "").Trim
             Dim parts As New List(Of Integer)

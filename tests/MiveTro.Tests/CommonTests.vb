@@ -98,15 +98,11 @@ Public Class CommonTests
 
     <Fact>
     Public Sub DeviceCredentialsComeFromTheSettings()
-        Dim saved As String = MiveTro.My.MySettings.Default.DevicePassword
-        Try
-            MiveTro.My.MySettings.Default.DevicePassword = "s3cret"
-            Assert.Equal("s3cret", Common.Mfr2SyremexPassword)
-            Assert.Equal("s3cret", Common.SyremexPassword)
-            Assert.Equal(MiveTro.My.MySettings.Default.DeviceUsername, Common.SyremexUsername)
-        Finally
-            MiveTro.My.MySettings.Default.DevicePassword = saved
-        End Try
+        ' Read only: other tests log in to frames with these settings at the same time.
+        Dim settings = MiveTro.My.MySettings.Default
+        Assert.Equal(settings.DeviceUsername, Common.SyremexUsername)
+        Assert.Equal(settings.DevicePassword, Common.SyremexPassword)
+        Assert.Equal(settings.DevicePassword, Common.Mfr2SyremexPassword)
     End Sub
 
     Public Class FakeEvent

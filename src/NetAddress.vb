@@ -45,15 +45,6 @@ Public Class NetAddress
         Return String.Join(".", _Address)
     End Function
 
-    Public Overrides Function Equals(obj As Object) As Boolean
-        Dim other As NetAddress = TryCast(obj, NetAddress)
-        Return other IsNot Nothing AndAlso ToString() = other.ToString()
-    End Function
-
-    Public Overrides Function GetHashCode() As Integer
-        Return ToString().GetHashCode()
-    End Function
-
     Public Shared Widening Operator CType(ByVal address As NetAddress) As Net.IPAddress
         If address Is Nothing Then Return Nothing
         Return New Net.IPAddress(address._Address)

@@ -53,7 +53,7 @@ Namespace Global.MyClasses
         End Function
 
         ''' <summary>Below 0 when this revision is lower than other, 0 when equal, above 0 when higher.</summary>
-        Public Function CompareTo(ByVal other As FirmwareRevision) As Integer
+        Private Function CompareTo(ByVal other As FirmwareRevision) As Integer
             For i As Integer = 0 To Math.Max(_Parts.Length, other._Parts.Length) - 1
                 If Part(i) <> other.Part(i) Then Return Part(i).CompareTo(other.Part(i))
             Next

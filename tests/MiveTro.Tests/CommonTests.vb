@@ -27,7 +27,7 @@ Public Class CommonTests
         Assert.Equal(8, Common.GetM())
         Dim ip As Net.IPAddress = addr
         Dim back As NetAddress = ip
-        Assert.Equal(addr, back)
+        Assert.Equal(addr.ToString, back.ToString)
     End Sub
 
     <Fact>

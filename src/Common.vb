@@ -175,36 +175,48 @@ Module Common
         End If
     End Sub
 
-    ''' <summary>Sets the event's variable on its frame (the frame is looked up in the main window's sites).</summary>
+    ''' <summary>
+    ''' Sets the event's variable on its frame, found among the main window's sites (through
+    ''' their public members only, which late binding can reach).
+    ''' </summary>
     Private Sub RunEvent(ev As Object)
         Dim main As Object = Application.OpenForms("frmMain")
         If main Is Nothing Then Return
         Dim siteIndex As Integer = main.Sites.GetIndexOf(ev.SiteName)
         If siteIndex = -1 Then Return
-        Dim equipment As Object = main.Sites(siteIndex).GraphicEquipments(CStr(ev.FrameLabel))
-        If equipment Is Nothing OrElse Not equipment.GraphProperties.IsOnline Then Return
-        Dim board As Object
-        If ev.Slot = -1 Then board = equipment.AssociatedFrame.MainBoard Else board = equipment.AssociatedFrame.Slots.Board(CByte(ev.Slot))
-        Dim value As Object = ev.Value
-        If TypeOf value Is Decimal OrElse TypeOf value Is Double Then value = CDec(value).ToString(CultureInfo.InvariantCulture)
-        board.Variables(CStr(ev.VariableName)).Set(CStr(value), True)
+        Dim site As Control = main.Sites(siteIndex)
+        For Each c As Control In site.Controls
+            If c.GetType.GetProperty("AssociatedFrame") Is Nothing Then Continue For
+            Dim frame As Object = c
+            If frame.GraphProperties.Label <> ev.FrameLabel OrElse Not frame.GraphProperties.IsOnline Then Continue For
+            Dim board As Object
+            If ev.Slot = -1 Then board = frame.AssociatedFrame.MainBoard Else board = frame.AssociatedFrame.Slots.Board(CInt(ev.Slot))
+            Dim value As Object = ev.Value
+            If TypeOf value Is Decimal OrElse TypeOf value Is Double Then value = CDec(value).ToString(CultureInfo.InvariantCulture)
+            board.Variables(CStr(ev.VariableName)).Set(CStr(value), True)
+        Next
     End Sub
 
     ''' <summary>Shows the next event and the time left in the scheduler window, when it is open.</summary>
     Private Sub ShowCountdown()
-        Dim f As Object = Application.OpenForms("frmScheduler")
+        Dim f As Form = Application.OpenForms("frmScheduler")
         If f Is Nothing Then Return
+        Dim Show = Sub(box As String, text As String)
+                       For Each c As Control In f.Controls.Find(box, True)
+                           c.Text = text
+                       Next
+                   End Sub
         If NextEventIndices.Count = 0 Then
-            f.txtNextEventNumber.Text = "-" : f.txtDays.Text = "-" : f.txtHours.Text = "--" : f.txtMins.Text = "--" : f.txtSecs.Text = "--"
+            Show("txtNextEventNumber", "-") : Show("txtDays", "-") : Show("txtHours", "--") : Show("txtMins", "--") : Show("txtSecs", "--")
             Return
         End If
         Dim left As TimeSpan = NextEventTime - Date.Now
         If left < TimeSpan.Zero Then left = TimeSpan.Zero
-        f.txtNextEventNumber.Text = String.Join(", ", NextEventIndices.Select(Function(i) (i + 1).ToString))
-        f.txtDays.Text = left.Days.ToString
-        f.txtHours.Text = left.Hours.ToString("00")
-        f.txtMins.Text = left.Minutes.ToString("00")
-        f.txtSecs.Text = left.Seconds.ToString("00")
+        Show("txtNextEventNumber", String.Join(", ", NextEventIndices.Select(Function(i) (i + 1).ToString)))
+        Show("txtDays", left.Days.ToString)
+        Show("txtHours", left.Hours.ToString("00"))
+        Show("txtMins", left.Minutes.ToString("00"))
+        Show("txtSecs", left.Seconds.ToString("00"))
     End Sub
 
 #End Region

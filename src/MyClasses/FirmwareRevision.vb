@@ -11,6 +11,9 @@ Namespace Global.MyClasses
         Private ReadOnly _Text As String
         Private ReadOnly _Parts As Integer()
 
+        ''' <summary>Whatever the caller keeps with the revision (e.g. the checksum of its file).</summary>
+        Public Tag As Object
+
         Public Sub New(ByVal revision As String)
             _Text = If(revision, "").Trim
             Dim parts As New List(Of Integer)
@@ -50,7 +53,7 @@ Namespace Global.MyClasses
         End Function
 
         ''' <summary>Below 0 when this revision is lower than other, 0 when equal, above 0 when higher.</summary>
-        Public Function CompareTo(ByVal other As FirmwareRevision) As Integer
+        Private Function CompareTo(ByVal other As FirmwareRevision) As Integer
             For i As Integer = 0 To Math.Max(_Parts.Length, other._Parts.Length) - 1
                 If Part(i) <> other.Part(i) Then Return Part(i).CompareTo(other.Part(i))
             Next

@@ -28,6 +28,7 @@ Public Class SnmpdFixture
                 Call New Manager().Get(SnmpVersion.Version2c, "public", "1.3.6.1.2.1.1.1.0", "127.0.0.1", Port, False, 200)
                 Exit For
             Catch ex As Exception
+                Threading.Thread.Sleep(100)
             End Try
         Next
     End Sub

@@ -23,7 +23,7 @@ Public Class StandInFrameFixture
 
     ''' <summary>A frame on the stand-in, reached over FTP and SNMP as root.</summary>
     Public Shared Function NewFrame() As Mainframe
-        Dim f As New Mainframe("127.0.0.1") With {.EmpPort = EmpPort}
+        Dim f As New MiveTro.MainframeEquipment("127.0.0.1") With {.EmpPort = EmpPort}
         f.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", "root")
         f.Mfr2Compatibility.FTP.Port = FtpPort
         f.Mfr2Compatibility.Telnet.Port = TelnetPort

@@ -21,7 +21,7 @@ Namespace Global.MyClasses
             End Get
         End Property
 
-        ''' <summary>A user of an EMP frame; gid 0 has full access, any other gid reads only.</summary>
+        ''' <summary>A user of an EMP frame; gid 200 (the restricted group) reads only, any other has full access.</summary>
         Public Class User
             Private _Users As UserCollection
             Private _Entry As Compatibility.User
@@ -39,7 +39,7 @@ Namespace Global.MyClasses
 
             Public ReadOnly Property ReadOnlyUser As Boolean
                 Get
-                    Return _Entry.Gid <> 0
+                    Return _Entry.Gid = UserCollection.ReadOnlyGid
                 End Get
             End Property
 
@@ -57,7 +57,7 @@ Namespace Global.MyClasses
         Public Class UserCollection
             Implements IEnumerable(Of User)
 
-            Public Const ReadOnlyGid As Integer = 100
+            Public Const ReadOnlyGid As Integer = 200
             Private _Passwd As Compatibility.UserCollection
 
             Friend Sub New(ByVal Parent As Mainframe)

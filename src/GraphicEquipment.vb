@@ -387,6 +387,8 @@ Refresher:
             Try
 
                 If Not SuspendRefresh Then
+                    ' Removal waits while a pass is under way.
+                    _Refreshing = True
                     'getto lo stato: fault,ok,fault/off,alarmed
                     Dim State As String = OnRefresh()
 
@@ -418,6 +420,7 @@ Refresher:
                             ' Marks the alarm, so the next Green raises Ok once.
                             If _IsAlarmed = False Then
                                 _IsAlarmed = True
+                                InvokeMethod(AddressOf OnFault)
                             End If
                         ' The LED stays red but the device counts as offline. The alarm flag is
                         ' cleared here, so a later Green raises no Ok.
@@ -537,6 +540,7 @@ Refresher:
                     _Refreshing = False
                 End If
             Catch ex As Exception
+                _Refreshing = False
 
             End Try
 
@@ -1010,7 +1014,7 @@ Refresher:
             End Set
         End Property
 
-        Friend Property LedState As Common.LedColor
+        Friend Property LedState As Common.LedColor Implements IGraphicProperties.LedState
             Get
                 Return _LedState
             End Get

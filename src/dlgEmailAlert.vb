@@ -61,6 +61,23 @@ Public Class dlgEmailAlert
         RaiseEvent ApplyClick()
     End Sub
 
+    Private Sub dlgEmailAlert_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        btnViewLog.Enabled = IO.File.Exists(LogPath)
+    End Sub
+
+    Private Sub btnViewLog_Click(sender As Object, e As EventArgs) Handles btnViewLog.Click
+        ' The log of failed sends that the alert worker writes.
+        Try
+            Process.Start(LogPath)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    Private Function LogPath() As String
+        Return GetAppDataFolder() & "\EmailAlertLog.txt"
+    End Function
+
     Private Function IsMailAddress(ByVal Address As String) As Boolean
         Try
             Return New Net.Mail.MailAddress(Address).Address = Address.Trim

@@ -4,4 +4,9 @@
 ''' </summary>
 Public Class dlgMstOptions
 
+    Private Sub dlgMstOptions_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The caller copies only the two defaults in, so the interval shows the one in use.
+        nudRefreshInterval.Value = Math.Max(nudRefreshInterval.Minimum, Math.Min(nudRefreshInterval.Maximum, RefreshInterval))
+    End Sub
+
 End Class

@@ -38,8 +38,8 @@ Public Class dlgSecurityManagement
             Dim Problem As String = Nothing
             If String.IsNullOrEmpty(Name) OrElse String.IsNullOrEmpty(CStr(row.Cells("Password").Value)) Then
                 Problem = "Every user needs a username and a password."
-            ElseIf Names.Contains(Name) Then
-                Problem = "The username """ & Name & """ is used more than once."
+            ElseIf Names.Contains(Name) OrElse Name = SyremexUsername Then
+                Problem = "The username """ & Name & """ is already taken."
             End If
             If Problem IsNot Nothing Then
                 MsgBox(Problem, MsgBoxStyle.Exclamation)

@@ -61,8 +61,9 @@ Public Class dlgEmailAlert
         RaiseEvent ApplyClick()
     End Sub
 
-    Private Sub dlgEmailAlert_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        btnViewLog.Enabled = IO.File.Exists(LogPath)
+    Private Sub dlgEmailAlert_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        ' The dialog is kept and shown again, so this runs at every opening.
+        If Visible Then btnViewLog.Enabled = IO.File.Exists(LogPath)
     End Sub
 
     Private Sub btnViewLog_Click(sender As Object, e As EventArgs) Handles btnViewLog.Click

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class dlgGetAllConfig
 
-    Private Sub cmbGetFrom_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbGetFrom.SelectedIndexChanged, Me.Shown
+    Private Sub cmbGetFrom_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbGetFrom.SelectedIndexChanged, Me.VisibleChanged
         ' OK waits for a choice, so the caller never gets index -1.
         OK_Button.Enabled = cmbGetFrom.SelectedIndex <> -1
     End Sub

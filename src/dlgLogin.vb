@@ -4,12 +4,13 @@
 ''' </summary>
 Public Class dlgLogin
 
-    Private Sub dlgLogin_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub dlgLogin_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' A remembered username leaves only the password to type.
+        If Not Visible Then Exit Sub
         If txtUsername.TextLength = 0 Then
-            txtUsername.Focus()
+            ActiveControl = txtUsername
         Else
-            txtPassword.Focus()
+            ActiveControl = txtPassword
         End If
     End Sub
 

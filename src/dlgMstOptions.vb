@@ -4,9 +4,9 @@
 ''' </summary>
 Public Class dlgMstOptions
 
-    Private Sub dlgMstOptions_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub dlgMstOptions_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The caller copies only the two defaults in, so the interval shows the one in use.
-        nudRefreshInterval.Value = Math.Max(nudRefreshInterval.Minimum, Math.Min(nudRefreshInterval.Maximum, RefreshInterval))
+        If Visible Then nudRefreshInterval.Value = Math.Max(nudRefreshInterval.Minimum, Math.Min(nudRefreshInterval.Maximum, RefreshInterval))
     End Sub
 
 End Class

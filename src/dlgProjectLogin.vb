@@ -4,8 +4,8 @@
 ''' </summary>
 Public Class dlgProjectLogin
 
-    Private Sub dlgProjectLogin_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        txtPassword.Focus()
+    Private Sub dlgProjectLogin_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then ActiveControl = txtPassword
     End Sub
 
 End Class

@@ -16,8 +16,9 @@ Public Class dlgSecurityManagement
         Next
     End Sub
 
-    Private Sub dlgSecurityManagement_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgSecurityManagement_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The user types are spelled Admin/Operator as well as Full/Read; the grid offers Full/Read.
+        If Not Visible Then Exit Sub
         For Each row As DataGridViewRow In dgvUsers.Rows
             Dim Cell As DataGridViewCell = row.Cells("AccessType")
             If CStr(Cell.Value) = "Admin" Then

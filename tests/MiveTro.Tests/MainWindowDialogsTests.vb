@@ -194,4 +194,20 @@ Public Class MainWindowDialogsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PingListsTheRepliesOfTheEquipment()
+        Using d As New dlgPing
+            d.Show(Nothing, "127.0.0.1")
+            Dim Until As Date = Now.AddSeconds(5)
+            While d.lstReplies.Items.Count < 2 AndAlso Now < Until
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+            d.Close()
+            Assert.Equal("Ping 127.0.0.1", d.Text)
+            Assert.Equal(2, d.lstReplies.Items.Count)
+            Assert.StartsWith("Reply from 127.0.0.1", d.lstReplies.Items(1))
+        End Using
+    End Sub
+
 End Class

@@ -36,6 +36,9 @@ Public Class SnmpPanel
         Set(ByVal value As Boolean)
             _ReadOnly = value
             dgvTraps.ReadOnly = value
+            For Each c As Control In New Control() {chkTrapServiceEnable, btnAddIpAddress, btnRemoveIpAddress, btnRemoveTrap}
+                c.Enabled = Not value
+            Next
             VerifyApplyButton()
         End Set
     End Property

@@ -58,6 +58,15 @@ Public Class TableOutHost
     Public Property ParentSlotPanel As ManagerChain
 End Class
 
+''' <summary>
+''' Runs alone, after the parallel tests: its dialogs open message boxes, which another test's box
+''' handler would take for its own.
+''' </summary>
+<CollectionDefinition("Frame panels", DisableParallelization:=True)>
+Public Class FramePanelsCollection
+End Class
+
+<Collection("Frame panels")>
 Public Class FramePanelsTests
     Implements IClassFixture(Of PanelsFrameFixture)
 
@@ -142,11 +151,11 @@ Public Class FramePanelsTests
         Assert.Equal("258=North" & vbLf, Text.Encoding.UTF8.GetString(_Frame.DownloadFile("/user_flash/mux/slot1/TxLabels")))
     End Sub
 
-    ''' <summary>Clicks OK on a dialog, closing any message box it opens; returns the dialog's result.</summary>
+    ''' <summary>Clicks OK on a dialog, closing the message box it opens (captioned as the dialog); returns the dialog's result.</summary>
     Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).ToList
+                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).Where(Function(b) b.Text = dlg.Text).ToList
                                    f.Close()
                                Next
                            End Sub

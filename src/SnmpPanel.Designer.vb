@@ -18,6 +18,8 @@ Partial Class SnmpPanel
     Private Sub InitializeComponent()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.trvMIB = New System.Windows.Forms.TreeView()
+        Me.pnlMibButtons = New System.Windows.Forms.Panel()
+        Me.btnGenerateMib = New System.Windows.Forms.Button()
         Me.btnAddTrap = New System.Windows.Forms.Button()
         Me.grpDetails = New System.Windows.Forms.GroupBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -28,6 +30,8 @@ Partial Class SnmpPanel
         Me.txtAccess = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.txtUnit = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtDescription = New System.Windows.Forms.TextBox()
         Me.grpTraps = New System.Windows.Forms.GroupBox()
         Me.pnlTrapServiceState = New MyControls.MyPanel()
         Me.chkTrapServiceEnable = New System.Windows.Forms.CheckBox()
@@ -38,6 +42,7 @@ Partial Class SnmpPanel
         Me.dgvTraps = New System.Windows.Forms.DataGridView()
         Me.btnRemoveTrap = New System.Windows.Forms.Button()
         Me.btnApply = New System.Windows.Forms.Button()
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.colOid = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colVariable = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colEnabled = New System.Windows.Forms.DataGridViewCheckBoxColumn()
@@ -46,6 +51,7 @@ Partial Class SnmpPanel
         Me.colNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SplitContainer1.SuspendLayout()
+        Me.pnlMibButtons.SuspendLayout()
         Me.grpDetails.SuspendLayout()
         Me.grpTraps.SuspendLayout()
         Me.SuspendLayout()
@@ -54,7 +60,7 @@ Partial Class SnmpPanel
         '
         Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SplitContainer1.Panel1.Controls.Add(Me.trvMIB)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.btnAddTrap)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.pnlMibButtons)
         Me.SplitContainer1.Panel2.Controls.Add(Me.grpDetails)
         Me.SplitContainer1.Panel2.Controls.Add(Me.grpTraps)
         Me.SplitContainer1.SplitterDistance = 300
@@ -68,14 +74,31 @@ Partial Class SnmpPanel
         Me.trvMIB.TabIndex = 0
         Me.trvMIB.Name = "trvMIB"
         '
+        'pnlMibButtons
+        '
+        Me.pnlMibButtons.Controls.Add(Me.btnGenerateMib)
+        Me.pnlMibButtons.Controls.Add(Me.btnAddTrap)
+        Me.pnlMibButtons.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlMibButtons.TabIndex = 1
+        Me.pnlMibButtons.Name = "pnlMibButtons"
+        Me.pnlMibButtons.Size = New System.Drawing.Size(300, 32)
+        '
+        'btnGenerateMib
+        '
+        Me.btnGenerateMib.TabIndex = 0
+        Me.btnGenerateMib.Text = "Generate MIB ..."
+        Me.btnGenerateMib.Location = New System.Drawing.Point(4, 4)
+        Me.btnGenerateMib.Name = "btnGenerateMib"
+        Me.btnGenerateMib.Size = New System.Drawing.Size(110, 23)
+        '
         'btnAddTrap
         '
-        Me.btnAddTrap.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.btnAddTrap.Enabled = False
         Me.btnAddTrap.TabIndex = 1
         Me.btnAddTrap.Text = "Add to traps >>"
+        Me.btnAddTrap.Location = New System.Drawing.Point(120, 4)
         Me.btnAddTrap.Name = "btnAddTrap"
-        Me.btnAddTrap.Size = New System.Drawing.Size(300, 25)
+        Me.btnAddTrap.Size = New System.Drawing.Size(110, 23)
         '
         'grpDetails
         '
@@ -88,13 +111,15 @@ Partial Class SnmpPanel
         Me.grpDetails.Controls.Add(Me.txtAccess)
         Me.grpDetails.Controls.Add(Me.Label4)
         Me.grpDetails.Controls.Add(Me.txtUnit)
+        Me.grpDetails.Controls.Add(Me.Label6)
+        Me.grpDetails.Controls.Add(Me.txtDescription)
         Me.grpDetails.TabIndex = 0
         Me.grpDetails.TabStop = False
         Me.grpDetails.Text = "Variable"
         Me.grpDetails.Visible = False
         Me.grpDetails.Location = New System.Drawing.Point(6, 3)
         Me.grpDetails.Name = "grpDetails"
-        Me.grpDetails.Size = New System.Drawing.Size(480, 124)
+        Me.grpDetails.Size = New System.Drawing.Size(480, 150)
         '
         'Label1
         '
@@ -159,12 +184,29 @@ Partial Class SnmpPanel
         '
         'txtUnit
         '
-        Me.txtUnit.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtUnit.ReadOnly = True
         Me.txtUnit.TabIndex = 4
         Me.txtUnit.Location = New System.Drawing.Point(90, 96)
         Me.txtUnit.Name = "txtUnit"
-        Me.txtUnit.Size = New System.Drawing.Size(380, 20)
+        Me.txtUnit.Size = New System.Drawing.Size(150, 20)
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.TabIndex = 0
+        Me.Label6.Text = "Description:"
+        Me.Label6.Location = New System.Drawing.Point(8, 125)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(72, 13)
+        '
+        'txtDescription
+        '
+        Me.txtDescription.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtDescription.ReadOnly = True
+        Me.txtDescription.TabIndex = 5
+        Me.txtDescription.Location = New System.Drawing.Point(90, 122)
+        Me.txtDescription.Name = "txtDescription"
+        Me.txtDescription.Size = New System.Drawing.Size(380, 20)
         '
         'grpTraps
         '
@@ -181,9 +223,9 @@ Partial Class SnmpPanel
         Me.grpTraps.TabIndex = 1
         Me.grpTraps.TabStop = False
         Me.grpTraps.Text = "Trap Service"
-        Me.grpTraps.Location = New System.Drawing.Point(6, 133)
+        Me.grpTraps.Location = New System.Drawing.Point(6, 159)
         Me.grpTraps.Name = "grpTraps"
-        Me.grpTraps.Size = New System.Drawing.Size(480, 400)
+        Me.grpTraps.Size = New System.Drawing.Size(480, 374)
         '
         'pnlTrapServiceState
         '
@@ -247,14 +289,14 @@ Partial Class SnmpPanel
         Me.dgvTraps.TabIndex = 5
         Me.dgvTraps.Location = New System.Drawing.Point(8, 136)
         Me.dgvTraps.Name = "dgvTraps"
-        Me.dgvTraps.Size = New System.Drawing.Size(464, 226)
+        Me.dgvTraps.Size = New System.Drawing.Size(464, 200)
         '
         'btnRemoveTrap
         '
         Me.btnRemoveTrap.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.btnRemoveTrap.TabIndex = 6
         Me.btnRemoveTrap.Text = "Remove"
-        Me.btnRemoveTrap.Location = New System.Drawing.Point(8, 368)
+        Me.btnRemoveTrap.Location = New System.Drawing.Point(8, 342)
         Me.btnRemoveTrap.Name = "btnRemoveTrap"
         Me.btnRemoveTrap.Size = New System.Drawing.Size(75, 23)
         '
@@ -264,9 +306,13 @@ Partial Class SnmpPanel
         Me.btnApply.Enabled = False
         Me.btnApply.TabIndex = 7
         Me.btnApply.Text = "Apply"
-        Me.btnApply.Location = New System.Drawing.Point(397, 368)
+        Me.btnApply.Location = New System.Drawing.Point(397, 342)
         Me.btnApply.Name = "btnApply"
         Me.btnApply.Size = New System.Drawing.Size(75, 23)
+        '
+        'SaveFileDialog1
+        '
+        Me.SaveFileDialog1.Filter = "*.mib|*.mib|*.xml|*.xml"
         '
         'colOid
         '
@@ -316,6 +362,8 @@ Partial Class SnmpPanel
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SplitContainer1.ResumeLayout(False)
         Me.SplitContainer1.PerformLayout()
+        Me.pnlMibButtons.ResumeLayout(False)
+        Me.pnlMibButtons.PerformLayout()
         Me.grpDetails.ResumeLayout(False)
         Me.grpDetails.PerformLayout()
         Me.grpTraps.ResumeLayout(False)
@@ -326,6 +374,8 @@ Partial Class SnmpPanel
     End Sub
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents trvMIB As System.Windows.Forms.TreeView
+    Friend WithEvents pnlMibButtons As System.Windows.Forms.Panel
+    Friend WithEvents btnGenerateMib As System.Windows.Forms.Button
     Friend WithEvents btnAddTrap As System.Windows.Forms.Button
     Friend WithEvents grpDetails As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
@@ -336,6 +386,8 @@ Partial Class SnmpPanel
     Friend WithEvents txtAccess As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtUnit As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
     Friend WithEvents grpTraps As System.Windows.Forms.GroupBox
     Friend WithEvents pnlTrapServiceState As MyControls.MyPanel
     Friend WithEvents chkTrapServiceEnable As System.Windows.Forms.CheckBox
@@ -346,6 +398,7 @@ Partial Class SnmpPanel
     Friend WithEvents dgvTraps As System.Windows.Forms.DataGridView
     Friend WithEvents btnRemoveTrap As System.Windows.Forms.Button
     Friend WithEvents btnApply As System.Windows.Forms.Button
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents colOid As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colVariable As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colEnabled As System.Windows.Forms.DataGridViewCheckBoxColumn

@@ -4,7 +4,7 @@ Imports MyClasses.Mainframe.TextFile
 Imports MyControls
 
 ''' <summary>
-''' SNMP tool of frames reached over EMP: the frame's MIB tree and
+''' SNMP tool of frames reached over EMP: the frame's MIB tree (with MIB and SMI file generation) and
 ''' its trap service: on/off, destination addresses, and the variables that send a trap, each with
 ''' a threshold, a group and a number. The trap service is the frame's trap database file, read
 ''' and written over EMP in the format the MIB compiler panels use.
@@ -66,7 +66,7 @@ Public Class SnmpPanel
 
     ''' <summary>
     ''' One node per board ("mainframe", "slotN") holding one node per variable, in OID order, each
-    ''' tagged with a MibNodeInfo.
+    ''' tagged with a MibNodeInfo; the node names are those NewMIB and NewSMI write.
     ''' </summary>
     Public Sub MakeMibTree()
         trvMIB.Nodes.Clear()
@@ -79,7 +79,7 @@ Public Class SnmpPanel
             Dim slotText As String = If(b.Location = Board.BoardLocation.card_Main, "mainframe", "slot" & CInt(b.Location))
             Dim slotNode As New TreeNode(slotText)
             For Each var As Board.MenuVariable In b.Variables.Where(Function(v) (_ShowHiddenFields OrElse Not v.IsHidden) AndAlso Not v.IsS).OrderBy(Function(v) v.SnmpPart)
-                Dim varNode As New TreeNode(var.Name)
+                Dim varNode As New TreeNode(NewMIB.GetMibVarName(slotText & "\" & var.Name))
                 varNode.Tag = New MibNodeInfo With {.SlotOidNode = b.SlotOidNode, .SourceVar = var}
                 slotNode.Nodes.Add(varNode)
             Next
@@ -97,6 +97,24 @@ Public Class SnmpPanel
         txtSyntax.Text = If(info.SourceVar.Type = TextFileVariable.TextFileVariableType.Continuous, "INTEGER", "OCTET STRING")
         txtAccess.Text = If(info.SourceVar.IsReadOnly, "read-only", "read-write")
         txtUnit.Text = info.SourceVar.Unit
+        txtDescription.Text = NewMIB.GetDescription(info.SourceVar)
+    End Sub
+
+    ''' <summary>Writes the tree as a MIB module (.mib) or as SMI (XML, any other extension).</summary>
+    Private Sub btnGenerateMib_Click(sender As Object, e As EventArgs) Handles btnGenerateMib.Click
+        SaveFileDialog1.FileName = ""
+        If SaveFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
+        Try
+            If IO.Path.GetExtension(SaveFileDialog1.FileName).ToLower = ".mib" Then
+                NewMIB.Create(SaveFileDialog1.FileName, trvMIB.Nodes(0).Nodes)
+            Else
+                NewSMI.Create(SaveFileDialog1.FileName, trvMIB.Nodes(0).Nodes)
+            End If
+        Catch ex As Exception
+            CMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End Try
+        CMessageBox.Show("MIB file created.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
 #End Region

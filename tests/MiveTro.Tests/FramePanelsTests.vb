@@ -58,15 +58,6 @@ Public Class TableOutHost
     Public Property ParentSlotPanel As ManagerChain
 End Class
 
-''' <summary>
-''' Runs alone, after the parallel tests: its dialogs open message boxes, which another test's box
-''' handler would take for its own.
-''' </summary>
-<CollectionDefinition("Frame panels", DisableParallelization:=True)>
-Public Class FramePanelsCollection
-End Class
-
-<Collection("Frame panels")>
 Public Class FramePanelsTests
     Implements IClassFixture(Of PanelsFrameFixture)
 
@@ -97,6 +88,19 @@ Public Class FramePanelsTests
         Assert.Equal("Enable=yes", written(0))
         Dim lines = written.Where(Function(l) l.StartsWith("[")).Select(Function(l) String.Join("|", l.Split("]"c).Select(Function(s) s.Trim.TrimStart("["c)))).ToArray
         Assert.Equal({"1.1|YES|Major|127.0.0.1|1|1|Alarm Status|", "3.1|YES|Minor|127.0.0.1|1|3|Alarm Status|"}, lines)
+    End Sub
+
+    <Fact>
+    Public Sub SnmpPanelMibTreeGeneratesTheFramesOids()
+        Dim p As New SnmpPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        p.MakeMibTree()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "panels-" & Guid.NewGuid.ToString("N") & ".mib")
+        NewMIB.Create(file, p.trvMIB.Nodes(0).Nodes)
+        Dim mib As String = IO.File.ReadAllText(file)
+        IO.File.Delete(file)
+        ' Slot 1 is node 3 of the frame's OIDs; its DSP variable, second in its file, is part 4.
+        Assert.Contains("slot1 OBJECT IDENTIFIER ::= { ekMfr 3 }", mib)
+        Assert.Contains("::= { slot1 4 }", mib)
     End Sub
 
     <Fact>

@@ -23,7 +23,6 @@ Partial Public Class ChartItem
             ' Removes the default pane so that PaneList holds only the two panes built below, in
             ' that order.
             .PaneList.Clear()
-            .ShowXAxisScaleOnlyOnLastVisiblePane = False
         End With
         Me.IsEnableZoom = False
         ' The title text here is also the key that ClearAll uses to find this pane.
@@ -277,7 +276,7 @@ Partial Public Class ChartItem
             ' Runs only after both panes are added, because the layout places only the panes
             ' already in PaneList. It replaces the placeholder rectangles given to the GraphPane
             ' constructors.
-            Me.MasterPane.SetLayout(g, ZedGraph.PaneLayout.ExplicitRow)
+            Me.MasterPane.SetLayout(g, ZedGraph.PaneLayout.SingleColumn)
         End Using
         'sync
         Me.IsSynchronizeXAxes = True

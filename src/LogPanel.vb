@@ -11,7 +11,7 @@ Public Class LogPanel
         Public Mfr As GraphicMainframe
     End Structure
     Private mainForm As frmMain
-    Private parentMfr As MyClasses.GraphicMainframe
+    Private parentMfr As GraphicMainframe
 
     Private addComplete As Boolean
     Private bgwComplete As Boolean

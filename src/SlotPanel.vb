@@ -1215,6 +1215,15 @@ finish:
 
     End Sub
 
+    ''' <summary>The pencil asks for a new label; the manager keeps it in the frame's user labels.</summary>
+    Private Sub pctEditSlotLabel_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If _ReadOnly Then Exit Sub
+        Dim label As String = InputBox("Slot label:", _ParentManager.Text, SlotLabel).Trim
+        If label = "" OrElse label = SlotLabel Then Exit Sub
+        SlotLabel = label
+        RaiseEvent SlotLabelChanged(Me)
+    End Sub
+
 #Region " Clear slot button "
 
     Public Event EmptySlotCleared(ByVal sender As SlotPanel)

@@ -14,7 +14,7 @@ Public Class SubMenuPanelItem
 
 
     Public Sub New(ByVal labelWidth As Integer, ByVal variable As MyClasses.Mainframe.Board.MenuVariable,
-                   ByVal hierarchy As Integer, ByVal parentItem As SubMenuPanelItem, ByVal [readOnly] As Boolean)
+                   Optional ByVal hierarchy As Integer = 0, Optional ByVal parentItem As SubMenuPanelItem = Nothing, Optional ByVal [readOnly] As Boolean = False)
         ' This call is required by the designer.
         InitializeComponent()
 

@@ -555,7 +555,7 @@ Partial Public Class frmManager
                 lblAcq.Visible = True
                 Application.DoEvents()
                 _Refreshing = True
-                bgwDownloadTextFile.RunWorkerAsync()
+                bgwDownloadTextFile.RunWorkerAsync(_SelectedBoardLocation)
             End If
         End If
     End Sub

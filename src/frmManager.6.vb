@@ -60,13 +60,13 @@ Partial Public Class frmManager
 
             Dim index As Integer
             If (_ParentMainframe.AssociatedFrame.HpPSU.BoardName IsNot Nothing) Then
-                index = GetTabIndexFromBoardLocation(Board.BoardLocation.HP)
+                index = GetTabIndexFromBoardLocation(BoardLocation.HP)
                 If index <> -1 Then
                     _SlotPanels(index).ShowPanels()
                 End If
             End If
             If (_ParentMainframe.AssociatedFrame.LpPSU.BoardName IsNot Nothing) Then
-                index = GetTabIndexFromBoardLocation(Board.BoardLocation.LP)
+                index = GetTabIndexFromBoardLocation(BoardLocation.LP)
                 If index <> -1 Then
                     _SlotPanels(index).ShowPanels()
                 End If

@@ -127,7 +127,7 @@ Partial Public Class frmManager
                     Continue For
                 End If
                 For Each flt As BackupFilter In item.Filters
-                    If flt.Type = BackupFilter.FilterType.Extension Then
+                    If flt.Type = BackupFilter.FilterType.Exclude Then
                         ' A matching extension filter stops checking the remaining filters for
                         ' this entry without adding it.
                         If flt.EntryType = Item2.Type AndAlso flt.Name = Item2.Name Then

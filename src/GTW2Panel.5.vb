@@ -102,15 +102,6 @@ Partial Public Class GTW2Panel
                         Next
                     End If
                 Next
-                For i As Integer = 0 To InputPortNames.Count - 1
-                    Dim port As InputPort = GetInputPortByPortName(InputPortNames(i))
-                    Dim vr As Board.MenuVariable = Gtw22Board.Variables(port.PortName)
-                    If vr IsNot Nothing Then
-                        For Each connItem As String In CType(vr, TextFile.TextFileVariable).DiscreteProperties.ValuesList
-                            port.ConnectableInputs.Add(connItem)
-                        Next
-                    End If
-                Next
             End If
             Dim connectionChangedFlag As Boolean = False
             Dim connectedOutputs As New List(Of String)
@@ -473,6 +464,43 @@ Partial Public Class GTW2Panel
             sender.HideToolTip()
             sender.PortCursor = Cursors.Default
         End If
+    End Sub
+
+    ''' <summary>
+    ''' While dragging, a click on a free input that accepts the dragged output routes it there;
+    ''' otherwise a click on a connected input releases it ("None"). The router variable is named
+    ''' after the input port and holds the name of its source output.
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim source As String = Nothing
+        If Connecting Then
+            If sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then source = ConnectingOutput.PortName
+        ElseIf sender.ConnectionFrom <> "None" Then
+            source = "None"
+        End If
+        If source Is Nothing Then Exit Sub
+        sender.HideToolTip()
+        Dim Gtw22Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
+        Try
+            Gtw22Board.Variables(sender.PortName).Set(source, True)
+            If Connecting Then ConnectingOutput.Connected = True
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ''' <summary>
+    ''' The Set button of an interface opens the settings of the submenu named after it.
+    ''' </summary>
+    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
+        ShowSetPanel(sender.PortName & " In", sender.InterfaceName)
+    End Sub
+
+    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
+        ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
     End Sub
 
     Private Sub trPanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trPanel.MouseMove

@@ -29,12 +29,14 @@ Partial Public Class GTW2Panel
                 pi = GetInputPortByPortName(InputPortName)
                 ' An input linked from "None" or "Dis" gets no line, and its color is cleared.
                 If pi.ConnectionFrom = "None" OrElse pi.ConnectionFrom = "Dis" Then pi.PortColor = Color.Transparent : Continue For
+                po = Nothing
                 For Each OutputPortName As String In OutputPortNames
                     If OutputPortName = pi.ConnectionFrom Then
                         po = GetOutputPortByPortName(OutputPortName)
                         Exit For
                     End If
                 Next
+                If po Is Nothing Then Continue For
                 pn.Color = po.PortColor
                 pn.Width = 1
                 ' LinkPoint is in screen coordinates, so it is converted to trPanel's. The line

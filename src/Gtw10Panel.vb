@@ -255,7 +255,7 @@ Public Class Gtw10Panel
 
         variable = Me.board.Variables("P10 en")
         If variable IsNot Nothing Then
-            Me.ShowSetPanel("SFP 10", variable)
+            Me.ShowSetPanel("SFP 10", {variable})
         End If
 
 
@@ -383,7 +383,16 @@ Public Class Gtw10Panel
     End Sub
 
     Private Sub btnResetStatistics_Click(sender As Object, e As EventArgs) Handles btnResetStatistics.Click
-
+        Dim Var As Mainframe.Board.MenuVariable = board.Variables("Reset Stat")
+        If Var Is Nothing Then Exit Sub
+        btnResetStatistics.Enabled = False
+        Try
+            Var.Set("Yes", True)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            btnResetStatistics.Enabled = True
+        End Try
     End Sub
 
 

@@ -195,6 +195,68 @@ Partial Public Class UNM3Panel
         End If
     End Sub
 
+    ''' <summary>
+    ''' Makes the connection the pending drag offers, or releases a connected input. An input's
+    ''' variable is named after it and holds its source; Dem In fed by Mod holds "IFLL". A VC input
+    ''' is fed through the MPX Params variable "&lt;source&gt; to", which holds the VC port's name.
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
+        Dim var As MyClasses.Mainframe.Board.MenuVariable = board.Variables(sender.PortName)
+        Dim value As String = Nothing
+        If BbConnecting AndAlso sender.Parent.Name = "pnlBbRouter" Then
+            If Not sender.ConnectableInputs.Contains(BbConnectingOutput.PortName) Then Exit Sub
+            value = BbConnectingOutput.PortName
+            If sender.PortName.StartsWith("VC") Then
+                var = board.GetSubMenu("MPX Params").FirstOrDefault(Function(v) v.Name.EndsWith(" to") AndAlso value.Contains(v.Name.Replace(" to", "")))
+                value = sender.PortName
+            End If
+        ElseIf IfConnecting AndAlso sender.Parent.Name = "pnlIfRouter" Then
+            If sender.PortName = "Dem In" And IfConnectingOutput.PortName = "Mod" Then
+                value = "IFLL"
+            ElseIf sender.ConnectableInputs.Contains(IfConnectingOutput.PortName) Then
+                value = IfConnectingOutput.PortName
+            Else
+                Exit Sub
+            End If
+        ElseIf BbConnecting Or IfConnecting Then
+            Exit Sub
+        ElseIf sender.PortName.StartsWith("VC") AndAlso sender.ConnectionFrom <> "" Then
+            var = board.GetSubMenu("MPX Params").FirstOrDefault(Function(v) v.CurrentValue.Trim = sender.PortName)
+            If var IsNot Nothing Then value = var.DiscreteProperties.ValuesList.FirstOrDefault(Function(v) Not v.StartsWith("VC"))
+        ElseIf sender.ConnectableInputs.Contains("Off") AndAlso sender.ConnectionFrom <> "Off" Then
+            value = "Off"
+        End If
+        If var Is Nothing OrElse value Is Nothing Then Exit Sub
+        sender.HideToolTip()
+        Try
+            var.Set(value, True)
+            If BbConnecting Then BbConnectingOutput.Connected = True
+            If IfConnecting Then IfConnectingOutput.Connected = True
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        If BbConnecting Or IfConnecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the measurement enable ("Meas En") when the user picks Enable or Disable; SetSystem
+    ''' raises internal while it shows the board's value.
+    ''' </summary>
+    Private Sub rdbEnable_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbEnable.CheckedChanged
+        If internal OrElse MyBase.ReadOnly Then Exit Sub
+        Dim board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
+        Dim var As MyClasses.Mainframe.Board.MenuVariable = board.Variables("Meas En")
+        Dim value As String = If(rdbEnable.Checked, "En", var.DiscreteProperties.ValuesList.FirstOrDefault(Function(v) v <> "En"))
+        Try
+            var.Set(value, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Measurement not set: " & ex.Message, "Meas En", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
     Private Sub InputPort_VcFilterSetClick(ByVal sender As Unm3InputPortInterface)
         Dim boardIndex As Integer = ParentSlotPanel.BoardLocation
         Dim board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(boardIndex)

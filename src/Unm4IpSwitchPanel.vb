@@ -426,6 +426,32 @@ Public Class Unm4IpSwitchPanel
 
         parentGP.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
     End Sub
+    ''' <summary>
+    ''' Writes a configuration to the switch's flash: the data, padded with 0xFF to the 8192 bytes
+    ''' the panels read back, goes to the slot's temp file, which spiflash writes to the device.
+    ''' The temp file is removed afterwards (it also marks a read in progress).
+    ''' </summary>
+    Public Sub WriteXml(data As Byte())
+        If data.Length > 8192 Then Throw New Exception("Configuration too large (" & data.Length & " bytes, at most 8192).")
+        Dim frame As MyClasses.Mainframe = parentGP.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame
+        Dim slot As Integer = parentGP.ParentSlotPanel.BoardLocation
+        Dim remote As String = "/tmp/MesConfig_slot" & slot & ".xml"
+        Dim buffer(8191) As Byte
+        For i = data.Length To 8191
+            buffer(i) = 255
+        Next
+        Array.Copy(data, buffer, data.Length)
+        parentGP.ParentSlotPanel.ParentManager.StopRemoteMenuAcquisition()
+        frame.UploadData(buffer, remote, Nothing)
+        Dim response As String
+        Try
+            response = frame.SendSystemCommand("spiflash -w " & remote & If(frame.UseEmp, " /dev/slot", " /dev/qspi_slot") & slot & "_7", 30000, Nothing)
+        Finally
+            frame.DeleteFile(remote, True)
+        End Try
+        If response.Trim.Length > 0 AndAlso Not response.Contains("Done!") Then Throw New Exception("Error writing configuration: " & response.Trim)
+    End Sub
+
     Private Function GetUnm4PortByPortIndex(PortIndex As Integer) As Unm4IpSwitchPort
         Dim unm4port As Unm4IpSwitchPort
         For i = 0 To 7
@@ -531,7 +557,7 @@ Public Class Unm4IpSwitchPanel
                                         node.AppendChild(newEthertypeNode)
                                     End If
                                 Next
-                            ElseIf node.Name = "FrameLimitVAL" Then
+                            ElseIf node.Name = "FrameLimit" Then
                                 node.Attributes("Broadcast").Value = port.BroadcastFrameLimit
                                 node.Attributes("Multicast").Value = port.MulticastFrameLimit
                                 node.Attributes("Unicast").Value = port.UnicastFrameLimit

@@ -268,7 +268,7 @@ Partial Public Class Unm4Panel
         Dim sufix As String
         ' Any direction other than rx is treated as Tx. For example, SfpIndex 3 Rx gives the title
         ' "SFP 3 - Rx" and the suffix "Rx3".
-        If sender.Direction = Unm4PanelAsiPort.eDirection.rx Then
+        If sender.Direction = Unm4PanelAsiPort.Unm4PanelAsiPortDirection.Rx Then
             title &= " - Rx"
             sufix = "Rx" & sender.SfpIndex
         Else

@@ -5,7 +5,7 @@ Imports MyClasses.EKSecurity
 ''' The program's shared state: the open project, the link being drawn between two frames, the
 ''' options, the logged user and the scheduler that sets frame variables at given times.
 ''' </summary>
-Module Common
+Public Module Common
 
 #Region "Project and connection state"
 

@@ -115,9 +115,9 @@ Public Class IndividualAddressingPanel
         End Get
     End Property
 
-    ''' <summary>Reads the labels from the frame (an FTP "[550]" error when there are none yet).</summary>
+    ''' <summary>Reads the labels from the frame; a board without labels yet has none.</summary>
     Public Sub DownloadLabels()
-        _OriginalLabels = ReadLabels(Frame.DownloadFile(LabelsPath))
+        _OriginalLabels = If(Frame.FileExists(LabelsPath), ReadLabels(Frame.DownloadFile(LabelsPath)), New Dictionary(Of UShort, String))
         SetLabels(_OriginalLabels)
     End Sub
 

@@ -73,7 +73,7 @@ Public Class SnmpPanel
         Dim root As New TreeNode("MIB Tree")
         trvMIB.Nodes.Add(root)
         Dim boards As New List(Of Board) From {_Frame.MainBoard}
-        boards.AddRange(_Frame.Slots.Where(Function(b) b.BoardName IsNot Nothing))
+        boards.AddRange(_Frame.Slots)
         For Each b As Board In boards
             If b.BoardName Is Nothing Then Continue For
             Dim slotText As String = If(b.Location = Board.BoardLocation.card_Main, "mainframe", "slot" & CInt(b.Location))

@@ -92,24 +92,11 @@ Namespace Global.MyControls
             End Using
         End Function
 
-#Region "Show overloads"
-        Public Overloads Shared Function Show(ByVal text As String) As DialogResult
-            Return ShowBox(text, "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1)
-        End Function
-
-        Public Overloads Shared Function Show(ByVal text As String, ByVal caption As String) As DialogResult
-            Return ShowBox(text, caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1)
-        End Function
-
-        Public Overloads Shared Function Show(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons) As DialogResult
-            Return ShowBox(text, caption, buttons, MessageBoxIcon.None, MessageBoxDefaultButton.Button1)
-        End Function
-
-        Public Overloads Shared Function Show(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon) As DialogResult
-            Return ShowBox(text, caption, buttons, icon, MessageBoxDefaultButton.Button1)
-        End Function
-
-        Public Overloads Shared Function Show(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton) As DialogResult
+#Region "Show"
+        ''' <summary>
+        ''' The MessageBox.Show forms the callers use; an omitted caption (e.g. Show(text, , buttons)) is empty.
+        ''' </summary>
+        Public Shared Function Show(ByVal text As String, Optional ByVal caption As String = "", Optional ByVal buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal icon As MessageBoxIcon = MessageBoxIcon.None, Optional ByVal defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
             Return ShowBox(text, caption, buttons, icon, defaultButton)
         End Function
 #End Region

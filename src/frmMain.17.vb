@@ -79,7 +79,7 @@ Partial Public Class frmMain
     ''' of 2^GetM addresses. The result is the first address of the first unused slot.
     ''' </summary>
     Private Function GetFirstFreeIPAddressOnNewSubNet() As NetAddress
-        Dim number As Integer = CModel.Common.GetM
+        Dim number As Integer = Common.GetM
         Dim freeIP As Boolean() = New Boolean(255) {}
         Dim curNetAddress As NetAddress
         For i As Byte = 0 To Sites.Count - 1
@@ -366,6 +366,7 @@ Partial Public Class frmMain
     Private Sub StartAcousticAlert()
         If AcousticAlert_UsePcBuzzer Then
             DoBuzzerBeepThread = New Thread(AddressOf DoBuzzerBeep)
+            DoBuzzerBeepThread.IsBackground = True
             DoBuzzerBeepThread.Start()
         Else
             My.Computer.Audio.Play(Application.StartupPath & "\Sounds\pager.wav", AudioPlayMode.BackgroundLoop)
@@ -412,7 +413,12 @@ Partial Public Class frmMain
         ' Loops until the thread is aborted: a 500 ms tone followed by 1 s of silence, so one beep
         ' every 1.5 s.
         While True
-            Beep(2000, 500)
+            Try
+                Beep(2000, 500)
+            Catch ex As DllNotFoundException
+                ' No kernel32 here (Mono): the console bell stands in for the PC buzzer.
+                Console.Beep(2000, 500)
+            End Try
             Thread.Sleep(1000)
         End While
     End Sub

@@ -204,6 +204,15 @@ Partial Public Class GraphicMainframe
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 Return alarms.ToArray
             End Try
+            ' The boards named in the list are read once, so their names show.
+            For Each l As Mainframe.Board.BoardLocation In AssociatedFrame.AlarmList.Select(Function(a) a.Location).Distinct
+                If AssociatedFrame.GetBoard(l).BoardName Is Nothing Then
+                    Try
+                        AssociatedFrame.GetBoard(l).DownloadTextFile()
+                    Catch ex As Exception
+                    End Try
+                End If
+            Next
             For Each alarm As Mainframe.AlarmItem In AssociatedFrame.AlarmList
                 ' A location of -1 means the main board.
                 If alarm.Location = -1 Then

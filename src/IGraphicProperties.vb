@@ -6,7 +6,7 @@ Public Interface IGraphicProperties
     Property RemoveEnabled() As Boolean
 
     Property IsOnline As Boolean
-    ReadOnly Property LedState As Common.LedColor
+    Property LedState As Common.LedColor
     ''' <summary>
     ''' ReadOnly stops the collection from being replaced, but its contents can still change.
     ''' </summary>

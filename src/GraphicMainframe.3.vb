@@ -352,7 +352,9 @@ l1:
             Application.DoEvents()
         End If
 
-        If Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
+        ' An EMP frame takes the command over EMP; the others over the Telnet session.
+        Dim UseEmp As Boolean = AssociatedFrame.UseEmp
+        If Not UseEmp AndAlso Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
             Try
                 AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
             Catch ex As Exception
@@ -370,7 +372,11 @@ l1:
         Do
 
             Try
-                AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Write("reboot", -1)
+                If UseEmp Then
+                    AssociatedFrame.SendSystemCommand("reboot", 1000, Nothing)
+                Else
+                    AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Write("reboot", -1)
+                End If
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
                     Continue Do
@@ -395,7 +401,7 @@ pr1:
             iCnt += 1
             Wait(5000)
             Try
-                AssociatedFrame.Mfr2Compatibility.SNMP.Get(1, 1, False)
+                ProbeFrame(AssociatedFrame, False)
                 If iCnt > 6 Then
                     If MsgBox("Reboot command not understood from server.", MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
                         ' Jumping back to l1 re-enters the Do, so the Dim below runs again and
@@ -432,6 +438,7 @@ pr1:
             Dim dataPort As UInt16 = CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort
             Dim snmpPort As UInt16 = AssociatedFrame.Mfr2Compatibility.SNMP.Port
             Dim telnetPort As UInt16 = AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port
+            Dim empPort As Integer = AssociatedFrame.EmpPort, sshPort As Integer = AssociatedFrame.SshPort
 
 
             _Equipment = New MainframeEquipment(newIpAddress)
@@ -443,6 +450,9 @@ pr1:
             If Not bUsePassive Then CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort = dataPort
             AssociatedFrame.Mfr2Compatibility.SNMP.Port = snmpPort
             AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port = telnetPort
+            AssociatedFrame.EmpPort = empPort
+            AssociatedFrame.SshPort = sshPort
+            AssociatedFrame.UseEmp = UseEmp
 
 
         End If
@@ -485,7 +495,7 @@ pr1:
     Friend Sub WaitBooting(ByVal mfr As MyClasses.Mainframe)
         Do
             Try
-                mfr.Mfr2Compatibility.SNMP.Get(1, 1, True)
+                ProbeFrame(mfr, True)
                 Exit Do
 
             Catch ex As Exception
@@ -496,6 +506,18 @@ pr1:
 
         Threading.Thread.Sleep(10000)
 
+    End Sub
+
+    ''' <summary>
+    ''' Throws when the frame does not answer: an EMP frame is asked over EMP, the others with
+    ''' SNMP's probe of the main board.
+    ''' </summary>
+    Private Sub ProbeFrame(ByVal mfr As MyClasses.Mainframe, ByVal Retry As Boolean)
+        If mfr.UseEmp Then
+            If Not mfr.IsAlive(False) Then Throw New TimeoutException(mfr.IpAddress & " does not answer.")
+        Else
+            mfr.Mfr2Compatibility.SNMP.Get(1, 1, Retry)
+        End If
     End Sub
 
 #End Region

@@ -270,18 +270,17 @@ Partial Public Class GraphicMainframe
                     End If
                 End If
             Next
-            ' This path formats alarms as "Main <board> - <variable>: <value>" rather than
-            ' tab-separated fields.
+            ' Tab-separated fields as above: location, board, variable, value.
             For Each variable As Mainframe.Board.MenuVariable In AssociatedFrame.MainBoard.Variables
                 If variable.IsAlarmed Then
-                    alarms.Add("Main " & AssociatedFrame.MainBoard.BoardName & " - " & variable.Name & ": " & variable.CurrentValue.Trim("!"c).Trim)
+                    alarms.Add("Main" & vbTab & AssociatedFrame.MainBoard.BoardName & vbTab & variable.Name & vbTab & variable.CurrentValue.Trim("!"c).Trim)
                 End If
             Next
             For Each slotBoard As Mainframe.Board In AssociatedFrame.Slots
                 If slotBoard IsNot Nothing AndAlso slotBoard.BoardName IsNot Nothing Then
                     For Each variable As Mainframe.Board.MenuVariable In slotBoard.Variables
                         If variable.IsAlarmed Then
-                            alarms.Add("Slot " & CInt(slotBoard.Location) & "  " & slotBoard.BoardName & " - " & variable.Name & ": " & variable.CurrentValue.Trim("!"c).Trim)
+                            alarms.Add("Slot " & CInt(slotBoard.Location) & vbTab & slotBoard.BoardName & vbTab & variable.Name & vbTab & variable.CurrentValue.Trim("!"c).Trim)
                         End If
                     Next
                 End If

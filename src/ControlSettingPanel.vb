@@ -486,7 +486,7 @@ Public Class ControlSettingPanel : Inherits Control
 				Calculate()
 				If LeftBlankSpacing >= MIN_LEFT_BLANK_SPACING Then Exit For
 			Next
-		ElseIf EnableExpanding AndAlso ColumnWidth.Length <> 0 AndAlso LeftBlankSpacing > ColumnWidth(ColumnWidth.Length - 1) Then
+		ElseIf EnableExpanding AndAlso ColumnWidth IsNot Nothing AndAlso ColumnWidth.Length <> 0 AndAlso LeftBlankSpacing > ColumnWidth(ColumnWidth.Length - 1) Then
 			Dim roots As List(Of ControlSettingPanelItem) = GetRoots()
 			If roots.Count <> 0 Then
 				For i As Integer = 0 To roots.Count - 1
@@ -559,7 +559,7 @@ Public Class ControlSettingPanel : Inherits Control
 
 		' Int floors the row count, so Height 400 and RowHeight 21 give (400 - 8) / 21 = 18.67, or
 		' 18 rows.
-		RowsPerColumn = Int((Height - VerBlankBorder * 2) / RowHeight)
+		RowsPerColumn = Math.Max(1, Int((Height - VerBlankBorder * 2) / RowHeight))
 		Dim visibleCount As Integer = 0
 
 		For Each item As ControlSettingPanelItem In MenuItems

@@ -195,7 +195,7 @@ Partial Public Class frmManager
         ' AndAlso binds tighter than OrElse, so debug mode is offered to the root user, or to a
         ' computer joined to the one domain named here. Both conditions must hold in the second
         ' case.
-        If Common.LoggedUser.Username = "root" OrElse localNetworkComputer.Status = MyClasses.NetworkInformation.JoinStatus.Domain AndAlso localNetworkComputer.DomainName = "SYREMEXTEL" Then
+        If Common.LoggedUser IsNot Nothing AndAlso Common.LoggedUser.Username = "root" OrElse localNetworkComputer.Status = MyClasses.NetworkInformation.JoinStatus.Domain AndAlso localNetworkComputer.DomainName = "SYREMEXTEL" Then
             SetToolStripButtonVisible(tsbDebugMode, True)
             SetToolStripSeparatorVisible(ToolStripSeparator3, True)
         End If

@@ -88,7 +88,7 @@ Partial Public Class frmManager
         SetText(lblIpAddress, _ParentMainframe.AssociatedFrame.IpAddress)
         Dim loginPrompted As Boolean = False
 
-        If LoggedUser.Username IsNot Nothing Then
+        If LoggedUser IsNot Nothing AndAlso LoggedUser.Username IsNot Nothing Then
             Username = LoggedUser.Username
             Password = LoggedUser.Password
             If LoggedUser.Username = SyremexUsername Then
@@ -464,7 +464,7 @@ TryAgain1:
         Next
         If Not fileContent.Length = 0 Then
             For Each line As String In fileContent.Split(vbLf)
-                If Not line.StartsWith("Main") AndAlso Not line.StartsWith("Controller") Then
+                If line.Length > 7 AndAlso Not line.StartsWith("Main") AndAlso Not line.StartsWith("Controller") Then
                     Dim Slot As Integer = line.Substring(5, 1)
                     Dim tab As MyTabControl.MyTabPage = GetTabFromBoardLocation(Slot)
                     If Not tab Is Nothing Then

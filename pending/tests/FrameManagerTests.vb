@@ -1,0 +1,111 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports MyClasses
+
+''' <summary>A frame stand-in of the older generation (FTP, Telnet, SNMP; EMP off) on free loopback ports.</summary>
+Public Class ManagerFrameFixture
+    Implements IDisposable
+
+    Public ReadOnly FtpPort As Integer = StandInFrameFixture.FreePort(), TelnetPort As Integer = StandInFrameFixture.FreePort(), SnmpPort As Integer = StandInFrameFixture.FreePort()
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-manager-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly _Process As Process
+
+    Public Sub New()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, 0)) With {.UseShellExecute = False})
+        Dim f As New Mainframe("127.0.0.1")
+        f.Mfr2Compatibility.SNMP.Port = SnmpPort
+        For i As Integer = 1 To 240
+            If f.IsAlive(False) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+    End Sub
+
+    ''' <summary>The live menu file of a board on the stand-in.</summary>
+    Public Function LiveFile(ByVal name As String) As String
+        Return Path.Combine(Dir, "tmp", "user_ram", "menu", "Current", name)
+    End Function
+
+    ''' <summary>Opens the manager as the program does, logged in as the given program user, in Debug mode (remote menus only).</summary>
+    Public Function OpenManager(ByVal user As String, ByVal password As String) As frmManager
+        Common.LoggedUser = New EKSecurity.User With {.Username = user, .Password = password}
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
+        Dim m As New frmManager(Nothing, gm, False)
+        m.tsbDebugMode.Checked = True
+        Assert.True(m.Show())
+        Return m
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Process.HasExited Then _Process.Kill()
+        _Process.WaitForExit()
+        If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+    End Sub
+End Class
+
+Public Class FrameManagerTests
+    Implements IClassFixture(Of ManagerFrameFixture)
+
+    Private ReadOnly F As ManagerFrameFixture
+
+    Public Sub New(fixture As ManagerFrameFixture)
+        F = fixture
+    End Sub
+
+    Private Shared Sub Pump(ByVal ms As Integer, ByVal done As Func(Of Boolean))
+        Dim t As Date = Now.AddMilliseconds(ms)
+        Do Until done() OrElse Now > t
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub ConnectGivesOneTabPerBoardWithItsLedAndARestrictedUserReadsOnly()
+        File.WriteAllLines(F.LiveFile("slot4.txt"), File.ReadAllLines(F.LiveFile("slot4.txt")).Select(Function(l) If(l.Contains(vbTab & "Alarm Status" & vbTab), l.Substring(0, l.LastIndexOf(vbTab) + 1) & "!Fail", l)))
+        Dim m As frmManager = F.OpenManager("operator", "operator")
+        Try
+            ' Main, both PSUs and the ten slots of the sample frame; the alarmed board's LED is red, the others green.
+            Assert.Equal(13, m.TabControl.Items.Count)
+            Assert.Equal("Slot 4" & vbNewLine & "EK-ENR", m.TabControl.Items(7).Title)
+            Assert.Equal({1, 1, 1, 1, 1, 1, 1, 2, 1, 1, 1, 1, 1}, m.TabControl.Items.Select(Function(t) t.ImageIndex).ToArray)
+            Assert.True(m.ReadOnly)
+            Assert.True(m.SlotPanels.Where(Function(p) p IsNot Nothing).All(Function(p) p.ReadOnly))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASetFromTheRemoteMenuReachesTheFrameAndTheMenuFollowsTheFrame()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim panel As SlotPanel = m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = 0)
+            Dim board As Mainframe.Board = m.ParentMainframe.AssociatedFrame.GetBoard(0)
+            Dim setVariable = GetType(SlotPanel).GetMethod("SetVariable", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            setVariable.Invoke(panel, {board.Variables("Emergency"), "7"})
+            Assert.Contains(vbTab & "Emergency" & vbTab, File.ReadAllLines(F.LiveFile("slot0.txt")).First(Function(l) l.EndsWith(vbTab & "7")))
+
+            ' The periodic download keeps the selected board's menu current.
+            m.TabControl.SelectedItem = m.TabControl.Items(0)
+            File.WriteAllLines(F.LiveFile("ekmfr.txt"), File.ReadAllLines(F.LiveFile("ekmfr.txt")).Select(Function(l) If(l.Contains(vbTab & "Sw Rev" & vbTab), l.Substring(0, l.LastIndexOf(vbTab) + 1) & "9.99", l)))
+            Pump(8000, Function() m.ParentMainframe.AssociatedFrame.MainBoard.Variables("Sw Rev").CurrentValue = "9.99")
+            Assert.Equal("9.99", m.ParentMainframe.AssociatedFrame.MainBoard.Variables("Sw Rev").CurrentValue)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NotesShowTheFramesNotesFile()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Pump(3000, Function() False)
+            m.tsbNotes.PerformClick()
+            Dim notes As NotesPanel = m.Controls.OfType(Of NotesPanel).Single
+            Assert.Contains("Frame notes.", notes.Controls.Find("RichTextBox1", True).Single.Text)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+End Class

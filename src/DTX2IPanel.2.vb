@@ -121,20 +121,6 @@ Partial Public Class DTX2IPanel
 
                 Next
 
-                For i As Integer = 0 To InputPortNames.Count - 1
-
-                    Dim inputPort As InputPort = GetInputPortByPortName(InputPortNames.Item(i))
-                    Dim var As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(inputPort.PortName)
-                    If var IsNot Nothing Then
-                        Dim allowedValues As String() = CType(CType(var, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList, String())
-
-                        For Each allowedValue In allowedValues
-                            inputPort.ConnectableInputs.Add(allowedValue)
-                        Next
-                    End If
-
-                Next
-
                 firstTime = False
 
             End If

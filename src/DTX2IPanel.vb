@@ -18,8 +18,8 @@ Partial Public Class DTX2IPanel
     ''' Fields declared with Dim at class level are Private. These lists start as Nothing, so each
     ''' must be created before anything is added to or read from it.
     ''' </summary>
-    Dim OutputPortNames As List(Of String)
-    Dim InputPortNames As List(Of String)
+    Dim OutputPortNames As New List(Of String)
+    Dim InputPortNames As New List(Of String)
     ''' <summary>
     ''' Connecting starts as False until code assigns it.
     ''' </summary>

@@ -369,4 +369,118 @@ Partial Public Class DTX2T2Panel
 
 #End Region
 
+    ''' <summary>
+    ''' A click on an input links it to the output picked before, or, with no output picked,
+    ''' releases its link. The input's variable on the board takes the output's name or "None".
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim NewSource As String
+        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
+            NewSource = ConnectingOutput.PortName
+        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
+            NewSource = "None"
+        Else
+            Exit Sub
+        End If
+        Try
+            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        sender.HideToolTip()
+        sender.PortCursor = Cursors.Default
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ' The Set button of a port interface opens the submenu named after its port.
+    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
+        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
+    End Sub
+
+    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
+        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
+    End Sub
+
+#Region "Set System"
+
+    ''' <summary>
+    ''' Shows the board's values: router links, the chosen PLP, SFN/MFN, state labels, temperature
+    ''' and versions. Controls set here raise no set (internal).
+    ''' </summary>
+    Public Overrides Sub SetSystem()
+        MyBase.SetSystem()
+        If ParentSlotPanel.ParentManager.IsDisposed Then Exit Sub
+        Dim Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
+        internal = True
+        If firstTime Then
+            For Each PortName As String In InputPortNames
+                Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
+                If PortVariable IsNot Nothing Then GetInputPortByPortName(PortName).ConnectableInputs.AddRange(PortVariable.DiscreteProperties.ValuesList)
+            Next
+            If Board.Variables("Select Id") IsNot Nothing Then cmbSelectId.Items.AddRange(Board.Variables("Select Id").DiscreteProperties.ValuesList)
+            firstTime = False
+        End If
+
+        ' An output is linked while an input takes it as its source; the output being picked keeps its colour.
+        Dim Sources As New List(Of String)
+        Dim Changed As Boolean = False
+        For Each PortName As String In InputPortNames
+            Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
+            If PortVariable Is Nothing Then Continue For
+            Dim InPort As InputPort = GetInputPortByPortName(PortName)
+            If InPort.ConnectionFrom <> PortVariable.CurrentValue.Trim Then Changed = True
+            InPort.ConnectionFrom = PortVariable.CurrentValue.Trim
+            Sources.Add(InPort.ConnectionFrom)
+        Next
+        For Each PortName As String In OutputPortNames
+            Dim OutPort As OutputPort = GetOutputPortByPortName(PortName)
+            If OutPort Is ConnectingOutput Then Continue For
+            OutPort.Connected = Sources.Contains(PortName)
+            OutPort.PortColored = OutPort.Connected
+        Next
+        Sfp1InputPortInterface.Enabled = SfpRx1Port.Connected
+        Sfp2InputPortInterface.Enabled = SfpRx2Port.Connected
+        Int1InputPortInterface.Enabled = IntRx1Port.Connected
+        Int2InputPortInterface.Enabled = IntRx2Port.Connected
+        Sfp1OutputPortInterface.Enabled = SfpTx1Port.ConnectionFrom <> "None"
+        Sfp2OutputPortInterface.Enabled = SfpTx2Port.ConnectionFrom <> "None"
+        If Changed Then
+            trPanel.Visible = False
+            trPanel.Visible = True
+        End If
+
+        If Board.Variables("Select Id") IsNot Nothing Then cmbSelectId.SelectedItem = Board.Variables("Select Id").CurrentValue.Trim
+        If Board.Variables("SFN En") IsNot Nothing Then pnlSfnMode.Text = If(Board.Variables("SFN En").CurrentValue.Trim = "En", "SFN", "MFN")
+        SetStateLabels(Board)
+
+        Dim Temp As Single
+        If Board.Variables("Board Temp") IsNot Nothing AndAlso Single.TryParse(Board.Variables("Board Temp").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), Temp) Then
+            lblBoardTemp.Text = StrDup(5, " ") + Format(Temp, "0.0") & " °C"
+        End If
+        lblDSP.Text = ValueOf(Board, "DSP")
+        lblFPGA.Text = ValueOf(Board, "FPGA")
+        lblCPLD.Text = ValueOf(Board, "CPLD")
+        lblRamDisk.Text = ValueOf(Board, "RamDisk")
+        internal = False
+    End Sub
+
+    Private Function ValueOf(ByVal Board As Board, ByVal Name As String) As String
+        Return If(Board.Variables(Name) Is Nothing, "", Board.Variables(Name).CurrentValue.Trim)
+    End Function
+
+    ''' <summary>The PLP whose L1-post values the board shows ("Select Id").</summary>
+    Private Sub cmbSelectId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSelectId.SelectedIndexChanged
+        If internal OrElse cmbSelectId.SelectedItem Is Nothing Then Exit Sub
+        Try
+            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables("Select Id").Set(cmbSelectId.SelectedItem.ToString, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("PLP Id not set: " & ex.Message, "L1 POST PLP", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        SetSystem()
+    End Sub
+
+#End Region
+
 End Class

@@ -23,15 +23,6 @@ Partial Public Class DTX2TPanel
                         Next
                     End If
                 Next
-                For k As Integer = 0 To Me.InputPortNames.Count - 1
-                    Dim portIn As InputPort = Me.GetInputPortByPortName(Me.InputPortNames(k))
-                    Dim vr = bd.Variables(portIn.PortName)
-                    If vr IsNot Nothing Then
-                        For Each val As String In CType(vr, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList
-                            portIn.ConnectableInputs.Add(val)
-                        Next
-                    End If
-                Next
 
                 ' If the board has no "Const" variable, the label is bound to the name with a
                 ' trailing space. SetStateLabels skips any label whose name is not found.
@@ -403,5 +394,83 @@ Partial Public Class DTX2TPanel
 #Region " Designer "
 
 #End Region
+
+    ''' <summary>
+    ''' A click on an input links it to the output picked before, or, with no output picked,
+    ''' releases its link. The input's variable on the board takes the output's name or "None".
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim NewSource As String
+        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
+            NewSource = ConnectingOutput.PortName
+        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
+            NewSource = "None"
+        Else
+            Exit Sub
+        End If
+        Try
+            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        sender.HideToolTip()
+        sender.PortCursor = Cursors.Default
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ' The Set button of a port interface opens the submenu named after its port.
+    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
+        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
+    End Sub
+
+    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
+        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
+    End Sub
+
+    Private Sub DrawRouterConnections()
+        ' CreateGraphics output is not kept, so the next repaint erases it. That is why every
+        ' Paint triggers a redraw.
+        Dim graph As Graphics = Me.trPanel.CreateGraphics
+
+        graph.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+        graph.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
+
+        Dim pen As New Pen(Color.Black)
+        Dim startPort As OutputPort
+
+        For Each InPort As String In Me.InputPortNames
+            Dim inputPort As InputPort = GetInputPortByPortName(InPort)
+            ' "None" marks an unconnected input, and its colour is cleared.
+            If inputPort.ConnectionFrom = "None" Then
+                inputPort.PortColor = Color.Transparent
+            Else
+                For Each OutPort As String In Me.OutputPortNames
+                    If OutPort = inputPort.ConnectionFrom Then
+                        startPort = GetOutputPortByPortName(OutPort)
+                        Exit For
+                    End If
+                Next
+
+                pen.Color = startPort.PortColor
+                ' The line takes the output port's colour. It starts 5 px right of the output link
+                ' point and ends 5 px left of the input link point.
+                pen.Width = 1
+
+                '4. Draw a line to connect both ports in a smoothed line.
+                graph.DrawLine(pen, Me.trPanel.PointToClient(startPort.LinkPoint) + New Point(5, 0), _
+                                        Me.trPanel.PointToClient(inputPort.LinkPoint) - New Point(5, 0))
+
+                inputPort.PortColor = startPort.PortColor
+                ' Marks the output as connected so EscapeConnecting keeps its colour.
+                startPort.PortColored = True
+                startPort.Connected = True
+            End If
+        Next
+
+        graph.Dispose()
+        pen.Dispose()
+    End Sub
 
 End Class

@@ -328,4 +328,89 @@ Partial Public Class ENRPanel
 
     End Sub
 
+    ''' <summary>
+    ''' A click on an input links it to the output picked before, or, with no output picked,
+    ''' releases its link. The input's variable on the board takes the output's name or "None".
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim NewSource As String
+        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
+            NewSource = ConnectingOutput.PortName
+        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
+            NewSource = "None"
+        Else
+            Exit Sub
+        End If
+        Try
+            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        sender.HideToolTip()
+        sender.PortCursor = Cursors.Default
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+#Region "Inputs, Enables and Scalers"
+
+    ''' <summary>
+    ''' Writes one variable of the board. DoingSet holds SetSystem back until the timer clears
+    ''' it, so a refresh read before the set does not put the old choice back on the controls.
+    ''' </summary>
+    Private Sub SetBoardVariable(ByVal Name As String, ByVal Value As String)
+        DoingSet = True
+        Try
+            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(Name).Set(Value, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show(Name & " not set: " & ex.Message, "Encoder", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        StartCancelDoingSetTimer()
+    End Sub
+
+    Private Sub SetVideoIn1(ByVal Value As String)
+        SetBoardVariable("Video 1 In", Value)
+    End Sub
+
+    Private Sub SetVideoIn2(ByVal Value As String)
+        SetBoardVariable("Video 2 In", Value)
+    End Sub
+
+    Private Sub SetAudioIn1(ByVal Value As String)
+        SetBoardVariable("Audio 1 In", Value)
+    End Sub
+
+    Private Sub SetAudioIn2(ByVal Value As String)
+        SetBoardVariable("Audio 2 In", Value)
+    End Sub
+
+    ' An enable button writes the opposite of the state its Tag shows.
+    Private Sub sbnVideo1Enable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnVideo1Enable.Click
+        SetBoardVariable("Video 1", If(sbnVideo1Enable.Tag = "Enabled", "Disabled", "Enabled"))
+    End Sub
+
+    Private Sub sbnVideo2Enable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnVideo2Enable.Click
+        SetBoardVariable("Video 2", If(sbnVideo2Enable.Tag = "Enabled", "Disabled", "Enabled"))
+    End Sub
+
+    Private Sub sbnAudio1Enable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnAudio1Enable.Click
+        SetBoardVariable("Audio 1", If(sbnAudio1Enable.Tag = "Enabled", "Disabled", "Enabled"))
+    End Sub
+
+    Private Sub sbnAudio2Enable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnAudio2Enable.Click
+        SetBoardVariable("Audio 2", If(sbnAudio2Enable.Tag = "Enabled", "Disabled", "Enabled"))
+    End Sub
+
+    ' The scaler settings are the "Video n Scaler" submenu that the video encoder panels leave out.
+    Private Sub sbnScaler1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnScaler1.Click
+        ShowSetPanel("Scaler 1", "Video 1 Scaler", Nothing)
+    End Sub
+
+    Private Sub sbnScaler2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sbnScaler2.Click
+        ShowSetPanel("Scaler 2", "Video 2 Scaler", Nothing)
+    End Sub
+
+#End Region
+
 End Class

@@ -39,17 +39,13 @@ Partial Public Class GPS8Panel
             lblBoardTemp.Text = StrDup(5, " ") & Format(temp, "0.0") & " °C"
         End If
 
-        If CType(board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Contains("---") Then
-            str = CType(board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        End If
+        str = CType(board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
         lblDSP.Text = str
 
         str = CType(board.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
         lblFPGA.Text = str
 
-        If CType(board.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Contains("---") Then
-            str = CType(board.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        End If
+        str = CType(board.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
         lblCPLD.Text = str
 
         str = CType(board.Variables("RamDisk"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
@@ -249,15 +245,15 @@ Partial Public Class GPS8Panel
     Private Sub sbtGeneralSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtGeneralSettings.Click, slblOutMode.Click, slblSelMode.Click, slblTimeout.Click
         ' This handler is shared by the settings button and the three mode labels, so clicking any
         ' of them opens the same panel.
-        ShowSetPanel("", board.Variables("Out Mode"), board.Variables("Sel Mode"), board.Variables("Timeout"))
+        ShowSetPanel("General Settings", {board.Variables("Out Mode"), board.Variables("Sel Mode"), board.Variables("Timeout")})
     End Sub
 
     Private Sub sbtGpsReceiver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtGpsReceiver.Click
-        ShowSetPanel("GPS Receiver", board.Variables("Antenna Alarm"))
+        ShowSetPanel("GPS Receiver", {board.Variables("Antenna Alarm")})
     End Sub
 
     Private Sub sbtATD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtATD.Click
-        ShowSetPanel("ATD", board.Variables("ATD Mode"), board.Variables("ATD TS Rate"), board.Variables("ATD TS Pid"), board.Variables("ATD Repetition"), board.Variables("Sat Corr En"))
+        ShowSetPanel("ATD", {board.Variables("ATD Mode"), board.Variables("ATD TS Rate"), board.Variables("ATD TS Pid"), board.Variables("ATD Repetition"), board.Variables("Sat Corr En")})
     End Sub
 
     Private Sub sbt10MHz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -265,7 +261,7 @@ Partial Public Class GPS8Panel
     End Sub
 
     Private Sub sbt1PPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbt1PPS.Click
-        ShowSetPanel("1PPS", board.Variables("PPS Width"), board.Variables("PPS Edge"))
+        ShowSetPanel("1PPS", {board.Variables("PPS Width"), board.Variables("PPS Edge")})
     End Sub
 
     ''' <summary>
@@ -481,5 +477,21 @@ Partial Public Class GPS8Panel
             Return DirectCast(Field.GetValue(Me), Control)
         End If
     End Function
+
+    ''' <summary>
+    ''' A click on the GPS or Ext output makes it the fixed reference source ("Ref").
+    ''' </summary>
+    Private Sub OutputPort_PortClick(ByVal sender As OutputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            board.Variables(RefInputPort.PortName).Set(sender.PortName, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show(ex.Message, "")
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+        SetSystem()
+    End Sub
 
 End Class

@@ -248,9 +248,9 @@ Public Class HCT4Panel
             'Make sure HGT folder with required rights exist
             If Not System.IO.Directory.Exists(ElevationDataFolder) Then
                 Try
-                    Dim IsAppDataSecurity As New Security.AccessControl.DirectorySecurity()
+                    Dim IsAppDataSecurity As New System.Security.AccessControl.DirectorySecurity()
                     ' Everyone gets Modify, inherited by subfolders and files.
-                    IsAppDataSecurity.AddAccessRule(New Security.AccessControl.FileSystemAccessRule("Everyone", System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
+                    IsAppDataSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Everyone", System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
                     System.IO.Directory.CreateDirectory(ElevationDataFolder, IsAppDataSecurity)
                 Catch ex As Exception
                     statusDlg.Close()
@@ -280,8 +280,8 @@ Public Class HCT4Panel
             Try
                 ' Modify for Everyone is applied again to GIS and HGT after extraction, and
                 ' failures here are ignored.
-                Dim IsSecurity As New Security.AccessControl.DirectorySecurity()
-                IsSecurity.AddAccessRule(New Security.AccessControl.FileSystemAccessRule("Everyone", System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
+                Dim IsSecurity As New System.Security.AccessControl.DirectorySecurity()
+                IsSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Everyone", System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
                 System.IO.Directory.SetAccessControl(GetAppDataFolder() + "\GIS", IsSecurity)
                 System.IO.Directory.SetAccessControl(GetAppDataFolder() + "\HGT", IsSecurity)
             Catch
@@ -1990,5 +1990,56 @@ Public Class HCT4Panel
     End Sub
 #End Region
 
+#Region " Head and remote settings "
+
+    ' The Pan and Tilt fields of the local panel, and their offsets, open a set panel for the
+    ' head's value on the board.
+    Private Sub LocalPanel1_PanFieldClick()
+        ShowHeadSetPanel("Pan", "Azimuth")
+    End Sub
+
+    Private Sub LocalPanel1_TiltFieldClick()
+        ShowHeadSetPanel("Tilt", "Elevation")
+    End Sub
+
+    Private Sub LocalPanel1_PanOffsetClick()
+        ShowHeadSetPanel("Pan Offset", "Azimuth Ofs")
+    End Sub
+
+    Private Sub LocalPanel1_TiltOffsetClick()
+        ShowHeadSetPanel("Tilt Offset", "Elevation Ofs")
+    End Sub
+
+    Private Sub ShowHeadSetPanel(ByVal Title As String, ByVal VariableName As String)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim Variable As Board.MenuVariable = Me.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(Me.ParentSlotPanel.BoardLocation).Variables(VariableName)
+        If Variable IsNot Nothing Then ShowSetPanel(Title, {Variable})
+    End Sub
+
+    ''' <summary>
+    ''' Writes the map point under the mouse (where the context menu was opened) as the remote
+    ''' position, in the board's form: degrees then minutes with four decimals ("4530.5000").
+    ''' </summary>
+    Private Sub tsmiPlaceRemoteHere_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim myboard As Board = Me.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(Me.ParentSlotPanel.BoardLocation)
+        Dim Here As PointD = Me.GisControl.MouseLoc
+        Try
+            myboard.Variables("Remote Lat").Set(DoubleToBoardCoordinate(Math.Abs(Here.Y), "00"), False)
+            myboard.Variables("Remote Lat NS").Set(If(Here.Y < 0, "S", "N"), False)
+            myboard.Variables("Remote Long").Set(DoubleToBoardCoordinate(Math.Abs(Here.X), "000"), False)
+            myboard.Variables("Remote Long WE").Set(If(Here.X < 0, "W", "E"), False)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        SetSystem()
+    End Sub
+
+    Private Function DoubleToBoardCoordinate(ByVal Degrees As Double, ByVal DegreesFormat As String) As String
+        Dim Whole As Integer = CInt(Int(Degrees))
+        Return Whole.ToString(DegreesFormat) & ((Degrees - Whole) * 60).ToString("00.0000", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+#End Region
 
 End Class

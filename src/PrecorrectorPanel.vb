@@ -592,4 +592,56 @@ Public Class PrecorrectorPanel
             Return CType(Info.GetValue(Me), Control)
         End If
     End Function
+
+#Region " Board values "
+
+    ''' <summary>
+    ''' Puts the board's K1..K6 (amplitude) and P1..P6 (phase) on the sliders, skipped while a
+    ''' slider waits to be sent. A board without these variables throws, so SlotPanel shows no
+    ''' Precorrection tab for it.
+    ''' </summary>
+    Public Sub SetFromTextFile()
+        If Kchanged.Contains(True) OrElse Pchanged.Contains(True) Then Exit Sub
+        Dim Board As MyClasses.Mainframe.Board = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation)
+        bSettingFromTextFile = True
+        Try
+            For I As Integer = 1 To 6
+                OldValueK(I - 1) = SetSlider(GetControlByName("tkbK" & I), Board.Variables("K" & I), 1000)
+                OldValueP(I - 1) = SetSlider(GetControlByName("tkbP" & I), Board.Variables("P" & I), 100)
+            Next
+        Finally
+            bSettingFromTextFile = False
+        End Try
+        ' The window follows the values: the offset is moved when one lies outside it.
+        tkbOffsetK_Scroll(Me, EventArgs.Empty)
+        tkbOffsetP_Scroll(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>The slider is opened to the full range (-1..1) so any value fits until the window is laid again.</summary>
+    Private Function SetSlider(ByVal Slider As NoFocusCuesTrackBar, ByVal Variable As MyClasses.Mainframe.Board.MenuVariable, ByVal UnitsPerOne As Integer) As Integer
+        Dim Value As Double = Double.Parse(Variable.CurrentValue.Trim.TrimStart("!"c), Globalization.CultureInfo.InvariantCulture)
+        Slider.Minimum = -UnitsPerOne
+        Slider.Maximum = UnitsPerOne
+        Slider.Value = CInt(Math.Max(-UnitsPerOne, Math.Min(UnitsPerOne, Math.Round(Value * UnitsPerOne))))
+        Return Slider.Value
+    End Function
+
+    Private Sub SetK(ByVal Index As Integer)
+        SetBoardValue("K" & Index, DirectCast(GetControlByName("tkbK" & Index), NoFocusCuesTrackBar).Value / 1000)
+    End Sub
+
+    Private Sub SetP(ByVal Index As Integer)
+        SetBoardValue("P" & Index, DirectCast(GetControlByName("tkbP" & Index), NoFocusCuesTrackBar).Value / 100)
+    End Sub
+
+    Private Sub SetBoardValue(ByVal Name As String, ByVal Value As Double)
+        Try
+            _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation).Variables(Name).Set(Value, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show(Name & " not set: " & ex.Message, "Precorrection", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+#End Region
+
 End Class

@@ -228,4 +228,62 @@ Public Class UcmPrecorrector
         _ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
         _ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
     End Sub
+
+    ''' <summary>
+    ''' Writes a slider's value (shown value = Value / ValuesRatio) to its board variable, named in
+    ''' GVarNames or PVarNames at the slider's index.
+    ''' </summary>
+    Private Sub SetK(ByVal Index As Integer)
+        SetBoardValue(GVarNames(Index), tkbG(Index))
+    End Sub
+
+    Private Sub SetP(ByVal Index As Integer)
+        SetBoardValue(PVarNames(Index), tkbP(Index))
+    End Sub
+
+    Private Sub SetBoardValue(ByVal Name As String, ByVal Slider As CustomTrackBar)
+        Try
+            _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation).Variables(Name).Set(Slider.Value / Slider.ValuesRatio, True)
+        Catch ex As Exception
+            MyControls.CMessageBox.Show(Name & " not set: " & ex.Message, "Precorrection", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The scale is the half-width of the sliders' window as a share of the full range
+    ''' (-1000..1000 slider units); the offset slider is the window's centre.
+    ''' </summary>
+    Private Sub tkbOffsetG_Scroll(sender As Object, e As EventArgs)
+        SetWindow(tkbG, tkbOffsetG, cmbScaleG)
+    End Sub
+
+    Private Sub tkbOffsetP_Scroll(sender As Object, e As EventArgs)
+        SetWindow(tkbP, tkbOffsetP, cmbScaleP)
+    End Sub
+
+    Private Sub SetWindow(ByVal Sliders As CustomTrackBar(), ByVal Offset As NoFocusCuesTrackBar, ByVal Scale As MyControls.ReadOnlyComboBox)
+        If Sliders Is Nothing OrElse Scale.SelectedItem Is Nothing Then Exit Sub
+        Dim HalfWindow As Integer = CInt(Scale.SelectedItem * 1000)
+        Offset.Minimum = -1000 + HalfWindow
+        Offset.Maximum = 1000 - HalfWindow
+        For Each Slider As CustomTrackBar In Sliders
+            Slider.Minimum = Offset.Value - HalfWindow
+            Slider.Maximum = Offset.Value + HalfWindow
+        Next
+    End Sub
+
+    ' A scale whose window cannot hold all the sliders' values is refused.
+    Private Sub cmbScaleG_SelectedIndexChanging(sender As Object, ByRef e As MyControls.ReadOnlyComboBox.SelectedIndexChangingEventArgs)
+        e.Cancel = Not Fits(tkbG, cmbScaleG.Items(e.NewIndex))
+    End Sub
+
+    Private Sub cmbScaleP_SelectedIndexChanging(sender As Object, ByRef e As MyControls.ReadOnlyComboBox.SelectedIndexChangingEventArgs)
+        e.Cancel = Not Fits(tkbP, cmbScaleP.Items(e.NewIndex))
+    End Sub
+
+    Private Function Fits(ByVal Sliders As CustomTrackBar(), ByVal NewScale As Object) As Boolean
+        If Sliders Is Nothing Then Return True
+        Return Sliders.Max(Function(s) s.Value) - Sliders.Min(Function(s) s.Value) <= 2 * CInt(NewScale * 1000)
+    End Function
+
 End Class

@@ -1294,6 +1294,7 @@ Public Class HCT4Panel
             Return
         End If
 
+        Dim nmeaOn As Boolean
         Dim zoomLevel As Double
         Dim centreLat As Double
         Dim centreLon As Double
@@ -1336,7 +1337,7 @@ Public Class HCT4Panel
                 Me.PersistenceDepth = CType(row.Split("="c)(1), Integer)
             End If
             If row.StartsWith("Nmea=") Then
-                Dim enabled As Boolean = CType(row.Split("="c)(1), String) = "True"
+                nmeaOn = CType(row.Split("="c)(1), String) = "True"
             End If
             If row.StartsWith("NmeaPort=") Then
                 Me.NmeaPort = CType(row.Split("="c)(1), Integer)
@@ -1387,6 +1388,8 @@ Public Class HCT4Panel
         Next
 
         tstbMapOpacity.Value = mapOpacity
+        ' Reception left on at the last save starts again.
+        If nmeaOn AndAlso Me.tsbNMEA.Enabled AndAlso Not Me.tsbNMEA.Checked Then Me.tsbNMEA.PerformClick()
 
         For Each sf As ShapeFile In Me.GisControl.ShapeFiles
             SetShapeColors(sf)

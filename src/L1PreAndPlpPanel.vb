@@ -110,7 +110,7 @@ Public Class L1PreAndPlpPanel
             If NewL1PreData.Length <> L1PreData.Length Then
                 Return True
             End If
-            If NewPLPData.Length <> NewPLPData.Length Then
+            If NewPLPData.Length <> PLPData.Length Then
                 Return True
             End If
             ' This is reached only when both lengths match.
@@ -196,16 +196,18 @@ Public Class L1PreAndPlpPanel
         ' FieldChanged and automatic mode would overwrite the loaded values.
         SettingPanel = True
 
-        'Set field changed event for all the PLPs
-        For i = 1 To 6
+        'Set field changed event for all the PLPs (once: SetPanel runs on every load)
+        Static HandlersAdded As Boolean
+        For i = 1 To If(HandlersAdded, 0, 6)
             AddHandler DirectCast(GetControlByName("PlpItem" & i), PlpItem).PlpEnabledChanging, AddressOf PlpItem_PlpEnabledChanging
             AddHandler DirectCast(GetControlByName("PlpItem" & i), PlpItem).PlpEnabledChanged, AddressOf PlpItem_PlpEnabledChanged
             AddHandler DirectCast(GetControlByName("PlpItem" & i), PlpItem).FieldChanged, AddressOf PlpItem_FieldChanged
             AddHandler DirectCast(GetControlByName("PlpItem" & i), PlpItem).UsedCellsChanged, AddressOf PlpItem_UsedCellsChanged
         Next
+        HandlersAdded = True
 
         ' Empty input falls back to the current control state.
-        If L1PreData.Length = 0 Then L1PreData = GetData()
+        If L1PreData.Length = 0 Then L1PreData = GetL1PreData()
         If PLPData.Length = 0 Then PLPData = GetPLPData()
 
         Me.L1PreData = L1PreData

@@ -461,7 +461,8 @@ Public Class SlotPanel
                 ' DTX/2-T2.
                 If Not _DebugMode AndAlso boardName = "EK-DTX/2-T2" AndAlso New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("10.2")) Then
                     ' new graphic panel
-                    _GraphicPanel = New DTX2T2Panel(Me)
+                    ' DSP 11 and later add the BASE/LITE profiles.
+                    _GraphicPanel = If(New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.0")), CType(New DTX2T2PanelRev11(Me), GraphicPanel), New DTX2T2Panel(Me))
                     _GraphicPanel.ReadOnly = _ReadOnly
                     Try
                         _GraphicPanel.SetSystem()

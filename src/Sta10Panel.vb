@@ -273,8 +273,13 @@ Public Class Sta10Panel
         Me.ShowSetPanel("STM-1 Statistics", states.ToArray)
     End Sub
 
+    ' The board clears its counters when "Reset Stat" is set to Yes.
     Private Sub btnResetStatistics_Click(sender As Object, e As EventArgs) Handles btnResetStatistics.Click
-
+        Try
+            board.Variables("Reset Stat").Set("Yes", False)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
 #Region "  IP Switch  "
@@ -391,7 +396,7 @@ Public Class Sta10Panel
             Catch ex As Exception
                 frmLoad.Close()
                 Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
-                fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
+                If Not fd.UseEmp Then fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                 Throw
             End Try
 

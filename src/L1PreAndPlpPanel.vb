@@ -32,7 +32,7 @@ Public Class L1PreAndPlpPanel
     ''' <param name="PlpNumber">The number of the PLP.</param>
     ''' <value>The PLP number.</value>
     ''' <returns>The PLP with the specified number</returns>
-    Default Public ReadOnly Property PlpItem(ByVal PlpNumber As Integer) As PlpItem
+    Default Public ReadOnly Property Item(ByVal PlpNumber As Integer) As PlpItem
         Get
             Return GetControlByName("PlpItem" & PlpNumber)
         End Get

@@ -130,7 +130,7 @@ Public Class T2SettingsPanel
         End Get
     End Property
 
-    Default Public ReadOnly Property BasePlpBitrateItem(ByVal PlpNumber As Integer) As PlpBitrateItem
+    Default Public ReadOnly Property Item(ByVal PlpNumber As Integer) As PlpBitrateItem
         Get
             Return GetControlByName("BasePlpBitrateItem" & PlpNumber)
         End Get

@@ -93,6 +93,8 @@ Partial Class GPS8Panel
         Me.pnlRouter.Size = New System.Drawing.Size(300, 190)
         Me.pnlRouter.Name = "pnlRouter"
         Me.pnlRouter.Text = "Reference"
+        Me.pnlRouter.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.pnlRouter.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.pnlRouter)
         Me.trPanel = New System.Windows.Forms.Label()
         Me.trPanel.Location = New System.Drawing.Point(32, 25)
@@ -162,6 +164,8 @@ Partial Class GPS8Panel
         Me.MyPanel1.Size = New System.Drawing.Size(300, 110)
         Me.MyPanel1.Name = "MyPanel1"
         Me.MyPanel1.Text = "Settings"
+        Me.MyPanel1.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.MyPanel1.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.MyPanel1)
         Me.slblOutMode = New StateLabel()
         Me.slblOutMode.Location = New System.Drawing.Point(10, 28)
@@ -204,6 +208,8 @@ Partial Class GPS8Panel
         Me.MyPanel2.Size = New System.Drawing.Size(300, 65)
         Me.MyPanel2.Name = "MyPanel2"
         Me.MyPanel2.Text = "VCXO"
+        Me.MyPanel2.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.MyPanel2.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.MyPanel2)
         Me.LinearGaugeControl1 = New MyControls.LinearGaugeControl()
         Me.LinearGaugeControl1.Location = New System.Drawing.Point(10, 28)
@@ -215,6 +221,8 @@ Partial Class GPS8Panel
         Me.MyPanel3.Size = New System.Drawing.Size(300, 105)
         Me.MyPanel3.Name = "MyPanel3"
         Me.MyPanel3.Text = "Outputs"
+        Me.MyPanel3.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.MyPanel3.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.MyPanel3)
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label9.Location = New System.Drawing.Point(10, 28)
@@ -335,6 +343,8 @@ Partial Class GPS8Panel
         Me.pnlGPS.Size = New System.Drawing.Size(300, 500)
         Me.pnlGPS.Name = "pnlGPS"
         Me.pnlGPS.Text = "Satellites"
+        Me.pnlGPS.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.pnlGPS.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.pnlGPS)
         Me.lblSatA = New System.Windows.Forms.Label()
         Me.lblSatA.Location = New System.Drawing.Point(10, 28)
@@ -559,6 +569,8 @@ Partial Class GPS8Panel
         Me.MyPanel4.Size = New System.Drawing.Size(260, 150)
         Me.MyPanel4.Name = "MyPanel4"
         Me.MyPanel4.Text = "Board"
+        Me.MyPanel4.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.MyPanel4.BorderColor = System.Drawing.Color.Gray
         Me.Panel1.Controls.Add(Me.MyPanel4)
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label1.Location = New System.Drawing.Point(10, 25)

@@ -596,12 +596,11 @@ Public Class PrecorrectorPanel
 #Region " Board values "
 
     ''' <summary>
-    ''' Puts the board's K1..K6 (amplitude) and P1..P6 (phase) on the sliders, skipped while a
-    ''' slider waits to be sent. A board without these variables throws, so SlotPanel shows no
-    ''' Precorrection tab for it.
+    ''' Puts the board's K1..K6 (amplitude) and P1..P6 (phase) on the sliders; nothing is then
+    ''' left to send. (While a slider is dragged the remote menu acquisition, which calls this, is
+    ''' stopped.) A board without these variables throws, so SlotPanel shows no Precorrection tab.
     ''' </summary>
     Public Sub SetFromTextFile()
-        If Kchanged.Contains(True) OrElse Pchanged.Contains(True) Then Exit Sub
         Dim Board As MyClasses.Mainframe.Board = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation)
         bSettingFromTextFile = True
         Try
@@ -612,6 +611,8 @@ Public Class PrecorrectorPanel
         Finally
             bSettingFromTextFile = False
         End Try
+        Array.Clear(Kchanged, 0, 6)
+        Array.Clear(Pchanged, 0, 6)
         ' The window follows the values: the offset is moved when one lies outside it.
         tkbOffsetK_Scroll(Me, EventArgs.Empty)
         tkbOffsetP_Scroll(Me, EventArgs.Empty)

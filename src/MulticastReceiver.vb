@@ -98,7 +98,7 @@ Public Class MulticastReceiver
         Dim Multicast As IPAddress = IPAddress.Parse(_MulticastGroup)
         For Each NetInterface As NetworkInterface In NetworkInterface.GetAllNetworkInterfaces
 
-            If NetInterface.NetworkInterfaceType = NetworkInterfaceType.Ethernet AndAlso NetInterface.OperationalStatus = OperationalStatus.Up Then
+            If (NetInterface.NetworkInterfaceType = NetworkInterfaceType.Ethernet AndAlso NetInterface.OperationalStatus = OperationalStatus.Up) OrElse NetInterface.NetworkInterfaceType = NetworkInterfaceType.Loopback Then
                 Dim IPProperties As IPInterfaceProperties = NetInterface.GetIPProperties
                 For Each UnicastIP As UnicastIPAddressInformation In IPProperties.UnicastAddresses
                     If UnicastIP.Address.AddressFamily = AddressFamily.InterNetwork Then
@@ -170,7 +170,9 @@ Public Class MulticastReceiver
 
     Private Sub ReceiverLoop(ByVal Parameter As ReceiverLoopParameter)
         Dim Socket As Socket = Parameter.Socket
-        Dim EndPoint As New IPEndPoint(Parameter.LocalAddress, Parameter.Port)
+        ' Linux hands a group's datagrams only to sockets bound to the port on any address.
+        Dim EndPoint As New IPEndPoint(If(Environment.OSVersion.Platform = PlatformID.Unix, IPAddress.Any, Parameter.LocalAddress), Parameter.Port)
+        Socket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
 
         Try
             Socket.Bind(EndPoint)

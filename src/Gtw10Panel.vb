@@ -154,6 +154,7 @@ Public Class Gtw10Panel
                     End If
                 End If
 
+                variable = board.Variables("T" & i & " state")
                 If variable IsNot Nothing Then
                     Dim ipPort As Unm4PanelIpPort = DirectCast(Me.GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If ipPort IsNot Nothing Then

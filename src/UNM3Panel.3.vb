@@ -570,7 +570,7 @@ Partial Public Class UNM3Panel
 
         For Each inputPortname As String In BbInputPortNames
             Dim inputPort As InputPort = GetBbInputPortByPortName(inputPortname)
-            Dim outputPort As OutputPort
+            Dim outputPort As OutputPort = Nothing
 
             ' An empty or "Off" source means the input is unconnected and shown transparent.
             If inputPort.ConnectionFrom = "" OrElse inputPort.ConnectionFrom = "Off" Then
@@ -582,6 +582,7 @@ Partial Public Class UNM3Panel
                         Exit For
                     End If
                 Next
+                If outputPort Is Nothing Then Continue For
 
                 pen.Color = outputPort.PortColor
                 pen.Width = 1

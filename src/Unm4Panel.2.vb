@@ -143,6 +143,7 @@ Partial Public Class Unm4Panel
                 End If
             End If
 
+            var = board.Variables.Item("T" & i & " state")
             If var Is Nothing = False Then
                 Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                 If IpPortPanel Is Nothing = False Then

@@ -952,10 +952,10 @@ Partial Public Class SfpPanel
     Friend WithEvents pnlRxGbE1 As MyControls.MyPanel
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label4 As Label
-    Friend WithEvents _ShapeControl42 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl41 As MyControls.ShapeControl
-    Friend WithEvents MyPanel18 As MyControls.MyPanel
-    Friend WithEvents pnlGPS As MyControls.MyPanel
+    Friend WithEvents _ShapeControl42 As MyShapeControl
+    Friend WithEvents _ShapeControl41 As MyShapeControl
+    Friend WithEvents MyPanel18 As BkgPanel
+    Friend WithEvents pnlGPS As BkgPanel
     Friend WithEvents sbtGPS As SetButton
     Friend WithEvents StateLabel24 As StateLabel
     Friend WithEvents Label33 As Label
@@ -963,26 +963,26 @@ Partial Public Class SfpPanel
     Friend WithEvents Label34 As Label
     Friend WithEvents StateLabel26 As StateLabel
     Friend WithEvents Label35 As Label
-    Friend WithEvents _ShapeControl21 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl20 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl19 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl16 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl39 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl40 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl50 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl51 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl52 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl97 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl15 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl31 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl32 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl33 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl34 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl35 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl38 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl37 As MyControls.ShapeControl
-    Friend WithEvents _ShapeControl36 As MyControls.ShapeControl
-    Friend WithEvents pnlASW As MyControls.MyPanel
+    Friend WithEvents _ShapeControl21 As MyShapeControl
+    Friend WithEvents _ShapeControl20 As MyShapeControl
+    Friend WithEvents _ShapeControl19 As MyShapeControl
+    Friend WithEvents _ShapeControl16 As MyShapeControl
+    Friend WithEvents _ShapeControl39 As MyShapeControl
+    Friend WithEvents _ShapeControl40 As MyShapeControl
+    Friend WithEvents _ShapeControl50 As MyShapeControl
+    Friend WithEvents _ShapeControl51 As MyShapeControl
+    Friend WithEvents _ShapeControl52 As MyShapeControl
+    Friend WithEvents _ShapeControl97 As MyShapeControl
+    Friend WithEvents _ShapeControl15 As MyShapeControl
+    Friend WithEvents _ShapeControl31 As MyShapeControl
+    Friend WithEvents _ShapeControl32 As MyShapeControl
+    Friend WithEvents _ShapeControl33 As MyShapeControl
+    Friend WithEvents _ShapeControl34 As MyShapeControl
+    Friend WithEvents _ShapeControl35 As MyShapeControl
+    Friend WithEvents _ShapeControl38 As MyShapeControl
+    Friend WithEvents _ShapeControl37 As MyShapeControl
+    Friend WithEvents _ShapeControl36 As MyShapeControl
+    Friend WithEvents pnlASW As BkgPanel
     Friend WithEvents lblLatencyIn3 As StateLabel
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents lblLatencyIn2 As StateLabel

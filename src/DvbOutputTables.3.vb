@@ -283,7 +283,7 @@ Partial Public Class DvbOutputTables
 
     Private Sub MyTabControl1_TabPageSelecting(e As MyControls.MyTabControl.MyTabPageSelectingEventArgs) Handles MyTabControl1.TabPageSelecting
         ' The other tabs stay unreachable until terrestrial or satellite has been chosen.
-        If SystemType = SystemTypes.None Then
+        If SystemType = SystemTypes.NotYetDefined Then
             e.Cancel = True
         End If
     End Sub

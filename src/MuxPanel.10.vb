@@ -20,6 +20,9 @@ Partial Public Class MuxPanel
         AMX4
         ENSx
         ENRx
+        MUX
+        Mux2AsiVb
+        MMuxIP
     End Enum
 
 #End Region
@@ -36,13 +39,13 @@ Partial Public Class MuxPanel
     ''' </summary>
     Private Class EncoderSetting
 
-        Public EncModeVariable As Mainframe.Board.MenuVariable
-        Public PcrPidVariable As Mainframe.Board.MenuVariable
-        Public VideoPidVariable As Mainframe.Board.MenuVariable
-        Public AudioPidVariables As New List(Of Mainframe.Board.MenuVariable)
-        Public TTxPidVariable As Mainframe.Board.MenuVariable
-        Public VideoBrVariable As Mainframe.Board.MenuVariable
-        Public AudioBrVariables As New List(Of Mainframe.Board.MenuVariable)
+        Public EncModeVariable As MyClasses.Mainframe.Board.MenuVariable
+        Public PcrPidVariable As MyClasses.Mainframe.Board.MenuVariable
+        Public VideoPidVariable As MyClasses.Mainframe.Board.MenuVariable
+        Public AudioPidVariables As New List(Of MyClasses.Mainframe.Board.MenuVariable)
+        Public TTxPidVariable As MyClasses.Mainframe.Board.MenuVariable
+        Public VideoBrVariable As MyClasses.Mainframe.Board.MenuVariable
+        Public AudioBrVariables As New List(Of MyClasses.Mainframe.Board.MenuVariable)
 
     End Class
 
@@ -109,7 +112,7 @@ Partial Public Class MuxPanel
                 ' Parsed with en-US rules so "." is the decimal separator whatever the machine
                 ' locale; "4.5" gives 4500000. The Double to UInteger conversion rounds, and
                 ' negative values or values past UInteger range throw.
-                Dim VideoRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).VideoBrVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
+                Dim VideoRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).VideoBrVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
                 If VideoRateKbps <> EncoderPmt.ProgramDefinitions.GetVideo.Rate Then
                     EncoderPmt.ProgramDefinitions.GetVideo.Rate = VideoRateKbps
                     ContainerUpdate = True
@@ -120,7 +123,7 @@ Partial Public Class MuxPanel
             'Audio Rate
             For AudioIndex As Integer = 0 To Encoders.Item(EncoderIndex).AudioPidVariables.Count - 1
                 ' Audio uses a factor of 1024, so "192" gives 196608.
-                Dim AudioRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
+                Dim AudioRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
                 If AudioRateKbps <> EncoderPmt.ProgramDefinitions.GetAudio(0).Rate Then
                     EncoderPmt.ProgramDefinitions.GetAudio(0).Rate = AudioRateKbps
                     ContainerUpdate = True
@@ -148,27 +151,27 @@ Partial Public Class MuxPanel
                 EncodersName = "Encoder " & EncoderIndex + 1
             End If
 
-            If DirectCast(Encoders(EncoderIndex).EncModeVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionEncModes(EncoderIndex) Then
+            If DirectCast(Encoders(EncoderIndex).EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionEncModes(EncoderIndex) Then
                 If FirstConnectionEncModes(EncoderIndex) = "TV" Then
                     ' Comparing a String with a UShort converts the string to a number, so "0100"
                     ' equals 100; text that is not a number throws.
-                    If DirectCast(Encoders(EncoderIndex).VideoPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionVideoPIDs(EncoderIndex) Then
+                    If DirectCast(Encoders(EncoderIndex).VideoPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionVideoPIDs(EncoderIndex) Then
                         For AudioIndex As Integer = 0 To Encoders(EncoderIndex).AudioPidVariables.Count - 1
-                            If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
+                            If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
                         Next
                         ' Teletext is compared only when the snapshot holds teletext PIDs; then it
                         ' must have one entry per encoder index.
                         If FirstConnectionTTxPIDs.Count <> 0 Then
-                            If DirectCast(Encoders(EncoderIndex).TTxPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
+                            If DirectCast(Encoders(EncoderIndex).TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
                         End If
                         Continue For
                     End If
                 Else
                     For AudioIndex As Integer = 0 To Encoders(EncoderIndex).AudioPidVariables.Count - 1
-                        If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
+                        If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
                     Next
                     If FirstConnectionTTxPIDs.Count <> 0 Then
-                        If DirectCast(Encoders(EncoderIndex).TTxPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
+                        If DirectCast(Encoders(EncoderIndex).TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
                     End If
                     Continue For
                 End If
@@ -182,7 +185,7 @@ PidsChanged:
             End If
             ' The counter is reset only here, after an alignment.
             EncoderPidsChangedRefreshCounter = 0
-            CMessageBox.Show(EncodersName & " settings changed." & vbCr & vbLf & "SI tables will be now aligned.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MyControls.CMessageBox.Show(EncodersName & " settings changed." & vbCr & vbLf & "SI tables will be now aligned.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AlignEncoderPMT(Encoders(EncoderIndex), EncoderIndex)
 
         Next
@@ -266,12 +269,12 @@ CheckNextPmt:
         OutputSW.OutputStream.PAT.AssociationTable.Insert(Index, NewPatAssociation)
 
         '** PMT
-        Dim NewPcrPid As UShort = DirectCast(EncoderSetting.PcrPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        Dim NewVideoPid As UShort = DirectCast(EncoderSetting.VideoPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        Dim VideoBr As Double = Double.Parse(DirectCast(EncoderSetting.VideoBrVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim NewPcrPid As UShort = DirectCast(EncoderSetting.PcrPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        Dim NewVideoPid As UShort = DirectCast(EncoderSetting.VideoPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        Dim VideoBr As Double = Double.Parse(DirectCast(EncoderSetting.VideoBrVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
         Dim EnableDataSource As Boolean = EncoderSetting.TTxPidVariable IsNot Nothing
         Dim NovianHVttPid As UShort
-        If EnableDataSource Then NovianHVttPid = DirectCast(EncoderSetting.TTxPidVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        If EnableDataSource Then NovianHVttPid = DirectCast(EncoderSetting.TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
         ' PID 8191 is the MPEG transport stream null packet PID, so a teletext PID set to it means
         ' no data component is added.
         If NovianHVttPid = 8191 Then EnableDataSource = False
@@ -281,7 +284,7 @@ CheckNextPmt:
         NewPmt.ProgramNumber = ProgramNumber
         NewPmt.PCR.PID = NewPcrPid
 
-        If DirectCast(EncoderSetting.EncModeVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
+        If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
             Dim NewPmtVideoDef As New PMT.ProgramDefinition
             NewPmtVideoDef.ElementaryPID = NewVideoPid
             NewPmtVideoDef.Rate = VideoBr * 1000000
@@ -297,8 +300,8 @@ CheckNextPmt:
         End If
 
         For AudioIndex As Integer = 0 To EncoderSetting.AudioPidVariables.Count - 1
-            Dim NewAudioPid As UShort = DirectCast(EncoderSetting.AudioPidVariables(AudioIndex), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-            Dim AudioRate As Double = Double.Parse(DirectCast(EncoderSetting.AudioBrVariables.Item(AudioIndex), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+            Dim NewAudioPid As UShort = DirectCast(EncoderSetting.AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim AudioRate As Double = Double.Parse(DirectCast(EncoderSetting.AudioBrVariables.Item(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
             Dim NewPmtAudioDef As New PMT.ProgramDefinition
             NewPmtAudioDef.ElementaryPID = NewAudioPid
             ' Stream type 4 is MPEG-2 audio.
@@ -311,7 +314,7 @@ CheckNextPmt:
         Next
 
         ' Data is added after audio, so the component order is video, audio, data.
-        If DirectCast(EncoderSetting.EncModeVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
+        If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
             If EnableDataSource Then
                 Dim NewPmtDataDef As New PMT.ProgramDefinition
                 NewPmtDataDef.ElementaryPID = NovianHVttPid
@@ -356,7 +359,7 @@ CheckNextPmt:
                 Dim Type As Byte
                 ' Service type 1 is digital television and 2 is digital radio sound in DVB service
                 ' lists.
-                If DirectCast(EncoderSetting.EncModeVariable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then Type = 1 Else Type = 2
+                If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then Type = 1 Else Type = 2
                 Dim NitService As New Descriptors.ServiceListDescriptor.Service(ProgramNumber, Type)
                 ' The tag links the NIT entry to the PMT it announces.
                 NitService.Tag = NewPmt
@@ -396,7 +399,7 @@ CheckNextPmt:
                     .AudioBrVariables.Add(ParentBoard.Variables("Audio BR"))
                     ' A missing or hidden TTx PID leaves TTxPidVariable Nothing, which later stops
                     ' a data component from being added.
-                    If ParentBoard.Variables("TTx PID") IsNot Nothing AndAlso Not DirectCast(ParentBoard.Variables("TTx PID"), Mainframe.TextFile.TextFileVariable).IsHidden Then
+                    If ParentBoard.Variables("TTx PID") IsNot Nothing AndAlso Not DirectCast(ParentBoard.Variables("TTx PID"), MyClasses.Mainframe.TextFile.TextFileVariable).IsHidden Then
                         .TTxPidVariable = ParentBoard.Variables("TTx PID")
                     End If
                 End With
@@ -435,8 +438,8 @@ CheckNextPmt:
         Dim ParentBoard As Board = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation)
 
         ' Convert.ToUInt16 throws if a bound is outside 0 to 65535.
-        Dim VideoPifBottomValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), Mainframe.TextFile.TextFileVariable).ContinuousProperties.BottomValue)
-        Dim VideoPifUpperValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), Mainframe.TextFile.TextFileVariable).ContinuousProperties.UpperValue)
+        Dim VideoPifBottomValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), MyClasses.Mainframe.TextFile.TextFileVariable).ContinuousProperties.BottomValue)
+        Dim VideoPifUpperValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), MyClasses.Mainframe.TextFile.TextFileVariable).ContinuousProperties.UpperValue)
 
         Dim EncRemap As New Remap(InputIndex)
         ' The loop variable is Integer so that an upper bound of 65535 ends the loop instead of
@@ -451,7 +454,7 @@ CheckNextPmt:
                 MFR.UploadData(TableBytes, "/tmp/user_ram/mux/slot" & _ParentSlotPanel.BoardLocation & "/Remap" & (InputIndex + 1).ToString, Nothing)
                 Exit While
             Catch ex As Exception
-                If CMessageBox.Show("Error uploading Remap" & (InputIndex + 1) & " file: " + ex.Message, "", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
+                If MyControls.CMessageBox.Show("Error uploading Remap" & (InputIndex + 1) & " file: " + ex.Message, "", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                     Continue While
                 End If
                 Return False

@@ -71,7 +71,7 @@ Partial Public Class MuxPanel
 
         ' Board type is chosen by the first matching name part, in this order. If no name matches,
         ' InputCount, _ParentBoardType and the stream tags are not set here.
-        If BoardName.Contains("AMX/4") = True Then 'AMX 4
+        If BoardName.Contains("AMX") = True Then 'AMX 4
             InputCount = 6
             _ParentBoardType = BoardType.AMX4
             ASI1InputSW.InputStream.Tag = "ASI 1"

@@ -262,7 +262,7 @@ AddPieItem:
         Else
           i2.ToolTipText = "Prog. " & CUInt(ProgNumber)
         End If
-        For Each str In sharedPrograms
+        For Each str As String In sharedPrograms
           i2.ToolTipText += vbNewLine & str
         Next
         i2.Weight = Math.Round((PMTPayload / OutputRate) * 100, 1)

@@ -28,7 +28,7 @@ Public Class Remap : Inherits CollectionBase
     #End Region
 
     #Region " Getter/Setter "
-    Default Public ReadOnly Property Word(ByVal InputPID As UInt16) As RemapWord
+    Default Public ReadOnly Property Item(ByVal InputPID As UInt16) As RemapWord
         Get
             ' Indexed by input PID; values above 8191 throw.
             Return List(InputPID)

@@ -140,4 +140,34 @@ PidSearchDone:
     End Sub
 
 
+    ''' <summary>
+    ''' Called when the slot's menu is refreshed. Every input is read again from the frame; the first
+    ''' call also reads the mux manager version, the output rate and the current output.
+    ''' </summary>
+    Public Sub SetSystem()
+        For i As Integer = 0 To InputCount - 1
+            CType(TabStrip1.Items(i).Tag, InputTag).GoodInput = True
+            CType(TabStrip1.Items(i).Tag, InputTag).RefreshInput = True
+        Next
+        If Not _FirstLoopCompleted Then
+            Try
+                GetMuxManagerVersion()
+            Catch ex As Exception
+                MuxManagerVersion = New FirmwareRevision("0.0")
+            End Try
+            lblMuxManagerVersion.Text = "Mux Manager " & MuxManagerVersion.ToString()
+            Dim rate = MFR.GetBoard(_ParentSlotPanel.BoardLocation).Variables.Find(Function(v) v.Name = "Output Rate")
+            txtOutputRate.Text = If(rate Is Nothing, "0", rate.CurrentValue.TrimStart("!"c)) & " Mb/s"
+        End If
+        RefreshOutputRates = True
+        RefreshInputs()
+        If Not _FirstLoopCompleted Then
+            _FirstLoopCompleted = True
+            dlgStatus = New dlgStatus
+            dlgStatus.Show(Me)
+            RetrieveOutput(dlgStatus, Nothing)
+            dlgStatus.Close()
+        End If
+    End Sub
+
 End Class

@@ -52,6 +52,15 @@ Partial Public Class TableOutPanel
         Visible = False
         _IsShown = False
     End Sub
+    ''' <summary>Shows the panel over the gateway panel; the first showing reads the Table-Out from the frame.</summary>
+    Shadows Sub Show()
+        tsmiBaseEnable.Text = If(T2SettingsPanel1.BaseEnabled, "Disable", "Enable") & " BASE"
+        tsmiLiteEnable.Text = If(T2SettingsPanel1.LiteEnabled, "Disable", "Enable") & " LITE"
+        Visible = True
+        BringToFront()
+        _IsShown = True
+        If Not _DataLoaded Then Download()
+    End Sub
     Sub Download()
 
         'Displays a wait form
@@ -310,6 +319,19 @@ Partial Public Class TableOutPanel
         btnCancel.Enabled = True
         SetApplyEnable()
 
+    End Sub
+    ''' <summary>The menu switches the board's BASE or LITE profile on or off through its menu variable.</summary>
+    Private Sub tsmiBaseEnable_Click(sender As Object, e As EventArgs)
+        SetProfileEnabled("BASE En", Not T2SettingsPanel1.BaseEnabled, tsmiBaseEnable)
+    End Sub
+    Private Sub tsmiLiteEnable_Click(sender As Object, e As EventArgs)
+        SetProfileEnabled("LITE En", Not T2SettingsPanel1.LiteEnabled, tsmiLiteEnable)
+    End Sub
+    Private Sub SetProfileEnabled(ByVal VariableName As String, ByVal Enable As Boolean, ByVal Item As ToolStripMenuItem)
+        Dim Board = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation)
+        Board.Variables(VariableName).Set(If(Enable, "En", "Off"), True)
+        If VariableName.StartsWith("BASE") Then T2SettingsPanel1.BaseEnabled = Enable Else T2SettingsPanel1.LiteEnabled = Enable
+        Item.Text = If(Enable, "Disable ", "Enable ") & VariableName.Substring(0, 4)
     End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 

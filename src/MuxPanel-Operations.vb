@@ -516,9 +516,9 @@ ApplyError_Handle:
         ' Entry n = (i - 8) / 2 runs 0..8191. The second byte holds PID bits 8-12 in bits 0-4, the
         ' SI flag in bit 5 (&H20) and packet output enable in bit 6 (&H40).
         For i As Integer = 8 To ret.Length - 6 Step 2
-            Remap(InputIndex)(((i - 8) / 2)).PID = MyMath.FormatUInt16((MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 1) And &H1F), MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i))
-            Remap(InputIndex)(((i - 8) / 2)).SITable = (MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 1) And &H20)
-            Remap(InputIndex)(((i - 8) / 2)).EnablePacketOut = (MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 1) And &H40)
+            Remap(InputIndex)(((i - 8) / 2)).PID = MyMath.FormatUInt16((ret(i + 1) And &H1F), ret(i))
+            Remap(InputIndex)(((i - 8) / 2)).SITable = (ret(i + 1) And &H20)
+            Remap(InputIndex)(((i - 8) / 2)).EnablePacketOut = (ret(i + 1) And &H40)
         Next
     End Sub
 
@@ -542,8 +542,8 @@ ApplyError_Handle:
         ' Records are 4 bytes: original program number, then remapped number. A trailing partial
         ' record is ignored.
         For i As Integer = 0 To PNRemapRaw.Length - 4 Step 4
-            Dim tmppn As UInt16 = MyMath.FormatUInt16(MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i), MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 1))
-            Dim tmprn As UInt16 = MyMath.FormatUInt16(MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 2), MFR.Mfr2Compatibility.FTP.PrimarySession.StreamAsync(i + 3))
+            Dim tmppn As UInt16 = MyMath.FormatUInt16(PNRemapRaw(i), PNRemapRaw(i + 1))
+            Dim tmprn As UInt16 = MyMath.FormatUInt16(PNRemapRaw(i + 2), PNRemapRaw(i + 3))
             PNRemap(InputIndex).Add(New PNRemapItem(tmppn, tmprn))
         Next
     End Sub

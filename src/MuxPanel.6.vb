@@ -163,11 +163,33 @@ PidSearchDone:
         RefreshInputs()
         If Not _FirstLoopCompleted Then
             _FirstLoopCompleted = True
+            ' ATSC when an input carries ATSC tables, DVB otherwise.
+            Dim Atsc As Boolean = Enumerable.Range(0, InputCount).Any(Function(i) GetInputSW(i).InputStream.MGT IsNot Nothing)
+            SetStandard(If(Atsc, DTVStream.DTVStandard.ATSC, DTVStream.DTVStandard.DVB))
             dlgStatus = New dlgStatus
             dlgStatus.Show(Me)
             RetrieveOutput(dlgStatus, Nothing)
             dlgStatus.Close()
+            SetOutTablesFromOutput()
         End If
+    End Sub
+
+    ''' <summary>The output-table panels start from the output and the delivery file read from the frame.</summary>
+    Private Sub SetOutTablesFromOutput()
+        Dim Out As DTVStream.OutputStream = OutputSW.OutputStream
+        If OutputSW.Standard = DTVStream.DTVStandard.ATSC Then
+            If Out.TVCT IsNot Nothing Then pnlAtscOutTables.TransportStreamId = Out.TVCT.TransportStreamId
+            Exit Sub
+        End If
+        pnlDvbOutTables.Reset()
+        If DeliveryType <> MuxDeliveryType.Undefined Then pnlDvbOutTables.SystemType = DeliveryType
+        pnlDvbOutTables.SetCountry(CountryCode)
+        If Out.NIT IsNot Nothing Then pnlDvbOutTables.SetPhysicalFromTable(Out.NIT)
+        If pnlDvbOutTables.SystemType = DvbOutputTables.SystemTypes.NotYetDefined Then Exit Sub
+        pnlDvbOutTables.GenerateNIT = Out.NIT IsNot Nothing AndAlso Out.NIT.IsCompleted
+        pnlDvbOutTables.NetworkId = If(pnlDvbOutTables.GenerateNIT, Out.NIT.NetworkId, OnlyPatOrigNetworkId)
+        pnlDvbOutTables.OriginalNetworkId = If(Out.SDT IsNot Nothing AndAlso Out.SDT.IsCompleted, Out.SDT.OriginalNetworkId, OnlyPatOrigNetworkId)
+        If Out.PAT IsNot Nothing Then pnlDvbOutTables.TransportStreamId = Out.PAT.TransportStreamId
     End Sub
 
 End Class

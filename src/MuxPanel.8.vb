@@ -83,6 +83,7 @@ Partial Public Class MuxPanel
       End If
     Next
 
+    TableOut.Clear()
     Try
       ' Records are 256 bytes apart, starting at offset 8, and each holds one 188-byte TS packet
       ' at offsets 8, 264, 520 and so on. An exception stops the loop and keeps the packets added

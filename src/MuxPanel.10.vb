@@ -20,9 +20,10 @@ Partial Public Class MuxPanel
         AMX4
         ENSx
         ENRx
-        MUX
         Mux2AsiVb
         MMuxIP
+        ''' <summary>The multiplexer boards: AMX/4.</summary>
+        MUX = AMX4
     End Enum
 
 #End Region

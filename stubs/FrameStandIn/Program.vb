@@ -21,6 +21,7 @@ Public Module Program
         If CInt(args(2)) > 0 Then TelnetServer.Start(CInt(args(2)))
         If CInt(args(3)) > 0 Then SnmpAgent.Start(CInt(args(3)))
         If CInt(args(4)) > 0 Then EmpServer.Start(CInt(args(4)))
+        MuxBoards.Start()
         Console.WriteLine("frame stand-in on 127.0.0.1: ftp " & args(1) & ", telnet " & args(2) & ", snmp " & args(3) & ", emp " & args(4) & ", folder " & Frame.Root)
         Thread.Sleep(Timeout.Infinite)
     End Sub

@@ -191,13 +191,13 @@ Partial Public Class SiTablePanel
     Private Sub tsbUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUpload.Click
 
         If cmbCountries.Text.Contains("Choose") Then
-            TabControl1.SelectedIndex = 12
+            TabControl1.SelectedIndex = TabControl1.TabCount - 1
             MsgBox("Please choose a Country from the list.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         If cmbRegions.Text.Contains("Choose") Then
-            TabControl1.SelectedIndex = 12
+            TabControl1.SelectedIndex = TabControl1.TabCount - 1
             MsgBox("Please choose a Region from the list.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If

@@ -134,7 +134,7 @@ Partial Public Class SiTablePanel
         If cmbRegions.SelectedIndex <> -1 Then
             ' RegionCodes must be in the same order as the cmbRegions items.
             Dim tmp As RegionCode = RegionCodes(cmbRegions.SelectedIndex)
-            txtTsIdRange.Text = tmp.Minimum.ToString + " ÷ " + tmp.Maximum
+            txtTsIdRange.Text = tmp.Minimum.ToString & " ÷ " & tmp.Maximum
             If nudTransportStreamIdT.Value < tmp.Minimum Then nudTransportStreamIdT.Value = tmp.Minimum
             If nudTransportStreamIdT.Value > tmp.Maximum Then nudTransportStreamIdT.Value = tmp.Maximum
         End If

@@ -709,7 +709,7 @@ Siset:  'GoTo used when there is an error in the typing of the TsId
             lblRegion.Enabled = False
             lblRange.Enabled = False
             cmbCountries.Focus()
-            TabControl1.SelectedIndex = 12
+            TabControl1.SelectedIndex = TabControl1.TabCount - 1
 
             lblNetworkType.Enabled = False
             cmbNetworkType.Enabled = False
@@ -727,7 +727,7 @@ Siset:  'GoTo used when there is an error in the typing of the TsId
         End If
 
         If invalidTsIdFlag AndAlso nitTStsId <> -1 Then
-            TabControl1.SelectedIndex = 12
+            TabControl1.SelectedIndex = TabControl1.TabCount - 1
             cmbRegions.Text = "Choose a Region"
             cmbCountries.SelectionLength = 0
             cmbRegions.Focus()

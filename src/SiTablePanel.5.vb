@@ -258,6 +258,8 @@ Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
             Input.Set(rawpackets, True)
             stream = Input.ExportTablesToOutputDVBStream()
 
+            ' The delivery file's system type stands until the NIT read below sets one.
+            If DeliveryType = DeliveryTypes.Satellite Then rdbSatellite.Checked = True Else rdbTerrestrial.Checked = True
             ' Update the panel to reflect the new stream.
             Try
                 ' A SetPanel error is shown, but the dialog still closes and the tables are still

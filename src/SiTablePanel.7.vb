@@ -286,8 +286,8 @@ Partial Public Class SiTablePanel
                 ' branch takes the form value and GetCountryInfo.
                 Data(1) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(True) 'Original Network ID
                 Data(2) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(False) 'Original Network ID
-                Data(3) = CType(CountryCode, UInt16).GetBytesFromUInt16(True)
-                Data(4) = CType(CountryCode, UInt16).GetBytesFromUInt16(False)
+                Data(3) = GetCountryInfo().code.GetBytesFromUInt16(True)
+                Data(4) = GetCountryInfo().code.GetBytesFromUInt16(False)
                 ' This is not inside a Try, so an upload failure propagates to the caller.
                 mfr2.Mfr2Compatibility.FTP.PrimarySession.UploadStream(Data, "/user_flash/mux/slot" & CInt(ParentSlotPanel.BoardLocation) & "/delivery", True)
                 If _Type = SlotPanel.BoardType.AMX AndAlso MuxManagerVersion.IsGreaterOrEqualsTo("1.26") Then

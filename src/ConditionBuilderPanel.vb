@@ -1241,7 +1241,7 @@ TryRm2:
         Dim contents As String = ""
         ' Every row, the last included, ends with LF. Download relies on this when it drops the
         ' trailing empty row.
-        For Each val In rows
+        For Each val As String In rows
             contents &= val & Chr(10)
         Next
 
@@ -1344,7 +1344,7 @@ TryRm2:
 
 
         Dim contents As String = ""
-        For Each val In rows
+        For Each val As String In rows
             contents &= val & Chr(10)
         Next
 

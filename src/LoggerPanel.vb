@@ -280,7 +280,7 @@ Public Class LoggerPanel
         SplitContainer1.SplitterDistance = MaxWidth
         ' if not ??? problems if Table is allready displayed and open a new capture - wrong layout
         Using g As Graphics = CreateGraphics()
-            Graph.MasterPane.SetLayout(g, PaneLayout.SingleColumn)
+            LayoutPanes(g)
         End Using
         RefreshGraphAxis()
         If Graph.Visible = False And Table.Visible = False Then
@@ -458,7 +458,7 @@ Public Class LoggerPanel
                 Dim AlarmNode As TpeNodeTag = CurveNodes(i).OriginTreeNode.Tag
                 ' Range alarm fields, and fields marked to be treated as numeric, are plotted as
                 ' numbers.
-                If AlarmNode.AlarmItem.Type = ThirdPartsAlarmFieldType.Range OrElse CurveNodes(i).TreatAsNumeric Then
+                If AlarmNode.AlarmItem.Type = ThirdPartsAlarmFieldType.Int OrElse CurveNodes(i).TreatAsNumeric Then
                     Type = CurveType.Numeric
                 Else
                     Type = CurveType.Textual
@@ -481,7 +481,7 @@ Public Class LoggerPanel
         SplitContainer1.SplitterDistance = MaxWidth
         ' if not ??? problems if Table is allready displayed and open a new capture - wrong layout
         Using g As Graphics = CreateGraphics()
-            Graph.MasterPane.SetLayout(g, PaneLayout.SingleColumn)
+            LayoutPanes(g)
         End Using
         RefreshGraphAxis()
 
@@ -527,14 +527,48 @@ Public Class LoggerPanel
 
 #Region "CaptureItem Show Chart & Change Vertical scale Events"
 
+    ' Panes whose chart is switched off: they keep their place in PaneList (the table columns and
+    ' the buffers follow its indexes) but get no room in the layout.
+    Private HiddenPanes As New List(Of GraphPane)
+
+    ' One column of the visible panes; only the last visible one shows the time scale.
+    Private Sub LayoutPanes(ByVal g As Graphics)
+        Dim All As New List(Of GraphPane)(Graph.MasterPane.PaneList)
+        Graph.MasterPane.PaneList.RemoveAll(Function(p) HiddenPanes.Contains(p))
+        Graph.MasterPane.SetLayout(g, PaneLayout.SingleColumn)
+        For i As Integer = 0 To Graph.MasterPane.PaneList.Count - 1
+            Graph.MasterPane.PaneList(i).XAxis.Scale.IsVisible = (i = Graph.MasterPane.PaneList.Count - 1)
+        Next
+        Graph.MasterPane.PaneList.Clear()
+        Graph.MasterPane.PaneList.AddRange(All)
+        For Each p As GraphPane In HiddenPanes
+            p.Rect = RectangleF.Empty
+        Next
+    End Sub
+
+    Private Sub Graph_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Graph.Resize
+        Using g As Graphics = Graph.CreateGraphics
+            LayoutPanes(g)
+        End Using
+    End Sub
+
+    ' The tooltip of a point: its time and the value as captured (the text on a textual pane).
+    Private Function Graph_PointValueEvent(ByVal sender As ZedGraphControl, ByVal pane As GraphPane, ByVal curve As CurveItem, ByVal iPt As Integer) As String
+        Dim pt As PointPair = curve(iPt)
+        Dim tag As PaneTag = pane.Tag
+        Dim value As String = pt.Y.ToString()
+        If tag.Type = CurveType.Textual AndAlso pt.Y >= 1 AndAlso pt.Y <= tag.DiscreteValues.Count Then value = tag.DiscreteValues(CInt(pt.Y) - 1)
+        Return DateTime.FromOADate(pt.X).ToString("G") & vbCrLf & value
+    End Function
+
     Private Sub CaptureItem_ChartVisibleChanged(ByVal sender As CaptureItem, ByVal ChartVisible As Boolean)
 
         ' sender.Index is the pane index, and the table column index minus one, because items are
         ' created in pane order into an emptied Panel1.
-        Graph.MasterPane.PaneList(sender.Index).IsVisible = ChartVisible
+        If ChartVisible Then HiddenPanes.Remove(Graph.MasterPane.PaneList(sender.Index)) Else HiddenPanes.Add(Graph.MasterPane.PaneList(sender.Index))
 
         Dim g As Graphics = Graph.CreateGraphics
-        Graph.MasterPane.DoLayout(g)
+        LayoutPanes(g)
         Graph.Invalidate()
 
         Table.Columns(1 + sender.Index).Visible = ChartVisible
@@ -713,7 +747,12 @@ Public Class LoggerPanel
 
     Private Sub ResetTimeScale_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Graph.ResetTimeScale(Graph.GraphPane)
+        For Each p As GraphPane In Graph.MasterPane.PaneList
+            p.XAxis.Scale.MinAuto = True
+            p.XAxis.Scale.MaxAuto = True
+        Next
+        Graph.AxisChange()
+        Graph.Invalidate()
 
         Dim YMax As Double = Graph.MasterPane.PaneList(0).YAxis.Scale.Max
 
@@ -741,7 +780,7 @@ Public Class LoggerPanel
 
                     ' Whitespace and surrounding "!" are removed from the reply before it is
                     ' stored.
-                    NewBuffer(CounterIndex) = VariableNode.Get.Trim.Trim("!")
+                    NewBuffer(CounterIndex) = VariableNode.Get(False).Trim.Trim("!")
                     ' VariableNode.Get => (...)! trim('!')
 
                 Catch ex As Exception
@@ -975,7 +1014,6 @@ Public Class LoggerPanel
 
         ' Synchronized X axes, with the time scale shown only on the last visible pane, make all
         ' panes share one time axis, so zooming or scrolling one moves them all.
-        Graph.MasterPane.ShowXAxisScaleOnlyOnLastVisiblePane = True
         ' Abilito la sincronizzazione degli assi X
         Graph.IsSynchronizeXAxes = True
 

@@ -714,7 +714,7 @@ Public Class NewMibCompilerPanel
                 'Check MIB filters
                 Dim AddIt As Boolean = True
                 If MenuFilters IsNot Nothing Then
-                    For Each filter In MenuFilters
+                    For Each filter As String In MenuFilters
                         ' A variable is excluded when its path contains any filter string as a
                         ' substring.
                         If thisVar.Path.Contains(filter) Then

@@ -228,7 +228,7 @@ Public Class SchedulerItem
         chkEnabled.Enabled = False
 
         If cmbSlot.Text.StartsWith("Main") OrElse cmbSlot.Text.StartsWith("Controller") Then
-            Dim lBrd As Board = mfr.AssociatedFrame.MainBoard
+            Dim lBrd As Mainframe.Board = mfr.AssociatedFrame.MainBoard
             Dim lVarIndex As Byte = CByte(lBrd.Variables.IndexOf(cmbVariable.Text))
             If lBrd.Variables(lVarIndex).Type = TextFileVariable.TextFileVariableType.Discrete Then
                 cmbValue.Items.AddRange(lBrd.Variables(lVarIndex).DiscreteProperties.ValuesList)
@@ -255,7 +255,7 @@ Public Class SchedulerItem
             lVariable = lBrd.Variables(lVarIndex)
         Else
             Dim lBrdInd As Byte = CByte(cmbSlot.Text.Substring(5, 1))
-            Dim lBrd As Board = mfr.AssociatedFrame.Slots.Board(lBrdInd)
+            Dim lBrd As Mainframe.Board = mfr.AssociatedFrame.Slots.Board(lBrdInd)
             Dim lVarIndex As Byte = CByte(lBrd.Variables.IndexOf(cmbVariable.Text))
             If lBrd.Variables(lVarIndex).Type = TextFileVariable.TextFileVariableType.Discrete Then
                 cmbValue.Items.AddRange(lBrd.Variables(lVarIndex).DiscreteProperties.ValuesList)

@@ -859,7 +859,7 @@ TryRm2:
                         ' A variable whose discrete list is exactly {"!", "!"} is handled as a
                         ' String source with a free-text value. Any other variable is handled as
                         ' Discrete.
-                        If CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
+                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
                            CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(1) = "!" Then
                             ci.SourceType = MyClasses.Mainframe.Board.VariableType.String
                             If FORCE.StartsWith("!") Then
@@ -936,10 +936,11 @@ TryRm2:
             Dim ValueDest As String = vals(7).Split("]")(0)
             Dim DescDest As String = vals(8).Split("]")(0)
 
-            Dim cf As ConfigurationItem
-            ' A row with a source slot starts a new configuration item. A row whose source slot is
-            ' NULL, as written for the forced condition, is added to the last item.
-            If Not SOURCE_SLOT = "NULL" Then
+            Dim cf As ConfigurationItem = If(_Conditions.Count > 0, _Conditions(_Conditions.Count - 1), Nothing)
+            ' The forced condition (source slot NULL) is written first for each item, so it starts
+            ' a new item, as does a row with another target; other rows join the last item.
+            If SOURCE_SLOT = "NULL" OrElse cf Is Nothing OrElse cf.cmbVariable.Text <> NAME_VAR_DEST OrElse
+               cf.Slot <> If(NAME_DEST = "Main", -1, CInt(NAME_DEST.Substring(4))) Then
                 tsbNewItem.PerformClick()
                 cf = _Conditions.Item(_Conditions.Count - 1)
 
@@ -1062,7 +1063,7 @@ TryRm2:
                         ci.cmbSrcValue.Text = FORCE
                     Else
 
-                        If CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
+                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
                            CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(1) = "!" Then
                             ci.SourceType = MyClasses.Mainframe.Board.VariableType.String
                             If FORCE.StartsWith("!") Then

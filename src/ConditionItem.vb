@@ -242,11 +242,11 @@ Public Class ConditionItem
         End If
 
         ' Any type other than Discrete is treated as continuous.
-        If Var.Type = TextFile.TextFileVariable.TextFileVariableType.Discrete Then
+        If Var.Type = TextFile.TextFileVariable.TextFileVariableType.Discrete OrElse Var.Type = TextFile.TextFileVariable.TextFileVariableType.Text Then
             'If it is a text variable list of Choices will be empty;  Otherwise, Choices(0)="!" and Choices(1)="!"
             'It was designed original that way to trick the form. 
             'So we have to account for it because conditional value showing for Variable Type 3 works differently
-            If Var.DiscreteProperties.ValuesList.Length = 2 AndAlso Var.DiscreteProperties.ValuesList(0) = "!" AndAlso Var.DiscreteProperties.ValuesList(1) = "!" Then
+            If Var.Type = TextFile.TextFileVariable.TextFileVariableType.Text OrElse Var.DiscreteProperties.ValuesList.Length = 2 AndAlso Var.DiscreteProperties.ValuesList(0) = "!" AndAlso Var.DiscreteProperties.ValuesList(1) = "!" Then
                 'Text Variable
                 _SourceType = Board.VariableType.Text
                 txtSrcValue.Text = ""

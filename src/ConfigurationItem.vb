@@ -171,6 +171,13 @@ Public Class ConfigurationItem
                         cond.pnlTarget.Visible = True
                     Next
                 End If
+            ElseIf CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).Type <> Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+                ' Text and IP parameters take a free text value.
+                TargetType = Mainframe.Board.VariableType.Text
+                For Each cond In _ConditionItems
+                    cond.txtValue.Text = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
+                    cond.pnlTarget.Visible = True
+                Next
             Else
                 TargetType = Mainframe.Board.VariableType.Continuous
 
@@ -210,6 +217,12 @@ Public Class ConfigurationItem
                     cond.nudValue.DecimalPlaces = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.DecimalPlaces
                     cond.nudValue.Value = MyMath.CDecimal(CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue)
                     cond.lblUnit.Text = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).Unit
+                    cond.pnlTarget.Visible = True
+                Next
+            Else
+                TargetType = Mainframe.Board.VariableType.Text
+                For Each cond In _ConditionItems
+                    cond.txtValue.Text = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
                     cond.pnlTarget.Visible = True
                 Next
             End If

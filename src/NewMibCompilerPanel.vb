@@ -883,7 +883,7 @@ Public Class NewMibCompilerPanel
                 ' line is skipped.
                 If variable.Name.Trim <> lineItems(6).Trim Then
                     Dim boardName As String = "Slot " & CInt(slotNumber).ToString
-                    CMessageBox.Show("Field number " & VarOIDPart & " is relative to " & variable.Name & "." & vbNewLine & "Database file relate it to " & lineItems(11) & ".", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    CMessageBox.Show("Field number " & VarOIDPart & " is relative to " & variable.Name & "." & vbNewLine & "Database file relate it to " & lineItems(6) & ".", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Continue For
 
                 End If

@@ -10,6 +10,16 @@ Namespace Global.MyControls
     ''' </summary>
     Public Class MyTabControl
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        ' The designers bracket their settings with BeginInit/EndInit.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
 
 #Region "Nested types"
         Public Enum MyTabControlAlignment

@@ -58,7 +58,7 @@ Public Module Frame
     ''' <summary>Counts reboots; a session opened before a reboot ends at its next request.</summary>
     Public Boots As Integer
     Private _DownUntil As Date = Date.MinValue
-    Public Const RebootSeconds As Integer = 5
+    Public Const RebootSeconds As Integer = 15
 
     Public ReadOnly Property IsDown As Boolean
         Get

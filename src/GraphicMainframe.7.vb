@@ -204,6 +204,15 @@ Partial Public Class GraphicMainframe
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 Return alarms.ToArray
             End Try
+            ' The boards named in the list are read once, so their names show.
+            For Each l As Mainframe.Board.BoardLocation In AssociatedFrame.AlarmList.Select(Function(a) a.Location).Distinct
+                If AssociatedFrame.GetBoard(l).BoardName Is Nothing Then
+                    Try
+                        AssociatedFrame.GetBoard(l).DownloadTextFile()
+                    Catch ex As Exception
+                    End Try
+                End If
+            Next
             For Each alarm As Mainframe.AlarmItem In AssociatedFrame.AlarmList
                 ' A location of -1 means the main board.
                 If alarm.Location = -1 Then
@@ -261,18 +270,17 @@ Partial Public Class GraphicMainframe
                     End If
                 End If
             Next
-            ' This path formats alarms as "Main <board> - <variable>: <value>" rather than
-            ' tab-separated fields.
+            ' Tab-separated fields as above: location, board, variable, value.
             For Each variable As Mainframe.Board.MenuVariable In AssociatedFrame.MainBoard.Variables
                 If variable.IsAlarmed Then
-                    alarms.Add("Main " & AssociatedFrame.MainBoard.BoardName & " - " & variable.Name & ": " & variable.CurrentValue.Trim("!"c).Trim)
+                    alarms.Add("Main" & vbTab & AssociatedFrame.MainBoard.BoardName & vbTab & variable.Name & vbTab & variable.CurrentValue.Trim("!"c).Trim)
                 End If
             Next
             For Each slotBoard As Mainframe.Board In AssociatedFrame.Slots
                 If slotBoard IsNot Nothing AndAlso slotBoard.BoardName IsNot Nothing Then
                     For Each variable As Mainframe.Board.MenuVariable In slotBoard.Variables
                         If variable.IsAlarmed Then
-                            alarms.Add("Slot " & CInt(slotBoard.Location) & "  " & slotBoard.BoardName & " - " & variable.Name & ": " & variable.CurrentValue.Trim("!"c).Trim)
+                            alarms.Add("Slot " & CInt(slotBoard.Location) & vbTab & slotBoard.BoardName & vbTab & variable.Name & vbTab & variable.CurrentValue.Trim("!"c).Trim)
                         End If
                     Next
                 End If

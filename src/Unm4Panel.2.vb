@@ -143,6 +143,7 @@ Partial Public Class Unm4Panel
                 End If
             End If
 
+            var = board.Variables.Item("T" & i & " state")
             If var Is Nothing = False Then
                 Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                 If IpPortPanel Is Nothing = False Then
@@ -268,7 +269,7 @@ Partial Public Class Unm4Panel
         Dim sufix As String
         ' Any direction other than rx is treated as Tx. For example, SfpIndex 3 Rx gives the title
         ' "SFP 3 - Rx" and the suffix "Rx3".
-        If sender.Direction = Unm4PanelAsiPort.eDirection.rx Then
+        If sender.Direction = Unm4PanelAsiPort.Unm4PanelAsiPortDirection.Rx Then
             title &= " - Rx"
             sufix = "Rx" & sender.SfpIndex
         Else

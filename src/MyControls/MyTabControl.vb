@@ -10,6 +10,16 @@ Namespace Global.MyControls
     ''' </summary>
     Public Class MyTabControl
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        ' The designers bracket their settings with BeginInit/EndInit.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
 
 #Region "Nested types"
         Public Enum MyTabControlAlignment
@@ -430,6 +440,10 @@ Namespace Global.MyControls
                 pos += If(Horizontal, s.Width, s.Height)
                 p.IsDrawn = pos <= If(Horizontal, Me.Width, Me.Height)
                 p.CloseBounds = New Rectangle(p.TabBounds.Right - pad - 12, p.TabBounds.Top + (p.TabBounds.Height - 10) \ 2, 10, 10)
+            Next
+            ' Hidden pages take no part in docking, so they are sized here too.
+            For Each p As MyTabPage In _Items
+                If Not p.Selected Then p.Bounds = Me.PageRectangle
             Next
             Me.PerformLayout()
             Invalidate()

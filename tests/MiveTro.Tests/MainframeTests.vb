@@ -23,7 +23,7 @@ Public Class StandInFrameFixture
 
     ''' <summary>A frame on the stand-in, reached over FTP and SNMP as root.</summary>
     Public Shared Function NewFrame() As Mainframe
-        Dim f As New Mainframe("127.0.0.1") With {.EmpPort = EmpPort}
+        Dim f As New MiveTro.MainframeEquipment("127.0.0.1") With {.EmpPort = EmpPort}
         f.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", "root")
         f.Mfr2Compatibility.FTP.Port = FtpPort
         f.Mfr2Compatibility.Telnet.Port = TelnetPort
@@ -112,6 +112,29 @@ Public Class MainframeTests
             f.DeleteFile(p, True)
             Assert.False(f.FileExists(p))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub AUserAddedOnAnEmpFrameLogsInWithItsAccess()
+        Dim f As Mainframe = StandInFrameFixture.NewFrame()
+        f.UseEmp = True
+        Dim IsValid, CanChange As Boolean
+        f.ValidateUser("root", "wrong", IsValid, CanChange)
+        Assert.False(IsValid)
+        f.ValidateUser("root", "root", IsValid, CanChange)
+        Assert.True(IsValid)
+        Assert.True(CanChange)
+        f.Users.Download()
+        f.Users.Add("guest", "guest1", True)
+        Assert.True(f.Users.User("guest").ReadOnlyUser)
+        f.ValidateUser("guest", "guest1", IsValid, CanChange)
+        Assert.True(IsValid)
+        Assert.False(CanChange)
+        f.ValidateUser("root", "root", IsValid, CanChange)
+        f.Users.Download()
+        f.Users.Remove("guest")
+        f.ValidateUser("guest", "guest1", IsValid, CanChange)
+        Assert.False(IsValid)
     End Sub
 
     <Fact>

@@ -511,7 +511,7 @@ Partial Class frmManager
         Me.tsbShellTerminal.Name = "tsbShellTerminal"
         Me.tsbShellTerminal.Size = New System.Drawing.Size(102, 22)
         Me.tsbShellTerminal.Text = "Shell Terminal"
-        Me.tsbShellTerminal.Visible = False
+        Me.tsbShellTerminal.Visible = True
         '
         'TabControl
         '

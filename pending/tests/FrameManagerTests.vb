@@ -97,13 +97,19 @@ Public Class FrameManagerTests
     End Sub
 
     <Fact>
-    Public Sub NotesShowTheFramesNotesFile()
+    Public Sub NotesReadEditAndSaveTheFramesNotesFile()
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             Pump(3000, Function() False)
             m.tsbNotes.PerformClick()
             Dim notes As NotesPanel = m.Controls.OfType(Of NotesPanel).Single
-            Assert.Contains("Frame notes.", notes.Controls.Find("RichTextBox1", True).Single.Text)
+            Dim box As RichTextBox = notes.Controls.Find("RichTextBox1", True).Single
+            Assert.Contains("Frame notes.", box.Text)
+            ' An edit turns Save on; Save writes the frame's notes.rtf.
+            box.AppendText(" Edited.")
+            Assert.True(notes.NotesNotSaved)
+            CType(notes.Controls.Find("ToolStrip1", True).Single, ToolStrip).Items("tsbSave").PerformClick()
+            Assert.Contains("Frame notes. Edited.", File.ReadAllText(Path.Combine(F.Dir, "user_flash", "notes.rtf")))
         Finally
             m.Close()
         End Try

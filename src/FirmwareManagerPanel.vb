@@ -133,7 +133,7 @@ NextStep:   If System.IO.Directory.Exists(LastUpdateFolder & boardName) Then
             Dim tmp As String = ""
             For Each b As Byte In buf : tmp &= Chr(b) : Next
             Dim ind As Integer = tmp.IndexOf("svn")
-            If ind = -1 Then Throw New Exception("Error while reading current Kernel version: incorrect response.")
+            If ind = -1 Then CD.Close() : Throw New Exception("Error while reading current Kernel version: incorrect response.")
             Dim indf As Integer = tmp.IndexOf("(", ind)
             Dim curKernelRev As FirmwareRevision, updKernelRev As FirmwareRevision
             curKernelRev = New FirmwareRevision(tmp.Substring(ind + 3, indf - ind - 3).Trim) : updKernelRev = FirmwareRevision.Empty

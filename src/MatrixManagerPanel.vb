@@ -240,7 +240,7 @@ Public Class MatrixManagerPanel
                 End If
                 If b <> "Empty" Then
                     If BoardList.IndexOf(b) = -1 Then
-                        Dim i3 As Byte = CByte(b.IndexOf("/"))
+                        Dim i3 As Integer = b.IndexOf("/")
                         Dim base As String = b.Substring(0, i3 + 1) & "X"
                         If BoardList.IndexOf(base) = -1 Then
                             If ShowUI Then

@@ -1,0 +1,300 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports MyClasses
+
+''' <summary>
+''' A frame stand-in on free loopback ports (with "b": STA/10, HCT/4 ... in slots 0-7), whose live menu
+''' files get the variables the graphic panels read, and a frame manager opened on it as the program does.
+''' </summary>
+Public Class PanelsStandIn
+    Implements IDisposable
+
+    Public ReadOnly FtpPort As Integer = StandInFrameFixture.FreePort(), TelnetPort As Integer = StandInFrameFixture.FreePort(), SnmpPort As Integer = StandInFrameFixture.FreePort(), EmpPort As Integer = StandInFrameFixture.FreePort()
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-modulator-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly _Process As Process
+
+    Public Sub New(ByVal sample As String)
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, EmpPort, sample)) With {.UseShellExecute = False})
+        Dim f As New Mainframe("127.0.0.1") With {.EmpPort = EmpPort}
+        For i As Integer = 1 To 240
+            If f.IsAlive(True) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+    End Sub
+
+    ''' <summary>Sets a variable of a slot's menu file (live and saved copy), adding it when missing.</summary>
+    Public Sub SetVar(ByVal slot As Integer, ByVal name As String, ByVal type As String, ByVal props As String, ByVal value As String)
+        For Each d In {"tmp/user_ram/menu/Current", "user_flash/menu/Current"}
+            Dim fp As String = Path.Combine(Dir, d, "slot" & slot & ".txt")
+            Dim lines As List(Of String) = File.ReadAllLines(fp).ToList()
+            Dim i As Integer = lines.FindIndex(Function(l) l.StartsWith("VAR" & vbTab) AndAlso l.Split(vbTab)(2) = name)
+            Dim line As String = String.Join(vbTab, {"VAR", "Settings", name, type, "", "-1", "", props, value})
+            If i < 0 Then lines.Add(line) Else lines(i) = line
+            File.WriteAllText(fp, String.Join(vbLf, lines) & vbLf)
+        Next
+    End Sub
+
+    Public Function LiveValue(ByVal slot As Integer, ByVal name As String) As String
+        Return File.ReadAllLines(Path.Combine(Dir, "tmp/user_ram/menu/Current", "slot" & slot & ".txt")).Select(Function(l) l.Split(vbTab)).First(Function(f) f(0) = "VAR" AndAlso f(2) = name)(8)
+    End Function
+
+    ''' <summary>The frame manager as the program opens it (graphic panels on), with the slot's panels built.</summary>
+    Public Function OpenSlot(ByVal slot As Integer, ByRef manager As frmManager) As SlotPanel
+        Common.LoggedUser = New EKSecurity.User With {.Username = "root", .Password = "root"}
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), EmpPort, 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
+        manager = New frmManager(Nothing, gm, False)
+        Assert.True(manager.Show())
+        ' The slot's tab is selected, as a click on it does.
+        For Each t As MyControls.MyTabControl.MyTabPage In manager.TabControl.Items
+            If t.Title.StartsWith("Slot " & slot & vbNewLine) Then manager.TabControl.SelectedItem = t
+        Next
+        Application.DoEvents()
+        Dim p As SlotPanel = manager.SlotPanels.First(Function(s) s IsNot Nothing AndAlso s.BoardLocation = slot)
+        If p.GraphicPanel Is Nothing AndAlso p.PrecorrectorPanel Is Nothing Then p.Connect(False)
+        Return p
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Process.HasExited Then _Process.Kill()
+        _Process.WaitForExit()
+        If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+    End Sub
+End Class
+
+Public Class ModulatorFrame
+    Inherits PanelsStandIn
+    Public Sub New()
+        MyBase.New("")
+    End Sub
+End Class
+
+Public Class StationFrame
+    Inherits PanelsStandIn
+    Public Sub New()
+        MyBase.New("b")
+    End Sub
+End Class
+
+Public Module PanelAccess
+    ''' <summary>Calls a handler of a panel as its control's event would.</summary>
+    Public Function Raise(ByVal o As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+    End Function
+
+    ''' <summary>A designer control of a panel (the field behind its WithEvents member).</summary>
+    Public Function Ctl(ByVal o As Object, ByVal name As String) As Object
+        Return o.GetType().GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(o)
+    End Function
+End Module
+
+Public Class ModulatorPanelsTests
+    Implements IClassFixture(Of ModulatorFrame)
+
+    Private ReadOnly F As ModulatorFrame
+
+    Public Sub New(fixture As ModulatorFrame)
+        F = fixture
+    End Sub
+
+    <Fact>
+    Public Sub Dtx2IRouterLinksAnOutputToAnInputAndReleasesIt()
+        Dim outs As String = "None|SFP Rx1|SFP Rx2|Int Rx1|Int Rx2|ASW"
+        For Each n In {"SFP Tx1", "SFP Tx2", "Int Tx1", "Int Tx2", "ASW In1", "ASW In2", "ASW In3", "Mod LyA In", "Mod LyB In", "Mod LyC In", "Mod BTS In"}
+            F.SetVar(0, n, "DISCRETE", outs, If(n = "ASW In1", "SFP Rx1", "None"))
+        Next
+        Dim m As frmManager = Nothing
+        Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel
+        Try
+            Assert.Equal("SFP Rx1", CType(Ctl(p, "AswIn1Port"), InputPort).ConnectionFrom)
+            Raise(p, "OutputPort_PortClick", Ctl(p, "SfpRx2Port"))
+            Raise(p, "InputPort_PortMouseClick", Ctl(p, "SfpTx1Port"))
+            Assert.Equal("SFP Rx2", F.LiveValue(0, "SFP Tx1"))
+            Raise(p, "InputPort_PortMouseClick", Ctl(p, "AswIn1Port"))
+            Assert.Equal("None", F.LiveValue(0, "ASW In1"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Dtx2T2WithDsp11GetsTheBaseLitePanelWhosePlpChoiceReachesTheBoard()
+        F.SetVar(1, "BASE Select Id", "DISCRETE", "0|1|2", "0")
+        F.SetVar(1, "LITE Select Id", "DISCRETE", "0|1|2|3", "1")
+        Dim m As frmManager = Nothing
+        Dim p As DTX2T2PanelRev11 = F.OpenSlot(1, m).GraphicPanel
+        Try
+            Assert.Equal("1", CType(Ctl(p, "cmbLitePlpId"), MyComboBox).SelectedItem)
+            CType(Ctl(p, "cmbBasePlpId"), MyComboBox).SelectedIndex = 2
+            Assert.Equal("2", F.LiveValue(1, "BASE Select Id"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrecorrectionWritesReleasedSlidersResetsToFlatAndFollowsTheBoard()
+        For i = 1 To 6
+            F.SetVar(3, "K" & i, "CONTINUOUS", "-1;1;0.001;3", (0.1 * i).ToString("0.000", Globalization.CultureInfo.InvariantCulture))
+            F.SetVar(3, "P" & i, "CONTINUOUS", "-1;1;0.01;2", "-0.20")
+        Next
+        Dim m As frmManager = Nothing
+        Dim sp As SlotPanel = F.OpenSlot(3, m)
+        Dim p As PrecorrectorPanel = sp.PrecorrectorPanel
+        Try
+            Assert.Equal(300, CType(Ctl(p, "tkbK3"), TrackBar).Value)
+            CType(Ctl(p, "tkbK2"), TrackBar).Value = 450
+            Raise(p, "K_MouseOrKeyUp")
+            Assert.Equal("0.450", F.LiveValue(3, "K2"))
+            Raise(p, "btnResetP_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("0.00", F.LiveValue(3, "P6"))
+            F.SetVar(3, "K1", "CONTINUOUS", "-1;1;0.001;3", "-0.250")
+            m.ParentMainframe.AssociatedFrame.Slots.Board(3).DownloadTextFile()
+            sp.RefreshItems()
+            Assert.Equal(-250, CType(Ctl(p, "tkbK1"), TrackBar).Value)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EncoderInputsMuteAndEnablesAreWrittenToTheBoard()
+        Dim ins As String = "None|SFP 1 In|SFP 2 In|INT 1 In|INT 2 In|Enc1 Out|Enc2 Out|Mux Out"
+        For Each n In {"SFP1", "SFP2", "INT Out", "Mpx Main In"}
+            F.SetVar(4, n, "DISCRETE", ins, "None")
+        Next
+        For Each n In {"1", "2"}
+            F.SetVar(4, "Audio " & n & " Lev L", "TEXT", "", "-12.5 dB")
+            F.SetVar(4, "Audio " & n & " Lev R", "TEXT", "", "-20.0 dB")
+            F.SetVar(4, "Video " & n, "DISCRETE", "Enabled|Disabled", "Enabled")
+            F.SetVar(4, "Audio " & n, "DISCRETE", "Enabled|Disabled", "Enabled")
+            F.SetVar(4, "Video " & n & " In", "DISCRETE", "SFP3|SFP4|Test HD|Test SD", "SFP3")
+            F.SetVar(4, "Audio " & n & " In", "DISCRETE", "SDI|Analog1|Analog2|AES3 " & n & "|Test|Mute", "SDI")
+        Next
+        Dim m As frmManager = Nothing
+        Dim p As ENRPanel = F.OpenSlot(4, m).GraphicPanel
+        Try
+            CType(Ctl(p, "rdbVideoTestHdEnc1"), RadioButton).Checked = True
+            Assert.Equal("Test HD", F.LiveValue(4, "Video 1 In"))
+            Raise(p, "sbnMuteEnc1_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Mute", F.LiveValue(4, "Audio 1 In"))
+            Raise(p, "sbnVideo1Enable_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Disabled", F.LiveValue(4, "Video 1"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Gps8ShowsSatellitesAndVersionsAndAnOutputClickFixesTheReference()
+        F.SetVar(5, "Ref", "DISCRETE", "Auto|GPS|Ext", "Auto")
+        F.SetVar(5, "VCXO", "TEXT", "", "12.5")
+        For i = 1 To 8
+            F.SetVar(5, "State " & i, "STATUS", "", "Ok")
+        Next
+        For Each c In "ABCDEFGHIJKLMNO"
+            F.SetVar(5, "Info Sat " & c, "TEXT", "", If(c = "C"c, "9,40,165,33", "---"))
+        Next
+        Dim m As frmManager = Nothing
+        Dim p As GPS8Panel = F.OpenSlot(5, m).GraphicPanel
+        Try
+            Assert.Equal("10.11", CType(Ctl(p, "lblDSP"), Label).Text)
+            Assert.Equal("Sat 9", CType(Ctl(p, "lblSatC"), Label).Text)
+            Raise(p, "OutputPort_PortClick", Ctl(p, "ExtOutputPort"))
+            Assert.Equal("Ext", F.LiveValue(5, "Ref"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub T2FrameDurationMaxBitrateAndL1PreRecordFollowTheSettings()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        Dim b As L1PreAndPlpPanel = t2.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        b.Automatic = False
+        CType(Ctl(b, "cmbBandwidth"), ComboBox).SelectedItem = "8 MHz"
+        CType(Ctl(b, "cmbFftMode"), ComboBox).SelectedItem = "16k"
+        CType(Ctl(b, "cmbGuardInterval"), ComboBox).SelectedItem = "1/16"
+        CType(Ctl(b, "nudDataSymbolsPerFrame"), NumericUpDown).Value = 41
+        ' (41 + 1) symbols of 16384 * 17/16 samples plus 2048, at 7/64 µs a sample
+        Assert.Equal(0.080192, b.T2FrameDuration, 6)
+        b(1).PlpEnabled = True
+        CType(Ctl(b(1), "cmbFecType"), ComboBox).SelectedItem = "64k"
+        CType(Ctl(b(1), "cmbCodeRate"), ComboBox).SelectedItem = "3/4"
+        CType(Ctl(b(1), "nudFecBlocks"), NumericUpDown).Value = 10
+        t2.CalculatePlpMaxBitrates()
+        ' 48408 information bits a 64k 3/4 FEC block
+        Assert.Equal(48408 * 10 / 0.080192 / 1000000, t2(1).MaxBitrate, 6)
+        Dim data() As Byte = b.GetData()
+        Assert.False(b.IsChanged)
+        Dim other As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        other.BaseT2SettingsPanel.SetPanel(data.Take(32).ToArray(), data.Skip(32).ToArray())
+        Assert.Equal(data, other.BaseT2SettingsPanel.GetData())
+        CType(Ctl(b, "nudCellId"), NumericUpDown).Value = 77
+        Assert.True(b.IsChanged)
+    End Sub
+End Class
+
+Public Class StationPanelsTests
+    Implements IClassFixture(Of StationFrame)
+
+    Private ReadOnly F As StationFrame
+
+    Public Sub New(fixture As StationFrame)
+        F = fixture
+    End Sub
+
+    <Fact>
+    Public Sub Sta10ReadsTheIpSwitchConfigurationFromTheFrameAndResetsStatistics()
+        Directory.CreateDirectory(Path.Combine(F.Dir, "dev"))
+        File.WriteAllText(Path.Combine(F.Dir, "dev", "slot0_7"), "<?xml version=""1.0""?><Config><Port Index=""6""><VLAN mode=""access"" VID=""10"" PCP=""0""/></Port></Config>")
+        Dim m As frmManager = Nothing
+        Dim p As Sta10Panel = F.OpenSlot(0, m).GraphicPanel
+        Try
+            Dim x As Xml.XmlDocument = Raise(p, "ReadXmlData")
+            Assert.Equal("Config", x.DocumentElement.Name)
+            Assert.False(File.Exists(Path.Combine(F.Dir, "tmp", "MesConfig_slot0.xml")))
+            Raise(p, "btnResetStatistics_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Yes", F.LiveValue(0, "Reset Stat"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Hct4TakesNmeaOverLoopbackMulticastAndPlacesTheRemoteOnTheMap()
+        Dim ini As String = Path.Combine(GetAppDataFolder(), "127.0.0.1", "Slot2")
+        Directory.CreateDirectory(ini)
+        File.WriteAllText(Path.Combine(ini, "HCT.ini"), "Zoom=64" & vbCrLf & "CenterLat=45.3" & vbCrLf & "CenterLon=9.2" & vbCrLf & "NmeaPort=10110" & vbCrLf & "NmeaGroup=239.1.2.3" & vbCrLf & "Nmea=True" & vbCrLf)
+        For Each v In {({"Mode", "GPS"}), {"Local Lat", "4515.0000"}, {"Local Lat NS", "N"}, {"Local Long", "00910.0000"}, {"Local Long WE", "E"}, {"Remote Lat", "4530.0000"}, {"Remote Lat NS", "N"}, {"Remote Long", "00930.0000"}, {"Remote Long WE", "E"}, {"Slot Rx", "Slot 5"}, {"Slot Demod", "Slot 6"}, {"Speed Max", "6.0"}}
+            F.SetVar(2, v(0), "TEXT", "", v(1))
+        Next
+        Dim m As frmManager = Nothing
+        Dim p As HCT4Panel = F.OpenSlot(2, m).GraphicPanel
+        Try
+            p.SetSystem()
+            Using u As New Net.Sockets.UdpClient()
+                u.Client.SetSocketOption(Net.Sockets.SocketOptionLevel.IP, Net.Sockets.SocketOptionName.MulticastInterface, Net.IPAddress.Loopback.GetAddressBytes())
+                u.Client.SetSocketOption(Net.Sockets.SocketOptionLevel.IP, Net.Sockets.SocketOptionName.MulticastTimeToLive, 0)
+                Dim cs As Func(Of String, String) = Function(s) "$" & s & "*" & s.Aggregate(0, Function(a, c) a Xor AscW(c)).ToString("X2") & vbCrLf
+                Dim msg() As Byte = Text.Encoding.ASCII.GetBytes(cs("PKNID,1,U12") & cs("GPGGA,123519,4520.000,N,00920.000,E,1,08,0.9,545.4,M,46.9,M,,"))
+                For i = 1 To 20
+                    If p.GisControl.OtherPoints.Item(12) IsNot Nothing Then Exit For
+                    u.Send(msg, msg.Length, New Net.IPEndPoint(Net.IPAddress.Parse("239.1.2.3"), 10110))
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(100)
+                Next
+            End Using
+            Assert.NotNull(p.GisControl.OtherPoints.Item(12))
+            Raise(p.GisControl, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, p.GisControl.Width \ 2, p.GisControl.Height \ 2, 0))
+            Raise(p, "tsmiPlaceRemoteHere_Click", Nothing, EventArgs.Empty)
+            Assert.StartsWith("45", F.LiveValue(2, "Remote Lat"))
+            Assert.Equal("N", F.LiveValue(2, "Remote Lat NS"))
+        Finally
+            p.ClosingParent()
+            m.Close()
+        End Try
+    End Sub
+End Class

@@ -434,15 +434,9 @@ Public Class DvbPacketFilterPanel
             End If
         Next
 
-        For i As Integer = 0 To Passing.Count - 1
-            If ListPass.Items.Contains(Passing.Item(i)) = False Then ListPass.Items.Add(Passing.Item(i))
-            If ListFilter.Items.Contains(Passing.Item(i)) Then ListFilter.Items.Remove(Passing.Item(i))
-        Next
-
-        For i As Integer = 0 To Filtering.Count - 1
-            If ListFilter.Items.Contains(Filtering.Item(i)) = False Then ListFilter.Items.Add(Filtering.Item(i))
-            If ListPass.Items.Contains(Filtering.Item(i)) Then ListPass.Items.Remove(Filtering.Item(i))
-        Next
+        ' Both lists are refilled in one update each: item by item, 8192 PIDs take minutes.
+        ListPass.BeginUpdate() : ListPass.Items.Clear() : ListPass.Items.AddRange(Passing.Cast(Of Object).ToArray) : ListPass.EndUpdate()
+        ListFilter.BeginUpdate() : ListFilter.Items.Clear() : ListFilter.Items.AddRange(Filtering.Cast(Of Object).ToArray) : ListFilter.EndUpdate()
         _ParentSlotPanel.ParentManager.Enabled = True
         If UI Then dlgConnecting.Close()
     End Sub

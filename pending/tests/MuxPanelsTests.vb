@@ -1,0 +1,249 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports MyClasses
+Imports MyClasses.DTVStream
+Imports MyClasses.DTVStream.MPEGTables
+Imports MyClasses.DTVStream.DVBTables
+Imports MyClasses.DTVStream.Descriptors
+
+''' <summary>
+''' The stand-in frame with the second set of boards (slot 3 AMX, 5 CDC) and the T2 gateway in slot 8, two transport streams
+''' on the multiplexer's inputs 1 and 2, its mux manager version and output rate.
+''' </summary>
+Public Class MuxFrameFixture
+    Implements IDisposable
+
+    Public ReadOnly FtpPort As Integer = StandInFrameFixture.FreePort(), TelnetPort As Integer = StandInFrameFixture.FreePort(), SnmpPort As Integer = StandInFrameFixture.FreePort()
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-mux-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly _Process As Process
+
+    Public Sub New()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, 0, "b")) With {.UseShellExecute = False})
+        Dim f As New Mainframe("127.0.0.1")
+        f.Mfr2Compatibility.SNMP.Port = SnmpPort
+        For i As Integer = 1 To 240
+            If f.IsAlive(False) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        For Each d As String In {"tmp/user_ram", "user_flash"}
+            File.Copy(Path.Combine(root, "stubs/frame/sample", d, "menu/Current/slot8.txt"), Path.Combine(Dir, d, "menu/Current/slot8.txt"), True)
+            File.AppendAllText(Path.Combine(Dir, d, "menu/Current/slot3.txt"), "VAR" & vbTab & "Settings" & vbTab & "Output Rate" & vbTab & "CONTINUOUS" & vbTab & "R" & vbTab & "-1" & vbTab & "Mb/s" & vbTab & "0;200;0.001;3" & vbTab & "38.000" & vbLf)
+        Next
+        For Each slot As Integer In {3, 5}
+            Directory.CreateDirectory(Path.Combine(Dir, "mnt/slot" & slot))
+            File.WriteAllText(Path.Combine(Dir, "mnt/slot" & slot & "/version"), "mux_1_30 2026" & vbLf)
+        Next
+        WriteInput(1, {101, 102})
+        WriteInput(2, {201})
+    End Sub
+
+    ''' <summary>The input's tables (PAT, PMTs, SDT) as the board writes TableIn (256-byte records, byte pairs swapped) and its PID meter.</summary>
+    Private Sub WriteInput(ByVal n As Integer, ByVal programs As UInt16())
+        Dim s As New OutputStream
+        s.PAT.TransportStreamId = 7
+        For Each pn As UInt16 In programs
+            Dim p As New PMT With {.PID = CUShort(800 + pn), .ProgramNumber = pn}
+            p.PCR.PID = CUShort(pn * 10)
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = CUShort(pn * 10)})
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H4, .ElementaryPID = CUShort(pn * 10 + 1)})
+            s.PMTs.Add(p)
+            s.PAT.AssociationTable.Add(pn, p.PID)
+            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = pn}
+            sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service " & pn))
+            s.SDT.Services.Add(sv)
+        Next
+        s.SDT.TransportStreamId = 7
+        s.SDT.OriginalNetworkId = 318
+        s.BuildPacketsStream()
+        Dim table As New MemoryStream, meter As New MemoryStream
+        For Each p As Packet In s.Packets
+            Dim b As Byte() = p.GetBytes, r(255) As Byte
+            For j As Integer = 0 To 187 Step 2
+                r(j) = b(j + 1) : r(j + 1) = b(j)
+            Next
+            table.Write(r, 0, 256)
+        Next
+        For Each pid As Integer In s.PMTs.Cast(Of PMT).SelectMany(Function(p) {CInt(p.PID), p.PCR.PID, p.PCR.PID + 1}).Concat({0, 17})
+            Dim c As Integer = If(pid < 100, 300, 3000)
+            meter.Write(New Byte() {c And &HFF, (c >> 8) And &HFF, ((pid And &H3F) << 2), &H80 Or ((pid >> 8) << 2) Or ((pid >> 6) And 3)}, 0, 4)
+        Next
+        meter.Write(New Byte(3) {}, 0, 4)
+        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot3/TableIn" & n), table.ToArray)
+        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot3/PidMeter" & n), meter.ToArray)
+    End Sub
+
+    ''' <summary>Opens the manager as the program does, as root, with remote menus only.</summary>
+    Public Function OpenManager() As frmManager
+        Common.LoggedUser = New EKSecurity.User With {.Username = "root", .Password = "root"}
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
+        Dim m As New frmManager(Nothing, gm, False)
+        m.tsbDebugMode.Checked = True
+        Assert.True(m.Show())
+        Return m
+    End Function
+
+    Public Function Flash(ByVal slot As Integer) As String()
+        Return Directory.GetFiles(Path.Combine(Dir, "user_flash/mux/slot" & slot)).Select(Function(x) Path.GetFileName(x)).ToArray
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _Process.HasExited Then _Process.Kill()
+        _Process.WaitForExit()
+        If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+    End Sub
+End Class
+
+Public Class MuxPanelsTests
+    Implements IClassFixture(Of MuxFrameFixture)
+
+    Private ReadOnly F As MuxFrameFixture
+
+    Public Sub New(fixture As MuxFrameFixture)
+        F = fixture
+    End Sub
+
+    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Answers the message boxes (Yes or OK) while the panels work.</summary>
+    Private Shared Function AnswerBoxes() As Timer
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is MyControls.CMessageBox OrElse x.GetType.Name.Contains("MessageBox")).ToList
+                                   Dim b = AllControls(box).OfType(Of Button).FirstOrDefault(Function(x) x.Text = "Yes" OrElse x.Text = "OK")
+                                   If b IsNot Nothing Then b.PerformClick() Else box.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function Field(Of T)(ByVal o As Object, ByVal name As String) As T
+        Return CType(o.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
+    End Function
+
+    Private Function Slot(ByVal m As frmManager, ByVal n As Integer) As SlotPanel
+        Return m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = n)
+    End Function
+
+    <Fact>
+    Public Sub ServicesDroppedOnTheOutputAreAppliedAndReadBack()
+        Dim t = AnswerBoxes()
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Slot(m, 3).MuxPanel
+            mp.SetSystem()
+            Assert.Equal(2, mp.ASI1InputSW.InputStream.PMTs.Count)
+            Dim in1 = mp.ASI1InputSW.InputStream, in2 = mp.ASI2InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in1.PMTs.GetByProgramN(101)(0), in1))
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in2.PMTs.GetByProgramN(201)(0), in2))
+            ' Apply first asks for the output tables: terrestrial, Italy, network 12300, TS 5, channel 21.
+            mp.btnApply.PerformClick()
+            Dim tb = Field(Of DvbOutputTables)(mp, "_pnlDvbOutTables")
+            Assert.True(tb.Visible)
+            tb.SystemType = DvbOutputTables.SystemTypes.Terrestrial
+            tb.cmbCountries.SelectedItem = "ITALY"
+            tb.nudNetworkIdT.Value = 12300
+            tb.cmbNetworkType.SelectedIndex = 0
+            tb.nudTransportStreamIdT.Value = 5
+            tb.cmbChannelNumber.SelectedIndex = 8
+            For Each cb In {tb.cmbModulationT, tb.cmbTxMode, tb.cmbFecHP, tb.cmbGuardInterval, tb.cmbHierarchical, tb.cmbOtherFrequency}
+                cb.SelectedIndex = 0
+            Next
+            tb.btnOK.PerformClick()
+            Assert.Contains("TableOut", F.Flash(3))
+            Assert.Contains("Remap2", F.Flash(3))
+        Finally
+            m.Close()
+        End Try
+        ' A new manager reads the output back: the two services, from their inputs.
+        Dim m2 = F.OpenManager()
+        Try
+            Dim mp2 As MuxPanel = Slot(m2, 3).MuxPanel
+            mp2.SetSystem()
+            Assert.Equal({"101 ASI 1", "201 ASI 2"}, mp2.OutputSW.OutputStream.PMTs.Cast(Of PMT).Select(Function(p) p.ProgramNumber & " " & p.Tag.From).ToArray)
+            Assert.Equal(12300, CInt(Field(Of DvbOutputTables)(mp2, "_pnlDvbOutTables").NetworkId))
+        Finally
+            m2.Close()
+            t.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SiTablesUploadedAreDownloadedAndSaved()
+        Dim t = AnswerBoxes()
+        Dim m = F.OpenManager()
+        Try
+            Dim p As SiTablePanel = Slot(m, 5).SiTablePanel
+            p.Download()
+            p.tsbAddProgram.PerformClick()
+            p.tsbAddProgram.PerformClick()
+            p.chkPAT.Checked = True : p.chkSDT.Checked = True : p.chkNIT.Checked = True
+            p.tsbUpload.PerformClick()
+            Dim back As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            back.Download()
+            Assert.Equal({"Prog. 1", "Prog. 2", "SI Tables"}, back.TabControl1.TabPages.Cast(Of TabPage).Select(Function(x) x.Text).ToArray)
+            ' The delivery file carries the chosen country (Italy, 380).
+            Assert.Equal({1, &H21, &H7C, 1, &H7C}, File.ReadAllBytes(Path.Combine(F.Dir, "user_flash/mux/slot5/delivery")).Select(Function(b) CInt(b)).ToArray)
+            Dim file As String = Path.Combine(F.Dir, "tables.ts")
+            back.Save(file)
+            Dim opened As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            opened.Open(file)
+            Assert.Equal(3, opened.TabControl1.TabPages.Count)
+        Finally
+            m.Close()
+            t.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FilteredPidsAreUploadedAndReadBack()
+        Dim t = AnswerBoxes()
+        Dim m = F.OpenManager()
+        Try
+            Dim p = Field(Of DvbPacketFilterPanel)(Slot(m, 5), "_DvbPacketFilterPanel")
+            p.Download(True)
+            p.btnPassAll.PerformClick()
+            p.nudFilter.Value = 200 : p.btnFilter.PerformClick()
+            p.tsbUpload.PerformClick()
+            Threading.Thread.Sleep(1500)
+            Dim back As New DvbPacketFilterPanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            back.Download(False)
+            Assert.Equal({200, 8191}, back.ListFilter.Items.Cast(Of Integer).ToArray)
+        Finally
+            m.Close()
+            t.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TableOutWithTransmittersIsUploadedAndReadBackUnchanged()
+        Dim t = AnswerBoxes()
+        Dim m = F.OpenManager()
+        Try
+            Dim gtw = CType(Slot(m, 8).GraphicPanel, GTW2Panel)
+            Dim p = Field(Of TableOutPanel)(gtw, "pnlTableOut")
+            p.Show()
+            Assert.True(p.IsShown)
+            Dim add = GetType(IndividualAddressingPanel).GetMethod("btnAdd_Click", BindingFlags.NonPublic Or BindingFlags.Instance)
+            add.Invoke(p.IndividualAddressingPanel1, {Nothing, EventArgs.Empty})
+            add.Invoke(p.IndividualAddressingPanel1, {Nothing, EventArgs.Empty})
+            p.IndividualAddressingPanel1.Items(1).chkPower.Checked = True
+            p.IndividualAddressingPanel1.Items(1).nudPower.Value = 12
+            Assert.True(p.btnApply.Enabled)
+            p.btnApply.PerformClick()
+            Threading.Thread.Sleep(1500)
+            Assert.Contains("TableOut", F.Flash(8))
+            Dim back As New TableOutPanel(Slot(m, 8))
+            m.Controls.Add(back)
+            back.Show()
+            Assert.Equal(p.IndividualAddressingPanel1.GetData, back.IndividualAddressingPanel1.GetData)
+        Finally
+            m.Close()
+            t.Stop()
+        End Try
+    End Sub
+End Class

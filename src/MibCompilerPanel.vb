@@ -184,7 +184,8 @@ Public Class MibCompilerPanel
         Dim sFile As String = Nothing
         For Each li As MyClasses.Communicationprotocols.FtpClient.FtpListItem In ls
             ' Only the first matching file in the list is used.
-            If li.Name.StartsWith("SnmpVirtualSlotDataBase_") Then
+            ' The SMS panel's database (_SMS) is not a MIB.
+            If li.Name.StartsWith("SnmpVirtualSlotDataBase_") AndAlso li.Name <> "SnmpVirtualSlotDataBase_SMS" Then
                 sFile = li.Name
                 Exit For
             End If
@@ -1332,7 +1333,7 @@ error2:
         If Not _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
 error3:
             Try
-                _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
             Catch ex As Exception
                 dlg.Close()
                 _ParentManager.EnableMenu()
@@ -1417,7 +1418,7 @@ nn:
         End If
 
         Try
-            File.Copy(Application.StartupPath & "\SnmpVirtualSlotDataBase_MC", FolderBrowserDialog1.SelectedPath & "\SnmpVirtualSlotDataBase_" & enteredName, True)
+            File.Copy(Common.GetAppDataFolder() & "\SnmpVirtualSlotDataBase_MC", FolderBrowserDialog1.SelectedPath & "\SnmpVirtualSlotDataBase_" & enteredName, True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try

@@ -653,7 +653,7 @@ Public Class NewMibCompilerPanel
             If Not _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
                 Do
                     Try
-                        _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                        _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
                     Catch ex As Exception
                         dlg.Close()
                         _ParentManager.EnableMenu()

@@ -251,7 +251,7 @@ Tryagain:
 
         If mnf.Mfr2Compatibility.Telnet.PrimarySession.Connected = False Then
             Try
-                mnf.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Mfr2SyremexPassword)
+                mnf.Mfr2Compatibility.Telnet.PrimarySession.Connect(SyremexUsername, Mfr2SyremexPassword)
             Catch ex12 As Exception
                 CMessageBox.Show(ex12.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 dlg.Close()

@@ -160,7 +160,7 @@ retry2:
                 Dim value As String = line.Split("=")(1).Trim
                 If value = "yes" Then
                     chkEnabled.Checked = True
-                    rdbAllAlarms.Checked = False
+                    rdbAllAlarms.Checked = True
                 ElseIf value = "trap" Then
                     chkEnabled.Checked = True
                     rdbUserAlarms.Checked = True
@@ -205,11 +205,10 @@ retry:
             End Try
             Dim vsfFileName As String
             For Each item In fileList
-                If item.Name.StartsWith("SnmpVirtualSlotDataBase_") Then
-                    vsfFileName = item.Name
-                    Exit For
-                End If
+                ' Its own database (_SMS) first, else the first one there is.
+                If item.Name = "SnmpVirtualSlotDataBase_SMS" OrElse (vsfFileName Is Nothing AndAlso item.Name.StartsWith("SnmpVirtualSlotDataBase_")) Then vsfFileName = item.Name
             Next
+            If vsfFileName Is Nothing Then GoTo skip
 retry1:
             Try
                 _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadFile("/user_flash/SnmpDataBase/" & vsfFileName, GetAppDataFolder() & "\" & vsfFileName, True)
@@ -1397,7 +1396,7 @@ skip:
 
                     Application.DoEvents()
 
-                    If Not bTarFileExists Then
+                    If bTarFileExists Then
                         Exit While
                     End If
                 End While

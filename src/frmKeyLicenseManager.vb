@@ -73,7 +73,7 @@ Public Class frmKeyLicenseManager
         With ParentManager.ParentMainframe.AssociatedFrame
             If .Mfr2Compatibility.Telnet.PrimarySession.Connected = False Then
                 Try
-                    .Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
+                    .Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
                 Catch ex As Exception
                     CMessageBox.Show(ex.Message, "")
                     GoTo Finish

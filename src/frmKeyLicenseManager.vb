@@ -330,6 +330,16 @@ Finish:
                 GoTo Finish
             End Try
 
+            ' Reading closed the session.
+            If .Mfr2Compatibility.Telnet.PrimarySession.Connected = False Then
+                Try
+                    .Mfr2Compatibility.Telnet.PrimarySession.Connect(Common.SyremexUsername, Common.Mfr2SyremexPassword)
+                Catch ex As Exception
+                    CMessageBox.Show(ex.Message, "")
+                    GoTo Finish
+                End Try
+            End If
+
             Try
                 .Mfr2Compatibility.Telnet.PrimarySession.Write("reset_all", 5000)
             Catch ex As Exception
@@ -345,6 +355,10 @@ Finish:
                 address = 16515072
 
                 board = 0
+            Else
+                ' The key table's flash address is known only for DTX/2 boards.
+                CMessageBox.Show("Writing keys is not supported on this board.", "")
+                GoTo Finish
             End If
 
             .Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("spiflash -w /tmp/dsp_lut.bin -o 0x" & Hex(address) & " /dev/qspi_slot" & brdNum & "_" & board, 30000)

@@ -25,6 +25,8 @@ Public Class ConditionBuilderPanel
         _ParentManager = parent
 
         Dim f = _ParentManager.ParentMainframe.AssociatedFrame
+        ' A module field: another frame's panel may have set it.
+        Enable_Delay_CbAlarm_Visible = False
 
         If Not f.UseEmp AndAlso Not f.SwRev.IsEmpty AndAlso
            Not f.MainBoard.Variables("CB Info") Is Nothing Then

@@ -140,4 +140,56 @@ PidSearchDone:
     End Sub
 
 
+    ''' <summary>
+    ''' Called when the slot's menu is refreshed. Every input is read again from the frame; the first
+    ''' call also reads the mux manager version, the output rate and the current output.
+    ''' </summary>
+    Public Sub SetSystem()
+        For i As Integer = 0 To InputCount - 1
+            CType(TabStrip1.Items(i).Tag, InputTag).GoodInput = True
+            CType(TabStrip1.Items(i).Tag, InputTag).RefreshInput = True
+        Next
+        If Not _FirstLoopCompleted Then
+            Try
+                GetMuxManagerVersion()
+            Catch ex As Exception
+                MuxManagerVersion = New FirmwareRevision("0.0")
+            End Try
+            lblMuxManagerVersion.Text = "Mux Manager " & MuxManagerVersion.ToString()
+            Dim rate = MFR.GetBoard(_ParentSlotPanel.BoardLocation).Variables.Find(Function(v) v.Name = "Output Rate")
+            txtOutputRate.Text = If(rate Is Nothing, "0", rate.CurrentValue.TrimStart("!"c)) & " Mb/s"
+        End If
+        RefreshOutputRates = True
+        RefreshInputs()
+        If Not _FirstLoopCompleted Then
+            _FirstLoopCompleted = True
+            ' ATSC when an input carries ATSC tables, DVB otherwise.
+            Dim Atsc As Boolean = Enumerable.Range(0, InputCount).Any(Function(i) GetInputSW(i).InputStream.MGT IsNot Nothing)
+            SetStandard(If(Atsc, DTVStream.DTVStandard.ATSC, DTVStream.DTVStandard.DVB))
+            dlgStatus = New dlgStatus
+            dlgStatus.Show(Me)
+            RetrieveOutput(dlgStatus, Nothing)
+            dlgStatus.Close()
+            SetOutTablesFromOutput()
+        End If
+    End Sub
+
+    ''' <summary>The output-table panels start from the output and the delivery file read from the frame.</summary>
+    Private Sub SetOutTablesFromOutput()
+        Dim Out As DTVStream.OutputStream = OutputSW.OutputStream
+        If OutputSW.Standard = DTVStream.DTVStandard.ATSC Then
+            If Out.TVCT IsNot Nothing Then pnlAtscOutTables.TransportStreamId = Out.TVCT.TransportStreamId
+            Exit Sub
+        End If
+        pnlDvbOutTables.Reset()
+        If DeliveryType <> MuxDeliveryType.Undefined Then pnlDvbOutTables.SystemType = DeliveryType
+        pnlDvbOutTables.SetCountry(CountryCode)
+        If Out.NIT IsNot Nothing Then pnlDvbOutTables.SetPhysicalFromTable(Out.NIT)
+        If pnlDvbOutTables.SystemType = DvbOutputTables.SystemTypes.NotYetDefined Then Exit Sub
+        pnlDvbOutTables.GenerateNIT = Out.NIT IsNot Nothing AndAlso Out.NIT.IsCompleted
+        pnlDvbOutTables.NetworkId = If(pnlDvbOutTables.GenerateNIT, Out.NIT.NetworkId, OnlyPatOrigNetworkId)
+        pnlDvbOutTables.OriginalNetworkId = If(Out.SDT IsNot Nothing AndAlso Out.SDT.IsCompleted, Out.SDT.OriginalNetworkId, OnlyPatOrigNetworkId)
+        If Out.PAT IsNot Nothing Then pnlDvbOutTables.TransportStreamId = Out.PAT.TransportStreamId
+    End Sub
+
 End Class

@@ -193,8 +193,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 ' case.
                 If SfpRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                     SfpRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                    SfpRxInterfaces(i).VCVisible = True
                 End If
+                SfpRxInterfaces(i).VCVisible = True
             End If
         Next
 
@@ -206,8 +206,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             Else
                 If SfpTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                     SfpTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                    SfpTxInterfaces(i).VCVisible = True
                 End If
+                SfpTxInterfaces(i).VCVisible = True
             End If
         Next
 
@@ -229,10 +229,10 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                            IntRxInterfaces(i).VCVisible = True
                             IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                            IntTxInterfaces(i).VCVisible = True
                         End If
+                        IntRxInterfaces(i).VCVisible = True
+                        IntTxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -245,8 +245,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                            IntRxInterfaces(i).VCVisible = True
                         End If
+                        IntRxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -257,8 +257,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-                            IntTxInterfaces(i).VCVisible = True
                         End If
+                        IntTxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -275,8 +275,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 Else
                     If IntRxInterfaces(i).VCText <> "VC" & CurrentVCValue Then
                         IntRxInterfaces(i).VCText = "VC" & CurrentVCValue
-                        IntRxInterfaces(i).VCVisible = True
                     End If
+                    IntRxInterfaces(i).VCVisible = True
                 End If
             Next
 
@@ -286,8 +286,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             Else
                 If IntTxInterfaces(0).VCText <> "VC" & Int4CurrentVCValue Then
                     IntTxInterfaces(0).VCText = "VC" & Int4CurrentVCValue
-                    IntTxInterfaces(0).VCVisible = True
                 End If
+                IntTxInterfaces(0).VCVisible = True
             End If
 
         End If
@@ -331,8 +331,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             Else
                 If pnlDmaInVC.Text <> "VC" & DmaInVCValue Then
                     pnlDmaInVC.Text = "VC" & DmaInVCValue
-                    pnlDmaInVC.Visible = True
                 End If
+                pnlDmaInVC.Visible = True
             End If
 
         End If
@@ -463,6 +463,43 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         sender.PortCursor = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' While dragging, a click on a free input that accepts the dragged output routes it there;
+    ''' otherwise a click on a connected input releases it ("None"). The router variable is named
+    ''' after the input port and holds the name of its source output.
+    ''' </summary>
+    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If MyBase.ReadOnly Then Exit Sub
+        Dim source As String = Nothing
+        If Connecting Then
+            If sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then source = ConnectingOutput.PortName
+        ElseIf sender.ConnectionFrom <> "None" Then
+            source = "None"
+        End If
+        If source Is Nothing Then Exit Sub
+        sender.HideToolTip()
+        Dim currentBoard As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
+        Try
+            currentBoard.Variables(sender.PortName).Set(source, True)
+            If Connecting Then ConnectingOutput.Connected = True
+        Catch ex As Exception
+            MyControls.CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ''' <summary>
+    ''' The Set button of an interface opens the settings of the submenu named after it.
+    ''' </summary>
+    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
+        ShowSetPanel(sender.PortName & " In", sender.InterfaceName)
+    End Sub
+
+    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
+        ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
+    End Sub
+
 #End Region
 
 #Region "Escape Connecting"
@@ -574,6 +611,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             If input.ConnectionFrom = "None" Then
                 input.PortColor = Color.Transparent
             Else
+                LinkingOutput = Nothing
                 For Each output As OutputPort In OutputPorts
                     If output.PortName = input.ConnectionFrom Then LinkingOutput = output : Exit For
                 Next

@@ -461,7 +461,8 @@ Public Class SlotPanel
                 ' DTX/2-T2.
                 If Not _DebugMode AndAlso boardName = "EK-DTX/2-T2" AndAlso New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("10.2")) Then
                     ' new graphic panel
-                    _GraphicPanel = New DTX2T2Panel(Me)
+                    ' DSP 11 and later add the BASE/LITE profiles.
+                    _GraphicPanel = If(New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.0")), CType(New DTX2T2PanelRev11(Me), GraphicPanel), New DTX2T2Panel(Me))
                     _GraphicPanel.ReadOnly = _ReadOnly
                     Try
                         _GraphicPanel.SetSystem()
@@ -1213,6 +1214,15 @@ finish:
 
         End If
 
+    End Sub
+
+    ''' <summary>The pencil asks for a new label; the manager keeps it in the frame's user labels.</summary>
+    Private Sub pctEditSlotLabel_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If _ReadOnly Then Exit Sub
+        Dim label As String = InputBox("Slot label:", _ParentManager.Text, SlotLabel).Trim
+        If label = "" OrElse label = SlotLabel Then Exit Sub
+        SlotLabel = label
+        RaiseEvent SlotLabelChanged(Me)
     End Sub
 
 #Region " Clear slot button "

@@ -16,10 +16,11 @@ Public Class dlgSecurityManagement
         Next
     End Sub
 
-    Private Sub dgvUsers_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgvUsers.RowsAdded
+    Private Sub dlgSecurityManagement_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The user types are spelled Admin/Operator as well as Full/Read; the grid offers Full/Read.
-        For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
-            Dim Cell As DataGridViewCell = dgvUsers.Rows(i).Cells("AccessType")
+        If Not Visible Then Exit Sub
+        For Each row As DataGridViewRow In dgvUsers.Rows
+            Dim Cell As DataGridViewCell = row.Cells("AccessType")
             If CStr(Cell.Value) = "Admin" Then
                 Cell.Value = "Full"
             ElseIf CStr(Cell.Value) = "Operator" Then
@@ -38,8 +39,8 @@ Public Class dlgSecurityManagement
             Dim Problem As String = Nothing
             If String.IsNullOrEmpty(Name) OrElse String.IsNullOrEmpty(CStr(row.Cells("Password").Value)) Then
                 Problem = "Every user needs a username and a password."
-            ElseIf Names.Contains(Name) Then
-                Problem = "The username """ & Name & """ is used more than once."
+            ElseIf Names.Contains(Name) OrElse Name = SyremexUsername Then
+                Problem = "The username """ & Name & """ is already taken."
             End If
             If Problem IsNot Nothing Then
                 MsgBox(Problem, MsgBoxStyle.Exclamation)

@@ -91,6 +91,19 @@ Public Class FramePanelsTests
     End Sub
 
     <Fact>
+    Public Sub SnmpPanelMibTreeGeneratesTheFramesOids()
+        Dim p As New SnmpPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        p.MakeMibTree()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "panels-" & Guid.NewGuid.ToString("N") & ".mib")
+        NewMIB.Create(file, p.trvMIB.Nodes(0).Nodes)
+        Dim mib As String = IO.File.ReadAllText(file)
+        IO.File.Delete(file)
+        ' Slot 1 is node 3 of the frame's OIDs; its DSP variable, second in its file, is part 4.
+        Assert.Contains("slot1 OBJECT IDENTIFIER ::= { ekMfr 3 }", mib)
+        Assert.Contains("::= { slot1 4 }", mib)
+    End Sub
+
+    <Fact>
     Public Sub IndividualAddressingKeepsTheTransmitterRecordsAndLabels()
         Dim data(63) As Byte
         ' TX 7: time offset -12.3 µs and MISO group 2; TX 9: power 43.5 dBm and cell id 300.
@@ -142,11 +155,11 @@ Public Class FramePanelsTests
         Assert.Equal("258=North" & vbLf, Text.Encoding.UTF8.GetString(_Frame.DownloadFile("/user_flash/mux/slot1/TxLabels")))
     End Sub
 
-    ''' <summary>Clicks OK on a dialog, closing any message box it opens; returns the dialog's result.</summary>
+    ''' <summary>Clicks OK on a dialog, closing the message box it opens (captioned as the dialog); returns the dialog's result.</summary>
     Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).ToList
+                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).Where(Function(b) b.Text = dlg.Text).ToList
                                    f.Close()
                                Next
                            End Sub

@@ -9,7 +9,7 @@ Public Class LoggerPanel
     '*
     '* Sites Collection
     '*
-    Friend Sites As SiteCollection
+    Public Sites As SiteCollection
 
     '*
     '* SNMP Buffer

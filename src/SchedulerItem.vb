@@ -152,7 +152,7 @@ Public Class SchedulerItem
         nudValue.Enabled = False
         chkEnabled.Enabled = False
 
-        Dim lSiteIndex As Integer = frmMain.Sites.GetIndexOf(cmbSite.SelectedItem)
+        Dim lSiteIndex As Integer = frmMain.Sites.GetIndexOf(CType(Me.ParentForm, frmScheduler).SiteList(cmbSite.SelectedIndex))
         Dim lSite As Site = frmMain.Sites(lSiteIndex)
         mfr = lSite.GraphicEquipments(lSite.GraphicEquipments.IndexOf(cmbMainframe.SelectedItem))
         cmbSlot.Items.Add("Main (" & mfr.AssociatedFrame.MainBoard.BoardName & ")")

@@ -187,6 +187,22 @@ Namespace Global.LogViewer
         End Sub
 #End Region
 
+#Region "Balloon"
+        Private _Balloon As New ToolTip With {.IsBalloon = True}
+
+        ''' <summary>A click on the time line shows the date under the cursor in a balloon.</summary>
+        Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
+            MyBase.OnMouseClick(e)
+            If e.Button = MouseButtons.Left AndAlso e.X >= LabelWidth Then
+                _Balloon.Show(XToDate(e.X).ToString("yyyy/MM/dd HH:mm:ss"), Me, e.X, e.Y)
+            End If
+        End Sub
+
+        Public Sub CloseBaloon()
+            _Balloon.Hide(Me)
+        End Sub
+#End Region
+
 #Region "Drawing"
         Private Shared Function IsQuiet(ByVal value As String) As Boolean
             Dim v As String = value.ToLowerInvariant()

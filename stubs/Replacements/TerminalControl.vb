@@ -146,6 +146,12 @@ Namespace WalburySoftware
             Return s
         End Function
 
+        ''' <summary>Sends text to the session; throws when the session is closed, so a caller can probe it.</summary>
+        Public Sub WriteString(ByVal text As String)
+            If _Stream Is Nothing OrElse Not IsConnected Then Throw New InvalidOperationException("The terminal is not connected.")
+            Send(_Stream, Encoding.UTF8.GetBytes(text))
+        End Sub
+
         Private Shared Sub Send(ByVal stream As NetworkStream, ByVal data() As Byte)
             SyncLock stream
                 stream.Write(data, 0, data.Length)

@@ -59,6 +59,14 @@ Public Class SlotPanel
         ENx
         AMX
         PST
+        ' Board kinds the SI table and packet filter panels also test for; SlotPanel gives them none of these.
+        MuxManagerV3
+        ETM
+        DVB_ASI
+        SEE
+        IDS
+        REG
+        UDP
     End Enum
 
     Public Sub New(ByVal parent As frmManager, ByVal boardLocation As Board.BoardLocation)

@@ -188,10 +188,10 @@ Public Class MuxPanelsTests
             Assert.Equal({"Prog. 1", "Prog. 2", "SI Tables"}, back.TabControl1.TabPages.Cast(Of TabPage).Select(Function(x) x.Text).ToArray)
             ' The delivery file carries the chosen country (Italy, 380).
             Assert.Equal({1, &H21, &H7C, 1, &H7C}, File.ReadAllBytes(Path.Combine(F.Dir, "user_flash/mux/slot5/delivery")).Select(Function(b) CInt(b)).ToArray)
-            Dim file As String = Path.Combine(F.Dir, "tables.ts")
-            back.Save(file)
+            Dim tablesFile As String = Path.Combine(F.Dir, "tables.ts")
+            back.Save(tablesFile)
             Dim opened As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
-            opened.Open(file)
+            opened.Open(tablesFile)
             Assert.Equal(3, opened.TabControl1.TabPages.Count)
         Finally
             m.Close()

@@ -268,7 +268,7 @@ Public Class StationPanelsTests
         Dim ini As String = Path.Combine(GetAppDataFolder(), "127.0.0.1", "Slot2")
         Directory.CreateDirectory(ini)
         File.WriteAllText(Path.Combine(ini, "HCT.ini"), "Zoom=64" & vbCrLf & "CenterLat=45.3" & vbCrLf & "CenterLon=9.2" & vbCrLf & "NmeaPort=10110" & vbCrLf & "NmeaGroup=239.1.2.3" & vbCrLf & "Nmea=True" & vbCrLf)
-        For Each v In {({"Mode", "GPS"}), {"Local Lat", "4515.0000"}, {"Local Lat NS", "N"}, {"Local Long", "00910.0000"}, {"Local Long WE", "E"}, {"Remote Lat", "4530.0000"}, {"Remote Lat NS", "N"}, {"Remote Long", "00930.0000"}, {"Remote Long WE", "E"}, {"Slot Rx", "Slot 5"}, {"Slot Demod", "Slot 6"}, {"Speed Max", "6.0"}}
+        For Each v In {New String() {"Mode", "GPS"}, New String() {"Local Lat", "4515.0000"}, New String() {"Local Lat NS", "N"}, New String() {"Local Long", "00910.0000"}, New String() {"Local Long WE", "E"}, New String() {"Remote Lat", "4530.0000"}, New String() {"Remote Lat NS", "N"}, New String() {"Remote Long", "00930.0000"}, New String() {"Remote Long WE", "E"}, New String() {"Slot Rx", "Slot 5"}, New String() {"Slot Demod", "Slot 6"}, New String() {"Speed Max", "6.0"}}
             F.SetVar(2, v(0), "TEXT", "", v(1))
         Next
         Dim m As frmManager = Nothing

@@ -1,0 +1,228 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports MyClasses
+
+''' <summary>
+''' The frame manager's tools (issue 19), each opened from the advanced tool strip on the frame
+''' stand-in of ManagerFrameFixture (FrameManagerTests.vb). Message boxes are answered Yes, else
+''' Cancel, else OK; dlgNewUser is filled from NewUser.
+''' </summary>
+Public Class ToolsPanelsTests
+    Implements IClassFixture(Of ManagerFrameFixture)
+
+    Private ReadOnly F As ManagerFrameFixture
+    Private Shared NewUser As String()
+    Private Shared ReadOnly Answerer As New Timer With {.Interval = 200}
+
+    Shared Sub New()
+        AddHandler Answerer.Tick, AddressOf Answer
+        Answerer.Start()
+    End Sub
+
+    Public Sub New(fixture As ManagerFrameFixture)
+        F = fixture
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    Private Shared Sub Answer(sender As Object, e As EventArgs)
+        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not fm.Visible Then Continue For
+            If TypeOf fm Is dlgNewUser Then
+                Dim d As dlgNewUser = fm
+                If NewUser Is Nothing Then d.DialogResult = DialogResult.Cancel : Continue For
+                d.txtUsername.Text = NewUser(0) : d.txtPassword1.Text = NewUser(1) : d.txtPassword2.Text = NewUser(1)
+                d.rdbRestricted.Checked = NewUser(2) = "R" : d.rdbFull.Checked = NewUser(2) <> "R"
+                NewUser = Nothing
+                d.OK_Button.PerformClick()
+                If d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.OK
+            ElseIf fm.GetType.Name.Contains("MessageBox") Then
+                Dim b As Button = AllControls(fm).OfType(Of Button).OrderBy(Function(x) Array.IndexOf({"Yes", "Cancel", "OK"}, x.Text)).FirstOrDefault(Function(x) x.Text = "Yes" OrElse x.Text = "Cancel" OrElse x.Text = "OK")
+                If b IsNot Nothing Then b.PerformClick() Else fm.Close()
+            End If
+        Next
+    End Sub
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ParamArray args As Object())
+        o.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, If(args.Length = 0, {Nothing, EventArgs.Empty}, args))
+    End Sub
+
+    Private Function FrameFile(ByVal path As String) As String
+        Return File.ReadAllText(IO.Path.Combine(F.Dir, path.TrimStart("/"c)))
+    End Function
+
+    Private Function OpenTool(Of T As Control)(ByVal m As frmManager, ByVal button As String) As T
+        m.tsbShowAdvancedTools.PerformClick()
+        DirectCast(GetType(frmManager).GetProperty(button, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(m), ToolStripItem).PerformClick()
+        Return m.Controls.OfType(Of T).Single
+    End Function
+
+    <Fact>
+    Public Sub ConditionBuilderWritesRangeValueAndTextConditionsAndReadsThemBack()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim p As ConditionBuilderPanel = OpenTool(Of ConditionBuilderPanel)(m, "tsbConditionBuilder")
+            p.tsbNewItem.PerformClick()
+            Dim item As ConfigurationItem = p.Conditions(0)
+            item.cmbSlot.SelectedIndex = item.cmbSlot.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith("Slot 1"))
+            item.cmbVariable.SelectedItem = "Tx Freq"
+            item._ConditionItems(0).IsForced = True
+            item._ConditionItems(0).nudValue.Value = 5
+            Dim sources As String() = {"Meas En", "Bw", "Rot"}
+            For k As Integer = 1 To 3
+                item.AddCondition()
+                Dim row As ConditionItem = item._ConditionItems(k)
+                row.cmbSrcSlot.SelectedIndex = item.cmbSlot.SelectedIndex
+                row.cmbSrcVariable.SelectedItem = sources(k - 1)
+                row.nudValue.Value = k * 10
+            Next
+            item._ConditionItems(1).cmbSrcValue.SelectedItem = "On"
+            item._ConditionItems(2).nudFrom.Value = 1 : item._ConditionItems(2).nudTo.Value = 2.5D
+            item._ConditionItems(3).txtSrcValue.Text = "abc"
+            p.btnApply.PerformClick()
+            Dim rows As String() = FrameFile("/user_flash/SnmpDataBase/SnmpEkDataBase_m2.txt").Split(ChrW(10)).Where(Function(l) l.StartsWith("[")).Select(Function(l) l.Replace(" ", "")).ToArray
+            Assert.Equal({"[NULL][NULL][FORCE][FORCE][Slot1][TxFreq][5.0][]",
+                          "[Slot1][MeasEn][On][NULL][Slot1][TxFreq][10.0][]",
+                          "[Slot1][Bw][NULL][1.0,2.5][Slot1][TxFreq][20.0][]",
+                          "[Slot1][Rot][abc][NULL][Slot1][TxFreq][30.0][]"}, rows)
+            ' Read back: one item, its forced row first.
+            p.Download()
+            Assert.Equal(1, p.Conditions.Count)
+            Assert.Equal(4, p.Conditions(0)._ConditionItems.Count)
+            Assert.Equal("abc", p.Conditions(0)._ConditionItems(3).txtSrcValue.Text)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrapCompilerAppliesATrapToTheFrame()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim p As NewMibCompilerPanel = OpenTool(Of NewMibCompilerPanel)(m, "tsbMIBCompiler")
+            Dim v As TreeNode = p.trvTrapMib.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "slot1").Nodes(2)
+            Invoke(p, "trvTrap_DragDrop", p.trvTrap, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            p.txtThreshold.Text = "1"
+            p.lstIpAddresses.Items.Add("127.0.0.1")
+            p.chkTrapServiceEnable.Checked = True
+            Invoke(p, "btnApply_Click")
+            Dim traps As String = FrameFile("/tmp/user_ram/SnmpDataBase/SnmpTrapDataBaseFile")
+            Assert.StartsWith("Enable=yes", traps)
+            Assert.Contains("[3.6]", traps.Replace(" ", ""))
+            Assert.Contains("[127.0.0.1]", traps)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PppAndNtpSettingsReachTheFrame()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim ppp As PPPConfigPanel = OpenTool(Of PPPConfigPanel)(m, "tsbPPPConfig")
+            ppp.chkEnable.Checked = True
+            ppp.txtAddress.Text = "10.0.0.9"
+            Invoke(ppp, "btnApply_Click")
+            Assert.Contains(ChrW(10) & "ppp_2way_start &", FrameFile("/etc/init.d/slot.sh"))
+            Assert.Contains("10.0.0.9:", FrameFile("/usr/etc/ppp_2way.conf"))
+            Dim ntp As NTPServerPanel = OpenTool(Of NTPServerPanel)(m, "tsbNTPServerSetup")
+            ntp.txtServerHost.Text = "127.0.0.2"
+            ntp.ntbHours.Text = "2"
+            Invoke(ntp, "btnApply_Click")
+            Assert.Contains("ntpserver=127.0.0.2", FrameFile("/user_flash/user_etc/ntpdate.conf"))
+            Assert.Contains("ntpdate_refresh=7200", FrameFile("/user_flash/user_etc/ntpdate.conf"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UsersAreAddedModifiedAndDeleted()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim p As UsersManagementPanel = OpenTool(Of UsersManagementPanel)(m, "tsbUsersManagement")
+            NewUser = {"guest", "pw1", "R"}
+            Invoke(p, "btnAdd_Click")
+            Assert.Contains(FrameFile("/etc/passwd").Split(ChrW(10)), Function(l) l.StartsWith("guest:") AndAlso l.Split(":"c)(3) = "200")
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            NewUser = {"guest2", "pw2", "F"}
+            Invoke(p, "btnModify_Click")
+            Assert.Contains(FrameFile("/etc/passwd").Split(ChrW(10)), Function(l) l.StartsWith("guest2:") AndAlso l.Split(":"c)(3) = "100")
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            Invoke(p, "btnRemove_Click")
+            Assert.DoesNotContain("guest2:", FrameFile("/etc/passwd"))
+            Assert.DoesNotContain(p.dgvUsers.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "guest2")
+        Finally
+            m.Close()
+        End Try
+    End Sub
+End Class
+
+''' <summary>SMS settings and key licences reboot the frame, so each has a stand-in of its own.</summary>
+Public Class SmsToolTests
+    Implements IClassFixture(Of ManagerFrameFixture)
+
+    Private ReadOnly F As ManagerFrameFixture
+
+    Public Sub New(fixture As ManagerFrameFixture)
+        F = fixture
+    End Sub
+
+    <Fact>
+    Public Sub SmsSettingsReachTheFrame()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            m.tsbShowAdvancedTools.PerformClick()
+            m.tsbSMSConfig.PerformClick()
+            Dim p As SmsConfigPanel = m.Controls.OfType(Of SmsConfigPanel).Single
+            p.chkEnabled.Checked = True
+            p.txtPhoneNumber.Text = "+390000000002"
+            p.GetType.GetMethod("btnApply_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {Nothing, EventArgs.Empty})
+            Dim conf As String = File.ReadAllText(Path.Combine(F.Dir, "usr", "etc", "smsd.conf"))
+            Assert.Contains("enabled = yes", conf)
+            Assert.Contains("number = +390000000002", conf)
+        Finally
+            m.Close()
+        End Try
+    End Sub
+End Class
+
+Public Class KeyLicenceToolTests
+    Implements IClassFixture(Of ManagerFrameFixture)
+
+    Private ReadOnly F As ManagerFrameFixture
+
+    Public Sub New(fixture As ManagerFrameFixture)
+        F = fixture
+    End Sub
+
+    <Fact>
+    Public Sub KeysAreReadFromAndWrittenToTheBoard()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim k As New frmKeyLicenseManager
+        Try
+            k.GetType.GetField("ParentManager", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(k, m)
+            k.cmbBoard.Items.Add("Slot 1 - EK-DTX/2-T2")
+            k.Show()
+            k.cmbBoard.SelectedIndex = 0
+            Dim read = Function() As KeyItem()
+                           k.GetType.GetMethod("btnRead_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(k, {Nothing, EventArgs.Empty})
+                           Return k.pnlLicenses.Controls.Cast(Of KeyItem).ToArray
+                       End Function
+            Dim keys As KeyItem() = read()
+            Assert.NotEmpty(keys)
+            keys(0).MSB = "1.2.3.4" : keys(0).LSB = "5.6.7.8"
+            k.GetType.GetMethod("btnWrite_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(k, {Nothing, EventArgs.Empty})
+            keys = read()
+            Assert.Equal("001.002.003.004", keys(0).MSB)
+            Assert.Equal("005.006.007.008", keys(0).LSB)
+        Finally
+            k.Dispose()
+            m.Close()
+        End Try
+    End Sub
+End Class

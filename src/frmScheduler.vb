@@ -92,7 +92,7 @@ Public Class frmScheduler
                         SchedulerItems(i).cmbSlot.Text = SchedulerItems(i).cmbSlot.SelectedItem
                         SchedulerItems(i).cmbVariable.SelectedItem = Scheduler.Events(i).VariableName
                         SchedulerItems(i).cmbVariable.Text = Scheduler.Events(i).VariableName
-                        If Scheduler.Events(i).VariableType = MyClasses.Mainframe.Board.VariableType.Status Then
+                        If Scheduler.Events(i).VariableType = MyClasses.Mainframe.Board.VariableType.Discrete Then
                             SchedulerItems(i).cmbValue.SelectedItem = value
                             SchedulerItems(i).cmbValue.Text = value
                         Else
@@ -159,7 +159,7 @@ Public Class frmScheduler
                     Scheduler.Events(i).Days = SchedulerItems(i).cmbDays.SelectedIndex
                     Scheduler.Events(i).TimeHour = SchedulerItems(i).TimeUpDown1.Hour
                     Scheduler.Events(i).TimeMinute = SchedulerItems(i).TimeUpDown1.Minute
-                    If SchedulerItems(i).Variable.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Status Then
+                    If SchedulerItems(i).Variable.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
                         Scheduler.Events(i).Value = SchedulerItems(i).cmbValue.Text
                     Else
                         Scheduler.Events(i).Value = SchedulerItems(i).nudValue.Value

@@ -394,7 +394,13 @@ Partial Public Class frmMain
     End Function
 
     Public Sub VerifyUserObjects()
-        Dim guiI As Integer = GetGuiResources(Process.GetCurrentProcess.Handle, 1)
+        Dim guiI As Integer
+        Try
+            guiI = GetGuiResources(Process.GetCurrentProcess.Handle, 1)
+        Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+            ' Without user32 (Mono) there is no count of user objects to keep under the limit.
+            Return
+        End Try
         ' The 3000 gap keeps the flag from flipping on every check. With a limit of 10000, slots
         ' start being destroyed above 10000 and stop only below 7000. Between the two values
         ' nothing changes.

@@ -32,7 +32,7 @@ Public Class Site
     Private _ArrowEnabled As Boolean
     Private StringHeight As Integer
 
-    Friend ReadOnly Property GraphicEquipments() As GraphicEquipmentCollection
+    Public ReadOnly Property GraphicEquipments() As GraphicEquipmentCollection
         Get
             Return _GraphicEquipments
         End Get

@@ -286,4 +286,18 @@ Public Class MainWindowTests
         DialogDriver.SetField(F.Main, "EmailAlertWorkerExit", True)
         listener.Stop()
     End Sub
+    <Fact>
+    Public Sub OptionsApplyANewFailedRequestCountToEveryUnit()
+        Dim n = If(Common.DefaultAllowedFailedRequestes = 4, 3, 4)
+        DialogDriver.WhenShown(Of dlgMstOptions)(Sub(d)
+                                                     d.nudAllowedFailedRequestes.Value = n
+                                                     d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                 End Sub)
+        DialogDriver.Answer = "Yes"
+        F.Main.tsmiMstOptions.PerformClick()
+        DialogDriver.Answer = "OK"
+        Assert.Equal(n, Common.DefaultAllowedFailedRequestes)
+        Assert.All(F.Main.Sites.Cast(Of Site).SelectMany(Function(s) s.GraphicEquipments.Cast(Of GraphicEquipment)),
+                   Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
+    End Sub
 End Class

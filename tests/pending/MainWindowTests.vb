@@ -300,4 +300,26 @@ Public Class MainWindowTests
         Assert.All(F.Main.Sites.Cast(Of Site).SelectMany(Function(s) s.GraphicEquipments.Cast(Of GraphicEquipment)),
                    Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
     End Sub
+    <Fact>
+    Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
+        DialogDriver.WhenShown(Of dlgSecurityManagement)(Sub(d)
+                                                             d.dgvUsers.Rows.Clear()
+                                                             d.dgvUsers.Rows.Add(New String() {"alice", "Read", "pw1"})
+                                                             d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                         End Sub)
+        Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
+        Dim before = File.ReadAllBytes(usersFile)
+        Dim users As MyClasses.EKSecurity.UserCollection
+        Try
+            F.Main.tsmiSecurityManagement.PerformClick()
+            Using fs = File.OpenRead(usersFile)
+                users = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
+            End Using
+        Finally
+            File.WriteAllBytes(usersFile, before)
+        End Try
+        ' The built-in account comes first and the grid's users follow.
+        Assert.Equal({Common.SyremexUsername, "alice"}, users.Cast(Of MyClasses.EKSecurity.User).Select(Function(u) u.Username).ToArray)
+        Assert.Equal(MyClasses.EKSecurity.User.UserType.Read, users.Cast(Of MyClasses.EKSecurity.User).Last.AccessType)
+    End Sub
 End Class

@@ -322,4 +322,18 @@ Public Class MainWindowTests
         Assert.Equal({Common.SyremexUsername, "alice"}, users.Cast(Of MyClasses.EKSecurity.User).Select(Function(u) u.Username).ToArray)
         Assert.Equal(MyClasses.EKSecurity.User.UserType.Read, users.Cast(Of MyClasses.EKSecurity.User).Last.AccessType)
     End Sub
+    <Fact>
+    Public Sub ResetAllModemPerformancesResetsTheUnm4Statistics()
+        Dim frame = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        For i = 1 To 50
+            If frame.GraphProperties.IsOnline Then Exit For
+            DialogDriver.Pump(200)
+        Next
+        Assert.True(frame.GraphProperties.IsOnline)
+        F.Main.tsmiResetAllModemPerformances.PerformClick()
+        ' Slot 7 of the sample frame holds the UNM/4: its live "Reset Stat" now reads Yes.
+        Dim slot = frame.AssociatedFrame.Slots(7)
+        slot.DownloadTextFile()
+        Assert.Equal("Yes", slot.Variables("Reset Stat").CurrentValue.Trim)
+    End Sub
 End Class

@@ -336,4 +336,19 @@ Public Class MainWindowTests
         slot.DownloadTextFile()
         Assert.Equal("Yes", slot.Variables("Reset Stat").CurrentValue.Trim)
     End Sub
+    <Fact>
+    Public Sub GetAllRecallsTheChosenConfigOnEveryFrame()
+        Dim frame = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        For i = 1 To 50
+            If frame.GraphProperties.IsOnline Then Exit For
+            DialogDriver.Pump(200)
+        Next
+        DialogDriver.WhenShown(Of dlgGetAllConfig)(Sub(d)
+                                                       d.cmbGetFrom.SelectedIndex = 2
+                                                       d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                   End Sub)
+        F.Main.tsmiGetAllConfig.PerformClick()
+        frame.AssociatedFrame.MainBoard.DownloadTextFile()
+        Assert.Equal("Config 2", frame.AssociatedFrame.MainBoard.Variables("Get from ").CurrentValue.Trim)
+    End Sub
 End Class

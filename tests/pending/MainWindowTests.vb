@@ -286,4 +286,69 @@ Public Class MainWindowTests
         DialogDriver.SetField(F.Main, "EmailAlertWorkerExit", True)
         listener.Stop()
     End Sub
+    <Fact>
+    Public Sub OptionsApplyANewFailedRequestCountToEveryUnit()
+        Dim n = If(Common.DefaultAllowedFailedRequestes = 4, 3, 4)
+        DialogDriver.WhenShown(Of dlgMstOptions)(Sub(d)
+                                                     d.nudAllowedFailedRequestes.Value = n
+                                                     d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                 End Sub)
+        DialogDriver.Answer = "Yes"
+        F.Main.tsmiMstOptions.PerformClick()
+        DialogDriver.Answer = "OK"
+        Assert.Equal(n, Common.DefaultAllowedFailedRequestes)
+        Assert.All(F.Main.Sites.Cast(Of Site).SelectMany(Function(s) s.GraphicEquipments.Cast(Of GraphicEquipment)),
+                   Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
+    End Sub
+    <Fact>
+    Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
+        DialogDriver.WhenShown(Of dlgSecurityManagement)(Sub(d)
+                                                             d.dgvUsers.Rows.Clear()
+                                                             d.dgvUsers.Rows.Add(New String() {"alice", "Read", "pw1"})
+                                                             d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                         End Sub)
+        Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
+        Dim before = File.ReadAllBytes(usersFile)
+        Dim users As MyClasses.EKSecurity.UserCollection
+        Try
+            F.Main.tsmiSecurityManagement.PerformClick()
+            Using fs = File.OpenRead(usersFile)
+                users = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
+            End Using
+        Finally
+            File.WriteAllBytes(usersFile, before)
+        End Try
+        ' The built-in account comes first and the grid's users follow.
+        Assert.Equal({Common.SyremexUsername, "alice"}, users.Cast(Of MyClasses.EKSecurity.User).Select(Function(u) u.Username).ToArray)
+        Assert.Equal(MyClasses.EKSecurity.User.UserType.Read, users.Cast(Of MyClasses.EKSecurity.User).Last.AccessType)
+    End Sub
+    <Fact>
+    Public Sub ResetAllModemPerformancesResetsTheUnm4Statistics()
+        Dim frame = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        For i = 1 To 50
+            If frame.GraphProperties.IsOnline Then Exit For
+            DialogDriver.Pump(200)
+        Next
+        Assert.True(frame.GraphProperties.IsOnline)
+        F.Main.tsmiResetAllModemPerformances.PerformClick()
+        ' Slot 7 of the sample frame holds the UNM/4: its live "Reset Stat" now reads Yes.
+        Dim slot = frame.AssociatedFrame.Slots(7)
+        slot.DownloadTextFile()
+        Assert.Equal("Yes", slot.Variables("Reset Stat").CurrentValue.Trim)
+    End Sub
+    <Fact>
+    Public Sub GetAllRecallsTheChosenConfigOnEveryFrame()
+        Dim frame = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        For i = 1 To 50
+            If frame.GraphProperties.IsOnline Then Exit For
+            DialogDriver.Pump(200)
+        Next
+        DialogDriver.WhenShown(Of dlgGetAllConfig)(Sub(d)
+                                                       d.cmbGetFrom.SelectedIndex = 2
+                                                       d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                   End Sub)
+        F.Main.tsmiGetAllConfig.PerformClick()
+        frame.AssociatedFrame.MainBoard.DownloadTextFile()
+        Assert.Equal("Config 2", frame.AssociatedFrame.MainBoard.Variables("Get from ").CurrentValue.Trim)
+    End Sub
 End Class

@@ -83,6 +83,7 @@ Partial Public Class MuxPanel
       End If
     Next
 
+    TableOut.Clear()
     Try
       ' Records are 256 bytes apart, starting at offset 8, and each holds one 188-byte TS packet
       ' at offsets 8, 264, 520 and so on. An exception stops the loop and keeps the packets added
@@ -262,7 +263,7 @@ AddPieItem:
         Else
           i2.ToolTipText = "Prog. " & CUInt(ProgNumber)
         End If
-        For Each str In sharedPrograms
+        For Each str As String In sharedPrograms
           i2.ToolTipText += vbNewLine & str
         Next
         i2.Weight = Math.Round((PMTPayload / OutputRate) * 100, 1)

@@ -59,6 +59,13 @@ Public Class SlotPanel
         ENx
         AMX
         PST
+        DVB_ASI
+        MuxManagerV3
+        SEE
+        IDS
+        REG
+        UDP
+        ETM
     End Enum
 
     Public Sub New(ByVal parent As frmManager, ByVal boardLocation As Board.BoardLocation)

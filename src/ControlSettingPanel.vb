@@ -733,7 +733,7 @@ Public Class ControlSettingPanel : Inherits Control
 			Dim value As String = var.CurrentValue.Trim
 			' A trailing "!" in the board's value marks it alarmed. The "!" is then removed from
 			' the displayed text.
-			Item.Alarmed = value.EndsWith("!")
+			Item.Alarmed = value.StartsWith("!") OrElse value.EndsWith("!")
 			value = value.Trim("!"c).Trim
 
 			Dim ValidValue As Boolean = False

@@ -59,14 +59,13 @@ Public Class SlotPanel
         ENx
         AMX
         PST
-        ' Board kinds the SI table and packet filter panels also test for; SlotPanel gives them none of these.
-        MuxManagerV3
-        ETM
         DVB_ASI
+        MuxManagerV3
         SEE
         IDS
         REG
         UDP
+        ETM
     End Enum
 
     Public Sub New(ByVal parent As frmManager, ByVal boardLocation As Board.BoardLocation)

@@ -163,6 +163,7 @@ Partial Public Class DTX2T2Panel
 
     Private Sub tmrPaintConnections_Tick(sender As Object, e As EventArgs) Handles tmrPaintConnections.Tick
         tmrPaintConnections.Stop()
+        If IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         DrawRouterConnections()
     End Sub
 

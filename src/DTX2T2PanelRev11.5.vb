@@ -162,6 +162,7 @@ Partial Public Class DTX2T2PanelRev11
     ''' </summary>
     Private Sub tmrPaintConnections_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPaintConnections.Tick
         tmrPaintConnections.Stop()
+        If IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         Me.DrawRouterConnections()
     End Sub
 

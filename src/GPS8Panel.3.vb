@@ -326,6 +326,7 @@ Partial Public Class GPS8Panel
         ' Stopping first limits drawing to one pass per tick, no matter how many paints started
         ' the timer.
         tmrPaintConnections.Stop()
+        If IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         DrawRouterConnections()
     End Sub
 

@@ -40,12 +40,26 @@ Public Class PanelsStandIn
         Return File.ReadAllLines(Path.Combine(Dir, "tmp/user_ram/menu/Current", "slot" & slot & ".txt")).Select(Function(l) l.Split(vbTab)).First(Function(f) f(0) = "VAR" AndAlso f(2) = name)(8)
     End Function
 
-    ''' <summary>The frame manager as the program opens it (graphic panels on), with the slot's panels built.</summary>
+    ''' <summary>
+    ''' The frame manager as the program opens it (graphic panels on), with the slot's panels built. The
+    ''' other slots' menu files are away while it connects, so only this slot's board gets panels.
+    ''' </summary>
     Public Function OpenSlot(ByVal slot As Integer, ByRef manager As frmManager) As SlotPanel
+        Dim away As New List(Of String)
+        For Each d In {"tmp/user_ram/menu/Current", "user_flash/menu/Current"}
+            For Each fl In Directory.GetFiles(Path.Combine(Dir, d), "slot*.txt").Where(Function(x) Path.GetFileName(x) <> "slot" & slot & ".txt")
+                File.Move(fl, fl & ".away")
+                away.Add(fl)
+            Next
+        Next
         Common.LoggedUser = New EKSecurity.User With {.Username = "root", .Password = "root"}
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), EmpPort, 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
         manager = New frmManager(Nothing, gm, False)
-        Assert.True(manager.Show())
+        Try
+            Assert.True(manager.Show())
+        Finally
+            away.ForEach(Sub(fl) File.Move(fl & ".away", fl))
+        End Try
         ' The slot's tab is selected, as a click on it does.
         For Each t As MyControls.MyTabControl.MyTabPage In manager.TabControl.Items
             If t.Title.StartsWith("Slot " & slot & vbNewLine) Then manager.TabControl.SelectedItem = t
@@ -253,6 +267,8 @@ Public Class StationPanelsTests
         Dim m As frmManager = Nothing
         Dim p As Sta10Panel = F.OpenSlot(0, m).GraphicPanel
         Try
+            ' The frame answers over EMP, so the read runs spiflash through EMP's EXEC.
+            Assert.True(m.ParentMainframe.AssociatedFrame.IsAlive(True))
             Dim x As Xml.XmlDocument = Raise(p, "ReadXmlData")
             Assert.Equal("Config", x.DocumentElement.Name)
             Assert.False(File.Exists(Path.Combine(F.Dir, "tmp", "MesConfig_slot0.xml")))
@@ -268,8 +284,8 @@ Public Class StationPanelsTests
         Dim ini As String = Path.Combine(GetAppDataFolder(), "127.0.0.1", "Slot2")
         Directory.CreateDirectory(ini)
         File.WriteAllText(Path.Combine(ini, "HCT.ini"), "Zoom=64" & vbCrLf & "CenterLat=45.3" & vbCrLf & "CenterLon=9.2" & vbCrLf & "NmeaPort=10110" & vbCrLf & "NmeaGroup=239.1.2.3" & vbCrLf & "Nmea=True" & vbCrLf)
-        For Each v In {({"Mode", "GPS"}), {"Local Lat", "4515.0000"}, {"Local Lat NS", "N"}, {"Local Long", "00910.0000"}, {"Local Long WE", "E"}, {"Remote Lat", "4530.0000"}, {"Remote Lat NS", "N"}, {"Remote Long", "00930.0000"}, {"Remote Long WE", "E"}, {"Slot Rx", "Slot 5"}, {"Slot Demod", "Slot 6"}, {"Speed Max", "6.0"}}
-            F.SetVar(2, v(0), "TEXT", "", v(1))
+        For Each v In {"Mode=GPS", "Local Lat=4515.0000", "Local Lat NS=N", "Local Long=00910.0000", "Local Long WE=E", "Remote Lat=4530.0000", "Remote Lat NS=N", "Remote Long=00930.0000", "Remote Long WE=E", "Slot Rx=Slot 5", "Slot Demod=Slot 6", "Speed Max=6.0"}
+            F.SetVar(2, v.Split("="c)(0), "TEXT", "", v.Split("="c)(1))
         Next
         Dim m As frmManager = Nothing
         Dim p As HCT4Panel = F.OpenSlot(2, m).GraphicPanel
@@ -295,6 +311,7 @@ Public Class StationPanelsTests
         Finally
             p.ClosingParent()
             m.Close()
+            Directory.Delete(Path.Combine(GetAppDataFolder(), "127.0.0.1", "Slot2"), True)
         End Try
     End Sub
 End Class

@@ -193,8 +193,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 ' case.
                 If SfpRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                     SfpRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                    SfpRxInterfaces(i).VCVisible = True
                 End If
-                SfpRxInterfaces(i).VCVisible = True
             End If
         Next
 
@@ -206,8 +206,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             Else
                 If SfpTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                     SfpTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                    SfpTxInterfaces(i).VCVisible = True
                 End If
-                SfpTxInterfaces(i).VCVisible = True
             End If
         Next
 
@@ -229,10 +229,10 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                            IntRxInterfaces(i).VCVisible = True
                             IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                            IntTxInterfaces(i).VCVisible = True
                         End If
-                        IntRxInterfaces(i).VCVisible = True
-                        IntTxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -245,8 +245,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                            IntRxInterfaces(i).VCVisible = True
                         End If
-                        IntRxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -257,8 +257,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                     Else
                         If IntTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
                             IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                            IntTxInterfaces(i).VCVisible = True
                         End If
-                        IntTxInterfaces(i).VCVisible = True
                     End If
                 Next
 
@@ -275,8 +275,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 Else
                     If IntRxInterfaces(i).VCText <> "VC" & CurrentVCValue Then
                         IntRxInterfaces(i).VCText = "VC" & CurrentVCValue
+                        IntRxInterfaces(i).VCVisible = True
                     End If
-                    IntRxInterfaces(i).VCVisible = True
                 End If
             Next
 
@@ -286,8 +286,8 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             Else
                 If IntTxInterfaces(0).VCText <> "VC" & Int4CurrentVCValue Then
                     IntTxInterfaces(0).VCText = "VC" & Int4CurrentVCValue
+                    IntTxInterfaces(0).VCVisible = True
                 End If
-                IntTxInterfaces(0).VCVisible = True
             End If
 
         End If

@@ -79,7 +79,10 @@ Partial Public Class MuxPanel
     End Sub
 
     Private Sub tsbRemovePMT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbRemovePMT.Click
+        ' A modal box clears the tree's selection under Mono: it is taken before and given back.
+        Dim Selected As List(Of Object) = OutputSW.SelectedItems.Cast(Of ListViewItem).Select(Function(i) i.Tag).ToList
         If MsgBox("Selected service will be removed from the output stream." & vbNewLine & "Continue?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            For Each i As ListViewItem In OutputSW.Items : i.Selected = Selected.Contains(i.Tag) : Next
             tsbRemovePMT.Enabled = False
 
             If OutputSW.SelectedItems.Count = 0 Then Exit Sub
@@ -221,8 +224,9 @@ Partial Public Class MuxPanel
                 ' nothing to undo.
                 If selectedPmt.Tag.From IsNot Nothing Then
                     Dim InputIndex As Integer = GetIndexOfInput(selectedPmt.Tag.From)
-                    Dim PNRItem As PNRemapItem = PNRemap(InputIndex).GetItemBySource(selectedPmt.Tag.OriginalProgramNumber)
-                    PNRemap(InputIndex).Remove(PNRItem)
+                    ' By its output number: a clone shares its source number with the original.
+                    Dim PNRItem As PNRemapItem = PNRemap(InputIndex).GetItemByTarget(selectedPmt.ProgramNumber)
+                    If PNRItem IsNot Nothing Then PNRemap(InputIndex).Remove(PNRItem)
 
                     ' An LCN of 0 means no logical channel was assigned, so there is no LCN remap
                     ' entry.
@@ -341,7 +345,9 @@ Partial Public Class MuxPanel
     End Sub
 
     Private Sub tsbAddAIT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbAddAIT.Click
+        Dim Selected As List(Of Object) = OutputSW.SelectedItems.Cast(Of ListViewItem).Select(Function(i) i.Tag).ToList
         If dlgPassword.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        For Each i As ListViewItem In OutputSW.Items : i.Selected = Selected.Contains(i.Tag) : Next
         If dlgPassword.txtPassword.Text <> AitPassword Then
             MsgBox("Wrong password.", MsgBoxStyle.Exclamation)
             Exit Sub

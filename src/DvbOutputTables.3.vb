@@ -497,7 +497,7 @@ Partial Public Class DvbOutputTables
         Verify()
     End Sub
 
-    Private Sub nudNetworkIdS_ValueChanged(sender As Object, e As EventArgs) Handles nudOriginalNetworkIdS.ValueChanged
+    Private Sub nudNetworkIdS_ValueChanged(sender As Object, e As EventArgs) Handles nudNetworkIdS.ValueChanged, nudOriginalNetworkIdS.ValueChanged
         Verify()
     End Sub
 

@@ -154,6 +154,7 @@ Partial Public Class MuxPanel
             OutputSW.Editable = Not _ReadOnly
 
             pnlDvbOutTables.ReadOnly = value
+            pnlAtscOutTables.ReadOnly = value
 
             tsbSetRateMargin.Enabled = Not _ReadOnly
         End Set

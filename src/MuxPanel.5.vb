@@ -410,7 +410,7 @@ UpdateToolbar:
         Case DTVStandard.DVB
           tsbEditLCN.Enabled = bLCNEditEnabled
           tsbEditService.Enabled = bServiceEditEnabled
-          tsbEditProvider.Enabled = bServiceEditEnabled
+          tsbEditProvider.Enabled = bProviderEditEnabled
         Case DTVStandard.ATSC
           tsbEditSourceId.Enabled = bSourceIdEditEnabled
           tsbEditMjrChannel.Enabled = bChannelEditEnabled

@@ -161,6 +161,11 @@ PidSearchDone:
         End If
         RefreshOutputRates = True
         RefreshInputs()
+        ' Encoder boards: the encoder's service follows its menu (PIDs, rates) once the first settings are kept.
+        If _FirstLoopCompleted AndAlso FirstConnectionEncModes.Count > 0 Then
+            VerifyIfPIdsOfEncodersAreChanged(GetEncodersSetting())
+            RefreshRatesOfEncodersPMTs(GetEncodersSetting())
+        End If
         If Not _FirstLoopCompleted Then
             _FirstLoopCompleted = True
             ' ATSC when an input carries ATSC tables, DVB otherwise.

@@ -125,6 +125,11 @@ Public Class MuxPanelsTests
         Return CType(o.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
     End Function
 
+    ''' <summary>Clicks a button whether or not its tab is the one shown.</summary>
+    Private Shared Sub Click(ByVal b As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
     Private Function Slot(ByVal m As frmManager, ByVal n As Integer) As SlotPanel
         Return m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = n)
     End Function
@@ -141,7 +146,7 @@ Public Class MuxPanelsTests
             mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in1.PMTs.GetByProgramN(101)(0), in1))
             mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in2.PMTs.GetByProgramN(201)(0), in2))
             ' Apply first asks for the output tables: terrestrial, Italy, network 12300, TS 5, channel 21.
-            mp.btnApply.PerformClick()
+            Click(mp.btnApply)
             Dim tb = Field(Of DvbOutputTables)(mp, "_pnlDvbOutTables")
             Assert.True(tb.Visible)
             tb.SystemType = DvbOutputTables.SystemTypes.Terrestrial
@@ -153,7 +158,7 @@ Public Class MuxPanelsTests
             For Each cb In {tb.cmbModulationT, tb.cmbTxMode, tb.cmbFecHP, tb.cmbGuardInterval, tb.cmbHierarchical, tb.cmbOtherFrequency}
                 cb.SelectedIndex = 0
             Next
-            tb.btnOK.PerformClick()
+            Click(tb.btnOK)
             Assert.Contains("TableOut", F.Flash(3))
             Assert.Contains("Remap2", F.Flash(3))
         Finally
@@ -206,8 +211,8 @@ Public Class MuxPanelsTests
         Try
             Dim p = Field(Of DvbPacketFilterPanel)(Slot(m, 5), "_DvbPacketFilterPanel")
             p.Download(True)
-            p.btnPassAll.PerformClick()
-            p.nudFilter.Value = 200 : p.btnFilter.PerformClick()
+            Click(p.btnPassAll)
+            p.nudFilter.Value = 200 : Click(p.btnFilter)
             p.tsbUpload.PerformClick()
             Threading.Thread.Sleep(1500)
             Dim back As New DvbPacketFilterPanel(Slot(m, 5), SlotPanel.BoardType.CDC)
@@ -234,7 +239,7 @@ Public Class MuxPanelsTests
             p.IndividualAddressingPanel1.Items(1).chkPower.Checked = True
             p.IndividualAddressingPanel1.Items(1).nudPower.Value = 12
             Assert.True(p.btnApply.Enabled)
-            p.btnApply.PerformClick()
+            Click(p.btnApply)
             Threading.Thread.Sleep(1500)
             Assert.Contains("TableOut", F.Flash(8))
             Dim back As New TableOutPanel(Slot(m, 8))

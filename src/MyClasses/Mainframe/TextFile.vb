@@ -205,6 +205,7 @@ Namespace Global.MyClasses
             ''' <summary>Nothing when no variable has the name.</summary>
             Default Public Overloads ReadOnly Property Item(ByVal Key As Object) As T
                 Get
+                    If Key Is Nothing Then Return Nothing
                     If TypeOf Key Is String Then
                         Dim i As Integer = IndexOf(CStr(Key))
                         Return If(i = -1, Nothing, MyBase.Item(i))

@@ -1532,6 +1532,8 @@ Public Class HCT4Panel
     ''' </summary>
     Public Overrides Sub SetSystem()
         MyBase.SetSystem()
+        ' The slot panel may refresh before the panel is shown: Load lays the board and the settings first.
+        If Not Me.Loaded Then Exit Sub
 
         Dim myboard As Board = Me.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(Me.ParentSlotPanel.BoardLocation)
         Dim remLat As Double       ' Decimal degrees

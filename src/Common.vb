@@ -15,7 +15,7 @@ Public Module Common
     ''' <summary>True while the user draws a link from one frame to another.</summary>
     Public bConnecting As Boolean
     ''' <summary>The site (a Site) and the index of the frame the link being drawn starts from.</summary>
-    Public StartConnectionSite As Object
+    Public StartConnectionSite As Site
     Public StartConnectionMainframeIndex As Integer
     Public StartPointOfConnection As Point
 
@@ -129,7 +129,7 @@ Public Module Common
 #Region "Scheduler"
 
     ''' <summary>The project's SchedulerCls: up to fifty timed sets of a frame variable.</summary>
-    Public Scheduler As Object
+    Public Scheduler As SchedulerCls
     ''' <summary>The indices of the events due at NextEventTime.</summary>
     Public NextEventIndices As New List(Of Integer)
     Public NextEventTime As Date
@@ -175,21 +175,15 @@ Public Module Common
         End If
     End Sub
 
-    ''' <summary>
-    ''' Sets the event's variable on its frame, found among the main window's sites (through
-    ''' their public members only, which late binding can reach).
-    ''' </summary>
-    Private Sub RunEvent(ev As Object)
-        Dim main As Object = Application.OpenForms("frmMain")
+    ''' <summary>Sets the event's variable on its frame, found among the main window's sites.</summary>
+    Private Sub RunEvent(ev As SchedulerEventCollection.SchedulerEvent)
+        Dim main As frmMain = Application.OpenForms("frmMain")
         If main Is Nothing Then Return
         Dim siteIndex As Integer = main.Sites.GetIndexOf(ev.SiteName)
         If siteIndex = -1 Then Return
-        Dim site As Control = main.Sites(siteIndex)
-        For Each c As Control In site.Controls
-            If c.GetType.GetProperty("AssociatedFrame") Is Nothing Then Continue For
-            Dim frame As Object = c
+        For Each frame As GraphicMainframe In main.Sites(siteIndex).GraphicEquipments.OfType(Of GraphicMainframe)
             If frame.GraphProperties.Label <> ev.FrameLabel OrElse Not frame.GraphProperties.IsOnline Then Continue For
-            Dim board As Object
+            Dim board As MyClasses.Mainframe.Board
             If ev.Slot = -1 Then board = frame.AssociatedFrame.MainBoard Else board = frame.AssociatedFrame.Slots.Board(CInt(ev.Slot))
             Dim value As Object = ev.Value
             If TypeOf value Is Decimal OrElse TypeOf value Is Double Then value = CDec(value).ToString(CultureInfo.InvariantCulture)

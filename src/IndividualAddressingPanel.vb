@@ -105,13 +105,13 @@ Public Class IndividualAddressingPanel
     ''' <summary>The labels' file, in the board's folder beside its TableOut.</summary>
     Private ReadOnly Property LabelsPath() As String
         Get
-            Return "/user_flash/mux/slot" & CInt(CObj(Parent).ParentSlotPanel.BoardLocation) & "/TxLabels"
+            Return "/user_flash/mux/slot" & CInt(CType(Parent, TableOutPanel).ParentSlotPanel.BoardLocation) & "/TxLabels"
         End Get
     End Property
 
     Private ReadOnly Property Frame() As MyClasses.Mainframe
         Get
-            Return CObj(Parent).ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame
+            Return CType(Parent, TableOutPanel).ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame
         End Get
     End Property
 

@@ -12,11 +12,11 @@ Imports MyControls
 Public Class SfnPanel
 
     ''' <summary>The slot panel (SlotPanel) of the SFN board.</summary>
-    Private _ParentSlotPanel As Object
+    Private _ParentSlotPanel As SlotPanel
     Private _ReadOnly As Boolean = False
     Private _TxsLoaded As Boolean = False
 
-    Public Sub New(ByVal parentSlotPanel As Object)
+    Public Sub New(ByVal parentSlotPanel As SlotPanel)
         InitializeComponent()
         _ParentSlotPanel = parentSlotPanel
     End Sub

@@ -16,14 +16,14 @@ Public Class SnmpPanel
     Public Const TrapDataBaseUploadPath As String = "/tmp/user_ram/SnmpDataBase/SnmpTrapDataBaseFile"
 
     ''' <summary>The frame manager (frmManager) that shows the panel.</summary>
-    Private _ParentManager As Object
+    Private _ParentManager As frmManager
     Private _Frame As MyClasses.Mainframe
     Private _ReadOnly As Boolean = False
     Private _ShowHiddenFields As Boolean = False
     Private _TrapChanged As Boolean = False
     Private SettingFromFile As Boolean = False
 
-    Public Sub New(ByVal parent As Object)
+    Public Sub New(ByVal parent As frmManager)
         InitializeComponent()
         _ParentManager = parent
         _Frame = parent.ParentMainframe.AssociatedFrame

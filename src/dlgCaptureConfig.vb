@@ -31,7 +31,7 @@ Public Class dlgCaptureConfig
     ''' Owner is the LoggerPanel whose Sites are offered; DebugMode offers the hidden variables too.
     ''' The source tree is read again from the frames each time; the chosen variables stay.
     ''' </summary>
-    Public Overloads Function ShowDialog(ByVal owner As Object, ByVal DebugMode As Boolean) As DialogResult
+    Public Overloads Function ShowDialog(ByVal owner As LoggerPanel, ByVal DebugMode As Boolean) As DialogResult
         _DebugMode = DebugMode
         Me.Cursor = Cursors.WaitCursor
         FillSourceTree(owner.Sites)
@@ -46,14 +46,13 @@ Public Class dlgCaptureConfig
 
     Private Sub FillSourceTree(ByVal sites As IEnumerable)
         trvSource.Nodes.Clear()
-        Dim tpeTagType As Type = Type.GetType("MiveTro.LoggerPanel+TpeNodeTag")
-        For Each site As Object In sites
+        For Each site As Site In sites
             Dim siteNode As New TreeNode(site.OneLineSiteName)
-            For Each equip As Object In site.GraphicEquipments
+            For Each equip As GraphicEquipment In site.GraphicEquipments
                 If Not equip.GraphProperties.IsOnline Then Continue For
                 Dim equipNode As New TreeNode(equip.GraphProperties.Label)
-                If TypeName(equip) = "GraphicMainframe" Then
-                    Dim frame As Mainframe = equip.AssociatedFrame
+                If TypeOf equip Is GraphicMainframe Then
+                    Dim frame As Mainframe = CType(equip, GraphicMainframe).AssociatedFrame
                     Dim boards As New List(Of Mainframe.Board) From {frame.MainBoard}
                     boards.AddRange(frame.Slots)
                     For Each b As Mainframe.Board In boards
@@ -73,10 +72,7 @@ Public Class dlgCaptureConfig
                     Next
                 Else
                     For Each field As ThirdPartsAlarmField In equip.AlarmFields
-                        Dim tag As Object = Activator.CreateInstance(tpeTagType)
-                        tpeTagType.GetField("mfr").SetValue(tag, equip)
-                        tpeTagType.GetField("AlarmItem").SetValue(tag, field)
-                        equipNode.Nodes.Add(New TreeNode(field.OID) With {.Tag = tag})
+                        equipNode.Nodes.Add(New TreeNode(field.OID) With {.Tag = New LoggerPanel.TpeNodeTag With {.mfr = equip, .AlarmItem = field}})
                     Next
                 End If
                 If equipNode.Nodes.Count <> 0 Then siteNode.Nodes.Add(equipNode)

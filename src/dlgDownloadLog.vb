@@ -4,9 +4,9 @@
 Public Class dlgDownloadLog
 
     ''' <summary>The LogPanel whose download the buttons stop.</summary>
-    Private _LogPanel As Object
+    Private _LogPanel As LogPanel
 
-    Public Overloads Sub Show(ByVal owner As IWin32Window, ByVal logPanel As Object)
+    Public Overloads Sub Show(ByVal owner As IWin32Window, ByVal logPanel As LogPanel)
         _LogPanel = logPanel
         MyBase.Show(owner)
     End Sub

@@ -9,17 +9,14 @@ Public Class dlgFrameList
     ''' MainForm is the main window (frmMain, whose Sites are listed), ParentMfr the log panel's own
     ''' GraphicMainframe and CurrentMfr the frames the panel already shows.
     ''' </summary>
-    Public Overloads Function ShowDialog(ByVal mainForm As Object, ByVal parentMfr As Object, ByVal currentMfr As IList) As DialogResult
+    Public Overloads Function ShowDialog(ByVal mainForm As frmMain, ByVal parentMfr As GraphicMainframe, ByVal currentMfr As IList) As DialogResult
         TreeView1.Nodes.Clear()
-        Dim tagType As Type = Type.GetType("MiveTro.LogPanel+ButtonTag")
-        For Each site As Object In mainForm.Sites
+        For Each site As Site In mainForm.Sites
             Dim siteNode As New TreeNode(site.OneLineSiteName)
-            For Each equip As Object In site.GraphicEquipments
-                If TypeName(equip) <> "GraphicMainframe" OrElse Not equip.GraphProperties.IsOnline OrElse equip Is parentMfr OrElse currentMfr.Contains(equip) Then Continue For
+            For Each equip As GraphicMainframe In site.GraphicEquipments.OfType(Of GraphicMainframe)
+                If Not equip.GraphProperties.IsOnline OrElse equip Is parentMfr OrElse currentMfr.Contains(equip) Then Continue For
                 Dim node As New TreeNode(equip.GraphProperties.Label & " (" & equip.AssociatedFrame.IpAddress & ")")
-                Dim tag As Object = Activator.CreateInstance(tagType)
-                tagType.GetField("Mfr").SetValue(tag, equip)
-                node.Tag = tag
+                node.Tag = New LogPanel.ButtonTag With {.Mfr = equip}
                 siteNode.Nodes.Add(node)
             Next
             If siteNode.Nodes.Count <> 0 Then TreeView1.Nodes.Add(siteNode)

@@ -105,29 +105,18 @@ Public Class CommonTests
         Assert.Equal(settings.DevicePassword, Common.Mfr2SyremexPassword)
     End Sub
 
-    Public Class FakeEvent
-        Public Enabled As Boolean
-        Public Days As Integer
-        Public TimeHour As Byte
-        Public TimeMinute As Byte
-    End Class
-
-    Public Class FakeScheduler
-        Public Events As New List(Of FakeEvent)
-    End Class
-
     <Fact>
     Public Sub SchedulerPicksTheEarliestEnabledEvents()
         Dim t As Date = Date.Now.AddMinutes(90)
         t = New Date(t.Year, t.Month, t.Day, t.Hour, t.Minute, 0)
         Dim later As Integer = CInt(t.Date.AddDays(2).DayOfWeek)
         If later = 0 Then later = 7
-        Dim s As New FakeScheduler
-        s.Events.Add(New FakeEvent With {.Enabled = True, .Days = 0, .TimeHour = t.Hour, .TimeMinute = t.Minute})
-        s.Events.Add(New FakeEvent With {.Enabled = False, .Days = 0, .TimeHour = Date.Now.AddMinutes(30).Hour, .TimeMinute = Date.Now.AddMinutes(30).Minute})
-        s.Events.Add(New FakeEvent With {.Enabled = True, .Days = later, .TimeHour = t.Hour, .TimeMinute = t.Minute})
-        s.Events.Add(New FakeEvent With {.Enabled = True, .Days = 0, .TimeHour = t.Hour, .TimeMinute = t.Minute})
-        Dim saved As Object = Common.Scheduler
+        Dim s As New SchedulerCls
+        s.Events(0) = New SchedulerEventCollection.SchedulerEvent With {.Enabled = True, .TimeHour = t.Hour, .TimeMinute = t.Minute}
+        s.Events(1) = New SchedulerEventCollection.SchedulerEvent With {.Enabled = False, .TimeHour = Date.Now.AddMinutes(30).Hour, .TimeMinute = Date.Now.AddMinutes(30).Minute}
+        s.Events(2) = New SchedulerEventCollection.SchedulerEvent With {.Enabled = True, .Days = later, .TimeHour = t.Hour, .TimeMinute = t.Minute}
+        s.Events(3) = New SchedulerEventCollection.SchedulerEvent With {.Enabled = True, .TimeHour = t.Hour, .TimeMinute = t.Minute}
+        Dim saved As SchedulerCls = Common.Scheduler
         Try
             Common.Scheduler = s
             Common.CalculateNextEvent()

@@ -8,6 +8,8 @@ Public Class PanelsFrameFixture
     Implements IDisposable
 
     Public ReadOnly Frame As Mainframe
+    ''' <summary>The frame on the map that the panels' frame manager shows; its AssociatedFrame is Frame.</summary>
+    Public ReadOnly Mfr As GraphicMainframe
     Private ReadOnly _Process As Process
     Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-panels-" & Guid.NewGuid.ToString("N"))
 
@@ -15,7 +17,9 @@ Public Class PanelsFrameFixture
         Dim ftp As Integer = StandInFrameFixture.FreePort(), emp As Integer = StandInFrameFixture.FreePort()
         Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
         _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, ftp, StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort(), emp)) With {.UseShellExecute = False})
-        Frame = New Mainframe("127.0.0.1") With {.EmpPort = emp, .UseEmp = True}
+        Mfr = New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), emp, 22, ftp, 0, 0, 0, False, 3, True)
+        Frame = Mfr.AssociatedFrame
+        Frame.UseEmp = True
         Frame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", "root")
         Frame.Mfr2Compatibility.FTP.Port = ftp
         For i As Integer = 1 To 240
@@ -33,38 +37,15 @@ Public Class PanelsFrameFixture
     End Sub
 End Class
 
-''' <summary>
-''' Plays, for the panels' late-bound parents, the frame manager (ParentMainframe), the mainframe on the
-''' map (AssociatedFrame) and the slot panel (ParentManager, BoardLocation) in one.
-''' </summary>
-Public Class ManagerChain
-    Public Property AssociatedFrame As Mainframe
-    Public Property BoardLocation As Integer = 1
-    Public ReadOnly Property ParentMainframe As ManagerChain
-        Get
-            Return Me
-        End Get
-    End Property
-    Public ReadOnly Property ParentManager As ManagerChain
-        Get
-            Return Me
-        End Get
-    End Property
-End Class
-
-''' <summary>Plays the TableOutPanel that holds an IndividualAddressingPanel.</summary>
-Public Class TableOutHost
-    Inherits Panel
-    Public Property ParentSlotPanel As ManagerChain
-End Class
-
 Public Class FramePanelsTests
     Implements IClassFixture(Of PanelsFrameFixture)
 
     Private ReadOnly _Frame As Mainframe
+    Private ReadOnly _Manager As frmManager
 
     Public Sub New(fixture As PanelsFrameFixture)
         _Frame = fixture.Frame
+        _Manager = New frmManager(Nothing, fixture.Mfr, False)
     End Sub
 
     <Fact>
@@ -72,7 +53,7 @@ Public Class FramePanelsTests
         _Frame.UploadData(Text.Encoding.ASCII.GetBytes("Enable=yes" & vbLf & "#Main (EK-MFR/2)" & vbLf &
             "[1.1]  [YES]  [Major]  [127.0.0.1]  [1]  [1]  [Alarm Status]" & vbLf & "#Slot1 (EK-DTX/2-T2)" & vbLf &
             "[3.1]  [YES]  [Minor]  [127.0.0.1]  [1]  [2]  [Alarm Status]" & vbLf), SnmpPanel.TrapDataBasePath, Nothing)
-        Dim p As New SnmpPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        Dim p As New SnmpPanel(_Manager)
         p.MakeMibTree()
         p.Download()
         Assert.True(p.chkTrapServiceEnable.Checked)
@@ -92,7 +73,7 @@ Public Class FramePanelsTests
 
     <Fact>
     Public Sub SnmpPanelMibTreeGeneratesTheFramesOids()
-        Dim p As New SnmpPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        Dim p As New SnmpPanel(_Manager)
         p.MakeMibTree()
         Dim file As String = Path.Combine(Path.GetTempPath(), "panels-" & Guid.NewGuid.ToString("N") & ".mib")
         NewMIB.Create(file, p.trvMIB.Nodes(0).Nodes)
@@ -112,9 +93,7 @@ Public Class FramePanelsTests
         data(32) = 9 : data(34) = 4 Or 8
         BitConverter.GetBytes(CUShort(435)).CopyTo(data, 42)
         BitConverter.GetBytes(CUShort(300)).CopyTo(data, 44)
-        Dim host As New TableOutHost With {.ParentSlotPanel = New ManagerChain With {.AssociatedFrame = _Frame}}
-        Dim p As New IndividualAddressingPanel
-        host.Controls.Add(p)
+        Dim p As IndividualAddressingPanel = New TableOutPanel(New SlotPanel(_Manager, 1)).IndividualAddressingPanel1
         Dim changes As Integer = 0
         AddHandler p.FieldChanged, Sub() changes += 1
         p.SetPanel(2, data)
@@ -141,7 +120,7 @@ Public Class FramePanelsTests
         ' TX 258 with a time offset of -12.3 µs (tag 0) and a frequency offset of -2000 Hz (tag 1).
         Dim mip As Byte() = {1, 2, 9, 0, 2, &HFF, &H85, 1, 3, &HFF, &HF8, &H30}
         _Frame.UploadData(mip, "/user_flash/mux/slot1/MIP", Nothing)
-        Dim p As New SfnPanel(New ManagerChain With {.AssociatedFrame = _Frame})
+        Dim p As New SfnPanel(New SlotPanel(_Manager, 1))
         p.Download()
         Assert.True(p.TxsLoaded)
         Dim row As SfpTxItem = p.pnlItems.Controls.Cast(Of SfpTxItem).Single

@@ -256,7 +256,8 @@ Partial Public Class GraphicMainframe
 
             ' The alarm list can only be read when the unit is up and alarming.
             SetToolStripMenuItemEnable(tsmiCurrentAlarmList, Not IsWentDown AndAlso returnedValue = "Red")
-            If Me.GraphProperties.IsOnline = False AndAlso Not Me.ChildManager Is Nothing Then
+            ' IsOnline holds the last poll's state, which the first poll has not set yet.
+            If Not IsFirstRefresh AndAlso Me.GraphProperties.IsOnline = False AndAlso Not Me.ChildManager Is Nothing Then
                 ' The manager form is closed when the unit goes offline, except during update,
                 ' reboot, restore, licence, address change or anti-theft work.
                 If Not Me.ChildManager.ParentMainframe.Updating AndAlso Not Me.ChildManager.ParentMainframe.Rebooting AndAlso Not Me.ChildManager.KeyLicenseManagerOpen AndAlso Not Me.ChildManager.ChangingIpAddress AndAlso Not Me.ChildManager.ManagingAntiTheft AndAlso Not Me.ChildManager.ParentMainframe.Restoring Then

@@ -79,6 +79,7 @@ Public Module EmpServer
                     Case "PUT"
                         Directory.CreateDirectory(Path.GetDirectoryName(lp))
                         File.WriteAllBytes(lp, data)
+                        Frame.SnmpDataBaseInStep()
                         okText("")
                     Case "DEL"
                         If File.Exists(lp) Then

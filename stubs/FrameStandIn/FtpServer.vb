@@ -99,6 +99,7 @@ Public Module FtpServer
                                               End Using
                                           End Sub)
                     pasv = Nothing
+                    Frame.SnmpDataBaseInStep()
                 Case "DELE"
                     If File.Exists(lp) Then File.Delete(lp) : reply("250 Delete operation successful.") Else reply("550 Delete operation failed.")
                 Case "MKD", "XMKD"
@@ -118,7 +119,7 @@ Public Module FtpServer
                 Case "RNTO"
                     If renameFrom Is Nothing Then reply("503 RNFR required first.") : Continue Do
                     If Directory.Exists(renameFrom) Then Directory.Move(renameFrom, lp) Else File.Move(renameFrom, lp, True)
-                    renameFrom = Nothing : reply("250 Rename successful.")
+                    renameFrom = Nothing : reply("250 Rename successful.") : Frame.SnmpDataBaseInStep()
                 Case "SIZE"
                     If File.Exists(lp) Then reply("213 " & New FileInfo(lp).Length) Else reply("550 Could not get file size.")
                 Case "MDTM"

@@ -70,16 +70,29 @@ Public Module Frame
     Public Sub Reboot()
         _DownUntil = Now.AddSeconds(RebootSeconds)
         Interlocked.Increment(Boots)
-        Dim ram As String = Local("/tmp/user_ram/menu/Current"), flash As String = Local("/user_flash/menu/Current")
+        KeepInStep("/tmp/user_ram/menu/Current", "/user_flash/menu/Current", "*.txt")
+        Started = _DownUntil
+        Log("System reboot")
+    End Sub
+
+    ''' <summary>The newer of each file (by pattern) in a RAM folder and its flash folder is kept in both.</summary>
+    Public Sub KeepInStep(ramFolder As String, flashFolder As String, pattern As String)
+        Dim ram As String = Local(ramFolder), flash As String = Local(flashFolder)
         Directory.CreateDirectory(ram) : Directory.CreateDirectory(flash)
-        For Each f In Directory.GetFiles(flash, "*.txt").Concat(Directory.GetFiles(ram, "*.txt")).Select(Function(p) Path.GetFileName(p)).Distinct().ToList()
+        For Each f In Directory.GetFiles(flash, pattern).Concat(Directory.GetFiles(ram, pattern)).Select(Function(p) Path.GetFileName(p)).Distinct().ToList()
             Dim a As String = Path.Combine(ram, f), b As String = Path.Combine(flash, f)
             If Not File.Exists(a) Then File.Copy(b, a)
             If Not File.Exists(b) Then File.Copy(a, b)
             If File.GetLastWriteTimeUtc(a) > File.GetLastWriteTimeUtc(b) Then File.Copy(a, b, True) Else File.Copy(b, a, True)
         Next
-        Started = _DownUntil
-        Log("System reboot")
+    End Sub
+
+    ''' <summary>A frame copies its SNMP database files from RAM to flash on its own: tools write
+    ''' /tmp/user_ram/SnmpDataBase and read /user_flash/SnmpDataBase. Called after each write.</summary>
+    Public Sub SnmpDataBaseInStep()
+        SyncLock Menu.Lock
+            KeepInStep("/tmp/user_ram/SnmpDataBase", "/user_flash/SnmpDataBase", "*")
+        End SyncLock
     End Sub
 
     ''' <summary>Joins a frame path to the working folder and resolves . and ..; the result always starts with /.</summary>

@@ -39,6 +39,7 @@ Public Class Shell
                 If cmd.Count > 0 Then
                     Dim ok As Boolean = True
                     Dim o As String = Exec(cmd, ok)
+                    If ok AndAlso CanWrite Then Frame.SnmpDataBaseInStep()
                     If redirect IsNot Nothing AndAlso ok Then
                         If Not CanWrite Then
                             out.Append("sh: can't create " & redirect & ": Permission denied" & vbLf)
@@ -335,7 +336,7 @@ Public Class Shell
             SyncLock _Written
                 _Written(dev & "@" & ofs) = data.Length
             End SyncLock
-            Return ""
+            Return "Done!" & vbLf
         ElseIf r IsNot Nothing Then
             If Not File.Exists(dev) Then ok = False : Return "spiflash: can't open " & args.Last() & vbLf
             Dim len As Long = New FileInfo(dev).Length - ofs
@@ -348,7 +349,7 @@ Public Class Shell
                 fs.ReadExactly(buf, 0, buf.Length)
             End Using
             File.WriteAllBytes(L(r), buf)
-            Return ""
+            Return "Done!" & vbLf
         End If
         ok = False
         Return "usage: spiflash [-o offset] [-i] -w|-r file device" & vbLf

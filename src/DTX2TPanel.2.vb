@@ -282,6 +282,7 @@ Partial Public Class DTX2TPanel
     Private Sub tmrPaintConnections_Tick(sender As Object, e As EventArgs) Handles tmrPaintConnections.Tick
         ' Stopped first, so each start gives exactly one redraw.
         Me.tmrPaintConnections.Stop()
+        If trPanel.IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         Me.DrawRouterConnections()
     End Sub
 

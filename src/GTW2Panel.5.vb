@@ -537,6 +537,7 @@ Partial Public Class GTW2Panel
     Private Sub tmrPaintConnections_Tick(sender As System.Object, e As System.EventArgs) Handles tmrPaintConnections.Tick
         ' The timer is stopped first so each Paint gives one redraw, not a repeating one.
         tmrPaintConnections.Stop()
+        If trPanel.IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         DrawRouterConnections()
     End Sub
 

@@ -808,6 +808,7 @@ Public Class MatrixManagerPanel
 
     Private Sub tmrPaintConnections_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPaintConnections.Tick
         tmrPaintConnections.Stop()
+        If trPanel.IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         DrawConnections()
     End Sub
 

@@ -401,7 +401,7 @@ Partial Public Class UNM3Panel
 
     Private Sub tmrPaintBbConnections_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPaintBbConnections.Tick
         tmrPaintBbConnections.Stop()
-        DrawBbRouterConnections()
+        If Not trBbPanel.IsDisposed Then DrawBbRouterConnections()
     End Sub
 
     ''' <summary>
@@ -409,7 +409,7 @@ Partial Public Class UNM3Panel
     ''' </summary>
     Private Sub tmrPaintIfConnections_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPaintIfConnections.Tick
         tmrPaintIfConnections.Stop()
-        DrawIfRouterConnections()
+        If Not trIfPanel.IsDisposed Then DrawIfRouterConnections()
     End Sub
 
 #End Region

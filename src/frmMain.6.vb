@@ -63,6 +63,7 @@ Partial Public Class frmMain
                 Dim GThirdPartsEquipment As New GraphicThirdPartsEquipment(Sites(SiteIndex), ApplianceAddress, dlgNewThirdPartsEquipment.dudImageIndex.SelectedIndex, ApplianceSnmpVersion, dlgNewThirdPartsEquipment.SnmpSecFields, dlgNewThirdPartsEquipment.AlarmFields.ToArray, dlgNewThirdPartsEquipment.chkOfflineAsAlarm.Checked, _
                                                                                CInt(dlgNewThirdPartsEquipment.nudAllowedFailedRequestes.Value), False)
 
+                GThirdPartsEquipment.Equipment.SnmpPort = CInt(dlgNewThirdPartsEquipment.ntbSnmpPort.Text)
                 AddGraphicEquipmentHandlers(GThirdPartsEquipment)
                 AddGraphicThirdPartsEqipmentHandlers(GThirdPartsEquipment)
                 Sites(SiteIndex).GraphicEquipments.Add(GThirdPartsEquipment)
@@ -145,6 +146,7 @@ Partial Public Class frmMain
 
                     Sites(SiteIndex).GraphicEquipments.Add(GThirdPartsEquipment)
                 End If
+                GThirdPartsEquipment.Equipment.SnmpPort = CInt(dlgNewThirdPartsEquipment.ntbSnmpPort.Text)
                 AddGraphicEquipmentHandlers(GThirdPartsEquipment)
                 AddGraphicThirdPartsEqipmentHandlers(GThirdPartsEquipment)
                 tsmiSave.Enabled = True

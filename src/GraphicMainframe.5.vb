@@ -237,7 +237,7 @@ Partial Public Class GraphicMainframe
                         Do
                             Application.DoEvents()
                             If OwnerForm IsNot Nothing Then
-                                If dlgP.vbrFile.Value < 100 Then dlgP.vbrFile.Value += 1
+                                If dlgP.vbrFile.Value < 100 Then SetValueBarValue(dlgP.vbrFile, dlgP.vbrFile.Value + 1)
                             End If
                         Loop While Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
                         If OwnerForm IsNot Nothing Then

@@ -26,7 +26,7 @@ Public Class Site
     Private bMoved As Boolean
 
     Private _SiteNameBarColor As Color
-    Private _SiteName As String
+    Private _SiteName As String = "" ' a site made for one frame (the manager command line) has no name
     Private SiteNameBarRect As Rectangle
 
     Private _ArrowEnabled As Boolean

@@ -125,6 +125,8 @@ Partial Public Class frmManager
 
         ' The mainframe keeps a reference back to this manager until FormClosing clears it.
         parentFrame._ChildManager = Me
+        ' A frame opened from the command line lies on no map: its control gets its handle here, so its workers' setters reach this thread.
+        If Not parentFrame.IsHandleCreated Then parentFrame.Handle.ToInt64()
         ToolStrip2.Visible = False
         With TabControl
             ' ToolStrip2 is hidden, so the tab control moves up by its 25 px and grows by the same

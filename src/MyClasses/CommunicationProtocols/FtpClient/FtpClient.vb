@@ -118,6 +118,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
                 _Client.Connect()
                 _ConnectedWith = settings
             Catch ex As Exception
+                Disconnect() ' a refused login leaves no half-open session for the next caller
                 Throw WithReplyCode(ex)
             End Try
         End Sub

@@ -117,7 +117,7 @@ Partial Public Class DTX2IPanel
         Me.oldEndPoint = Nothing
     End Sub
 
-    Private Sub EscapeConnecting()
+    Protected Overrides Sub EscapeConnecting()
 
         ' We're not connecting any more
         Connecting = False
@@ -178,39 +178,5 @@ Partial Public Class DTX2IPanel
         Next
         Return ReturnList.ToArray
     End Function
-
-    ''' <summary>
-    ''' A click on an input links it to the output picked before, or, with no output picked,
-    ''' releases its link. The input's variable on the board takes the output's name or "None".
-    ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
-        If MyBase.ReadOnly Then Exit Sub
-        Dim NewSource As String
-        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
-            NewSource = ConnectingOutput.PortName
-        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
-            NewSource = "None"
-        Else
-            Exit Sub
-        End If
-        Try
-            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End Try
-        sender.HideToolTip()
-        sender.PortCursor = Cursors.Default
-        If Connecting Then EscapeConnecting()
-        SetSystem()
-    End Sub
-
-    ' The Set button of a port interface opens the submenu named after its port.
-    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
-        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
-    End Sub
-
-    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
-        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
-    End Sub
 
 End Class

@@ -21,15 +21,6 @@ Partial Public Class DTX2IPanel
     Dim OutputPortNames As New List(Of String)
     Dim InputPortNames As New List(Of String)
     ''' <summary>
-    ''' Connecting starts as False until code assigns it.
-    ''' </summary>
-    Dim Connecting As Boolean
-    ''' <summary>
-    ''' ConnectingOutput starts as Nothing, so any use of its members before assignment throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Dim ConnectingOutput As OutputPort
-    ''' <summary>
     ''' oldEndPoint starts as Point.Empty, which is (0,0). Code that reads it before the first
     ''' assignment gets the origin of the coordinate space.
     ''' </summary>

@@ -42,8 +42,6 @@ Partial Public Class DTX2T2Panel
     ''' Until it is set, Connecting is False, ConnectingOutput is Nothing and oldEndPoint is (0, 0),
     ''' so code reading them before the first assignment sees these defaults.
     ''' </summary>
-    Private Connecting As Boolean
-    Private ConnectingOutput As OutputPort
     Private oldEndPoint As System.Drawing.Point
 
     ''' <summary>

@@ -288,7 +288,7 @@ Partial Public Class DTX2T2PanelRev11
     ''' its LinkPoint. This also pairs with the StopRemoteMenuAcquisition in OutputPort_PortClick by
     ''' restarting acquisition.
     ''' </summary>
-    Private Sub EscapeConnecting()
+    Protected Overrides Sub EscapeConnecting()
         Me.Connecting = False
         Me.RemoveReversibleLine()
         If Not ConnectingOutput Is Nothing Then
@@ -389,40 +389,6 @@ Partial Public Class DTX2T2PanelRev11
     End Function
 
 #End Region
-
-    ''' <summary>
-    ''' A click on an input links it to the output picked before, or, with no output picked,
-    ''' releases its link. The input's variable on the board takes the output's name or "None".
-    ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
-        If MyBase.ReadOnly Then Exit Sub
-        Dim NewSource As String
-        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
-            NewSource = ConnectingOutput.PortName
-        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
-            NewSource = "None"
-        Else
-            Exit Sub
-        End If
-        Try
-            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End Try
-        sender.HideToolTip()
-        sender.PortCursor = Cursors.Default
-        If Connecting Then EscapeConnecting()
-        SetSystem()
-    End Sub
-
-    ' The Set button of a port interface opens the submenu named after its port.
-    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
-        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
-    End Sub
-
-    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
-        ShowSetPanel(sender.PortName, sender.PortName, Nothing)
-    End Sub
 
 #Region "Set System"
 

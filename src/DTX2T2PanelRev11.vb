@@ -110,15 +110,6 @@ Partial Public Class DTX2T2PanelRev11
 #Region "Port Connection"
 
     ''' <summary>
-    ''' Starts as False, since no initializer sets it.
-    ''' </summary>
-    Private Connecting As Boolean
-    ''' <summary>
-    ''' Stays Nothing until assigned, so code that reads it when no output is held must check for
-    ''' Nothing first.
-    ''' </summary>
-    Private ConnectingOutput As OutputPort
-    ''' <summary>
     ''' Starts as Point.Empty, which is (0, 0), until a value is stored.
     ''' </summary>
     Private oldEndPoint As Point

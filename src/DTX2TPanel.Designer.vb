@@ -108,8 +108,6 @@ Partial Class DTX2TPanel
     Friend WithEvents Int1OutputPortInterface As OutputPortInterface
     Friend WithEvents Int2OutputPortInterface As OutputPortInterface
     Friend WithEvents tmrPaintConnections As System.Windows.Forms.Timer
-    Private Connecting As Boolean
-    Private ConnectingOutput As MiveTro.OutputPort
     Private oldEndPoint As System.Drawing.Point
     Private tempColor As System.Drawing.Color
     Private internal As Boolean

@@ -316,7 +316,7 @@ Partial Public Class ENRPanel
 
     End Sub
 
-    Private Sub EscapeConnecting()
+    Protected Overrides Sub EscapeConnecting()
 
         Connecting = False
         ' This has to run before ConnectingOutput is cleared, because RemoveReversibleLine reads
@@ -329,30 +329,6 @@ Partial Public Class ENRPanel
 
     End Sub
 
-    ''' <summary>
-    ''' A click on an input links it to the output picked before, or, with no output picked,
-    ''' releases its link. The input's variable on the board takes the output's name or "None".
-    ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
-        If MyBase.ReadOnly Then Exit Sub
-        Dim NewSource As String
-        If Connecting AndAlso sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then
-            NewSource = ConnectingOutput.PortName
-        ElseIf Not Connecting AndAlso sender.ConnectionFrom <> "None" Then
-            NewSource = "None"
-        Else
-            Exit Sub
-        End If
-        Try
-            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(NewSource, True)
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("Connection not changed: " & ex.Message, "Router", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End Try
-        sender.HideToolTip()
-        sender.PortCursor = Cursors.Default
-        If Connecting Then EscapeConnecting()
-        SetSystem()
-    End Sub
 
 #Region "Inputs, Enables and Scalers"
 

@@ -76,17 +76,8 @@ Partial Public Class ENRPanel
     Friend WithEvents lblBoardTemp As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
 
-    ''' <summary>
-    ''' In Visual Basic .NET the As clause applies to every name listed before it, so both fields
-    ''' are Boolean and both start as False.
-    ''' </summary>
-    Dim Connecting, Internal As Boolean
-    ''' <summary>
-    ''' Each name takes its own As clause in this statement. ConnectingOutput starts as Nothing and
-    ''' oldEndPoint starts as Point.Empty, which is (0, 0). Code that reads ConnectingOutput must
-    ''' expect Nothing until it is set.
-    ''' </summary>
-    Dim ConnectingOutput As OutputPort, oldEndPoint As Point
+    Dim Internal As Boolean
+    Dim oldEndPoint As Point
     ''' <summary>
     ''' This starts as Color.Empty. Color equality also compares how the color was made, so
     ''' Color.FromArgb(0) is not equal to Color.Empty even though both have a zero ARGB value. Test

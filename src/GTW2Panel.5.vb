@@ -466,43 +466,6 @@ Partial Public Class GTW2Panel
         End If
     End Sub
 
-    ''' <summary>
-    ''' While dragging, a click on a free input that accepts the dragged output routes it there;
-    ''' otherwise a click on a connected input releases it ("None"). The router variable is named
-    ''' after the input port and holds the name of its source output.
-    ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
-        If MyBase.ReadOnly Then Exit Sub
-        Dim source As String = Nothing
-        If Connecting Then
-            If sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then source = ConnectingOutput.PortName
-        ElseIf sender.ConnectionFrom <> "None" Then
-            source = "None"
-        End If
-        If source Is Nothing Then Exit Sub
-        sender.HideToolTip()
-        Dim Gtw22Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-        Try
-            Gtw22Board.Variables(sender.PortName).Set(source, True)
-            If Connecting Then ConnectingOutput.Connected = True
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        End Try
-        If Connecting Then EscapeConnecting()
-        SetSystem()
-    End Sub
-
-    ''' <summary>
-    ''' The Set button of an interface opens the settings of the submenu named after it.
-    ''' </summary>
-    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
-        ShowSetPanel(sender.PortName & " In", sender.InterfaceName)
-    End Sub
-
-    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
-        ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
-    End Sub
-
     Private Sub trPanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trPanel.MouseMove
         If Connecting Then
             ' e.Location is relative to trPanel and is converted to screen coordinates for

@@ -78,7 +78,7 @@ Partial Public Class GTW2Panel
 	''' RemoveReversibleLine must run before ConnectingOutput is cleared, because erasing needs its
 	''' LinkPoint.
 	''' </summary>
-	Private Sub EscapeConnecting()
+	Protected Overrides Sub EscapeConnecting()
 		' End the connection process
 		Connecting = False
 

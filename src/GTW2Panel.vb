@@ -83,8 +83,6 @@ Partial Public Class GTW2Panel
     ''' Connecting, ConnectingOutput and oldEndPoint start as False, Nothing and (0,0). Code that
     ''' reads ConnectingOutput must check it for Nothing whenever Connecting could still be False.
     ''' </summary>
-    Dim Connecting As Boolean
-    Dim ConnectingOutput As OutputPort
     Dim oldEndPoint As Point
     ''' <summary>
     ''' tempColor starts as Color.Empty, which compares unequal to Color.Transparent and Color.Black

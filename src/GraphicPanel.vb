@@ -309,6 +309,54 @@ Public Class GraphicPanel
     End Sub
 
 
+#Region " Router "
+
+    ' The output a router panel's drag started from; EscapeConnecting ends the drag.
+    Protected Connecting As Boolean
+    Protected ConnectingOutput As OutputPort
+
+    Protected Overridable Sub EscapeConnecting()
+    End Sub
+
+    ''' <summary>
+    ''' While dragging, a click on a free input that accepts the dragged output routes it there;
+    ''' otherwise a click on a connected input releases it ("None"). The router variable is named
+    ''' after the input port and holds the name of its source output.
+    ''' </summary>
+    Protected Overridable Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+        If [ReadOnly] Then Exit Sub
+        Dim source As String = Nothing
+        If Connecting Then
+            If sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then source = ConnectingOutput.PortName
+        ElseIf sender.ConnectionFrom <> "None" Then
+            source = "None"
+        End If
+        If source Is Nothing Then Exit Sub
+        sender.HideToolTip()
+        sender.PortCursor = Cursors.Default
+        Try
+            _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation).Variables(sender.PortName).Set(source, True)
+            If Connecting Then ConnectingOutput.Connected = True
+        Catch ex As Exception
+            CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        If Connecting Then EscapeConnecting()
+        SetSystem()
+    End Sub
+
+    ''' <summary>
+    ''' The Set button of an interface opens the settings of the submenu named after it.
+    ''' </summary>
+    Protected Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
+        ShowSetPanel(sender.PortName & " In", sender.InterfaceName)
+    End Sub
+
+    Protected Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
+        ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
+    End Sub
+
+#End Region
+
     'allow double buffering. This can make disable to improve performance.
     Protected Friend Sub DoubleBufferControls(ByVal control As Control)
         For Each c As Control In control.Controls

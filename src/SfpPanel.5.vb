@@ -463,43 +463,6 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         sender.PortCursor = Cursors.Default
     End Sub
 
-    ''' <summary>
-    ''' While dragging, a click on a free input that accepts the dragged output routes it there;
-    ''' otherwise a click on a connected input releases it ("None"). The router variable is named
-    ''' after the input port and holds the name of its source output.
-    ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
-        If MyBase.ReadOnly Then Exit Sub
-        Dim source As String = Nothing
-        If Connecting Then
-            If sender.ConnectionFrom = "None" AndAlso sender.ConnectableInputs.Contains(ConnectingOutput.PortName) Then source = ConnectingOutput.PortName
-        ElseIf sender.ConnectionFrom <> "None" Then
-            source = "None"
-        End If
-        If source Is Nothing Then Exit Sub
-        sender.HideToolTip()
-        Dim currentBoard As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-        Try
-            currentBoard.Variables(sender.PortName).Set(source, True)
-            If Connecting Then ConnectingOutput.Connected = True
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("Connection not set: " & ex.Message, sender.PortName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        End Try
-        If Connecting Then EscapeConnecting()
-        SetSystem()
-    End Sub
-
-    ''' <summary>
-    ''' The Set button of an interface opens the settings of the submenu named after it.
-    ''' </summary>
-    Private Sub InputPortInterface_SetClick(ByVal sender As InputPortInterface)
-        ShowSetPanel(sender.PortName & " In", sender.InterfaceName)
-    End Sub
-
-    Private Sub OutputPortInterface_SetClick(ByVal sender As OutputPortInterface)
-        ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
-    End Sub
-
 #End Region
 
 #Region "Escape Connecting"
@@ -574,8 +537,6 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
     End Sub
 
 #End Region
-
-
 
 #Region "Functions"
 
@@ -654,7 +615,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
     End Sub
 
-    Private Sub EscapeConnecting()
+    Protected Overrides Sub EscapeConnecting()
 
         ' After cancelling, the output keeps its colour only if it already carries a real
         ' route.

@@ -85,8 +85,6 @@ Partial Public Class SfpPanel
     ''' Connecting starts False as a field default. Code that reads ConnectingOutput should expect
     ''' Nothing whenever no connection drag is in progress.
     ''' </summary>
-    Dim Connecting As Boolean
-    Dim ConnectingOutput As OutputPort
     ''' <summary>
     ''' Point is a value type, so this starts at (0,0), which is also a valid client coordinate. The
     ''' default alone does not mean "no previous point".

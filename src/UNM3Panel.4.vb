@@ -36,7 +36,7 @@ Partial Public Class UNM3Panel
     ''' Undoes everything OutputPort_PortClick set up. An output that has no established connection
     ''' loses its highlight.
     ''' </summary>
-    Private Sub EscapeConnecting()
+    Protected Overrides Sub EscapeConnecting()
         BbConnecting = False
         IfConnecting = False
         RemoveReversibleLine()
@@ -200,7 +200,7 @@ Partial Public Class UNM3Panel
     ''' variable is named after it and holds its source; Dem In fed by Mod holds "IFLL". A VC input
     ''' is fed through the MPX Params variable "&lt;source&gt; to", which holds the VC port's name.
     ''' </summary>
-    Private Sub InputPort_PortMouseClick(ByVal sender As InputPort)
+    Protected Overrides Sub InputPort_PortMouseClick(ByVal sender As InputPort)
         If MyBase.ReadOnly Then Exit Sub
         Dim board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
         Dim var As MyClasses.Mainframe.Board.MenuVariable = board.Variables(sender.PortName)

@@ -73,7 +73,7 @@ Partial Public Class DvbOutputTables
         Next
 
         'colour map
-        text = System.IO.File.ReadAllLines(Application.StartupPath & "\MfrManager\Control Panel\Function Panels\Mux\Files\ColourMap.txt")
+        text = System.IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\Mux\Files\ColourMap.txt"))
         ' The file must have at least seven lines. A line of 8 characters or fewer stops reading,
         ' leaving the remaining rows empty. Countries start at column 10, comma separated, and are
         ' trimmed so Contains matches the names shown in cmbCountries exactly.
@@ -87,7 +87,7 @@ Partial Public Class DvbOutputTables
 
         'country codes
         Dim CountryCodes As New List(Of String)
-        text = System.IO.File.ReadAllLines(Application.StartupPath & "\MfrManager\Control Panel\Function Panels\Mux\Files\CountryCodes.txt")
+        text = System.IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\Mux\Files\CountryCodes.txt"))
         ' Fixed-width columns: name in 0 to 47, letter code at 56, numeric code at 64, winter
         ' offset hours at 72 and minutes at 76, summer offset at 83 and 87. Shorter lines are
         ' skipped. CountryCodes and cmbCountries are filled together so their indexes stay
@@ -105,7 +105,7 @@ Partial Public Class DvbOutputTables
         Next
 
         'regions codes
-        text = System.IO.File.ReadAllLines(Application.StartupPath & "\MfrManager\Control Panel\Function Panels\Mux\Files\RegionCodes.txt")
+        text = System.IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\Mux\Files\RegionCodes.txt"))
         ' Exactly 20 lines of "Region:min-max" are read. Row i matches cmbRegions item i, which
         ' cmbRegions_SelectedIndexChanged relies on.
         For i As Integer = 0 To 19 Step 1
@@ -118,7 +118,7 @@ Partial Public Class DvbOutputTables
         Next
 
         'channels
-        text = System.IO.File.ReadAllLines(Application.StartupPath & "\MfrManager\Control Panel\Function Panels\Mux\Files\DVB-T_Channels.txt")
+        text = System.IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\Mux\Files\DVB-T_Channels.txt"))
         Me.cmbChannelNumber.Items.AddRange(text)
     End Sub
 

@@ -40,7 +40,7 @@ Partial Public Class SiTablePanel
             ColourMap(i) = New List(Of String)
         Next
 
-        Dim lines As String() = File.ReadAllLines(Application.StartupPath + "\MfrManager\Control Panel\Function Panels\SiTable\ColourMap.txt")
+        Dim lines As String() = File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\SiTable\ColourMap.txt"))
         For i As Integer = 0 To 6
             ' Each line has a ten-character prefix ahead of a comma-separated list. The first line
             ' of eight characters or fewer ends reading, and the later lists stay empty. Until
@@ -55,7 +55,7 @@ Partial Public Class SiTablePanel
         Next
 
         Dim list As New List(Of String)
-        lines = File.ReadAllLines(Application.StartupPath + "\MfrManager\Control Panel\Function Panels\SiTable\CountryCodes.txt")
+        lines = File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\SiTable\CountryCodes.txt"))
         For Each line As String In lines
             ' Fixed-width columns: name in 0-47, A3 at 56, code at 64, winter hours at 72 and
             ' minutes at 76, summer hours at 83 and minutes at 87. Shorter lines are skipped.
@@ -83,7 +83,7 @@ Partial Public Class SiTablePanel
             End If
         Next
 
-        lines = File.ReadAllLines(Application.StartupPath + "\MfrManager\Control Panel\Function Panels\SiTable\RegionCodes.txt")
+        lines = File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MfrManager\Control Panel\Function Panels\SiTable\RegionCodes.txt"))
         ' Exactly twenty lines of the form "name:min-max" are read. Both limits must fit in
         ' 0-65535.
         For i As Integer = 0 To 19

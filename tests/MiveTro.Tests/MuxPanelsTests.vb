@@ -74,12 +74,11 @@ Public Class MuxFrameFixture
         File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot3/PidMeter" & n), meter.ToArray)
     End Sub
 
-    ''' <summary>Opens the manager as the program does, as root, with remote menus only.</summary>
+    ''' <summary>Opens the manager as the program does, as root, with the boards' function panels.</summary>
     Public Function OpenManager() As frmManager
         Common.LoggedUser = New EKSecurity.User With {.Username = "root", .Password = "root"}
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
         Dim m As New frmManager(Nothing, gm, False)
-        m.tsbDebugMode.Checked = True
         Assert.True(m.Show())
         Return m
     End Function
@@ -134,12 +133,21 @@ Public Class MuxPanelsTests
         Return m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = n)
     End Function
 
+    ''' <summary>Opens the slot's tab and its page of that title, as the user does.</summary>
+    Private Function Open(ByVal m As frmManager, ByVal n As Integer, ByVal title As String) As SlotPanel
+        Dim sp As SlotPanel = Slot(m, n)
+        m.TabControl.SelectedItem = m.TabControl.Items.First(Function(t) t.Title.StartsWith("Slot " & n))
+        sp.MyTabControl1.SelectedItem = sp.MyTabControl1.Items.First(Function(t) t.Title = title)
+        Application.DoEvents()
+        Return sp
+    End Function
+
     <Fact>
     Public Sub ServicesDroppedOnTheOutputAreAppliedAndReadBack()
         Dim t = AnswerBoxes()
         Dim m = F.OpenManager()
         Try
-            Dim mp As MuxPanel = Slot(m, 3).MuxPanel
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
             mp.SetSystem()
             Assert.Equal(2, mp.ASI1InputSW.InputStream.PMTs.Count)
             Dim in1 = mp.ASI1InputSW.InputStream, in2 = mp.ASI2InputSW.InputStream

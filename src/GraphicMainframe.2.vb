@@ -288,7 +288,7 @@ Partial Public Class GraphicMainframe
             SetText(dlg.lbl, "Removing temporary files ...")
             ' This lets pending window messages run so the new label text can show before the
             ' deletes, which may take a while.
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
         ' Cleanup runs after the zip is closed, so a cancelled delete only skips that item. The
         ' backup still counts as done and _BackupResult is still set to True below.

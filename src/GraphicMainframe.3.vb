@@ -27,7 +27,7 @@ Partial Public Class GraphicMainframe
             ff.pct.Visible = True
 
             ShowModal(ff, RestoreParameters.OwnerForm)
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
 
         ' Clears the previous extraction for this IP before unpacking. Directories go first, then
@@ -138,7 +138,7 @@ Partial Public Class GraphicMainframe
             SetImage(ff.pct, My.Resources.connect)
             SetVisible(ff.pBar, False)
 
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
 
         If Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
@@ -159,14 +159,14 @@ Partial Public Class GraphicMainframe
         If RestoreParameters.OwnerForm IsNot Nothing Then
             SetText(ff.lbl, "Stopping main service ...")
             SetImage(ff.pct, My.Resources.wait)
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
 
         AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("ks", 15000)
         ' Pumps messages until the asynchronous write completes, so the status dialog keeps
         ' repainting while "ks" runs.
         Do
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         Loop Until AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
 
         ' Any non-empty error text counts as failure, because the Integer length converts to
@@ -291,7 +291,7 @@ l1:
             CloseForm(ff1)
         End If
 
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
 
         If RestoreParameters.ShowFinalMessage Then
             ' MsgBox blocks until OK, so the reboot starts only after the user acknowledges.
@@ -349,7 +349,7 @@ l1:
             ff.pBar.Maximum = 100
 
             ShowModal(ff, OwnerForm)
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
 
         ' An EMP frame takes the command over EMP; the others over the Telnet session.

@@ -360,13 +360,13 @@ Partial Public Class GraphicMainframe
         dlgConnecting.lbl.Text = "Reading current alarm list ..."
         dlgConnecting.PictureBox1.Image = My.Resources.wait
         dlgConnecting.Show()
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
         bgwComplete = False
         bgwGetAlarms.RunWorkerAsync(False)
         ' Pumps messages until bgwComplete is set, so the wait dialog repaints while this handler
         ' waits.
         Do
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         Loop Until bgwComplete
         dlgConnecting.Close()
         ' An empty result means no alarms, so no list is shown.
@@ -562,14 +562,14 @@ Partial Public Class GraphicMainframe
             ' Waits for any earlier alarm collection before starting a new one, because
             ' RunWorkerAsync throws while the worker is busy.
             While bgwGetAlarms.IsBusy
-                Application.DoEvents()
+                If Not InvokeRequired Then Application.DoEvents()
             End While
             bgwComplete = False
             bgwGetAlarms.RunWorkerAsync(True)
             ' Pumps the message loop so the UI stays live while this handler blocks until the
             ' worker is done.
             Do
-                Application.DoEvents()
+                If Not InvokeRequired Then Application.DoEvents()
             Loop Until bgwComplete
             If _ChildManager IsNot Nothing Then
                 _ChildManager.StartRemoteMenuAcquisition()

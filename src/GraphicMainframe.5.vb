@@ -55,7 +55,7 @@ Partial Public Class GraphicMainframe
             SetVisible(dlgS.pBar, True)
             SetText(dlgS.lbl, "Retrieving file structure ...")
             SetImage(dlgS.pct, My.Resources.wait)
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         End If
 
         '
@@ -204,7 +204,7 @@ Partial Public Class GraphicMainframe
                 If OwnerForm IsNot Nothing Then
                     SetValueBarValue(dlgP.vbrFile, 0)
                     SetText(dlgP.lblFile, item.FullName)
-                    Application.DoEvents()
+                    If Not InvokeRequired Then Application.DoEvents()
                 End If
 
                 Do
@@ -235,14 +235,14 @@ Partial Public Class GraphicMainframe
                     Do
                         AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("md5sum " & item.FullName, 120000)
                         Do
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                             If OwnerForm IsNot Nothing Then
-                                If dlgP.vbrFile.Value < 100 Then dlgP.vbrFile.Value += 1
+                                If dlgP.vbrFile.Value < 100 Then SetValueBarValue(dlgP.vbrFile, dlgP.vbrFile.Value + 1)
                             End If
                         Loop While Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
                         If OwnerForm IsNot Nothing Then
                             SetValueBarValue(dlgP.vbrFile, 100)
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                         End If
                         If AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                             If MyControls.CMessageBox.Show("Error while requesting MD5SUM of '" & item.FullName & "' file: " & AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage, GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then

@@ -16,7 +16,7 @@ Partial Public Class GraphicMainframe
                                   ByVal dlgRestore As dlgRestore, ByVal backupMfr As String) As Boolean
         ' DoEvents lets the dialog repaint the Cancel state before the blocking work starts.
         If dlgRestore IsNot Nothing Then SetEnable(dlgRestore.btnCancel, CancelEnabled)
-        Application.DoEvents()
+        If Not InvokeRequired Then Application.DoEvents()
 
         Dim WaitInterval As Integer = 0
 
@@ -66,7 +66,7 @@ Partial Public Class GraphicMainframe
                 If dlgRestore IsNot Nothing Then
                     SetText(dlgRestore.lblFile, remoteFile)
                     SetValueBarValue(dlgRestore.vbrFile, 0)
-                    Application.DoEvents()
+                    If Not InvokeRequired Then Application.DoEvents()
                 End If
                 ' The expected checksum is built in md5sum's form: the 16 hash bytes become 32
                 ' lowercase hex digits with the dashes removed. The merge branches replace it with
@@ -98,7 +98,7 @@ Partial Public Class GraphicMainframe
                         ' Polling with DoEvents keeps the dialog and its Cancel button responsive
                         ' until the transfer reaches 100 percent or sets AsyncException.
                         Do
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                         Loop While AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
                         If AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then Exit While
 
@@ -159,7 +159,7 @@ Partial Public Class GraphicMainframe
                     While (True)
                         AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(fileStream, "/tmp/" + localFile.Name)
                         Do
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                         Loop While AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
                         If AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then Exit While
 
@@ -182,7 +182,7 @@ Partial Public Class GraphicMainframe
                     Do
                         AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadStreamAsync("/user_flash/user_etc/ekmfr_parameters.conf")
                         Do
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                         Loop While AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
                         If AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then Exit Do
                         ' Unlike the menu branch, a [550] reply skips the file at once, even on
@@ -258,7 +258,7 @@ NextLine:
                     While (True)
                         AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(fileStream, "/tmp/" + localFile.Name)
                         Do
-                            Application.DoEvents()
+                            If Not InvokeRequired Then Application.DoEvents()
                         Loop While AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
                         If AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then Exit While
 
@@ -308,7 +308,7 @@ NextUploadAttempt:
                     ' argument each.
                     AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("cp " + QuoteShellArgument("/tmp/" + localFile.Name) + " " + QuoteShellArgument(remoteFile), 60000)
                     Do
-                        Application.DoEvents()
+                        If Not InvokeRequired Then Application.DoEvents()
                     Loop While Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
                     If AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                         ' On an Mfr1 frame, a timeout is passed to WaitCommand instead of being
@@ -341,7 +341,7 @@ NextUploadAttempt:
                 End While
                 If dlgRestore IsNot Nothing Then
                     SetValueBarValue(dlgRestore.vbrFile, 50)
-                    Application.DoEvents()
+                    If Not InvokeRequired Then Application.DoEvents()
                 End If
 
                 'Request MD5SUM
@@ -351,7 +351,7 @@ NextUploadAttempt:
                     WaitInterval += 1
                     AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("md5sum " + QuoteShellArgument(remoteFile), 30000)
                     Do
-                        Application.DoEvents()
+                        If Not InvokeRequired Then Application.DoEvents()
                     Loop While Not AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
                     If AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                         If AssociatedFrame.IsMfr1 AndAlso AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Contains("Timeout") Then
@@ -386,7 +386,7 @@ NextUploadAttempt:
                 Else
                     If dlgRestore IsNot Nothing Then
                         SetValueBarValue(dlgRestore.vbrFile, 75)
-                        Application.DoEvents()
+                        If Not InvokeRequired Then Application.DoEvents()
                     End If
                     'Get Permissions from PermissionList
                     Dim curIndex As Integer = PermissionList.IndexOf(remoteFile)
@@ -436,7 +436,7 @@ NextRemoveAttempt:
 
                     If dlgRestore IsNot Nothing Then
                         SetValueBarValue(dlgRestore.vbrFile, 90)
-                        Application.DoEvents()
+                        If Not InvokeRequired Then Application.DoEvents()
                     End If
 
                     'Set permissions (Chmod)

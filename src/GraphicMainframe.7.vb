@@ -143,7 +143,7 @@ Partial Public Class GraphicMainframe
     Private Function GetProcessStatus(TelnetSession As Mainframe.Compatibility.TelnetSession) As ProcessStatus()
         TelnetSession.WriteAsync("ps", 10000)
         Do
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         Loop Until TelnetSession.AsyncComplete = True OrElse TelnetSession.AsyncErrorMessage.Length
         If TelnetSession.AsyncErrorMessage.Length Then Throw New Exception(TelnetSession.AsyncErrorMessage)
         Dim lines() As String = TelnetSession.AsyncResponse.Split(vbLf)

@@ -144,21 +144,36 @@ Namespace Global.MyClasses
             Next
         End Sub
 
-        ''' <summary>Writes back every file of a backup, then reboots the frame.</summary>
+        ''' <summary>
+        ''' Writes back every file of a backup, then reboots the frame. A menu file keeps the frame's
+        ''' network settings and read-only values, so a restore doesn't change the frame's address.
+        ''' </summary>
         Public Sub Restore(ByVal FilePath As String)
-            UploadArchive(FilePath, Nothing)
+            UploadArchive(FilePath, Nothing, True)
             Emp.Exec("reboot")
         End Sub
 
+        Private Function KeepFrameValues(ByVal Path As String, ByVal Data As Byte()) As Byte()
+            If Not Text.Encoding.UTF8.GetString(Data).StartsWith("BOARD") OrElse Not Emp.FileExists(Path) Then Return Data
+            Dim Restored As New TextFile(Data), Current As New TextFile(Emp.GetFile(Path))
+            For Each v As TextFile.TextFileVariable In Restored.Variables
+                Dim i As Integer = Current.Variables.IndexOf(v.Name)
+                If i <> -1 AndAlso (v.Name = "IP address" OrElse v.Name = "IP netmask" OrElse v.Name = "GW address" OrElse v.IsReadOnly) Then v.CurrentValue = Current.Variables.Item(i).CurrentValue
+            Next
+            Return Restored.GetBytes
+        End Function
+
         ''' <summary>Writes each file of a zip archive to its path on the frame.</summary>
-        Private Sub UploadArchive(ByVal FilePath As String, ByVal Progress As Action(Of Integer, String))
+        Private Sub UploadArchive(ByVal FilePath As String, ByVal Progress As Action(Of Integer, String), Optional ByVal KeepAddress As Boolean = False)
             Using Archive As ZipArchive = ZipFile.OpenRead(FilePath)
                 Dim Files As ZipArchiveEntry() = Archive.Entries.Where(Function(e) e.Name.Length > 0).ToArray
                 For i As Integer = 0 To Files.Length - 1
                     If Progress IsNot Nothing Then Progress(i * 100 \ Files.Length, Files(i).FullName)
                     Using s As IO.Stream = Files(i).Open, m As New IO.MemoryStream
                         s.CopyTo(m)
-                        Emp.PutFile("/" & Files(i).FullName, m.ToArray)
+                        Dim Data As Byte() = m.ToArray
+                        If KeepAddress AndAlso Files(i).FullName.StartsWith("user_flash/menu/") AndAlso Files(i).Name.EndsWith(".txt") Then Data = KeepFrameValues("/" & Files(i).FullName, Data)
+                        Emp.PutFile("/" & Files(i).FullName, Data)
                     End Using
                 Next
             End Using

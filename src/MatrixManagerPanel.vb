@@ -909,7 +909,7 @@ Public Class MatrixManagerPanel
                 Case Else
                     Dim bd As String
                     If BoardList.IndexOf(Slots.Item(j).BoardName) = -1 Then
-                        Dim raccoglitore As Byte = CByte(Slots.Item(j).BoardName.IndexOf("/"))
+                        Dim raccoglitore As Integer = Slots.Item(j).BoardName.IndexOf("/") ' -1 for a name with no "/" (EK-ENR)
                         Dim bas As String = Slots.Item(j).BoardName.Substring(0, raccoglitore + 1) & "X"
                         If BoardList.IndexOf(bas) = -1 Then
                             'mi è entrato nel case di board X ma non c'è il rdf della board X
@@ -1020,7 +1020,7 @@ Public Class MatrixManagerPanel
 
         For i As Byte = 0 To MatrixLines.Length - 1
             s = MatrixLines(i)
-            If s.StartsWith("EXP") Then Exit For
+            If s.StartsWith("EXP") OrElse s = "commenti" Then Exit For
             If s.StartsWith("F") Then
                 s = ""
                 Exit For

@@ -20,6 +20,7 @@ Partial Class dlgBoardsList
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.ListBox1 = New System.Windows.Forms.ListBox()
+        Me.OK_Button = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'ListBox1
@@ -33,12 +34,22 @@ Partial Class dlgBoardsList
         Me.ListBox1.Size = New System.Drawing.Size(165, 142)
         Me.ListBox1.TabIndex = 0
         '
+        'OK_Button
+        '
+        Me.OK_Button.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(165, 23)
+        Me.OK_Button.TabIndex = 1
+        Me.OK_Button.Text = "OK"
+        '
         'dlgBoardsList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(165, 142)
+        Me.AcceptButton = Me.OK_Button
+        Me.ClientSize = New System.Drawing.Size(165, 165)
         Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.OK_Button)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -50,4 +61,5 @@ Partial Class dlgBoardsList
 
     End Sub
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
 End Class

@@ -20,7 +20,7 @@ Public Class frmBoardManager
     End Function
 
     Private Sub frmMakeBoardFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        SelectedFolder = Application.StartupPath & "\Board Defs"
+        SelectedFolder = Application.StartupPath & "\MfrManager\Matrix Manager\Board Defs"
         Me.Location = frmMain.Location + New Point(frmMain.Width / 2 - Me.Width / 2, frmMain.Height / 2 - Me.Height / 2)
         ClearPorts()
         Dim i As Byte

@@ -9,6 +9,7 @@ Imports MyControls
 ''' The rows' labels are kept on the frame beside the TableOut, one "id=label" line per transmitter.
 ''' </summary>
 Public Class IndividualAddressingPanel
+    Inherits TxListPanel
 
     Public Const RecordLength As Integer = 32
 

@@ -10,14 +10,17 @@ Imports MyControls
 ''' power in 0.1 dBm (16); big endian, as in the transport stream. The labels sit beside it.
 ''' </summary>
 Public Class SfnPanel
+    Inherits TxListPanel
 
     ''' <summary>The slot panel (SlotPanel) of the SFN board.</summary>
     Private _ParentSlotPanel As SlotPanel
     Private _ReadOnly As Boolean = False
     Private _TxsLoaded As Boolean = False
 
+    Friend WithEvents btnApply As New Button With {.Enabled = False, .Text = "Apply", .Location = New Point(215, 4), .Size = New Size(75, 23)}
+
     Public Sub New(ByVal parentSlotPanel As SlotPanel)
-        InitializeComponent()
+        pnlButtons.Controls.Add(btnApply)
         _ParentSlotPanel = parentSlotPanel
     End Sub
 

@@ -1,5 +1,6 @@
+''' <summary>The layout that IndividualAddressingPanel and SfnPanel share: Add and Remove above a scrolling panel of transmitter rows.</summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class IndividualAddressingPanel
+Partial Public Class TxListPanel
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.
@@ -55,14 +56,14 @@ Partial Class IndividualAddressingPanel
         Me.pnlItems.TabIndex = 1
         Me.pnlItems.Name = "pnlItems"
         '
-        'IndividualAddressingPanel
+        'TxListPanel
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(842, 521)
         Me.Controls.Add(Me.pnlItems)
         Me.Controls.Add(Me.pnlButtons)
-        Me.Name = "IndividualAddressingPanel"
+        Me.Name = "TxListPanel"
         Me.pnlButtons.ResumeLayout(False)
         Me.pnlButtons.PerformLayout()
         Me.ResumeLayout(False)

@@ -240,4 +240,25 @@ Public Class GatewayPanelsTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SfnMipTabAddsATransmitterAndWritesItToTheBoard()
+        Using f As New GatewayFrame(True, {7})
+            Dim m As frmManager = Nothing
+            f.OpenPanel(7, m)
+            Try
+                Dim sp As SlotPanel = m.SlotPanels.First(Function(s) s IsNot Nothing AndAlso s.BoardLocation = 7)
+                sp.MyTabControl1.SelectedItem = sp.MyTabControl1.Items.First(Function(t) t.Title = "MIP")
+                Dim mip As SfnPanel = GetType(SlotPanel).GetField("_SfnPanel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sp)
+                Assert.True(mip.TxsLoaded)
+                mip.btnAdd.PerformClick()
+                mip.pnlItems.Controls.Cast(Of SfpTxItem).Single.nudTimeOffset.Value = 10
+                mip.btnApply.PerformClick()
+                ' TX 1: time offset 100 x 100 ns, frequency offset 0, power 0.
+                Assert.Equal(New Byte() {0, 1, 13, 0, 2, 0, 100, 1, 3, 0, 0, 0, 2, 2, 0, 0}, m.ParentMainframe.AssociatedFrame.DownloadFile("/user_flash/mux/slot7/MIP"))
+            Finally
+                m.Close()
+            End Try
+        End Using
+    End Sub
 End Class

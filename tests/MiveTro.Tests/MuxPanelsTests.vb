@@ -133,10 +133,14 @@ Public Class MuxPanelsTests
         Return m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = n)
     End Function
 
-    ''' <summary>Opens the slot's tab and its page of that title, as the user does.</summary>
+    ''' <summary>Once the manager has finished showing, opens the slot's tab and its page of that title, as the user does.</summary>
     Private Function Open(ByVal m As frmManager, ByVal n As Integer, ByVal title As String) As SlotPanel
-        Dim sp As SlotPanel = Slot(m, n)
+        For i As Integer = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
         m.TabControl.SelectedItem = m.TabControl.Items.First(Function(t) t.Title.StartsWith("Slot " & n))
+        Dim sp As SlotPanel = Slot(m, n)
         sp.MyTabControl1.SelectedItem = sp.MyTabControl1.Items.First(Function(t) t.Title = title)
         Application.DoEvents()
         Return sp

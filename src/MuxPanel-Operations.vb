@@ -32,7 +32,7 @@ Partial Public Class MuxPanel
                         ' this input.
                         If ex.Message.Contains("550") Then
                             InputSW.Nodes.Clear()
-                            lblMuxManagerState.Visible = CType(TabStrip1.Items(i).Tag, InputTag).GoodInput
+                            lblMuxManagerState.Visible = TabStrip1.SelectedIndex = i AndAlso CType(TabStrip1.Items(i).Tag, InputTag).GoodInput
                             Continue For
                         End If
 

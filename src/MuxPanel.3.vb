@@ -409,7 +409,7 @@ Partial Public Class MuxPanel
                 Next
 
             Else
-                If ff.Length <> 376 Then
+                If ff.Length <> 188 Then
                     MsgBox("File size is not valid.", MsgBoxStyle.Exclamation)
                     Exit Sub
                 Else
@@ -422,7 +422,6 @@ Partial Public Class MuxPanel
                 End If
             End If
 
-            If OutputSW.SelectedItems.Count = 0 Then Exit Sub
             Try
                 selectedPmt.AITPacket = New Packet(Buffer)
             Catch ex As Exception

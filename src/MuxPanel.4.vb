@@ -240,13 +240,12 @@ Partial Public Class MuxPanel
             'add lcn if selected
             If dlgNewEmptyPMT.chkLCN.Checked Then
                 'create new logical channel descriptor
-                Dim LD As LogicalChannelDescriptor = Nothing
+                ' The logical channel descriptor of the first NIT transport stream takes the entry;
+                ' the transport stream and the descriptor are created when missing.
+                If Me.OutputSW.OutputStream.NIT.TransportStreams.Count = 0 Then Me.OutputSW.OutputStream.NIT.TransportStreams.Add(New NIT.TransportStream)
+                Dim LD As LogicalChannelDescriptor = OutputSW.OutputStream.NIT.TransportStreams(0).Descriptors.OfType(Of LogicalChannelDescriptor).FirstOrDefault
                 If LD Is Nothing Then
                     LD = New LogicalChannelDescriptor
-                    ' The logical channel descriptor goes into the first NIT transport stream, so
-                    ' one is created when the NIT has none. A new descriptor is added on every
-                    ' call.
-                    If Me.OutputSW.OutputStream.NIT.TransportStreams.Count = 0 Then Me.OutputSW.OutputStream.NIT.TransportStreams.Add(New NIT.TransportStream)
                     OutputSW.OutputStream.NIT.TransportStreams(0).Descriptors.Add(LD)
                 End If
                 'create new service for logical channel descriptor

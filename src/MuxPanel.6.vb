@@ -4,8 +4,8 @@ Partial Public Class MuxPanel
     Inherits System.Windows.Forms.UserControl
 
     ''' <summary>
-    ''' For one input's remap table, turns off packet output for each PID that no output PMT or
-    ''' ghost uses, or whose tag points at another input.
+    ''' For one input's remap table, turns off packet output for each PID that no output PMT, EMM
+    ''' or ghost uses, or whose tag points at another input.
     ''' </summary>
     Private Sub RemoveEnableFromRemapTableForUnusedPids(ByVal InputIndex As Integer)
         ' Covers all 8192 values of the 13-bit PID space.
@@ -63,6 +63,14 @@ Partial Public Class MuxPanel
                             GoTo PidSearchDone
                         End If
                     Next
+                Next
+
+                For Each EMM As DTVStream.MPEGTables.CAT.EMM In OutputSW.OutputStream.CAT.AccessTable
+                    If EMM.CA_PID = PID Then
+                        PidFound = True
+                        If EMM.Tag IsNot Nothing Then CustomTag = EMM.Tag.From
+                        GoTo PidSearchDone
+                    End If
                 Next
 
                 For Each Ghost As DTVStream.Ghost In OutputSW.OutputStream.Ghosts
@@ -176,6 +184,9 @@ PidSearchDone:
             RetrieveOutput(dlgStatus, Nothing)
             dlgStatus.Close()
             SetOutTablesFromOutput()
+            ' The toolbars work on the inputs and the output read back.
+            tstInputs.Enabled = True
+            tstOutput.Enabled = Not _ReadOnly
         End If
     End Sub
 

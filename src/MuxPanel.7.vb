@@ -487,6 +487,9 @@ mux:
             End While
         Next
 
+        ' The view and the rates show the labels, rates and ghosts set above.
+        OutputSW.Refresh(Nothing)
+        RefreshRates()
         ' The From column is auto-sized only when the view has rows.
         If OutputSW.Nodes.Count Then
             OutputSW.PerformeAutoSizeOfColumn(OutputStreamView.FromColumnIndex)

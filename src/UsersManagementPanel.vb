@@ -62,7 +62,7 @@ Public Class UsersManagementPanel
         Dim selectedUsername As String = CStr(dgvUsers.SelectedRows(0).Cells("Username").Value)
         Dim selectedAccess As String = CStr(dgvUsers.SelectedRows(0).Cells("AccessType").Value)
 
-        btnDelete.Enabled = ((dgvUsers.SelectedRows.Count > 0) AndAlso (selectedUsername <> LoggedUser.Username) AndAlso _
+        btnDelete.Enabled = ((dgvUsers.SelectedRows.Count > 0) AndAlso (LoggedUser Is Nothing OrElse selectedUsername <> LoggedUser.Username) AndAlso _
             (selectedAccess = "Restricted" OrElse FullAccessUserCount > 1))
 
     End Sub

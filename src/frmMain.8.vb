@@ -182,7 +182,7 @@ Res:
     Private Sub gEquipment_Removing(sender As GraphicEquipment)
         ' Removal is refused while any scheduler event uses this label. Only the label is compared
         ' here, not the site.
-        If Scheduler.Events IsNot Nothing AndAlso Scheduler.Events.Count > 0 Then
+        If Scheduler IsNot Nothing AndAlso Scheduler.Events IsNot Nothing AndAlso Scheduler.Events.Count > 0 Then
             For i As Byte = 0 To Scheduler.Events.Count - 1
                 If sender.GraphProperties.Label = Scheduler.Events(i).FrameLabel Then
                     MsgBox("Impossible to remove: The Scheduler has one or more events" & vbCrLf & "pertaining this Mainframe.", MsgBoxStyle.Exclamation)

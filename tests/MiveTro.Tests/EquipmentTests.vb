@@ -288,4 +288,39 @@ Public Class EquipmentTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BackupThenRestoreOfAnEmpFrameKeepsTheFrameAddress()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "mivetro-emp-" & Guid.NewGuid.ToString("N"))
+        Dim flash As String = Path.Combine(dir, "user_flash/menu/Current")
+        Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")
+        Dim emp As Integer = StandInFrameFixture.FreePort()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        Dim p As Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), dir, 0, 0, 0, emp)) With {.UseShellExecute = False})
+        Using host As New Form
+            host.Show()
+            Dim s As New Site(300)
+            host.Controls.Add(s)
+            Dim g As New GraphicMainframe(s, New NetAddress("127.0.0.1"), emp, 22, 0, 0, 0, 0, True, 2, False)
+            s.GraphicEquipments.Add(g)
+            s.Controls.Add(g)
+            Try
+                Assert.True(WaitFor(Function() g._GraphProperties.LedState = LedColor.green AndAlso g.AssociatedFrame.UseEmp, 120))
+                g.DoBackupAsync(New GraphicMainframe.BackupParam(Nothing, ebf, False))
+                Assert.True(WaitFor(Function() File.Exists(ebf) AndAlso Not g.BackingUp, 60))
+
+                OldFrameFixture.SetValue(Path.Combine(flash, "slot3.txt"), "Meas En", "On")
+                OldFrameFixture.SetValue(Path.Combine(flash, "ekmfr.txt"), "IP netmask", "255.255.255.0")
+                g.DoRestoreAsync(New GraphicMainframe.RestoreParam(Nothing, ebf, False, False, True))
+                Assert.True(WaitFor(Function() OldFrameFixture.GetValue(Path.Combine(flash, "slot3.txt"), "Meas En") = "Off" AndAlso Not g.Restoring, 60))
+                Assert.Equal("255.255.255.0", OldFrameFixture.GetValue(Path.Combine(flash, "ekmfr.txt"), "IP netmask"))
+            Finally
+                g.StopRefreshThread()
+                If Not p.HasExited Then p.Kill()
+                p.WaitForExit()
+                File.Delete(ebf)
+                If Directory.Exists(dir) Then Directory.Delete(dir, True)
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -19,6 +19,13 @@ Public Class dlgMonitoringFields
             Boards.Add(Frame.HpPSU)
             Boards.Add(Frame.LpPSU)
             For Each b As Mainframe.Board In Boards
+                ' A board whose text file no poll has read yet is read now, so every board is offered.
+                If b IsNot Nothing AndAlso b.Variables.Count = 0 Then
+                    Try
+                        b.DownloadTextFile()
+                    Catch ex As Exception
+                    End Try
+                End If
                 If b Is Nothing OrElse b.IsEmpty OrElse b.Variables.Count = 0 Then Continue For
                 Dim BoardNode As TreeNode = trvAvailable.Nodes.Add(BoardText(b))
                 For Each v As Mainframe.Board.MenuVariable In b.Variables

@@ -381,71 +381,58 @@ Partial Public Class DTX2T2Panel
         If ParentSlotPanel.ParentManager.IsDisposed Then Exit Sub
         Dim Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
         internal = True
-        If firstTime Then
-            For Each PortName As String In InputPortNames
-                Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
-                If PortVariable IsNot Nothing Then GetInputPortByPortName(PortName).ConnectableInputs.AddRange(PortVariable.DiscreteProperties.ValuesList)
-            Next
-            If Board.Variables("Select Id") IsNot Nothing Then cmbSelectId.Items.AddRange(Board.Variables("Select Id").DiscreteProperties.ValuesList)
-            firstTime = False
-        End If
-
-        ' An output is linked while an input takes it as its source; the output being picked keeps its colour.
-        Dim Sources As New List(Of String)
-        Dim Changed As Boolean = False
-        For Each PortName As String In InputPortNames
-            Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
-            If PortVariable Is Nothing Then Continue For
-            Dim InPort As InputPort = GetInputPortByPortName(PortName)
-            If InPort.ConnectionFrom <> PortVariable.CurrentValue.Trim Then Changed = True
-            InPort.ConnectionFrom = PortVariable.CurrentValue.Trim
-            Sources.Add(InPort.ConnectionFrom)
-        Next
-        For Each PortName As String In OutputPortNames
-            Dim OutPort As OutputPort = GetOutputPortByPortName(PortName)
-            If OutPort Is ConnectingOutput Then Continue For
-            OutPort.Connected = Sources.Contains(PortName)
-            OutPort.PortColored = OutPort.Connected
-        Next
-        Sfp1InputPortInterface.Enabled = SfpRx1Port.Connected
-        Sfp2InputPortInterface.Enabled = SfpRx2Port.Connected
-        Int1InputPortInterface.Enabled = IntRx1Port.Connected
-        Int2InputPortInterface.Enabled = IntRx2Port.Connected
-        Sfp1OutputPortInterface.Enabled = SfpTx1Port.ConnectionFrom <> "None"
-        Sfp2OutputPortInterface.Enabled = SfpTx2Port.ConnectionFrom <> "None"
-        If Changed Then
-            trPanel.Visible = False
-            trPanel.Visible = True
-        End If
-
-        If Board.Variables("Select Id") IsNot Nothing Then cmbSelectId.SelectedItem = Board.Variables("Select Id").CurrentValue.Trim
-        If Board.Variables("SFN En") IsNot Nothing Then pnlSfnMode.Text = If(Board.Variables("SFN En").CurrentValue.Trim = "En", "SFN", "MFN")
+        ShowBoard(Me, Board, InputPortNames.Select(AddressOf GetInputPortByPortName), OutputPortNames.Select(AddressOf GetOutputPortByPortName), firstTime, {cmbSelectId}, {"Select Id"})
+        firstTime = False
         SetStateLabels(Board)
-
-        Dim Temp As Single
-        If Board.Variables("Board Temp") IsNot Nothing AndAlso Single.TryParse(Board.Variables("Board Temp").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), Temp) Then
-            lblBoardTemp.Text = StrDup(5, " ") + Format(Temp, "0.0") & " °C"
-        End If
-        lblDSP.Text = ValueOf(Board, "DSP")
-        lblFPGA.Text = ValueOf(Board, "FPGA")
-        lblCPLD.Text = ValueOf(Board, "CPLD")
-        lblRamDisk.Text = ValueOf(Board, "RamDisk")
         internal = False
     End Sub
 
-    Private Function ValueOf(ByVal Board As Board, ByVal Name As String) As String
-        Return If(Board.Variables(Name) Is Nothing, "", Board.Variables(Name).CurrentValue.Trim)
-    End Function
+    ''' <summary>
+    ''' Shows a DTX/2-T2 board on this panel or on its BASE/LITE layout, whose controls bear the same
+    ''' names: router links, the PLP each combo's variable holds, SFN/MFN, temperature and versions.
+    ''' </summary>
+    Friend Shared Sub ShowBoard(ByVal Panel As GraphicPanel, ByVal Board As Board, ByVal InPorts As IEnumerable(Of InputPort), ByVal OutPorts As IEnumerable(Of OutputPort), ByVal FirstTime As Boolean, ByVal PlpCombos() As MyComboBox, ByVal PlpNames() As String)
+        Dim Find As Func(Of String, Control) = Function(Name) Panel.Controls.Find(Name, True)(0)
+        If Panel.ShowRouterLinks(Board, InPorts, OutPorts, FirstTime) Then
+            Find("trPanel").Visible = False
+            Find("trPanel").Visible = True
+        End If
+        ' An Rx interface is in use while its output feeds an input, a Tx one while its input has a source.
+        For Each Name As String In {"Sfp1", "Sfp2", "Int1", "Int2"}
+            CType(Find(Name & "InputPortInterface"), InputPortInterface).Enabled = CType(Find(Name.Insert(3, "Rx") & "Port"), OutputPort).Connected
+        Next
+        For Each Name As String In {"Sfp1", "Sfp2"}
+            CType(Find(Name & "OutputPortInterface"), OutputPortInterface).Enabled = CType(Find(Name.Insert(3, "Tx") & "Port"), InputPort).ConnectionFrom <> "None"
+        Next
+        For i As Integer = 0 To PlpNames.Length - 1
+            If Board.Variables(PlpNames(i)) Is Nothing Then Continue For
+            If FirstTime Then PlpCombos(i).Items.AddRange(Board.Variables(PlpNames(i)).DiscreteProperties.ValuesList)
+            PlpCombos(i).SelectedItem = Board.Variables(PlpNames(i)).CurrentValue.Trim
+        Next
+        If Board.Variables("SFN En") IsNot Nothing Then Find("pnlSfnMode").Text = If(Board.Variables("SFN En").CurrentValue.Trim = "En", "SFN", "MFN")
+        Dim Temp As Single
+        If Board.Variables("Board Temp") IsNot Nothing AndAlso Single.TryParse(Board.Variables("Board Temp").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), Temp) Then
+            Find("lblBoardTemp").Text = StrDup(5, " ") + Format(Temp, "0.0") & " °C"
+        End If
+        For Each Name As String In {"DSP", "FPGA", "CPLD", "RamDisk"}
+            Find("lbl" & Name).Text = If(Board.Variables(Name) Is Nothing, "", Board.Variables(Name).CurrentValue.Trim)
+        Next
+    End Sub
 
     ''' <summary>The PLP whose L1-post values the board shows ("Select Id").</summary>
     Private Sub cmbSelectId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSelectId.SelectedIndexChanged
-        If internal OrElse cmbSelectId.SelectedItem Is Nothing Then Exit Sub
+        If Not internal Then SetPlpId(Me, cmbSelectId, "Select Id")
+    End Sub
+
+    ''' <summary>Writes the PLP a combo shows to its board variable, then shows the board again.</summary>
+    Friend Shared Sub SetPlpId(ByVal Panel As GraphicPanel, ByVal Combo As MyComboBox, ByVal VariableName As String)
+        If Combo.SelectedItem Is Nothing Then Exit Sub
         Try
-            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables("Select Id").Set(cmbSelectId.SelectedItem.ToString, True)
+            Panel.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(Panel.ParentSlotPanel.BoardLocation).Variables(VariableName).Set(Combo.SelectedItem.ToString, True)
         Catch ex As Exception
             MyControls.CMessageBox.Show("PLP Id not set: " & ex.Message, "L1 POST PLP", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        SetSystem()
+        Panel.SetSystem()
     End Sub
 
 #End Region

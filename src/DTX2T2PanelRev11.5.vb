@@ -393,89 +393,27 @@ Partial Public Class DTX2T2PanelRev11
 #Region "Set System"
 
     ''' <summary>
-    ''' Shows the board's values: router links, the chosen PLP, SFN/MFN, state labels, temperature
-    ''' and versions. Controls set here raise no set (internal).
+    ''' Shows the board's values as DTX2T2Panel does, with a PLP for each of BASE and LITE, and the
+    ''' state labels. Controls set here raise no set (internal).
     ''' </summary>
     Public Overrides Sub SetSystem()
         MyBase.SetSystem()
         If ParentSlotPanel.ParentManager.IsDisposed Then Exit Sub
         Dim Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
         internal = True
-        If firstTime Then
-            For Each PortName As String In InputPortNames
-                Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
-                If PortVariable IsNot Nothing Then GetInputPortByPortName(PortName).ConnectableInputs.AddRange(PortVariable.DiscreteProperties.ValuesList)
-            Next
-            If Board.Variables("BASE Select Id") IsNot Nothing Then cmbBasePlpId.Items.AddRange(Board.Variables("BASE Select Id").DiscreteProperties.ValuesList)
-            If Board.Variables("LITE Select Id") IsNot Nothing Then cmbLitePlpId.Items.AddRange(Board.Variables("LITE Select Id").DiscreteProperties.ValuesList)
-            firstTime = False
-        End If
-
-        ' An output is linked while an input takes it as its source; the output being picked keeps its colour.
-        Dim Sources As New List(Of String)
-        Dim Changed As Boolean = False
-        For Each PortName As String In InputPortNames
-            Dim PortVariable As Board.MenuVariable = Board.Variables(PortName)
-            If PortVariable Is Nothing Then Continue For
-            Dim InPort As InputPort = GetInputPortByPortName(PortName)
-            If InPort.ConnectionFrom <> PortVariable.CurrentValue.Trim Then Changed = True
-            InPort.ConnectionFrom = PortVariable.CurrentValue.Trim
-            Sources.Add(InPort.ConnectionFrom)
-        Next
-        For Each PortName As String In OutputPortNames
-            Dim OutPort As OutputPort = GetOutputPortByPortName(PortName)
-            If OutPort Is ConnectingOutput Then Continue For
-            OutPort.Connected = Sources.Contains(PortName)
-            OutPort.PortColored = OutPort.Connected
-        Next
-        Sfp1InputPortInterface.Enabled = SfpRx1Port.Connected
-        Sfp2InputPortInterface.Enabled = SfpRx2Port.Connected
-        Int1InputPortInterface.Enabled = IntRx1Port.Connected
-        Int2InputPortInterface.Enabled = IntRx2Port.Connected
-        Sfp1OutputPortInterface.Enabled = SfpTx1Port.ConnectionFrom <> "None"
-        Sfp2OutputPortInterface.Enabled = SfpTx2Port.ConnectionFrom <> "None"
-        If Changed Then
-            trPanel.Visible = False
-            trPanel.Visible = True
-        End If
-
-        If Board.Variables("BASE Select Id") IsNot Nothing Then cmbBasePlpId.SelectedItem = Board.Variables("BASE Select Id").CurrentValue.Trim
-        If Board.Variables("LITE Select Id") IsNot Nothing Then cmbLitePlpId.SelectedItem = Board.Variables("LITE Select Id").CurrentValue.Trim
-        If Board.Variables("SFN En") IsNot Nothing Then pnlSfnMode.Text = If(Board.Variables("SFN En").CurrentValue.Trim = "En", "SFN", "MFN")
+        DTX2T2Panel.ShowBoard(Me, Board, InputPortNames.Select(AddressOf GetInputPortByPortName), OutputPortNames.Select(AddressOf GetOutputPortByPortName), firstTime, {cmbBasePlpId, cmbLitePlpId}, {"BASE Select Id", "LITE Select Id"})
+        firstTime = False
         SetStateLabels(Board)
-
-        Dim Temp As Single
-        If Board.Variables("Board Temp") IsNot Nothing AndAlso Single.TryParse(Board.Variables("Board Temp").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), Temp) Then
-            lblBoardTemp.Text = StrDup(5, " ") + Format(Temp, "0.0") & " °C"
-        End If
-        lblDSP.Text = ValueOf(Board, "DSP")
-        lblFPGA.Text = ValueOf(Board, "FPGA")
-        lblCPLD.Text = ValueOf(Board, "CPLD")
-        lblRamDisk.Text = ValueOf(Board, "RamDisk")
         internal = False
     End Sub
 
-    Private Function ValueOf(ByVal Board As Board, ByVal Name As String) As String
-        Return If(Board.Variables(Name) Is Nothing, "", Board.Variables(Name).CurrentValue.Trim)
-    End Function
-
     ''' <summary>The BASE and LITE PLPs whose L1-post values the board shows.</summary>
     Private Sub cmbBasePlpId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBasePlpId.SelectedIndexChanged
-        SetPlpId(cmbBasePlpId, "BASE Select Id")
+        If Not internal Then DTX2T2Panel.SetPlpId(Me, cmbBasePlpId, "BASE Select Id")
     End Sub
 
     Private Sub cmbLitePlpId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbLitePlpId.SelectedIndexChanged
-        SetPlpId(cmbLitePlpId, "LITE Select Id")
-    End Sub
-
-    Private Sub SetPlpId(ByVal Combo As MyComboBox, ByVal VariableName As String)
-        If internal OrElse Combo.SelectedItem Is Nothing Then Exit Sub
-        Try
-            ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables(VariableName).Set(Combo.SelectedItem.ToString, True)
-        Catch ex As Exception
-            MyControls.CMessageBox.Show("PLP Id not set: " & ex.Message, "L1 POST PLP", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End Try
-        SetSystem()
+        If Not internal Then DTX2T2Panel.SetPlpId(Me, cmbLitePlpId, "LITE Select Id")
     End Sub
 
 #End Region

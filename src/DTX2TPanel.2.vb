@@ -397,47 +397,7 @@ Partial Public Class DTX2TPanel
 #End Region
 
     Private Sub DrawRouterConnections()
-        ' CreateGraphics output is not kept, so the next repaint erases it. That is why every
-        ' Paint triggers a redraw.
-        Dim graph As Graphics = Me.trPanel.CreateGraphics
-
-        graph.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-        graph.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
-
-        Dim pen As New Pen(Color.Black)
-        Dim startPort As OutputPort
-
-        For Each InPort As String In Me.InputPortNames
-            Dim inputPort As InputPort = GetInputPortByPortName(InPort)
-            ' "None" marks an unconnected input, and its colour is cleared.
-            If inputPort.ConnectionFrom = "None" Then
-                inputPort.PortColor = Color.Transparent
-            Else
-                For Each OutPort As String In Me.OutputPortNames
-                    If OutPort = inputPort.ConnectionFrom Then
-                        startPort = GetOutputPortByPortName(OutPort)
-                        Exit For
-                    End If
-                Next
-
-                pen.Color = startPort.PortColor
-                ' The line takes the output port's colour. It starts 5 px right of the output link
-                ' point and ends 5 px left of the input link point.
-                pen.Width = 1
-
-                '4. Draw a line to connect both ports in a smoothed line.
-                graph.DrawLine(pen, Me.trPanel.PointToClient(startPort.LinkPoint) + New Point(5, 0), _
-                                        Me.trPanel.PointToClient(inputPort.LinkPoint) - New Point(5, 0))
-
-                inputPort.PortColor = startPort.PortColor
-                ' Marks the output as connected so EscapeConnecting keeps its colour.
-                startPort.PortColored = True
-                startPort.Connected = True
-            End If
-        Next
-
-        graph.Dispose()
-        pen.Dispose()
+        DrawRouterLinks(trPanel, InputPortNames.Select(AddressOf GetInputPortByPortName), OutputPortNames.Select(AddressOf GetOutputPortByPortName))
     End Sub
 
 End Class

@@ -355,6 +355,56 @@ Public Class GraphicPanel
         ShowSetPanel(sender.PortName & " Out", sender.InterfaceName)
     End Sub
 
+    ''' <summary>
+    ''' Shows a router's links from the board: an input's variable, named after it, holds its source
+    ''' output ("None" when free), and on the first call lists the outputs it accepts. An output is
+    ''' linked while an input takes it; the output being dragged keeps its colour. Returns whether a
+    ''' link changed.
+    ''' </summary>
+    Friend Function ShowRouterLinks(ByVal Board As Mainframe.Board, ByVal InPorts As IEnumerable(Of InputPort), ByVal OutPorts As IEnumerable(Of OutputPort), ByVal FirstTime As Boolean) As Boolean
+        Dim Sources As New List(Of String)
+        Dim Changed As Boolean = False
+        For Each InPort As InputPort In InPorts
+            Dim PortVariable As Mainframe.Board.MenuVariable = Board.Variables(InPort.PortName)
+            If PortVariable Is Nothing Then Continue For
+            If FirstTime Then InPort.ConnectableInputs.AddRange(PortVariable.DiscreteProperties.ValuesList)
+            If InPort.ConnectionFrom <> PortVariable.CurrentValue.Trim Then Changed = True
+            InPort.ConnectionFrom = PortVariable.CurrentValue.Trim
+            Sources.Add(InPort.ConnectionFrom)
+        Next
+        For Each OutPort As OutputPort In OutPorts
+            If OutPort Is ConnectingOutput Then Continue For
+            OutPort.Connected = Sources.Contains(OutPort.PortName)
+            OutPort.PortColored = OutPort.Connected
+        Next
+        Return Changed
+    End Function
+
+    ''' <summary>
+    ''' Draws each linked input's line from its source output, in the output's colour, from 5 px right
+    ''' of the output's link point to 5 px left of the input's; an unlinked input ("None") loses its
+    ''' colour. CreateGraphics output is not kept, so the next repaint erases it: every Paint redraws.
+    ''' </summary>
+    Protected Sub DrawRouterLinks(ByVal Surface As Control, ByVal InPorts As IEnumerable(Of InputPort), ByVal OutPorts As IEnumerable(Of OutputPort))
+        Using graph As Graphics = Surface.CreateGraphics, pen As New Pen(Color.Black)
+            graph.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+            For Each InPort As InputPort In InPorts
+                If InPort.ConnectionFrom = "None" Then
+                    InPort.PortColor = Color.Transparent
+                    Continue For
+                End If
+                Dim StartPort As OutputPort = OutPorts.FirstOrDefault(Function(o) o.PortName = InPort.ConnectionFrom)
+                If StartPort Is Nothing Then Continue For
+                pen.Color = StartPort.PortColor
+                graph.DrawLine(pen, Surface.PointToClient(StartPort.LinkPoint) + New Size(5, 0), Surface.PointToClient(InPort.LinkPoint) - New Size(5, 0))
+                InPort.PortColor = StartPort.PortColor
+                ' Marks the output as connected so EscapeConnecting keeps its colour.
+                StartPort.PortColored = True
+                StartPort.Connected = True
+            Next
+        End Using
+    End Sub
+
 #End Region
 
     'allow double buffering. This can make disable to improve performance.

@@ -249,6 +249,21 @@ Public Class ModulatorPanelsTests
         CType(Ctl(b, "nudCellId"), NumericUpDown).Value = 77
         Assert.True(b.IsChanged)
     End Sub
+
+    <Fact>
+    Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
+        Dim m As frmManager = Nothing
+        Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel
+        Try
+            Raise(p, "sbtModulator_Click", Nothing, EventArgs.Empty)
+            Dim s As SubMenuGraphPanel = p.SubMenuGraphPanels("Modulator")
+            CType(Ctl(s.Items.First(Function(i) i.VarName = "Dyn Dly"), "NumericUpDown"), NumericUpDown).Value = 1.5D
+            Raise(s, "btnApply_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("1.5", F.LiveValue(0, "Dyn Dly"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
 End Class
 
 Public Class StationPanelsTests

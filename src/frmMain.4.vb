@@ -13,6 +13,10 @@ Partial Public Class frmMain
 #Region "Form Events"
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when the window's handle is made anew (ShowInTaskbar in Shown).
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
 
         Dim Info As NetworkInformation = NetworkInformation.LocalComputer
         Internal = Info.Status = NetworkInformation.JoinStatus.Domain AndAlso Info.DomainName = "SYREMEXTEL"

@@ -17,6 +17,12 @@ Public Class Slot
             lblSlot.Text = "Slot " & value
         End Set
     End Property
+    ''' <summary>The slot number, as the routing file names it (BuildMatrix reads it through a port's ParentSlot).</summary>
+    Public ReadOnly Property Slot As Integer
+        Get
+            Return br
+        End Get
+    End Property
     Private lRef As RefValue
     Public Enum RefValue
         No

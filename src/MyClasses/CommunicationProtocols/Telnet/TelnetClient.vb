@@ -40,7 +40,8 @@ Namespace Global.Telnet
 
         Public ReadOnly Property Connected As Boolean
             Get
-                Return _Tcp IsNot Nothing AndAlso _Tcp.Connected
+                ' A session the frame closed (e.g. on a reboot) reads as readable with nothing to read.
+                Return _Tcp IsNot Nothing AndAlso _Tcp.Connected AndAlso Not (_Tcp.Client.Poll(0, SelectMode.SelectRead) AndAlso _Tcp.Available = 0)
             End Get
         End Property
 

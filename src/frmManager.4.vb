@@ -426,6 +426,8 @@ Partial Public Class frmManager
 
     Private Sub tsbBackup_Click(sender As Object, e As EventArgs) Handles tsbBackup.Click
 
+        ' Mono's file dialogs open only on a folder that exists.
+        IO.Directory.CreateDirectory(GetAppDataFolder() & "\Backups")
         sfdBackup.InitialDirectory = GetAppDataFolder() & "\Backups"
 
         If sfdBackup.ShowDialog <> Windows.Forms.DialogResult.Cancel Then

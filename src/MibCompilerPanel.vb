@@ -750,7 +750,7 @@ end_:
             ' group, 10 number, 11 description.
             Dim parts As String() = sLine.Split(CType("]", Char))
             For i As Integer = 0 To parts.Length - 1
-                parts(i) = parts(i).TrimStart(CType("[", Char))
+                parts(i) = parts(i).TrimStart(CType(" ", Char), CType("[", Char))
             Next
 
             ' The first OID part minus 2 is the slot: "1.x" is the main board (-1) and "2.x" is

@@ -124,8 +124,10 @@ Namespace Global.MyControls
         End Property
 
         Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
+            ' From the text, not the base size: where the base keeps GrowOnly by returning the current
+            ' width (Mono), adding the arrow to it widened the button at every layout.
             Dim s As Size = MyBase.GetPreferredSize(proposedSize)
-            Return New Size(s.Width + ArrowWidth, s.Height)
+            Return New Size(TextRenderer.MeasureText(Text, Font).Width + Padding.Horizontal + 16 + ArrowWidth, s.Height)
         End Function
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)

@@ -160,6 +160,33 @@ Public Class ToolsPanelsTests
             m.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OldMibCompilerReadsBackTheRowItApplied()
+        ' A main board before 1.99 gets the old compiler, whose Apply writes padded rows to the frame.
+        Dim files As String() = {F.LiveFile("ekmfr.txt"), IO.Path.Combine(F.Dir, "user_flash", "menu", "Current", "ekmfr.txt")}
+        For Each f As String In files
+            File.WriteAllText(f, File.ReadAllText(f).Replace("2.05", "1.90"))
+        Next
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim p As MibCompilerPanel = OpenTool(Of MibCompilerPanel)(m, "tsbMIBCompiler")
+            Dim slot1 As TreeNode = p.trvMenu.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("Slot1"))
+            Dim v As TreeNode = slot1.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = "Tx Freq")
+            Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Invoke(p, "btnApply_Click")
+            Assert.Contains("[Tx Freq]", FrameFile("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_MC"))
+            Dim key As String = v.FullPath
+            p.trvMIB.Nodes.Clear()
+            p.Download()
+            Assert.NotEmpty(p.trvMIB.Nodes.Find(key, True))
+        Finally
+            m.Close()
+            For Each f As String In files
+                File.WriteAllText(f, File.ReadAllText(f).Replace("1.90", "2.05"))
+            Next
+        End Try
+    End Sub
 End Class
 
 ''' <summary>SMS settings and key licences reboot the frame, so each has a stand-in of its own.</summary>

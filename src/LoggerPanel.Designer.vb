@@ -402,7 +402,6 @@ Partial Class LoggerPanel
         Me.Graph.ScrollMinY2 = 0R
         Me.Graph.Size = New System.Drawing.Size(598, 322)
         Me.Graph.TabIndex = 1
-        Me.Graph.Visible = False
         '
         'MyToolStrip1
         '

@@ -87,4 +87,24 @@ Public Class FrameSampleTests
         meas.Set("Dis", False)
     End Sub
 
+    <Fact>
+    Public Sub TheGatewayPortsHaveTheirSetSubmenusAndTheSwitchFlashItsTelnetName()
+        Dim f As Mainframe = Me.F.NewFrame()
+        For Each slot As Integer In {7, 9}
+            Dim b As Board = f.Slots.Board(slot)
+            b.DownloadTextFile()
+            ' As UNM/4 and GTW/10: an IP port's Set panel is its "ETH n" submenu, an ASI port's "Rxn"/"Txn"; the tiles read P/R/T n.
+            For Each n As Integer In {1, 2, 6, 7, 8, 9}
+                Assert.Contains(b.GetSubMenu("ETH " & n), Function(v) v.Name = "P" & n & " en" AndAlso Not v.IsReadOnly)
+                Assert.All({"P" & n & " mode", "R" & n & " BR", "T" & n & " BR"}, Sub(name) Assert.NotNull(b.Variables(name)))
+            Next
+            For Each n As Integer In {3, 4, 5, 11}
+                Assert.Contains(b.GetSubMenu("Rx" & n), Function(v) v.Name = "R" & n & " mode")
+                Assert.Contains(b.GetSubMenu("Tx" & n), Function(v) v.Name = "T" & n & " mode")
+            Next
+            ' An older frame (Telnet) names the switch flash /dev/qspi_slotN_7.
+            Assert.Contains("Done!", f.SendSystemCommand("spiflash -r /tmp/sw.xml /dev/qspi_slot" & slot & "_7", 30000, Nothing))
+        Next
+    End Sub
+
 End Class

@@ -536,6 +536,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
     Private Sub tmrPaintConnections_Tick(sender As Object, e As EventArgs) Handles tmrPaintConnections.Tick
         ' The timer is stopped first so that each Start produces exactly one draw.
         tmrPaintConnections.Stop()
+        If trPanel.IsDisposed Then Exit Sub ' the panel's own timers outlive it: nothing disposes them
         DrawRouterConnections()
     End Sub
 

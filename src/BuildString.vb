@@ -16,9 +16,48 @@ Public Class BuildString
     End Function
 
     Public Sub PostString(ByVal hWnd As Integer, ByVal msg As Integer, ByVal wParam As Integer, ByVal text As String)
-        For Each c As Char In text & ChrW(0)
-            PostMessage(New IntPtr(hWnd), msg, New IntPtr(wParam), New IntPtr(AscW(c)))
-        Next
+        Try
+            For Each c As Char In text & ChrW(0)
+                PostMessage(New IntPtr(hWnd), msg, New IntPtr(wParam), New IntPtr(AscW(c)))
+            Next
+        Catch ex As EntryPointNotFoundException
+            ' No user32 messages here (Mono): hWnd is the running copy's loopback port (FindListener).
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", hWnd), w As New IO.StreamWriter(c.GetStream)
+                w.Write(text)
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>Where user32 has no window search (Mono), the running copy takes the text on a
+    ''' loopback port, written to this file of the application-data folder.</summary>
+    Private Shared ReadOnly PortFile As String = IO.Path.Combine(GetAppDataFolder(), "eNMS.port")
+
+    ''' <summary>The loopback port of a running copy that listens, or 0 when none answers.</summary>
+    Public Shared Function FindListener() As Integer
+        Try
+            Dim port As Integer = CInt(IO.File.ReadAllText(PortFile))
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+            End Using
+            Return port
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>Takes each text sent to a new loopback port and raises StringOK with it on owner's thread.</summary>
+    Public Sub Listen(ByVal owner As Control)
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        IO.File.WriteAllText(PortFile, CType(l.LocalEndpoint, Net.IPEndPoint).Port.ToString)
+        Dim t As New Threading.Thread(Sub()
+                                          Do
+                                              Using c = l.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream)
+                                                  Dim text As String = r.ReadToEnd
+                                                  If text <> "" Then owner.BeginInvoke(Sub() RaiseEvent StringOK(text))
+                                              End Using
+                                          Loop
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
     End Sub
 
     ''' <summary>Takes one character (a message's LParam); a 0 ends the text.</summary>

@@ -64,8 +64,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub BS_StringOK(ByVal Result As String) Handles BS.StringOK
-        Dim GraphicFrame As New GraphicMainframe(New Site(SiteWidth), New NetAddress(Result), False)
-        GraphicFrame.GraphProperties.Label = ""
+        Dim GraphicFrame As GraphicMainframe = ManagerFrame(Result.Split(" "c))
         Dim manager As New frmManager(Me, GraphicFrame, False)
 
         ' The description download must succeed before the manager is shown.
@@ -78,12 +77,26 @@ Partial Public Class frmMain
             Me.Close()
             Exit Sub
         End Try
+        GraphicFrame.StartRefresh()
 
         ' The handler is attached before Show so the close of the manager is always seen.
         AddHandler manager.FormClosed, AddressOf manager_Closed
         manager.Show()
         ManagerForms.Add(manager)
     End Sub
+
+    ''' <summary>The frame of a manager opened alone: "ip [ftp snmp telnet]", as on the command line. The
+    ''' caller starts its polling: a first poll that fails (other ports, FTP busy) closes its manager.</summary>
+    Private Function ManagerFrame(ByVal args() As String) As GraphicMainframe
+        Dim frame As New GraphicMainframe(New Site(SiteWidth), New NetAddress(args(0)), True)
+        frame.GraphProperties.Label = ""
+        If args.Length = 4 Then
+            frame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort = CUShort(args(1))
+            frame.AssociatedFrame.Mfr2Compatibility.SNMP.Port = CUShort(args(2))
+            frame.AssociatedFrame.Mfr2Compatibility.Telnet.Port = CUShort(args(3))
+        End If
+        Return frame
+    End Function
 
 
 End Class

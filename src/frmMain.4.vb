@@ -13,6 +13,8 @@ Partial Public Class frmMain
 #Region "Form Events"
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when a property set later (ShowInTaskbar in Shown) recreates the window.
+        If bLoaded Then Exit Sub
 
         Dim Info As NetworkInformation = NetworkInformation.LocalComputer
         Internal = Info.Status = NetworkInformation.JoinStatus.Domain AndAlso Info.DomainName = "SYREMEXTEL"
@@ -139,24 +141,22 @@ Partial Public Class frmMain
                 Try
                     h = FindWindow(vbNullString, "eNMS")
                 Catch ex As EntryPointNotFoundException
-                    ' No user32 window search here (Mono): this instance opens the manager itself.
+                    ' No user32 window search here (Mono): the running copy is found by its loopback port.
+                    h = BuildString.FindListener()
+                    If h = 0 Then BS.Listen(Me)
                 End Try
                 If h = 0 Then
-                    Dim SiteFrame As New GraphicMainframe(New Site(SiteWidth), New NetAddress(My.Application.CommandLineArgs(1)), False)
-                    SiteFrame.GraphProperties.Label = ""
-                    If My.Application.CommandLineArgs.Count = 5 Then
-                        SiteFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort = CUShort(My.Application.CommandLineArgs(2))
-                        SiteFrame.AssociatedFrame.Mfr2Compatibility.SNMP.Port = CUShort(My.Application.CommandLineArgs(3))
-                        SiteFrame.AssociatedFrame.Mfr2Compatibility.Telnet.Port = CUShort(My.Application.CommandLineArgs(4))
-                    End If
+                    Dim SiteFrame As GraphicMainframe = ManagerFrame(My.Application.CommandLineArgs.Skip(1).ToArray)
+                    SiteFrame.StartRefresh()
                     Dim manager As New frmManager(Me, SiteFrame, False)
                     AddHandler manager.FormClosed, AddressOf manager_Closed
                     manager.Show()
                     ManagerForms.Add(manager)
                     Text = "eNMS"
                     Opacity = 0
+                    bLoaded = True
                 Else
-                    BS.PostString(h, &H400, 0, My.Application.CommandLineArgs(1))
+                    BS.PostString(h, &H400, 0, String.Join(" ", My.Application.CommandLineArgs.Skip(1)))
                     Close()
                 End If
                 Exit Sub

@@ -158,6 +158,12 @@ Public Module Common
         ShowCountdown()
     End Sub
 
+    ''' <summary>Runs the scheduler of the project just opened: on while it holds an enabled event.</summary>
+    Public Sub StartProjectScheduler()
+        CalculateNextEvent()
+        tmrScheduler.Enabled = NextEventIndices.Count > 0
+    End Sub
+
     Private Sub tmrScheduler_Tick(sender As Object, e As EventArgs) Handles tmrScheduler.Tick
         If NextEventIndices.Count = 0 Then CalculateNextEvent()
         If NextEventIndices.Count = 0 Then Return

@@ -596,6 +596,7 @@ enddownloadpackage:
                 CurrentProjectFilePath = f
                 tmrScheduler_Tick(Me, Nothing)
                 tmrScheduler.Start()
+                Common.StartProjectScheduler()
                 tsmiCloseProject.Enabled = True
                 tsmiProjectSecurity.Enabled = Not _ReadOnly
                 tsbProjectSecurity.Enabled = Not _ReadOnly

@@ -293,6 +293,7 @@ Partial Public Class frmMain
                 ' project loads.
                 tmrScheduler_Tick(Me, Nothing)
                 tmrScheduler.Start()
+                Common.StartProjectScheduler()
                 tsmiCloseProject.Enabled = True
                 tsmiProjectSecurity.Enabled = Not _ReadOnly
                 tsbProjectSecurity.Enabled = Not _ReadOnly

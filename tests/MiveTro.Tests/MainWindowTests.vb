@@ -351,4 +351,24 @@ Public Class MainWindowTests
         frame.AssociatedFrame.MainBoard.DownloadTextFile()
         Assert.Equal("Config 2", frame.AssociatedFrame.MainBoard.Variables("Get from ").CurrentValue.Trim)
     End Sub
+    <Fact>
+    Public Sub SchedulerSetsTheEventsVariableAtItsTime()
+        Dim frame = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+        For i = 1 To 50
+            If frame.GraphProperties.IsOnline Then Exit For
+            DialogDriver.Pump(200)
+        Next
+        Dim t = Now.AddMinutes(1)
+        Common.Scheduler = New SchedulerCls
+        With Common.Scheduler.Events(0)
+            .SiteName = F.Main.Sites(0).SiteName : .FrameLabel = frame.GraphProperties.Label : .Slot = -1
+            .VariableName = "Save to " : .Value = "Config 3" : .TimeHour = t.Hour : .TimeMinute = t.Minute : .Enabled = True
+        End With
+        ' As an opened project's events are run.
+        Common.StartProjectScheduler()
+        DialogDriver.Pump(CInt((Common.NextEventTime - Now).TotalMilliseconds) + 3000)
+        Common.tmrScheduler.Stop()
+        frame.AssociatedFrame.MainBoard.DownloadTextFile()
+        Assert.Equal("Config 3", frame.AssociatedFrame.MainBoard.Variables("Save to ").CurrentValue.Trim)
+    End Sub
 End Class

@@ -117,6 +117,11 @@ Namespace Global.Telnet
             AsyncResponse = ""
             _AsyncRaw = ""
             _HotIndex = 0
+            ' 0 or less: the command is only sent, and the caller reads its answer (Read) as it comes.
+            If timeout <= 0 Then
+                SendCommand(command)
+                Return
+            End If
             Task.Run(Sub()
                          Try
                              SendCommand(command)

@@ -449,7 +449,8 @@ Public Class L1PreAndPlpPanel
             PlpItem.cmbNullPacketDeletion.SelectedItem = "Disabled"
             PlpItem.cmbISSY.SelectedItem = "Long"
             PlpItem.cmbRotation.SelectedItem = "Normal"
-            PlpItem.cmbFecType.SelectedItem = "64k"
+            ' The longest FEC frame the profile has: 64k, or 16k in lite profile, which has no 64k.
+            PlpItem.cmbFecType.SelectedIndex = PlpItem.cmbFecType.Items.Count - 1
             PlpItem.cmbTiType.SelectedItem = "Single"
         Next
         RecalculateBitrates()

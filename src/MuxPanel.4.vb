@@ -271,6 +271,8 @@ Partial Public Class MuxPanel
             Dim ServiceDesc As New ServiceDescriptor(ServiceType, dlgNewEmptyPMT.txtProviderName.Text, dlgNewEmptyPMT.txtServiceName.Text)
             SD.Descriptors.Add(ServiceDesc)
             OutputSW.OutputStream.SDT.Services.Add(SD)
+            ' An ATSC service is announced by its virtual channel.
+            If OutputSW.Standard = DTVStandard.ATSC Then OutputSW.AddServiceEntries(NewPMT, Nothing, Nothing, Nothing)
             ' The refresh runs only after the PAT, PMT, NIT and SDT entries all exist.
             OutputSW.Refresh(NewPMT)
             RefreshRates()

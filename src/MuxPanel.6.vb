@@ -194,7 +194,8 @@ PidSearchDone:
     Private Sub SetOutTablesFromOutput()
         Dim Out As DTVStream.OutputStream = OutputSW.OutputStream
         If OutputSW.Standard = DTVStream.DTVStandard.ATSC Then
-            If Out.TVCT IsNot Nothing Then pnlAtscOutTables.TransportStreamId = Out.TVCT.TransportStreamId
+            If Out.TVCT IsNot Nothing Then pnlAtscOutTables.SystemType = AtscOutputTables.SystemTypes.Terrestrial : pnlAtscOutTables.TransportStreamId = Out.TVCT.TransportStreamId
+            If Out.CVCT IsNot Nothing Then pnlAtscOutTables.SystemType = AtscOutputTables.SystemTypes.Cable : pnlAtscOutTables.TransportStreamId = Out.CVCT.TransportStreamId
             Exit Sub
         End If
         pnlDvbOutTables.Reset()

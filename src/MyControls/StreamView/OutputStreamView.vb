@@ -447,7 +447,7 @@ Namespace Global.MyControls.StreamView
         End Sub
 
         ''' <summary>Adds the SDT service, NIT service list and LCN entries (DVB) or the virtual channel (ATSC) of an output program.</summary>
-        Private Sub AddServiceEntries(ByVal pmt As PMT, ByVal template As SDT.ServiceDescriptionCls, ByVal listType As Byte?, ByVal channel As VirtualChannel)
+        Friend Sub AddServiceEntries(ByVal pmt As PMT, ByVal template As SDT.ServiceDescriptionCls, ByVal listType As Byte?, ByVal channel As VirtualChannel)
             Dim t As PMT.PmtTag = pmt.Tag
             If Standard <> DTVStandard.ATSC Then
                 Dim s As New SDT.ServiceDescriptionCls With {.ServiceId = pmt.ProgramNumber, .Tag = pmt}

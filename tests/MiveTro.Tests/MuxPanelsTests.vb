@@ -5,11 +5,12 @@ Imports MyClasses
 Imports MyClasses.DTVStream
 Imports MyClasses.DTVStream.MPEGTables
 Imports MyClasses.DTVStream.DVBTables
+Imports MyClasses.DTVStream.ATSCTables
 Imports MyClasses.DTVStream.Descriptors
 
 ''' <summary>
-''' The stand-in frame with the second set of boards (slot 3 AMX, 5 CDC) and the T2 gateway in slot 8, two transport streams
-''' on the multiplexer's inputs 1 and 2, its mux manager version and output rate.
+''' The stand-in frame with the second set of boards (slot 3 AMX, 4 ENS, 5 CDC) and the T2 gateway in slot 8, two transport streams
+''' on the multiplexer's inputs 1 and 2, an ATSC stream on the encoder's input, the mux manager version and output rate.
 ''' </summary>
 Public Class MuxFrameFixture
     Implements IDisposable
@@ -37,12 +38,14 @@ Public Class MuxFrameFixture
         Next
         WriteInput(1, {101, 102})
         WriteInput(2, {201})
+        WriteInput(1, {401}, 4)
     End Sub
 
-    ''' <summary>The input's tables (PAT, PMTs, SDT) as the board writes TableIn (256-byte records, byte pairs swapped) and its PID meter.</summary>
-    Private Sub WriteInput(ByVal n As Integer, ByVal programs As UInt16())
-        Dim s As New OutputStream
+    ''' <summary>The input's tables (PAT, PMTs, SDT, or on slot 4 an ATSC TVCT) as the board writes TableIn (256-byte records, byte pairs swapped) and its PID meter.</summary>
+    Private Sub WriteInput(ByVal n As Integer, ByVal programs As UInt16(), Optional ByVal slot As Integer = 3)
+        Dim s As New OutputStream With {.Standard = If(slot = 4, DTVStandard.ATSC, DTVStandard.DVB)}
         s.PAT.TransportStreamId = 7
+        If slot = 4 Then s.TVCT = New TVCT With {.TransportStreamId = 7}
         For Each pn As UInt16 In programs
             Dim p As New PMT With {.PID = CUShort(800 + pn), .ProgramNumber = pn}
             p.PCR.PID = CUShort(pn * 10)
@@ -53,6 +56,7 @@ Public Class MuxFrameFixture
             Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = pn}
             sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service " & pn))
             s.SDT.Services.Add(sv)
+            If slot = 4 Then s.TVCT.Channels.Add(New TVCT.TVCTChannel With {.ShortName = "CH" & pn, .MajorChannelNumber = 5, .MinorChannelNumber = 1, .ProgramNumber = pn, .ChannelTSID = 7, .SourceId = CUShort(pn + 1000), .ServiceType = 2, .ModulationMode = 4})
         Next
         s.SDT.TransportStreamId = 7
         s.SDT.OriginalNetworkId = 318
@@ -70,8 +74,8 @@ Public Class MuxFrameFixture
             meter.Write(New Byte() {c And &HFF, (c >> 8) And &HFF, ((pid And &H3F) << 2), &H80 Or ((pid >> 8) << 2) Or ((pid >> 6) And 3)}, 0, 4)
         Next
         meter.Write(New Byte(3) {}, 0, 4)
-        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot3/TableIn" & n), table.ToArray)
-        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot3/PidMeter" & n), meter.ToArray)
+        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot" & slot & "/TableIn" & n), table.ToArray)
+        File.WriteAllBytes(Path.Combine(Dir, "tmp/user_ram/mux/slot" & slot & "/PidMeter" & n), meter.ToArray)
     End Sub
 
     ''' <summary>Opens the manager as the program does, as root, with the boards' function panels.</summary>
@@ -260,6 +264,42 @@ Public Class MuxPanelsTests
             Assert.Equal(p.IndividualAddressingPanel1.GetData, back.IndividualAddressingPanel1.GetData)
         Finally
             m.Close()
+            t.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AtscServicesAreAppliedWithTheirVirtualChannelsAndReadBack()
+        Dim t = AnswerBoxes()
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 4, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Assert.Equal(DTVStandard.ATSC, mp.OutputSW.Standard)
+            Dim inp = mp.ASI1InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(401)(0), inp))
+            ' Apply first asks for the ATSC output tables: terrestrial, transport stream 9.
+            Click(mp.btnApply)
+            Dim tb = Field(Of AtscOutputTables)(mp, "_pnlAtscOutTables")
+            Assert.True(tb.Visible)
+            tb.SystemType = AtscOutputTables.SystemTypes.Terrestrial
+            tb.TransportStreamId = 9
+            Click(tb.btnOK)
+            Assert.Contains("TableOut", F.Flash(4))
+        Finally
+            m.Close()
+        End Try
+        ' A new manager reads the virtual channel and the table panel's values back.
+        Dim m2 = F.OpenManager()
+        Try
+            Dim mp2 As MuxPanel = Slot(m2, 4).MuxPanel
+            mp2.SetSystem()
+            Dim ch = mp2.OutputSW.OutputStream.TVCT.Channels.Single
+            Assert.Equal({"CH401", "1401", "5.1"}, {ch.ShortName, CStr(ch.SourceId), ch.MajorChannelNumber & "." & ch.MinorChannelNumber})
+            Dim tb2 = Field(Of AtscOutputTables)(mp2, "_pnlAtscOutTables")
+            Assert.Equal({AtscOutputTables.SystemTypes.Terrestrial, 9}, {tb2.SystemType, CInt(tb2.TransportStreamId)})
+        Finally
+            m2.Close()
             t.Stop()
         End Try
     End Sub

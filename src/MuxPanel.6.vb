@@ -153,6 +153,8 @@ PidSearchDone:
     ''' call also reads the mux manager version, the output rate and the current output.
     ''' </summary>
     Public Sub SetSystem()
+        ' The panel has the frame's sessions while it reads: the remote menu acquisition waits.
+        _ParentSlotPanel.ParentManager.StopRemoteMenuAcquisition()
         For i As Integer = 0 To InputCount - 1
             CType(TabStrip1.Items(i).Tag, InputTag).GoodInput = True
             CType(TabStrip1.Items(i).Tag, InputTag).RefreshInput = True
@@ -188,6 +190,7 @@ PidSearchDone:
             tstInputs.Enabled = True
             tstOutput.Enabled = Not _ReadOnly
         End If
+        _ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
     End Sub
 
     ''' <summary>The output-table panels start from the output and the delivery file read from the frame.</summary>

@@ -150,19 +150,26 @@ Public Class MuxPanelsTests
         Return sp
     End Function
 
+    ''' <summary>On the slot's multiplexing page, drops the programs of these numbers from the inputs that carry them and clicks Apply.</summary>
+    Private Function DropAndApply(ByVal m As frmManager, ByVal n As Integer, ByVal ParamArray programs As UInt16()) As MuxPanel
+        Dim mp As MuxPanel = Open(m, n, "Multiplexing").MuxPanel
+        mp.SetSystem()
+        For Each pn As UInt16 In programs
+            Dim inp = {mp.ASI1InputSW, mp.ASI2InputSW}.Select(Function(v) v.InputStream).First(Function(x) x.PMTs.GetByProgramN(pn).Count > 0)
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(pn)(0), inp))
+        Next
+        Click(mp.btnApply)
+        Return mp
+    End Function
+
     <Fact>
     Public Sub ServicesDroppedOnTheOutputAreAppliedAndReadBack()
         Dim t = AnswerBoxes()
         Dim m = F.OpenManager()
         Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            Assert.Equal(2, mp.ASI1InputSW.InputStream.PMTs.Count)
-            Dim in1 = mp.ASI1InputSW.InputStream, in2 = mp.ASI2InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in1.PMTs.GetByProgramN(101)(0), in1))
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(in2.PMTs.GetByProgramN(201)(0), in2))
             ' Apply first asks for the output tables: terrestrial, Italy, network 12300, TS 5, channel 21.
-            Click(mp.btnApply)
+            Dim mp As MuxPanel = DropAndApply(m, 3, 101, 201)
+            Assert.Equal(2, mp.ASI1InputSW.InputStream.PMTs.Count)
             Dim tb = Field(Of DvbOutputTables)(mp, "_pnlDvbOutTables")
             Assert.True(tb.Visible)
             tb.SystemType = DvbOutputTables.SystemTypes.Terrestrial
@@ -273,13 +280,9 @@ Public Class MuxPanelsTests
         Dim t = AnswerBoxes()
         Dim m = F.OpenManager()
         Try
-            Dim mp As MuxPanel = Open(m, 4, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            Assert.Equal(DTVStandard.ATSC, mp.OutputSW.Standard)
-            Dim inp = mp.ASI1InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(401)(0), inp))
             ' Apply first asks for the ATSC output tables: terrestrial, transport stream 9.
-            Click(mp.btnApply)
+            Dim mp As MuxPanel = DropAndApply(m, 4, 401)
+            Assert.Equal(DTVStandard.ATSC, mp.OutputSW.Standard)
             Dim tb = Field(Of AtscOutputTables)(mp, "_pnlAtscOutTables")
             Assert.True(tb.Visible)
             tb.SystemType = AtscOutputTables.SystemTypes.Terrestrial

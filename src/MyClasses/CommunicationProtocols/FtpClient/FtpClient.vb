@@ -143,7 +143,7 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
             Try
                 Return job(_Client)
             Catch ex As Exception
-                Disconnect() ' a session the frame dropped (e.g. on a reboot) is made anew by the next call
+                If Not _Client.IsStillConnected(Timeout) Then Disconnect() ' a session the frame dropped (reboot) is made anew by the next call
                 Throw WithReplyCode(ex)
             Finally
                 If Not keepConnected Then Disconnect()

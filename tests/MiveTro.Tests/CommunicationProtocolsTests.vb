@@ -21,7 +21,7 @@ Public Class SnmpdFixture
             "rouser md5user priv"})
         Dim psi As New ProcessStartInfo("/usr/sbin/snmpd", "-f -Lf /dev/null -C -c " & Path.Combine(_Dir, "snmpd.conf") & " udp:127.0.0.1:" & Port) With {.UseShellExecute = False}
         psi.EnvironmentVariables("SNMP_PERSISTENT_DIR") = Path.Combine(_Dir, "persist")
-        _Process = Process.Start(psi)
+        _Process = StandIns.Start(psi)
         ' Wait until the agent answers.
         For i = 1 To 50
             Try
@@ -40,8 +40,7 @@ Public Class SnmpdFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         Directory.Delete(_Dir, True)
     End Sub
 End Class
@@ -114,9 +113,7 @@ Public Class FrameStandInFixture
     Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-frame-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        Dim psi As New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, FtpPort, TelnetPort, SnmpPort, EmpPort)) With {.UseShellExecute = False}
-        _Process = Process.Start(psi)
+        _Process = StandIns.Start("frame", _Dir, FtpPort, TelnetPort, SnmpPort, EmpPort)
         ' The script may build the stand-in first: wait until the EMP port answers.
         Dim emp As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "root") With {.Host = "127.0.0.1", .Port = EmpPort}
         For i = 1 To 240
@@ -134,8 +131,7 @@ Public Class FrameStandInFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
     End Sub
 End Class

@@ -18,8 +18,7 @@ Public Class OldFrameFixture
     End Sub
 
     Public Sub Start()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, 0)) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", Dir, FtpPort, TelnetPort, SnmpPort, 0)
         Dim f As New MyClasses.Mainframe("127.0.0.1")
         f.Mfr2Compatibility.SNMP.Port = SnmpPort
         For i As Integer = 1 To 240
@@ -29,8 +28,7 @@ Public Class OldFrameFixture
     End Sub
 
     Public Sub [Stop]()
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
     End Sub
 
     ''' <summary>Sets a variable's value in a board's live menu file, e.g. "!Actual" for an alarm.</summary>
@@ -74,8 +72,7 @@ Public Class ThirdPartyUnitFixture
         Using u As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 0))
             Port = CType(u.Client.LocalEndPoint, Net.IPEndPoint).Port
         End Using
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "snmpd", "start"), _Dir, Port)) With {.UseShellExecute = False})
+        _Process = StandIns.Start("snmpd", _Dir, Port)
         For i As Integer = 1 To 50
             Try
                 Call New Manager().Get(Manager.SnmpVersion.Ver2, "public", "1.3.6.1.2.1.1.1.0", "127.0.0.1", Port, False, 200)
@@ -86,8 +83,7 @@ Public Class ThirdPartyUnitFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
     End Sub
 End Class
@@ -194,25 +190,13 @@ Public Class EquipmentTests
         End Using
     End Sub
 
-    ''' <summary>Closes the next modal dialog of the given type with OK once it is shown, after the action fills it.</summary>
-    Private Shared Sub AnswerNextDialog(Of T As Form)(fill As Action(Of T))
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, Sub()
-                                 Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
-                                 If f Is Nothing OrElse Not f.Visible Then Exit Sub
-                                 tmr.Stop()
-                                 fill(f)
-                                 f.DialogResult = DialogResult.OK
-                             End Sub
-        tmr.Start()
-    End Sub
-
     <Fact>
     Public Sub FrameMenuListsAlarmsEditsLabelAppliesSettingsAndRemoves()
         Using host As New Form
             host.Show()
             Dim g As GraphicMainframe = _Frame.NewFrame(host)
             Dim raised As New List(Of String)
+            Dim answers As New DialogAnswerer
             AddHandler g.ManageClick, Sub(x) raised.Add("Manage")
             AddHandler g.LabelChanged, Sub(x, old) raised.Add("Label " & old)
             AddHandler g.Removing, Sub(x) raised.Add("Removing")
@@ -232,16 +216,25 @@ Public Class EquipmentTests
                 _Frame.SetLiveValue("ekmfr.txt", "Alarm Status", "None")
                 _Frame.SetLiveValue("slot3.txt", "Meas En", "Off")
 
-                AnswerNextDialog(Of dlgEditMfrLabel)(Sub(d) d.TextBox1.Text = "Rack A")
+                answers.WhenShown(Of dlgEditMfrLabel)(Sub(d)
+                                                          d.TextBox1.Text = "Rack A"
+                                                          d.DialogResult = DialogResult.OK
+                                                      End Sub)
                 g.tsmiRename.PerformClick()
                 Assert.Equal("Rack A", g.GraphProperties.Label)
                 Assert.Contains("Label Frame 1", raised)
 
                 ' A changed SNMP port takes effect: on a port where nothing answers the frame goes down.
-                AnswerNextDialog(Of dlgNewMainframe)(Sub(d) d.txtSnmpPort.Text = StandInFrameFixture.FreePort().ToString)
+                answers.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                          d.txtSnmpPort.Text = StandInFrameFixture.FreePort().ToString
+                                                          d.DialogResult = DialogResult.OK
+                                                      End Sub)
                 g.tsmiSettings.PerformClick()
                 Assert.True(WaitFor(Function() Not g.GraphProperties.IsOnline, 30))
-                AnswerNextDialog(Of dlgNewMainframe)(Sub(d) d.txtSnmpPort.Text = _Frame.SnmpPort.ToString)
+                answers.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                          d.txtSnmpPort.Text = _Frame.SnmpPort.ToString
+                                                          d.DialogResult = DialogResult.OK
+                                                      End Sub)
                 g.tsmiSettings.PerformClick()
                 Assert.True(WaitFor(Function() g._GraphProperties.LedState = LedColor.green, 30))
 
@@ -251,6 +244,7 @@ Public Class EquipmentTests
                 Assert.False(g.Refreshing)
             Finally
                 g.StopRefreshThread()
+                answers.Dispose()
             End Try
         End Using
     End Sub

@@ -11,8 +11,7 @@ Public Class ManagerFrameFixture
     Private ReadOnly _Process As Process
 
     Public Sub New()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, 0)) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", Dir, FtpPort, TelnetPort, SnmpPort, 0)
         Dim f As New Mainframe("127.0.0.1")
         f.Mfr2Compatibility.SNMP.Port = SnmpPort
         For i As Integer = 1 To 240
@@ -37,8 +36,7 @@ Public Class ManagerFrameFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
     End Sub
 End Class

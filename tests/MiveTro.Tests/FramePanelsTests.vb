@@ -15,8 +15,7 @@ Public Class PanelsFrameFixture
 
     Public Sub New()
         Dim ftp As Integer = StandInFrameFixture.FreePort(), emp As Integer = StandInFrameFixture.FreePort()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, ftp, StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort(), emp)) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", _Dir, ftp, StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort(), emp)
         Mfr = New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), emp, 22, ftp, 0, 0, 0, False, 3, True)
         Frame = Mfr.AssociatedFrame
         Frame.UseEmp = True
@@ -31,8 +30,7 @@ Public Class PanelsFrameFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
     End Sub
 End Class
@@ -134,18 +132,12 @@ Public Class FramePanelsTests
         Assert.Equal("258=North" & vbLf, Text.Encoding.UTF8.GetString(_Frame.DownloadFile("/user_flash/mux/slot1/TxLabels")))
     End Sub
 
-    ''' <summary>Clicks OK on a dialog, closing the message box it opens (captioned as the dialog); returns the dialog's result.</summary>
+    ''' <summary>Clicks OK on a dialog, answering the message box it opens; returns the dialog's result.</summary>
     Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.OfType(Of CMessageBox).Where(Function(b) b.Text = dlg.Text).ToList
-                                   f.Close()
-                               Next
-                           End Sub
         dlg.Show()
-        t.Start()
-        ok.PerformClick()
-        t.Stop()
+        Using answers As New DialogAnswerer
+            ok.PerformClick()
+        End Using
         ClickOk = dlg.DialogResult
         dlg.Close()
     End Function

@@ -15,8 +15,7 @@ Public Class GatewayFrame
     Private ReadOnly _Process As Process
 
     Public Sub New(ByVal b As Boolean, ByVal keep As Integer())
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, EmpPort, If(b, "b", ""))) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", Dir, FtpPort, TelnetPort, SnmpPort, EmpPort, If(b, "b", ""))
         Dim f As New Mainframe("127.0.0.1") With {.EmpPort = EmpPort, .UseEmp = True}
         For i As Integer = 1 To 240
             If f.IsAlive(True) Then Exit For
@@ -61,8 +60,7 @@ Public Class GatewayFrame
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
     End Sub
 End Class

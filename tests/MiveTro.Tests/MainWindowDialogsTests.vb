@@ -9,45 +9,13 @@ Public Class MainWindowDialogsTests
 
     Private _Messages As Integer
 
-    ''' <summary>
-    ''' Runs Steps once the dialog is up, then returns what ShowDialog gives. A second timer
-    ''' closes the message boxes (a timer does not tick again while its own handler waits in
-    ''' one) and, after ten seconds, every form, so a test never hangs.
-    ''' </summary>
+    ''' <summary>Runs Steps once the dialog is up, then returns what ShowDialog gives; the message boxes it opens are counted and closed.</summary>
     Private Function RunModal(ByVal Show As Func(Of DialogResult), ByVal Steps As Action) As DialogResult
-        Dim Failure As Exception = Nothing
-        Dim Ticks As Integer
-        Dim StepTimer As New Timer With {.Interval = 50}
-        Dim CloseTimer As New Timer With {.Interval = 50}
-        AddHandler StepTimer.Tick, Sub()
-                                       StepTimer.Stop()
-                                       Try
-                                           Steps()
-                                       Catch ex As Exception
-                                           Failure = ex
-                                           Ticks = 200
-                                       End Try
-                                   End Sub
-        AddHandler CloseTimer.Tick, Sub()
-                                        Ticks += 1
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                            If f.GetType.Name.Contains("MessageBox") Then
-                                                _Messages += 1
-                                                f.Close()
-                                            ElseIf Ticks > 200 Then
-                                                f.Close()
-                                            End If
-                                        Next
-                                    End Sub
-        StepTimer.Start()
-        CloseTimer.Start()
-        Try
-            Return Show()
-        Finally
-            StepTimer.Dispose()
-            CloseTimer.Dispose()
-            If Failure IsNot Nothing Then Throw Failure
-        End Try
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of Form)(Sub(d) Steps())
+            RunModal = Show()
+            _Messages = answers.Messages.Count
+        End Using
     End Function
 
     <Fact>

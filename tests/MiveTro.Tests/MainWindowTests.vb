@@ -2,58 +2,8 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports MiveTro
 
-''' <summary>Answers the modal dialogs that the main window's handlers open, from a timer that ticks
-''' inside their modal loop. Message boxes are answered with the button named in Answer; their text
-''' is kept in Messages.</summary>
+''' <summary>Pumps the window's messages and reaches its private members.</summary>
 Friend Module DialogDriver
-    Public ReadOnly Messages As New List(Of String)
-    Public Answer As String = "OK"
-    Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
-    Private Watcher As Timer
-    Private ReadOnly Seen As New HashSet(Of Form)
-
-    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
-        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(DirectCast(f, T))))
-        If Watcher Is Nothing Then
-            Watcher = New Timer With {.Interval = 100}
-            AddHandler Watcher.Tick, AddressOf Watch
-            Watcher.Start()
-        End If
-    End Sub
-
-    Private Sub Watch(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Visible Then Continue For
-            If f.GetType.Name = "MessageBoxForm" Then
-                Dim t = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                Messages.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
-                Dim b = AllControls(f).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
-                If b Is Nothing Then b = AllControls(f).OfType(Of Button).FirstOrDefault
-                If b IsNot Nothing Then b.PerformClick() Else f.Close()
-                Exit Sub
-            End If
-            If f.GetType.Name = "DialogForm" Then
-                Messages.Add(f.Text)
-                f.Close()
-                Exit Sub
-            End If
-            Dim p = Pending.FirstOrDefault(Function(x) x.Key.IsInstanceOfType(f))
-            ' A dialog is answered once its modal loop runs (seen on two ticks).
-            If p.Key IsNot Nothing AndAlso Not Seen.Contains(f) Then
-                Seen.Add(f)
-            ElseIf p.Key IsNot Nothing AndAlso f.Modal Then
-                Seen.Remove(f)
-                Pending.Remove(p)
-                p.Value.Invoke(f)
-                Exit Sub
-            End If
-        Next
-    End Sub
-
-    Private Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
     ''' <summary>Lets the window's timers and invoked calls run for a while.</summary>
     Public Sub Pump(ms As Integer)
         Dim t = Now.AddMilliseconds(ms)
@@ -90,12 +40,19 @@ Public Class MainWindowFixture
         Main = MiveTro.My.MyProject.Forms.frmMain
         ' The test host's own arguments reach Load as a project to open: that fails with a message
         ' and no start dialog, so the start timer's handler is run here.
-        DialogDriver.WhenShown(Of dlgStartDialog)(Sub(d) d.btnAdvanced.PerformClick())
-        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d) FillFrameDialog(d, True))
-        Main.Show()
-        DialogDriver.Pump(3000)
-        DialogDriver.Invoke(Main, "tmrShowAtStartup_Tick", Main, EventArgs.Empty)
-        DialogDriver.Pump(2000)
+        Try
+            Using answers As New DialogAnswerer
+                answers.WhenShown(Of dlgStartDialog)(Sub(d) d.btnAdvanced.PerformClick())
+                answers.WhenShown(Of dlgNewMainframe)(Sub(d) FillFrameDialog(d, True))
+                Main.Show()
+                DialogDriver.Pump(3000)
+                DialogDriver.Invoke(Main, "tmrShowAtStartup_Tick", Main, EventArgs.Empty)
+                DialogDriver.Pump(2000)
+            End Using
+        Catch
+            Dispose()
+            Throw
+        End Try
     End Sub
 
     Public Shared Sub FillFrameDialog(d As dlgNewMainframe, ok As Boolean)
@@ -109,8 +66,11 @@ Public Class MainWindowFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Closed as the user closes it (its frames' threads stop), leaving the project unsaved.
         Main.tsmiSave.Enabled = False
-        Main.Dispose()
+        Using answers As New DialogAnswerer("Yes")
+            Main.Close()
+        End Using
         Frame.Dispose()
     End Sub
 End Class
@@ -136,11 +96,13 @@ Public Class MainWindowTests
     End Sub
     ''' <summary>Adds a second frame on a new site through the File menu's New Mainframe.</summary>
     Private Function AddFrameOnNewSite() As GraphicEquipment
-        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d)
-                                                        d.chkNewSite.Checked = True
-                                                        MainWindowFixture.FillFrameDialog(d, True)
-                                                    End Sub)
-        F.Main.tsmiNewMainframe.PerformClick()
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                       d.chkNewSite.Checked = True
+                                                       MainWindowFixture.FillFrameDialog(d, True)
+                                                   End Sub)
+            F.Main.tsmiNewMainframe.PerformClick()
+        End Using
         Return F.Main.Sites(F.Main.Sites.Count - 1).GraphicEquipments(0)
     End Function
 
@@ -158,42 +120,43 @@ Public Class MainWindowTests
         DialogDriver.Pump(300)
         Assert.Equal(1, F.Main.ConnectionInfo.Length)
 
-        ' Project Security sets the password and saves the project to the current file.
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
-        Common.CurrentProjectFilePath = path
-        DialogDriver.WhenShown(Of dlgProjectSecurity)(Sub(d)
-                                                          d.txtPassword1.Text = "s3cret"
-                                                          d.txtPassword2.Text = "s3cret"
-                                                          d.OK_Button.PerformClick()
-                                                      End Sub)
-        F.Main.tsmiProjectSecurity.PerformClick()
-        Assert.True(File.Exists(path))
+        Using answers As New DialogAnswerer
+            ' Project Security sets the password and saves the project to the current file.
+            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+            Common.CurrentProjectFilePath = path
+            answers.WhenShown(Of dlgProjectSecurity)(Sub(d)
+                                                         d.txtPassword1.Text = "s3cret"
+                                                         d.txtPassword2.Text = "s3cret"
+                                                         d.OK_Button.PerformClick()
+                                                     End Sub)
+            F.Main.tsmiProjectSecurity.PerformClick()
+            Assert.True(File.Exists(path))
 
-        F.Main.tsmiCloseProject.PerformClick()
-        Assert.Equal(0, F.Main.Sites.Count)
-        Common.ProjectPassword = Nothing
+            F.Main.tsmiCloseProject.PerformClick()
+            Assert.Equal(0, F.Main.Sites.Count)
+            Common.ProjectPassword = Nothing
 
-        ' A wrong password opens nothing; the right one brings back sites, frames, ports and the link.
-        DialogDriver.WhenShown(Of dlgProjectLogin)(Sub(d)
-                                                       d.txtPassword.Text = "wrong"
-                                                       d.OK_Button.PerformClick()
-                                                   End Sub)
-        Assert.False(DialogDriver.Invoke(F.Main, "OpenProject", path))
-        Assert.Contains("Password not valid.", DialogDriver.Messages)
-        Assert.Equal(0, F.Main.Sites.Count)
-        DialogDriver.WhenShown(Of dlgProjectLogin)(Sub(d)
-                                                       d.txtPassword.Text = "s3cret"
-                                                       d.OK_Button.PerformClick()
-                                                   End Sub)
-        Assert.True(DialogDriver.Invoke(F.Main, "OpenProject", path))
-        Assert.Equal("s3cret", Common.ProjectPassword)
-        Assert.Equal(2, F.Main.Sites.Count)
-        Dim a = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
-        Dim b = F.Main.Sites(1).GraphicEquipments(0)
-        Assert.Equal(FrameStandInFixture.EmpPort, a.AssociatedFrame.EmpPort)
-        Assert.True(a.GraphProperties.ConnectedTo.Contains(b))
-        Assert.True(a.GraphProperties.ConnectionFrom.Contains(b))
-        File.Delete(path)
+            ' A wrong password opens nothing; the right one brings back sites, frames, ports and the link.
+            Dim open = Function(password As String) As Boolean
+                           answers.WhenShown(Of dlgProjectLogin)(Sub(d)
+                                                                     d.txtPassword.Text = password
+                                                                     d.OK_Button.PerformClick()
+                                                                 End Sub)
+                           Return DialogDriver.Invoke(F.Main, "OpenProject", path)
+                       End Function
+            Assert.False(open("wrong"))
+            Assert.Contains("Password not valid.", answers.Messages)
+            Assert.Equal(0, F.Main.Sites.Count)
+            Assert.True(open("s3cret"))
+            Assert.Equal("s3cret", Common.ProjectPassword)
+            Assert.Equal(2, F.Main.Sites.Count)
+            Dim a = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
+            Dim b = F.Main.Sites(1).GraphicEquipments(0)
+            Assert.Equal(FrameStandInFixture.EmpPort, a.AssociatedFrame.EmpPort)
+            Assert.True(a.GraphProperties.ConnectedTo.Contains(b))
+            Assert.True(a.GraphProperties.ConnectionFrom.Contains(b))
+            File.Delete(path)
+        End Using
     End Sub
     <Fact>
     Public Sub SiteIsRenamedFoundInTheBrowserAndRemoved()
@@ -201,40 +164,43 @@ Public Class MainWindowTests
         F.Main.Sites.Add(9, F.Main.SiteWidth)
         Dim s = F.Main.Sites(F.Main.Sites.Count - 1)
         Assert.Equal("SITE 9", s.SiteName)
-        DialogDriver.WhenShown(Of dlgEditSiteName)(Sub(d)
-                                                       d.TextBox1.Text = "NORTH"
-                                                       d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
-                                                   End Sub)
-        s.tsmitemEditSiteName.PerformClick()
-        Assert.Equal("NORTH", s.SiteName)
-        Assert.Contains("NORTH", F.Main.Sites.NameList)
-        DialogDriver.Invoke(F.Main, "pnlSiteBrowser_ItemClick", s)
-        DialogDriver.Answer = "Yes"
-        s.tsmitemDelete.PerformClick()
-        DialogDriver.Answer = "OK"
-        Assert.DoesNotContain("NORTH", F.Main.Sites.NameList)
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of dlgEditSiteName)(Sub(d)
+                                                      d.TextBox1.Text = "NORTH"
+                                                      d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                  End Sub)
+            s.tsmitemEditSiteName.PerformClick()
+            Assert.Equal("NORTH", s.SiteName)
+            Assert.Contains("NORTH", F.Main.Sites.NameList)
+            DialogDriver.Invoke(F.Main, "pnlSiteBrowser_ItemClick", s)
+            answers.Buttons = {"Yes"}
+            s.tsmitemDelete.PerformClick()
+            Assert.DoesNotContain("NORTH", F.Main.Sites.NameList)
+        End Using
     End Sub
 
     <Fact>
     Public Sub FrameDialogTestButtonsReachTheStandInPorts()
         Dim colors As New Dictionary(Of String, Drawing.Color)
-        DialogDriver.WhenShown(Of dlgNewMainframe)(Sub(d)
-                                                        MainWindowFixture.FillFrameDialog(d, False)
-                                                        d.btnAdvanced.PerformClick()
-                                                        d.btnEmpTest.PerformClick()
-                                                        ' FTP, Telnet and SNMP are the older generation's ports.
-                                                        d.rdbOldGen.Checked = True
-                                                        d.btnFtpTest.PerformClick()
-                                                        d.btnTelnetTest.PerformClick()
-                                                        d.btnSnmpTest.PerformClick()
-                                                        colors("EMP") = d.pnlEmpTest.BackColor
-                                                        colors("FTP") = d.pnlFtpTest.BackColor
-                                                        colors("Telnet") = d.pnlTelnetTest.BackColor
-                                                        colors("SNMP") = d.pnlSnmpTest.BackColor
-                                                        d.BeginInvoke(New Action(AddressOf d.Cancel_Button.PerformClick))
-                                                    End Sub)
-        ' The site's own menu opens the dialog ("Add Mainframe").
-        F.Main.Sites(0).tsmitemAddMainframe.PerformClick()
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of dlgNewMainframe)(Sub(d)
+                                                       MainWindowFixture.FillFrameDialog(d, False)
+                                                       d.btnAdvanced.PerformClick()
+                                                       d.btnEmpTest.PerformClick()
+                                                       ' FTP, Telnet and SNMP are the older generation's ports.
+                                                       d.rdbOldGen.Checked = True
+                                                       d.btnFtpTest.PerformClick()
+                                                       d.btnTelnetTest.PerformClick()
+                                                       d.btnSnmpTest.PerformClick()
+                                                       colors("EMP") = d.pnlEmpTest.BackColor
+                                                       colors("FTP") = d.pnlFtpTest.BackColor
+                                                       colors("Telnet") = d.pnlTelnetTest.BackColor
+                                                       colors("SNMP") = d.pnlSnmpTest.BackColor
+                                                       d.BeginInvoke(New Action(AddressOf d.Cancel_Button.PerformClick))
+                                                   End Sub)
+            ' The site's own menu opens the dialog ("Add Mainframe").
+            F.Main.Sites(0).tsmitemAddMainframe.PerformClick()
+        End Using
         Assert.Equal(4, colors.Count)
         Assert.All(colors, Sub(c) Assert.Equal(Drawing.Color.SpringGreen, c.Value))
     End Sub
@@ -289,35 +255,37 @@ Public Class MainWindowTests
     <Fact>
     Public Sub OptionsApplyANewFailedRequestCountToEveryUnit()
         Dim n = If(Common.DefaultAllowedFailedRequestes = 4, 3, 4)
-        DialogDriver.WhenShown(Of dlgMstOptions)(Sub(d)
-                                                     d.nudAllowedFailedRequestes.Value = n
-                                                     d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
-                                                 End Sub)
-        DialogDriver.Answer = "Yes"
-        F.Main.tsmiMstOptions.PerformClick()
-        DialogDriver.Answer = "OK"
+        Using answers As New DialogAnswerer("Yes")
+            answers.WhenShown(Of dlgMstOptions)(Sub(d)
+                                                    d.nudAllowedFailedRequestes.Value = n
+                                                    d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                End Sub)
+            F.Main.tsmiMstOptions.PerformClick()
+        End Using
         Assert.Equal(n, Common.DefaultAllowedFailedRequestes)
         Assert.All(F.Main.Sites.Cast(Of Site).SelectMany(Function(s) s.GraphicEquipments.Cast(Of GraphicEquipment)),
                    Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
     End Sub
     <Fact>
     Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
-        DialogDriver.WhenShown(Of dlgSecurityManagement)(Sub(d)
-                                                             d.dgvUsers.Rows.Clear()
-                                                             d.dgvUsers.Rows.Add(New String() {"alice", "Read", "pw1"})
-                                                             d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
-                                                         End Sub)
         Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
         Dim before = File.ReadAllBytes(usersFile)
         Dim users As MyClasses.EKSecurity.UserCollection
-        Try
-            F.Main.tsmiSecurityManagement.PerformClick()
-            Using fs = File.OpenRead(usersFile)
-                users = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
-            End Using
-        Finally
-            File.WriteAllBytes(usersFile, before)
-        End Try
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of dlgSecurityManagement)(Sub(d)
+                                                            d.dgvUsers.Rows.Clear()
+                                                            d.dgvUsers.Rows.Add(New String() {"alice", "Read", "pw1"})
+                                                            d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                        End Sub)
+            Try
+                F.Main.tsmiSecurityManagement.PerformClick()
+                Using fs = File.OpenRead(usersFile)
+                    users = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
+                End Using
+            Finally
+                File.WriteAllBytes(usersFile, before)
+            End Try
+        End Using
         ' The built-in account comes first and the grid's users follow.
         Assert.Equal({Common.SyremexUsername, "alice"}, users.Cast(Of MyClasses.EKSecurity.User).Select(Function(u) u.Username).ToArray)
         Assert.Equal(MyClasses.EKSecurity.User.UserType.Read, users.Cast(Of MyClasses.EKSecurity.User).Last.AccessType)
@@ -330,7 +298,9 @@ Public Class MainWindowTests
             DialogDriver.Pump(200)
         Next
         Assert.True(frame.GraphProperties.IsOnline)
-        F.Main.tsmiResetAllModemPerformances.PerformClick()
+        Using answers As New DialogAnswerer
+            F.Main.tsmiResetAllModemPerformances.PerformClick()
+        End Using
         ' Slot 7 of the sample frame holds the UNM/4: its live "Reset Stat" now reads Yes.
         Dim slot = frame.AssociatedFrame.Slots(7)
         slot.DownloadTextFile()
@@ -343,11 +313,13 @@ Public Class MainWindowTests
             If frame.GraphProperties.IsOnline Then Exit For
             DialogDriver.Pump(200)
         Next
-        DialogDriver.WhenShown(Of dlgGetAllConfig)(Sub(d)
-                                                       d.cmbGetFrom.SelectedIndex = 2
-                                                       d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
-                                                   End Sub)
-        F.Main.tsmiGetAllConfig.PerformClick()
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of dlgGetAllConfig)(Sub(d)
+                                                      d.cmbGetFrom.SelectedIndex = 2
+                                                      d.BeginInvoke(New Action(AddressOf d.OK_Button.PerformClick))
+                                                  End Sub)
+            F.Main.tsmiGetAllConfig.PerformClick()
+        End Using
         frame.AssociatedFrame.MainBoard.DownloadTextFile()
         Assert.Equal("Config 2", frame.AssociatedFrame.MainBoard.Variables("Get from ").CurrentValue.Trim)
     End Sub

@@ -11,8 +11,7 @@ Public Class StandInFrameFixture
     Private ReadOnly _Dir As String = Path.Combine(Path.GetTempPath(), "mivetro-model-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), _Dir, FtpPort, TelnetPort, SnmpPort, EmpPort)) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", _Dir, FtpPort, TelnetPort, SnmpPort, EmpPort)
         ' The script may build the stand-in first: wait until it answers.
         Dim f As Mainframe = NewFrame()
         For i As Integer = 1 To 240
@@ -39,8 +38,7 @@ Public Class StandInFrameFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(_Dir) Then Directory.Delete(_Dir, True)
     End Sub
 End Class

@@ -20,7 +20,7 @@ Public Class MuxFrameFixture
 
     Public Sub New()
         Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
-        _Process = Process.Start(New ProcessStartInfo("/bin/sh", String.Join(" ", Path.Combine(root, "stubs", "frame", "start"), Dir, FtpPort, TelnetPort, SnmpPort, 0, "b")) With {.UseShellExecute = False})
+        _Process = StandIns.Start("frame", Dir, FtpPort, TelnetPort, SnmpPort, 0, "b")
         Dim f As New Mainframe("127.0.0.1")
         f.Mfr2Compatibility.SNMP.Port = SnmpPort
         For i As Integer = 1 To 240
@@ -89,8 +89,7 @@ Public Class MuxFrameFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _Process.HasExited Then _Process.Kill()
-        _Process.WaitForExit()
+        StandIns.Stop(_Process)
         If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
     End Sub
 End Class
@@ -103,23 +102,6 @@ Public Class MuxPanelsTests
     Public Sub New(fixture As MuxFrameFixture)
         F = fixture
     End Sub
-
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    ''' <summary>Answers the message boxes (Yes or OK) while the panels work.</summary>
-    Private Shared Function AnswerBoxes() As Timer
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is MyControls.CMessageBox OrElse x.GetType.Name.Contains("MessageBox")).ToList
-                                   Dim b = AllControls(box).OfType(Of Button).FirstOrDefault(Function(x) x.Text = "Yes" OrElse x.Text = "OK")
-                                   If b IsNot Nothing Then b.PerformClick() Else box.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     Private Shared Function Field(Of T)(ByVal o As Object, ByVal name As String) As T
         Return CType(o.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), T)
@@ -136,7 +118,7 @@ Public Class MuxPanelsTests
 
     <Fact>
     Public Sub ServicesDroppedOnTheOutputAreAppliedAndReadBack()
-        Dim t = AnswerBoxes()
+        Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
             Dim mp As MuxPanel = Slot(m, 3).MuxPanel
@@ -163,8 +145,10 @@ Public Class MuxPanelsTests
             Assert.Contains("Remap2", F.Flash(3))
         Finally
             m.Close()
+            t.Dispose()
         End Try
         ' A new manager reads the output back: the two services, from their inputs.
+        t = New DialogAnswerer("Yes", "OK")
         Dim m2 = F.OpenManager()
         Try
             Dim mp2 As MuxPanel = Slot(m2, 3).MuxPanel
@@ -173,13 +157,13 @@ Public Class MuxPanelsTests
             Assert.Equal(12300, CInt(Field(Of DvbOutputTables)(mp2, "_pnlDvbOutTables").NetworkId))
         Finally
             m2.Close()
-            t.Stop()
+            t.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub SiTablesUploadedAreDownloadedAndSaved()
-        Dim t = AnswerBoxes()
+        Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
             Dim p As SiTablePanel = Slot(m, 5).SiTablePanel
@@ -200,13 +184,13 @@ Public Class MuxPanelsTests
             Assert.Equal(3, opened.TabControl1.TabPages.Count)
         Finally
             m.Close()
-            t.Stop()
+            t.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub FilteredPidsAreUploadedAndReadBack()
-        Dim t = AnswerBoxes()
+        Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
             Dim p = Field(Of DvbPacketFilterPanel)(Slot(m, 5), "_DvbPacketFilterPanel")
@@ -220,13 +204,13 @@ Public Class MuxPanelsTests
             Assert.Equal({200, 8191}, back.ListFilter.Items.Cast(Of Integer).ToArray)
         Finally
             m.Close()
-            t.Stop()
+            t.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub TableOutWithTransmittersIsUploadedAndReadBackUnchanged()
-        Dim t = AnswerBoxes()
+        Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
             Dim gtw = CType(Slot(m, 8).GraphicPanel, GTW2Panel)
@@ -248,7 +232,7 @@ Public Class MuxPanelsTests
             Assert.Equal(p.IndividualAddressingPanel1.GetData, back.IndividualAddressingPanel1.GetData)
         Finally
             m.Close()
-            t.Stop()
+            t.Dispose()
         End Try
     End Sub
 End Class

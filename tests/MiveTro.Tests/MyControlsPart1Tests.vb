@@ -73,16 +73,10 @@ Public Class MyControlsPart1Tests
 
     <Fact>
     Public Sub MessageBoxReturnsTheButtonClicked()
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               Dim box = Application.OpenForms.OfType(Of MyControls.CMessageBox).FirstOrDefault
-                               If box Is Nothing Then Return
-                               t.Stop()
-                               box.Controls.OfType(Of FlowLayoutPanel).Single.Controls.OfType(Of Button).Single(Function(b) b.Text = "No").PerformClick()
-                           End Sub
-        t.Start()
-        Dim res = MyControls.CMessageBox.Show("Continue?", "Test", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-        t.Dispose()
+        Dim res As DialogResult
+        Using answers As New DialogAnswerer("No")
+            res = MyControls.CMessageBox.Show("Continue?", "Test", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+        End Using
         Assert.Equal(DialogResult.No, res)
     End Sub
 

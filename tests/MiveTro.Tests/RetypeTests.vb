@@ -4,16 +4,13 @@ Imports MyClasses.CommunicationProtocols.SnmpManager
 ''' <summary>The pickers hand back node tags of the types that the log and logger panels read.</summary>
 Public Class RetypeTests
 
-    ''' <summary>Closes the next shown dialog with OK.</summary>
-    Private Shared Sub OkWhenShown(ByVal dlg As Form)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               If Not dlg.Visible Then Return
-                               t.Dispose()
-                               dlg.DialogResult = DialogResult.OK
-                           End Sub
-        t.Start()
-    End Sub
+    ''' <summary>Shows the dialog, closed with OK once it is up.</summary>
+    Private Shared Function OkWhenShown(Of T As Form)(ByVal show As Func(Of DialogResult)) As DialogResult
+        Using answers As New DialogAnswerer
+            answers.WhenShown(Of T)(Sub(d) d.DialogResult = DialogResult.OK)
+            Return show()
+        End Using
+    End Function
 
     <Fact>
     Public Sub FrameListOffersOnlyTheOtherOnlineFramesTaggedForTheLogPanel()
@@ -29,8 +26,7 @@ Public Class RetypeTests
             Next
             ' The panel's own frame (0) and a frame it already shows (1) are left out, and so is the offline one (3).
             Dim dlg As New dlgFrameList
-            OkWhenShown(dlg)
-            Assert.Equal(DialogResult.OK, dlg.ShowDialog(main, frames(0), New List(Of GraphicEquipment) From {frames(1)}))
+            Assert.Equal(DialogResult.OK, OkWhenShown(Of dlgFrameList)(Function() dlg.ShowDialog(main, frames(0), New List(Of GraphicEquipment) From {frames(1)})))
             Dim node As TreeNode = dlg.TreeView1.Nodes.Cast(Of TreeNode).Single.Nodes.Cast(Of TreeNode).Single
             Assert.Same(frames(2), CType(node.Tag, LogPanel.ButtonTag).Mfr)
         End Using
@@ -49,8 +45,7 @@ Public Class RetypeTests
             host.Controls.Add(logger)
             logger.Sites = sites
             Dim dlg As New dlgCaptureConfig
-            OkWhenShown(dlg)
-            Assert.Equal(DialogResult.OK, dlg.ShowDialog(logger, False))
+            Assert.Equal(DialogResult.OK, OkWhenShown(Of dlgCaptureConfig)(Function() dlg.ShowDialog(logger, False)))
             Dim tag As LoggerPanel.TpeNodeTag = dlg.trvSource.Nodes(0).Nodes(0).Nodes(0).Tag
             Assert.Same(u, tag.mfr)
             Assert.Equal(field.OID, tag.AlarmItem.OID)

@@ -5,44 +5,23 @@ Imports MyClasses
 ''' <summary>
 ''' The frame manager's tools (issue 19), each opened from the advanced tool strip on the frame
 ''' stand-in of ManagerFrameFixture (FrameManagerTests.vb). Message boxes are answered Yes, else
-''' Cancel, else OK; dlgNewUser is filled from NewUser.
+''' Cancel, else OK.
 ''' </summary>
 Public Class ToolsPanelsTests
     Implements IClassFixture(Of ManagerFrameFixture)
 
     Private ReadOnly F As ManagerFrameFixture
-    Private Shared NewUser As String()
-    Private Shared ReadOnly Answerer As New Timer With {.Interval = 200}
-
-    Shared Sub New()
-        AddHandler Answerer.Tick, AddressOf Answer
-        Answerer.Start()
-    End Sub
 
     Public Sub New(fixture As ManagerFrameFixture)
         F = fixture
     End Sub
 
-    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    Private Shared Sub Answer(sender As Object, e As EventArgs)
-        For Each fm As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not fm.Visible Then Continue For
-            If TypeOf fm Is dlgNewUser Then
-                Dim d As dlgNewUser = fm
-                If NewUser Is Nothing Then d.DialogResult = DialogResult.Cancel : Continue For
-                d.txtUsername.Text = NewUser(0) : d.txtPassword1.Text = NewUser(1) : d.txtPassword2.Text = NewUser(1)
-                d.rdbRestricted.Checked = NewUser(2) = "R" : d.rdbFull.Checked = NewUser(2) <> "R"
-                NewUser = Nothing
-                d.OK_Button.PerformClick()
-                If d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.OK
-            ElseIf fm.GetType.Name.Contains("MessageBox") Then
-                Dim b As Button = AllControls(fm).OfType(Of Button).OrderBy(Function(x) Array.IndexOf({"Yes", "Cancel", "OK"}, x.Text)).FirstOrDefault(Function(x) x.Text = "Yes" OrElse x.Text = "Cancel" OrElse x.Text = "OK")
-                If b IsNot Nothing Then b.PerformClick() Else fm.Close()
-            End If
-        Next
+    ''' <summary>Fills dlgNewUser as the user does and clicks OK.</summary>
+    Private Shared Sub FillNewUser(ByVal d As dlgNewUser, ByVal name As String, ByVal password As String, ByVal access As String)
+        d.txtUsername.Text = name : d.txtPassword1.Text = password : d.txtPassword2.Text = password
+        d.rdbRestricted.Checked = access = "R" : d.rdbFull.Checked = access <> "R"
+        d.OK_Button.PerformClick()
+        If d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.OK
     End Sub
 
     Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ParamArray args As Object())
@@ -61,6 +40,7 @@ Public Class ToolsPanelsTests
 
     <Fact>
     Public Sub ConditionBuilderWritesRangeValueAndTextConditionsAndReadsThemBack()
+        Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             Dim p As ConditionBuilderPanel = OpenTool(Of ConditionBuilderPanel)(m, "tsbConditionBuilder")
@@ -94,11 +74,13 @@ Public Class ToolsPanelsTests
             Assert.Equal("abc", p.Conditions(0)._ConditionItems(3).txtSrcValue.Text)
         Finally
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub TrapCompilerAppliesATrapToTheFrame()
+        Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             Dim p As NewMibCompilerPanel = OpenTool(Of NewMibCompilerPanel)(m, "tsbMIBCompiler")
@@ -114,11 +96,13 @@ Public Class ToolsPanelsTests
             Assert.Contains("[127.0.0.1]", traps)
         Finally
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub PppAndNtpSettingsReachTheFrame()
+        Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             Dim ppp As PPPConfigPanel = OpenTool(Of PPPConfigPanel)(m, "tsbPPPConfig")
@@ -135,20 +119,22 @@ Public Class ToolsPanelsTests
             Assert.Contains("ntpdate_refresh=7200", FrameFile("/user_flash/user_etc/ntpdate.conf"))
         Finally
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub UsersAreAddedModifiedAndDeleted()
+        Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             Dim p As UsersManagementPanel = OpenTool(Of UsersManagementPanel)(m, "tsbUsersManagement")
-            NewUser = {"guest", "pw1", "R"}
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest", "pw1", "R"))
             Invoke(p, "btnAdd_Click")
             Assert.Contains(FrameFile("/etc/passwd").Split(ChrW(10)), Function(l) l.StartsWith("guest:") AndAlso l.Split(":"c)(3) = "200")
             p.dgvUsers.ClearSelection()
             p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
-            NewUser = {"guest2", "pw2", "F"}
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest2", "pw2", "F"))
             Invoke(p, "btnModify_Click")
             Assert.Contains(FrameFile("/etc/passwd").Split(ChrW(10)), Function(l) l.StartsWith("guest2:") AndAlso l.Split(":"c)(3) = "100")
             p.dgvUsers.ClearSelection()
@@ -158,6 +144,7 @@ Public Class ToolsPanelsTests
             Assert.DoesNotContain(p.dgvUsers.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "guest2")
         Finally
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 End Class
@@ -172,8 +159,19 @@ Public Class SmsToolTests
         F = fixture
     End Sub
 
+    ''' <summary>Waits, the windows handling their messages, until the frame's reboot is over (a reboot left running outlives the stand-in).</summary>
+    Friend Shared Sub WaitForReboot(ByVal m As frmManager)
+        Dim t As Date = Now.AddSeconds(120)
+        Do While m.ParentMainframe.Rebooting AndAlso Now < t
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.False(m.ParentMainframe.Rebooting)
+    End Sub
+
     <Fact>
     Public Sub SmsSettingsReachTheFrame()
+        Dim answers As New DialogAnswerer("Yes", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
             m.tsbShowAdvancedTools.PerformClick()
@@ -185,8 +183,10 @@ Public Class SmsToolTests
             Dim conf As String = File.ReadAllText(Path.Combine(F.Dir, "usr", "etc", "smsd.conf"))
             Assert.Contains("enabled = yes", conf)
             Assert.Contains("number = +390000000002", conf)
+            WaitForReboot(m)
         Finally
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 End Class
@@ -202,11 +202,14 @@ Public Class KeyLicenceToolTests
 
     <Fact>
     Public Sub KeysAreReadFromAndWrittenToTheBoard()
+        Dim answers As New DialogAnswerer("Yes", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Dim k As New frmKeyLicenseManager
         Try
             k.GetType.GetField("ParentManager", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(k, m)
             k.cmbBoard.Items.Add("Slot 1 - EK-DTX/2-T2")
+            ' As the manager's Key License button does: its periodic menu download stops sharing the frame's sessions.
+            m.StopRemoteMenuAcquisition()
             k.Show()
             k.cmbBoard.SelectedIndex = 0
             Dim read = Function() As KeyItem()
@@ -222,7 +225,9 @@ Public Class KeyLicenceToolTests
             Assert.Equal("005.006.007.008", keys(0).LSB)
         Finally
             k.Dispose()
+            SmsToolTests.WaitForReboot(m)
             m.Close()
+            answers.Dispose()
         End Try
     End Sub
 End Class

@@ -261,7 +261,7 @@ Public Class MuxPanelsTests
 
     <Fact>
     Public Sub AtscServicesAreAppliedWithTheirVirtualChannelsAndReadBack()
-        Dim t = AnswerBoxes()
+        Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
             ' Apply first asks for the ATSC output tables: terrestrial, transport stream 9.
@@ -275,7 +275,9 @@ Public Class MuxPanelsTests
             Assert.Contains("TableOut", F.Flash(4))
         Finally
             m.Close()
+            t.Dispose()
         End Try
+        t = New DialogAnswerer("Yes", "OK")
         ' A new manager reads the virtual channel and the table panel's values back.
         Dim m2 = F.OpenManager()
         Try
@@ -287,7 +289,7 @@ Public Class MuxPanelsTests
             Assert.Equal({AtscOutputTables.SystemTypes.Terrestrial, 9}, {tb2.SystemType, CInt(tb2.TransportStreamId)})
         Finally
             m2.Close()
-            t.Stop()
+            t.Dispose()
         End Try
     End Sub
 End Class

@@ -178,6 +178,8 @@ Partial Public Class MuxPanel
                 End If
             End If
 PidsChanged:
+            ' An output without the encoder's service has nothing to align: the new settings are kept as they are.
+            If GetEncoderPmtFromOutputStream(EncoderIndex) Is Nothing Then SaveCurrentEncoderSettings() : Continue For
 
             'Refresh to ensure it wasn't a user upload
             If EncoderPidsChangedRefreshCounter < 1 Then

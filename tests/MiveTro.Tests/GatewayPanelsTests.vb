@@ -259,4 +259,27 @@ Public Class GatewayPanelsTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Unm3MpxAppliesTheBandwidthOfTheSourceRoutedToItsVc()
+        Using f As New GatewayFrame(False, {6})
+            f.SetVariables(6, {GatewayFrame.Var("Settings/MPX Params", "ASI 1 BW", "CONTINUOUS", "0;100;0.001;3", "10.000")})
+            Dim m As frmManager = Nothing
+            Dim p As UNM3Panel = f.OpenPanel(6, m)
+            Dim t As New DialogAnswerer("OK")
+            Try
+                p.SetSystem()
+                Route(p.AsiIn1RouterPort, p.MpxVc1RouterPort)
+                Press(p.sbtMPX)
+                Dim sp As SubMenuGraphPanel = p.SubMenuGraphPanels("MPX")
+                Assert.Equal({"Data PID", "ASI 1 BW"}, sp.Items.Select(Function(i) i.VarName).ToArray)
+                sp.Items(1).NumericUpDown.Value = 12.5D
+                sp.btnApply.PerformClick()
+                Assert.Equal(12.5, Double.Parse(f.Value(m, 6, "ASI 1 BW"), Globalization.CultureInfo.InvariantCulture))
+            Finally
+                m.Close()
+                t.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class

@@ -59,6 +59,7 @@ Partial Class SnmpPanel
         'SplitContainer1
         '
         Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.Size = New System.Drawing.Size(800, 540)
         Me.SplitContainer1.Panel1.Controls.Add(Me.trvMIB)
         Me.SplitContainer1.Panel1.Controls.Add(Me.pnlMibButtons)
         Me.SplitContainer1.Panel2.Controls.Add(Me.grpDetails)

@@ -392,6 +392,10 @@ Partial Public Class frmManager
                 _NewMibCompilerPanel = Nothing
             End If
         End If
+        If _SnmpPanel IsNot Nothing Then
+            _SnmpPanel.Dispose()
+            _SnmpPanel = Nothing
+        End If
     End Sub
 
     Private Sub ShowSmsConfigPanel()

@@ -470,7 +470,8 @@ Public Class MatrixManagerPanel
 
             Next
 
-            trPanel.Width = Slots(0).MyPanel22.Width
+            ' The gap between the outputs and the inputs (MyPanel22 itself may be stretched by the layout, as under Mono).
+            trPanel.Width = Slots(0).Outputs(0).Parent.Width - 2 * Slots(0).Outputs(0).Width
             trPanel.Left = (Panel2.Width - trPanel.Width) / 2
 
 

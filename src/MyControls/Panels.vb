@@ -18,7 +18,9 @@ Namespace Global.MyControls
         End Property
 
         Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
-            ' Nothing: the parent and the siblings beneath show through.
+            ' Nothing: the parent and the siblings beneath show through. Under Mono nothing shows through
+            ' a child window, so the parent's colour at least clears what was drawn before.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then MyBase.OnPaintBackground(e)
         End Sub
 
         Protected Overrides Sub OnMove(ByVal e As EventArgs)

@@ -112,4 +112,21 @@ Public Class FrameManagerTests
             m.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AlarmLogReadsTheFramesEventsAndRefreshAddsTheNewOnes()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Pump(3000, Function() False)
+            m.tsbLog.PerformClick()
+            Dim log As LogPanel = m.Controls.OfType(Of LogPanel).Single
+            Dim before As Integer = log._Viewer.Logs(0).TotalEvents
+            Assert.True(before >= 3)
+            File.AppendAllText(Path.Combine(F.Dir, "user_flash", "log", "log.txt"), Now.ToString("yyyy/MM/dd HH:mm:ss") & vbTab & "Slot 1" & vbTab & "Alarm Status Actual" & vbLf)
+            log.tsbRefresh.PerformClick()
+            Assert.Equal(before + 1, log._Viewer.Logs(0).TotalEvents)
+        Finally
+            m.Close()
+        End Try
+    End Sub
 End Class

@@ -58,6 +58,13 @@ Public Class FrameManagerTests
         Loop
     End Sub
 
+    ''' <summary>Once the manager has settled, opens a view from its tool strip as the user does.</summary>
+    Private Function OpenView(Of T As Control)(ByVal m As frmManager, ByVal button As ToolStripButton) As T
+        Pump(3000, Function() False)
+        button.PerformClick()
+        Return m.Controls.OfType(Of T).Single
+    End Function
+
     <Fact>
     Public Sub ConnectGivesOneTabPerBoardWithItsLedAndARestrictedUserReadsOnly()
         File.WriteAllLines(F.LiveFile("slot4.txt"), File.ReadAllLines(F.LiveFile("slot4.txt")).Select(Function(l) If(l.Contains(vbTab & "Alarm Status" & vbTab), l.Substring(0, l.LastIndexOf(vbTab) + 1) & "!Fail", l)))
@@ -98,9 +105,7 @@ Public Class FrameManagerTests
     Public Sub NotesReadEditAndSaveTheFramesNotesFile()
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
-            Pump(3000, Function() False)
-            m.tsbNotes.PerformClick()
-            Dim notes As NotesPanel = m.Controls.OfType(Of NotesPanel).Single
+            Dim notes As NotesPanel = OpenView(Of NotesPanel)(m, m.tsbNotes)
             Dim box As RichTextBox = notes.Controls.Find("RichTextBox1", True).Single
             Assert.Contains("Frame notes.", box.Text)
             ' An edit turns Save on; Save writes the frame's notes.rtf.
@@ -117,9 +122,7 @@ Public Class FrameManagerTests
     Public Sub AlarmLogReadsTheFramesEventsAndRefreshAddsTheNewOnes()
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
-            Pump(3000, Function() False)
-            m.tsbLog.PerformClick()
-            Dim log As LogPanel = m.Controls.OfType(Of LogPanel).Single
+            Dim log As LogPanel = OpenView(Of LogPanel)(m, m.tsbLog)
             Dim before As Integer = log._Viewer.Logs(0).TotalEvents
             Assert.True(before >= 3)
             File.AppendAllText(Path.Combine(F.Dir, "user_flash", "log", "log.txt"), Now.ToString("yyyy/MM/dd HH:mm:ss") & vbTab & "Slot 1" & vbTab & "Alarm Status Actual" & vbLf)

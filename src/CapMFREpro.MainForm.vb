@@ -141,6 +141,7 @@ Partial Public Class frmMain
 
             tsmiAdvancedOptions.Visible = True
             tsmiAdvancedSnmpSet.Visible = True
+            tsmiAdvancedSnmpGet.Visible = True
             ' Reopens both drop-downs so the newly shown items appear at once.
             mnuTools.ShowDropDown()
             tsmiAdvanced.ShowDropDown()

@@ -66,6 +66,8 @@ Public Class dlgNewMainframe
         ' The dialog always opens compact. btnAdvanced_Click adds the ports panel later.
         pnlPorts.Visible = False
         btnAdvanced.Enabled = True
+        pnlEmpTest.BackColor = SystemColors.Control
+        pnlSshTest.BackColor = SystemColors.Control
         pnlFtpTest.BackColor = SystemColors.Control
         pnlTelnetTest.BackColor = SystemColors.Control
         pnlSnmpTest.BackColor = SystemColors.Control

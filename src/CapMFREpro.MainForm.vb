@@ -354,7 +354,7 @@ Partial Public Class frmMain
 
     Private Sub site_RemovingSite(ByVal sender As Site)
         ' Check if this site is involved in any scheduling
-        If Common.Scheduler.Events IsNot Nothing AndAlso Common.Scheduler.Events.Count > 0 Then
+        If Common.Scheduler IsNot Nothing AndAlso Common.Scheduler.Events IsNot Nothing AndAlso Common.Scheduler.Events.Count > 0 Then
             For j As Byte = 0 To Common.Scheduler.Events.Count - 1
                 If sender.GraphicEquipments.Count > 0 Then
                     For k As Byte = 0 To sender.GraphicEquipments.Count - 1

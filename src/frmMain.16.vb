@@ -106,7 +106,7 @@ Partial Public Class frmMain
                             Dim NewEquipment As GraphicEquipment
 
                             If ProjectSites(i).SerEquipments(j).MainframeFields IsNot Nothing Then
-                                NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, False)
+                                NewEquipment = New GraphicMainframe(NewSite, NewNetAdd, True)
                                 DirectCast(NewEquipment, GraphicMainframe).AssociatedFrame.EmpPort = ProjectSites(i).SerEquipments(j).MainframeFields.EmpPort
                                 DirectCast(NewEquipment, GraphicMainframe).AssociatedFrame.SshPort = ProjectSites(i).SerEquipments(j).MainframeFields.SshPort
 
@@ -124,6 +124,8 @@ Partial Public Class frmMain
                                 If ProjectSites(i).SerEquipments(j).MainframeFields.TelnetPort <> Nothing Then
                                     DirectCast(NewEquipment, GraphicMainframe).AssociatedFrame.Mfr2Compatibility.Telnet.Port = ProjectSites(i).SerEquipments(j).MainframeFields.TelnetPort
                                 End If
+                                ' Refreshing starts once the ports are set: a first probe on the default ports would take an EMP frame for an older one.
+                                NewEquipment.StartRefresh()
 
                             Else
                                 Dim NewSnmpSecFields As New SnmpSecurityFields

@@ -160,7 +160,7 @@ Public Class MainWindowTests
     End Sub
     <Fact>
     Public Sub SiteIsRenamedFoundInTheBrowserAndRemoved()
-        If Common.Scheduler Is Nothing Then Common.Scheduler = New SchedulerCls
+        Common.Scheduler = Nothing ' as in a project with no scheduled events
         F.Main.Sites.Add(9, F.Main.SiteWidth)
         Dim s = F.Main.Sites(F.Main.Sites.Count - 1)
         Assert.Equal("SITE 9", s.SiteName)

@@ -153,6 +153,12 @@ Public Class MainWindowTests
             Dim a = DirectCast(F.Main.Sites(0).GraphicEquipments(0), GraphicMainframe)
             Dim b = F.Main.Sites(1).GraphicEquipments(0)
             Assert.Equal(FrameStandInFixture.EmpPort, a.AssociatedFrame.EmpPort)
+            For k = 1 To 50
+                If a.GraphProperties.IsOnline Then Exit For
+                DialogDriver.Pump(200)
+            Next
+            ' First probed once its ports are set, the EMP frame is reached over EMP.
+            Assert.True(a.AssociatedFrame.UseEmp)
             Assert.True(a.GraphProperties.ConnectedTo.Contains(b))
             Assert.True(a.GraphProperties.ConnectionFrom.Contains(b))
             File.Delete(path)

@@ -46,10 +46,10 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Remember the frame before the manager closes, because UpdateCallbackFunc clears its Updating
-    ''' flag later. The update itself runs on a separate thread and gets the package path as its
-    ''' argument.
+    ''' flag later. The update itself runs on a separate thread and gets the package path (or the
+    ''' package already read) as its argument.
     ''' </summary>
-    Private Sub manager_DoUpdate(ByVal sender As frmManager, ByVal UpdatePkgPath As String)
+    Private Sub manager_DoUpdate(ByVal sender As frmManager, ByVal UpdatePkgPath As Object)
         UpdatingFrame = sender.ParentMainframe
         sender.Close()
 

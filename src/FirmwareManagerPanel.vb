@@ -344,15 +344,13 @@ endItem:            names.Add(subm.Name) : curRevs.Add(curRev) : updRevs.Add(upd
         For i = 0 To SlotItems.Count - 1
             If SlotItems(i).NeedUpdate Then updPkg.Slots(SlotItems(i).Slot) = SlotItems(i).UpdatePkg.Slots(SlotItems(i).Slot)
         Next
-        Me.Enabled = False
-        Me.SetPanel()
-        Me.Enabled = True
+        RaiseEvent DoUpdate(updPkg)
     End Sub
 
     Private Sub MainItem_DoUpdate(ByVal sender As SlotUpdateItem)
         If Not Me.PanelUnlocked AndAlso Not ShowPasswordDialog() Then Return
         If CMessageBox.Show(sender.Title.Substring(7) & " main board will be now updated." & vbCrLf & "Continue?", Me.ParentManager.Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Return
-        Me.Enabled = False
+        RaiseEvent DoUpdate(sender.UpdatePkg)
     End Sub
 
     Private Sub tsbUpdateBoard(sender As Object, e As EventArgs)
@@ -364,14 +362,14 @@ endItem:            names.Add(subm.Name) : curRevs.Add(curRev) : updRevs.Add(upd
     Private Sub BoardDoUpdate(ByVal sender As SlotUpdateItem)
         If Not Me.PanelUnlocked AndAlso Not ShowPasswordDialog() Then Return
         If Me.MainItem.NeedUpdate Then CMessageBox.Show(Me.MainItem.Title & " is not up to date." & vbCrLf & "Update it before proceed.", Me.ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Return
-        If sender.Tag = -1 Then
+        If sender.Slot = -1 Then
             If CMessageBox.Show(sender.Title.Substring(7) & " main board will be now updated." & vbCrLf & "Continue?", Me.ParentManager.Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Return
         Else
-            If CMessageBox.Show(sender.Title.Substring(9) & " board on slot " & sender.Tag & " will be now updated." & vbCrLf & "Continue?", Me.ParentManager.Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Return
+            If CMessageBox.Show(sender.Title.Substring(9) & " board on slot " & sender.Slot & " will be now updated." & vbCrLf & "Continue?", Me.ParentManager.Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Return
         End If
-        Me.Enabled = False : Me.SetPanel() : Me.Enabled = True
+        RaiseEvent DoUpdate(sender.UpdatePkg)
     End Sub
 
-    Public Event DoUpdate(ByVal UpdatePkgPath As String)
+    Public Event DoUpdate(ByVal UpdatePkgPath As Object)
 
 End Class

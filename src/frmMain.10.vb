@@ -13,7 +13,7 @@ Imports MyControls
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub DoUpdate(UpdatePkgPath As String)
+    Private Sub DoUpdate(UpdatePkgPath As Object)
 
         ' A cancel clears UpdatingFrame before Updating is ever set, so nothing on the unit
         ' changes.
@@ -51,7 +51,7 @@ Partial Public Class frmMain
             System.Windows.Forms.Application.DoEvents()
 
             Try
-                UpdatingFrame.AssociatedFrame.UpdateAsync(UpdatePkgPath, AddressOf UpdateCallbackFunc, Me, dlgUpdate2)
+                UpdatingFrame.AssociatedFrame.UpdateAsync(CStr(UpdatePkgPath), AddressOf UpdateCallbackFunc, Me, dlgUpdate2)
             Catch ex As Exception
                 CMessageBox.Show(ex.Message, Me.Text)
                 UpdatingFrame.Updating = False
@@ -61,8 +61,9 @@ Partial Public Class frmMain
         Else
 
             Try
-                'read update package
-                UpdatePackage = ExtractUpdatePackage(UpdatePkgPath, GetAppDataFolder & "\temp")
+                'read update package, unless the Firmware Manager handed one over already read
+                UpdatePackage = TryCast(UpdatePkgPath, UpdatePackage)
+                If UpdatePackage Is Nothing Then UpdatePackage = ExtractUpdatePackage(CStr(UpdatePkgPath), GetAppDataFolder & "\temp")
 
             Catch ex As Exception
                 'error reading update package

@@ -56,7 +56,7 @@ Partial Public Class frmManager
         tsspAlarms.ShowDropDown()
     End Sub
 
-    Private Sub _FirmwareManagerPanel_DoUpdate(UpdatePkgPath As String) Handles _FirmwareManagerPanel.DoUpdate
+    Private Sub _FirmwareManagerPanel_DoUpdate(UpdatePkgPath As Object) Handles _FirmwareManagerPanel.DoUpdate
         RaiseEvent DoUpdate(Me, UpdatePkgPath)
     End Sub
 

@@ -26,10 +26,10 @@ Public Class ManagerFrameFixture
     End Function
 
     ''' <summary>Opens the manager as the program does, logged in as the given program user, in Debug mode (remote menus only).</summary>
-    Public Function OpenManager(ByVal user As String, ByVal password As String) As frmManager
+    Public Function OpenManager(ByVal user As String, ByVal password As String, Optional ByVal owner As frmMain = Nothing) As frmManager
         Common.LoggedUser = New EKSecurity.User With {.Username = user, .Password = password}
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
-        Dim m As New frmManager(Nothing, gm, False)
+        Dim m As New frmManager(owner, gm, False)
         m.tsbDebugMode.Checked = True
         Assert.True(m.Show())
         Return m
@@ -130,6 +130,36 @@ Public Class FrameManagerTests
             Assert.Equal(before + 1, log._Viewer.Logs(0).TotalEvents)
         Finally
             m.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareManagerHandsTheBoardPackageItBuiltToTheUpdateAndCancelHandsNothing()
+        ' A package with a newer FPGA for the DTR/2 of slot 3 (its "Revision" submenu reads FPGA 1.04).
+        Dim pkg As String = Path.Combine(Common.GetAppDataFolder(), "FW Updates", "99999")
+        Directory.CreateDirectory(Path.Combine(pkg, "DTR2"))
+        File.WriteAllBytes(Path.Combine(pkg, "DTR2", "FPGA_1.05.bin"), New Byte(255) {})
+        Dim main As New frmMain
+        Dim m As frmManager = F.OpenManager("root", "root", main)
+        Try
+            Dim handed As Object = Nothing
+            AddHandler m.DoUpdate, Sub(s, p) handed = p
+            Dim row As SlotUpdateItem = OpenView(Of FirmwareManagerPanel)(m, m.tsbFirmwareManager).pnlItems.Controls.OfType(Of SlotUpdateItem).Single(Function(r) r.Slot = 3)
+            ' Cancel on the question hands nothing over.
+            Using answers As New DialogAnswerer("Cancel")
+                row.btnUpdate.PerformClick()
+            End Using
+            Assert.Null(handed)
+            Using answers As New DialogAnswerer("Yes")
+                row.btnUpdate.PerformClick()
+            End Using
+            ' Yes (the panel still answers after Cancel) hands the row's own package, holding the FPGA file, to the update.
+            Assert.Same(row.UpdatePkg, handed)
+            Assert.Equal("FPGA_1.05.bin", row.UpdatePkg.Slots(3).Fpga.Single.FileName)
+        Finally
+            m.Close()
+            main.Dispose()
+            Directory.Delete(pkg, True)
         End Try
     End Sub
 End Class

@@ -17,7 +17,7 @@ Public Class SfnPanel
     Private _ReadOnly As Boolean = False
     Private _TxsLoaded As Boolean = False
 
-    Friend WithEvents btnApply As New Button With {.Enabled = False, .Text = "Apply", .Location = New Point(215, 4), .Size = New Size(75, 23)}
+    Friend WithEvents btnApply As New Button With {.Enabled = False, .Text = "Apply", .Location = New Point(btnRemove.Right + 6, btnRemove.Top), .Size = New Size(75, 23)}
 
     Public Sub New(ByVal parentSlotPanel As SlotPanel)
         pnlButtons.Controls.Add(btnApply)

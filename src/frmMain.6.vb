@@ -64,6 +64,8 @@ Partial Public Class frmMain
                                                                                CInt(dlgNewThirdPartsEquipment.nudAllowedFailedRequestes.Value), False)
 
                 GThirdPartsEquipment.Equipment.SnmpPort = CInt(dlgNewThirdPartsEquipment.ntbSnmpPort.Text)
+                GThirdPartsEquipment.ManagingApplicationPath = IIf(dlgNewThirdPartsEquipment.chkUseDefaultWebBrowser.Checked, Nothing, dlgNewThirdPartsEquipment.txtApplicationPath.Text)
+                GThirdPartsEquipment.ManagingApplicationArguments = IIf(dlgNewThirdPartsEquipment.txtParameters.TextLength, dlgNewThirdPartsEquipment.txtParameters.Text, Nothing)
                 AddGraphicEquipmentHandlers(GThirdPartsEquipment)
                 AddGraphicThirdPartsEqipmentHandlers(GThirdPartsEquipment)
                 Sites(SiteIndex).GraphicEquipments.Add(GThirdPartsEquipment)
@@ -147,6 +149,8 @@ Partial Public Class frmMain
                     Sites(SiteIndex).GraphicEquipments.Add(GThirdPartsEquipment)
                 End If
                 GThirdPartsEquipment.Equipment.SnmpPort = CInt(dlgNewThirdPartsEquipment.ntbSnmpPort.Text)
+                GThirdPartsEquipment.ManagingApplicationPath = IIf(dlgNewThirdPartsEquipment.chkUseDefaultWebBrowser.Checked, Nothing, dlgNewThirdPartsEquipment.txtApplicationPath.Text)
+                GThirdPartsEquipment.ManagingApplicationArguments = IIf(dlgNewThirdPartsEquipment.txtParameters.TextLength, dlgNewThirdPartsEquipment.txtParameters.Text, Nothing)
                 AddGraphicEquipmentHandlers(GThirdPartsEquipment)
                 AddGraphicThirdPartsEqipmentHandlers(GThirdPartsEquipment)
                 tsmiSave.Enabled = True

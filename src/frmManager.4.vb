@@ -346,15 +346,15 @@ Partial Public Class frmManager
                         .MyTabControl1.SelectedIndex = 0
                     End If
                 End With
-                ' The pause gives the newly selected tab time to paint before it is captured.
-                Wait(250)
+                ' The newly selected tab paints before it is captured.
+                Application.DoEvents()
                 _Image = GetControlImage(TabControl)
                 While True
                     Try
                         ' "/" is removed and CRLF becomes a space in the file name, so "Slot 1/2"
                         ' + CRLF + "Card" is saved as "Slot 12 Card.bmp". An existing file with
                         ' that name is replaced.
-                        _Image.Save(_FolderBrowserDialog.SelectedPath & "\" & TabControl.SelectedItem.Title.Replace("/", "").Replace(vbCrLf, " ") & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                        _Image.Save(IO.Path.Combine(_FolderBrowserDialog.SelectedPath, TabControl.SelectedItem.Title.Replace("/", "").Replace(vbCrLf, " ") & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
                     Catch ex As Exception
                         Dim res As MsgBoxResult = MsgBox(ex.Message, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question)
                         ' Abort stops the remaining tabs, Retry saves this tab again, and Ignore

@@ -327,4 +327,22 @@ Public Class StationPanelsTests
             Directory.Delete(Path.Combine(GetAppDataFolder(), "127.0.0.1", "Slot2"), True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AutoPanAndZoomBringsBothUnitsIntoView()
+        Using map As New GisControl With {.Size = New Drawing.Size(300, 200), .UseMercatorProjection = True}
+            Dim icon As New HctPointImage(New Drawing.Bitmap(8, 8), True)
+            map.LocPoint = New WayPoint(icon)
+            map.RemPoint = New WayPoint(icon)
+            map.LocPoint.SetLatLon(45.2, 7.6)
+            map.RemPoint.SetLatLon(45.9, 9.1)
+            map.PerformAutoPanAndZoom()
+            Assert.True(map.ClientRectangle.Contains(map.GisPointToPixelCoord(7.6, 45.2)))
+            Assert.True(map.ClientRectangle.Contains(map.GisPointToPixelCoord(9.1, 45.9)))
+            ' the local unit stays at the centre
+            Dim centre As EGIS.ShapeFileLib.PointD = map.PixelCoordToGisPoint(150, 100)
+            Assert.Equal(7.6, centre.X, 2)
+            Assert.Equal(45.2, centre.Y, 1)
+        End Using
+    End Sub
 End Class

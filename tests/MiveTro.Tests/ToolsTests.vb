@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports MyClasses
 
 ''' <summary>
-''' The tools: condition builder rows as the panel builds them, and the new MIB compiler's .mib writer,
-''' on the frame stand-in (StandInFrameFixture).
+''' The tools: condition builder rows as the panel builds them and the new MIB compiler's .mib writer, on the
+''' frame stand-in (StandInFrameFixture), and the alarm log viewer's grouping of read_log lines.
 ''' </summary>
 Public Class ToolsTests
     Implements IClassFixture(Of StandInFrameFixture)
@@ -68,5 +68,37 @@ Public Class ToolsTests
         Finally
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AlarmLogGroupsEventsByLocationAndVariableAndSurvivesSaving()
+        ' read_log lines; the frame's controller logs under "Slot 6" here, and dates may lack the year
+        Dim lines() As String = {"[3]" & vbTab & "2026/12/01 08:00:00" & vbTab & "Slot 6" & vbTab & "System boot",
+                                 "[2]" & vbTab & "12/31 23:50:00" & vbTab & "Slot 4" & vbTab & "Alarm Status" & vbTab & "Actual",
+                                 "[1]" & vbTab & "2026/12/02 09:00:00" & vbTab & "Slot 4" & vbTab & "Alarm Status" & vbTab & "None"}
+        Using viewer As New LogViewer.LogViewer
+            Dim done As Boolean
+            AddHandler viewer.AddComplete, Sub() done = True
+            viewer.AddLogAsync(lines, New Date(2026, 12, 14), "Site - Frame (127.0.0.1)", False, "Slot 6")
+            Dim until As Date = Date.Now.AddSeconds(10)
+            Do While Not done AndAlso Date.Now < until
+                Application.DoEvents()
+            Loop
+            Dim log As LogViewer.StructuredLog = viewer.Logs.Single()
+            Assert.Equal(3, log.TotalEvents)
+            Dim alarm = log.Items.Single(Function(i) i.Slot = "Slot 4")
+            ' a date without a year that would lie after today belongs to the year before
+            Assert.Equal(New Date(2025, 12, 31, 23, 50, 0), alarm.Events(0).Date)
+            Assert.Equal({"Actual", "None"}, alarm.Events.Select(Function(ev) ev.Value).ToArray())
+            Assert.Equal("Main", log.Items.Single(Function(i) i.Variable = "System boot").Slot)
+
+            Dim file As String = Path.GetTempFileName()
+            log.Save(file)
+            Using fs As FileStream = IO.File.OpenRead(file)
+                Dim loaded As LogViewer.StructuredLog = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
+                Assert.Equal(log.Name, loaded.Name)
+                Assert.Equal(2, loaded.Items.Single(Function(i) i.Slot = "Slot 4").Events.Count)
+            End Using
+        End Using
     End Sub
 End Class

@@ -217,6 +217,35 @@ Public Class FrameClientsTests
     End Sub
 
     <Fact>
+    Public Sub TelnetSessionTheFrameDroppedOnRebootIsNotConnectedAndItsWriteEndsWithAnError()
+        Dim t As New Telnet.TelnetClient("127.0.0.1", FrameStandInFixture.TelnetPort)
+        t.Connect("root", "root")
+        ' The frame answers and closes the session, as DoReboot leaves it.
+        t.Write("reboot", -1)
+        Threading.Thread.Sleep(1000)
+        t.WriteAsync("echo after reboot", 5000)
+        Dim limit As Date = Now.AddSeconds(10)
+        Do Until t.AsyncComplete OrElse Now > limit
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(t.AsyncComplete)
+        Assert.Contains("not connected", t.AsyncErrorMessage)
+        Assert.False(t.Connected)
+        ' Once the frame is up again a new session logs in (the other tests need the frame).
+        limit = Now.AddSeconds(60)
+        Do
+            Try
+                t.Connect("root", "root")
+                Exit Do
+            Catch ex As Exception When Now < limit
+                Threading.Thread.Sleep(500)
+            End Try
+        Loop
+        Assert.Equal("back" & vbLf & "# ", t.Write("echo back", 5000))
+        t.Disconnect()
+    End Sub
+
+    <Fact>
     Public Sub EmpFileAndVariableRoundTrip()
         Dim emp As New MyClasses.CommunicationProtocols.EMP.EmpClient("root", "root") With {.Host = "127.0.0.1", .Port = FrameStandInFixture.EmpPort}
         Assert.True(emp.AreYouThere(2000))

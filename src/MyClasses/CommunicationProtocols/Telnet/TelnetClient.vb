@@ -40,8 +40,14 @@ Namespace Global.Telnet
 
         Public ReadOnly Property Connected As Boolean
             Get
-                ' A session the frame closed (e.g. on a reboot) reads as readable with nothing to read.
-                Return _Tcp IsNot Nothing AndAlso _Tcp.Connected AndAlso Not (_Tcp.Client.Poll(0, SelectMode.SelectRead) AndAlso _Tcp.Available = 0)
+                ' A session the frame closed (e.g. on a reboot) shows its end only after the output it left, which is taken in first.
+                Try
+                    Do While _Tcp IsNot Nothing AndAlso Receive(0)
+                    Loop
+                Catch
+                    Disconnect()
+                End Try
+                Return _Tcp IsNot Nothing AndAlso _Tcp.Connected
             End Get
         End Property
 
@@ -135,6 +141,7 @@ Namespace Global.Telnet
                              AsyncComplete = True
                          Catch ex As Exception
                              AsyncErrorMessage = If(ex.Message, "Telnet error.")
+                             AsyncComplete = True
                          End Try
                      End Sub)
         End Sub
@@ -202,7 +209,7 @@ Namespace Global.Telnet
 
         ''' <summary>Reads what the socket holds (waiting up to wait ms) into _Pending; False when nothing came.</summary>
         Private Function Receive(ByVal wait As Integer) As Boolean
-            If Not Connected Then Throw New Exception("Telnet session to " & Host & " is closed.")
+            If _Tcp Is Nothing Then Throw New Exception("Telnet session to " & Host & " is closed.")
             If _Tcp.Available = 0 AndAlso Not _Tcp.Client.Poll(wait * 1000, SelectMode.SelectRead) Then Return False
             Dim buffer(4095) As Byte
             Dim n As Integer = _Stream.Read(buffer, 0, buffer.Length)

@@ -233,7 +233,7 @@ Partial Public Class GraphicMainframe
                     '
                     Dim sMD5 As String, cMD5 As String
                     Do
-                        AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("md5sum " & item.FullName, 120000)
+                        AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("md5sum " & QuoteShellArgument(item.FullName), 120000)
                         Do
                             If Not InvokeRequired Then Application.DoEvents()
                             If OwnerForm IsNot Nothing Then

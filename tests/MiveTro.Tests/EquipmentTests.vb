@@ -283,6 +283,31 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub BackupOfAnOlderFrameHoldsItsSavedConfigurationFolder()
+        Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")
+        Dim out As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N"))
+        Using host As New Form
+            host.Show()
+            Dim g As GraphicMainframe = _Frame.NewFrame(host)
+            Try
+                Assert.True(WaitFor(Function() g._GraphProperties.LedState = LedColor.green, 30))
+                ' Save All to Config 3 keeps the menus in "/user_flash/menu/Config 3", a name with a space.
+                g.AssociatedFrame.MainBoard.Variables("Save to ").Set("Config 3", True)
+                g.DoBackupAsync(New GraphicMainframe.BackupParam(Nothing, ebf, False))
+                Assert.True(WaitFor(Function() g.BackupResult, 60))
+                Dim zip As MyClasses.ZIP40 = MyClasses.ZIP40.Open(ebf, FileAccess.Read)
+                zip.Extract(out)
+                zip.Close()
+                Assert.Equal(File.ReadAllText(Path.Combine(_Frame.Dir, "user_flash/menu/Config 3/ekmfr.txt")), File.ReadAllText(Path.Combine(out, "user_flash/menu/Config 3/ekmfr.txt")))
+            Finally
+                g.StopRefreshThread()
+                File.Delete(ebf)
+                If Directory.Exists(out) Then Directory.Delete(out, True)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackupThenRestoreOfAnEmpFrameKeepsTheFrameAddress()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "mivetro-emp-" & Guid.NewGuid.ToString("N"))
         Dim flash As String = Path.Combine(dir, "user_flash/menu/Current")

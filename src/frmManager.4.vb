@@ -346,8 +346,8 @@ Partial Public Class frmManager
                         .MyTabControl1.SelectedIndex = 0
                     End If
                 End With
-                ' The newly selected tab paints before it is captured.
-                Application.DoEvents()
+                ' The pause gives the newly selected tab time to paint before it is captured.
+                Wait(250)
                 _Image = GetControlImage(TabControl)
                 While True
                     Try

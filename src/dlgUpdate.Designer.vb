@@ -62,7 +62,7 @@ Partial Class dlgUpdate
         Me.lbl1.Location = New System.Drawing.Point(23, 46)
         Me.lbl1.MaximumSize = New System.Drawing.Size(450, 26)
         Me.lbl1.Name = "lbl1"
-        Me.lbl1.Size = New System.Drawing.Size(392, 13)
+        Me.lbl1.Size = New System.Drawing.Size(392, 14)
         Me.lbl1.TabIndex = 13
         Me.lbl1.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
@@ -81,10 +81,10 @@ Partial Class dlgUpdate
         Me.lbl2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lbl2.BackColor = System.Drawing.SystemColors.Control
-        Me.lbl2.Location = New System.Drawing.Point(23, 59)
+        Me.lbl2.Location = New System.Drawing.Point(23, 60)
         Me.lbl2.MaximumSize = New System.Drawing.Size(450, 26)
         Me.lbl2.Name = "lbl2"
-        Me.lbl2.Size = New System.Drawing.Size(392, 13)
+        Me.lbl2.Size = New System.Drawing.Size(392, 14)
         Me.lbl2.TabIndex = 18
         '
         'TerminalPane1

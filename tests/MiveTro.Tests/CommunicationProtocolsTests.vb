@@ -217,9 +217,12 @@ Public Class FrameClientsTests
     End Sub
 
     <Fact>
-    Public Sub TelnetSessionTheFrameDroppedOnRebootIsNotConnectedAndItsWriteEndsWithAnError()
+    Public Sub SessionsTheFrameDroppedOnRebootEndTelnetWritesWithAnErrorAndRunFtpCallsOnANewSession()
         Dim t As New Telnet.TelnetClient("127.0.0.1", FrameStandInFixture.TelnetPort)
         t.Connect("root", "root")
+        ' An FTP session kept from before the reboot, as the manager keeps it (SMS Apply reboots the frame).
+        Dim ftp = NewFtp("root", "root")
+        ftp.GetList("/tmp", True)
         ' The frame answers and closes the session, as DoReboot leaves it.
         t.Write("reboot", -1)
         Threading.Thread.Sleep(1000)
@@ -243,6 +246,8 @@ Public Class FrameClientsTests
         Loop
         Assert.Equal("back" & vbLf & "# ", t.Write("echo back", 5000))
         t.Disconnect()
+        ' The first FTP call after the reboot, on the kept session the frame dropped, works.
+        Assert.Contains(ftp.GetList("/tmp", False), Function(i) i.Name = "user_ram")
     End Sub
 
     <Fact>

@@ -102,7 +102,12 @@ Public Class EquipmentTests
     ''' <summary>Pumps the UI until the condition holds or the seconds run out.</summary>
     Private Shared Function WaitFor(cond As Func(Of Boolean), seconds As Integer) As Boolean
         Dim t As Date = Now.AddSeconds(seconds)
-        Do Until cond() OrElse Now > t
+        Do Until Now > t
+            ' A frame file read while the stand-in rewrites it counts as not yet.
+            Try
+                If cond() Then Return True
+            Catch ex As InvalidOperationException
+            End Try
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop

@@ -235,6 +235,8 @@ Public Class GraphicPanel
                       MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
         End If
 
+        ' Past the warning the apply counts as done (also with nothing to set) unless a set fails.
+        setResult = True
         ' This returns before the wait cursor and Enabled are touched, so nothing needs restoring.
         If List.Count = 0 Then Exit Sub 'nothing to set
 
@@ -254,7 +256,7 @@ Public Class GraphicPanel
                         board.Variables(item.VarName).Set(Convert.ToDouble(item.NumericUpDown.Value), True)
                     Catch ex As Exception
                         ' A failed Set only clears setResult, and the loop still sends the
-                        ' remaining items. Nothing here ever sets setResult to True.
+                        ' remaining items.
                         setResult = False
                     End Try
 

@@ -262,6 +262,33 @@ Public Class ModulatorPanelsTests
             m.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Dtx2TSfnSetPanelTurnsApplyOffAfterASetAndFollowsTheFrameAgain()
+        Dim m As frmManager = Nothing
+        Dim sp As SlotPanel = F.OpenSlot(2, m)
+        Dim p As DTX2TPanel = sp.GraphicPanel
+        Try
+            Raise(p, "sbtSFN_Click", Nothing, EventArgs.Empty)
+            Dim s As SubMenuGraphPanel = p.SubMenuGraphPanels("SFN")
+            Dim ofs As NumericUpDown = Ctl(s.Items.First(Function(i) i.VarName = "Ofs"), "NumericUpDown")
+            ofs.Value = 77.7D
+            Raise(s, "btnApply_Click", Nothing, EventArgs.Empty)
+            Assert.False(s.btnApply.Enabled)
+            ' The frame changes the value and narrows its range: the panel shows the new value, and a
+            ' value the frame refuses leaves Apply on.
+            F.SetVar(2, "Ofs", "CONTINUOUS", "-100;100;0.1;1", "88.8")
+            m.ParentMainframe.AssociatedFrame.GetBoard(sp.BoardLocation).DownloadTextFile()
+            sp.RefreshItems()
+            Assert.Equal(88.8D, ofs.Value)
+            ofs.Value = 500D
+            Raise(s, "btnApply_Click", Nothing, EventArgs.Empty)
+            Assert.True(s.btnApply.Enabled)
+            Assert.Equal("88.8", F.LiveValue(2, "Ofs"))
+        Finally
+            m.Close()
+        End Try
+    End Sub
 End Class
 
 Public Class StationPanelsTests

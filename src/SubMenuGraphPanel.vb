@@ -173,8 +173,8 @@ Public Class SubMenuGraphPanel
   Public Sub RefreshItems()
 
     ' Skips the refresh while there are unapplied edits or an apply is running, so pending values
-    ' are not overwritten.
-    If Not btnApply.Enabled AndAlso Not Applying Then pnlSetting.RefreshItems()
+    ' are not overwritten. The frame's values shown are no edits, so Apply stays off.
+    If Not btnApply.Enabled AndAlso Not Applying Then pnlSetting.RefreshItems() : btnApply.Enabled = False
 
   End Sub
 

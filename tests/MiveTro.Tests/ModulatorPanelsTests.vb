@@ -281,6 +281,7 @@ Public Class ModulatorPanelsTests
             m.ParentMainframe.AssociatedFrame.GetBoard(sp.BoardLocation).DownloadTextFile()
             sp.RefreshItems()
             Assert.Equal(88.8D, ofs.Value)
+            Assert.False(s.btnApply.Enabled)
             ofs.Value = 500D
             Raise(s, "btnApply_Click", Nothing, EventArgs.Empty)
             Assert.True(s.btnApply.Enabled)

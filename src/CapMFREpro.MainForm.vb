@@ -29,6 +29,13 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub manager_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
         ManagerForms.Remove(sender)
+        ' A lone manager's frame (ManagerFrame) lies on no site, so frmMain's closing never stops its polling:
+        ' it stops with its manager, and a pass still under way (a rebooting frame) no longer holds the program open.
+        Dim frame As GraphicMainframe = sender.ParentMainframe
+        If frame.Parent Is Nothing Then
+            frame.RefreshThread.IsBackground = True
+            frame.StopRefreshThread()
+        End If
         sender.dispose()
         VerifyUserObjects()
 

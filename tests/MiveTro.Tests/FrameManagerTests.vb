@@ -162,4 +162,26 @@ Public Class FrameManagerTests
             Directory.Delete(pkg, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ALoneManagersFrameStopsPollingWhenItsManagerCloses()
+        ' A second copy's "manager 127.0.0.1 <ftp> <snmp> <telnet>", handed over: its frame lies on no site. The
+        ' user logs in at the prompt a moment later, once the frame's first poll is over.
+        Common.LoggedUser = Nothing
+        Using main As New frmMain, answers As New DialogAnswerer
+            answers.WhenShown(Of dlgLogin)(Sub(d)
+                                               DialogDriver.Pump(3000)
+                                               d.txtUsername.Text = "root"
+                                               d.txtPassword.Text = "root"
+                                               d.OK_Button.PerformClick()
+                                           End Sub)
+            DialogDriver.Invoke(main, "BS_StringOK", String.Join(" ", "127.0.0.1", F.FtpPort, F.SnmpPort, F.TelnetPort))
+            Dim m As frmManager = CType(DialogDriver.Field(main, "ManagerForms"), List(Of frmManager)).Single
+            Dim frame As GraphicMainframe = m.ParentMainframe
+            Assert.True(m.Visible AndAlso frame.RefreshThread.IsAlive)
+            m.Close()
+            Pump(5000, Function() Not frame.RefreshThread.IsAlive)
+            Assert.False(frame.RefreshThread.IsAlive)
+        End Using
+    End Sub
 End Class

@@ -124,8 +124,8 @@ Public Class EquipmentTests
             AddHandler g.Ok, Sub(s) events.Add("Ok")
             AddHandler g.SendEmail, Sub(s, m) events.Add(m)
             g.EmailAlertEnable = True
-            ' A monitoring line of slot 3's "Meas En" (the third VAR line: part 2 + 3).
-            g.MonitoringItems = New List(Of MonitoringItem) From {New MonitoringItem("1.3.6.1.4.1.19222.1.5.5", Manager.SnmpValueType.OctetString, "Meas En", 0, "")}
+            ' A monitoring line of slot 3's "Meas En" (the second VAR line: part 1 + 3).
+            g.MonitoringItems = New List(Of MonitoringItem) From {New MonitoringItem("1.3.6.1.4.1.19222.1.5.4", Manager.SnmpValueType.OctetString, "Meas En", 0, "")}
             Try
                 Assert.True(WaitFor(Function() g._GraphProperties.LedState = LedColor.green, 30))
                 Assert.True(WaitFor(Function() g.MonitoringFieldValues(0) = "Meas En: Off", 10))

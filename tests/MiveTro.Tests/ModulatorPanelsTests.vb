@@ -249,15 +249,15 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
-    Public Sub Dtx2ISfnSetPanelWritesTheAppliedValue()
+    Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
         Dim m As frmManager = Nothing
         Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel
         Try
-            Raise(p, "sbtSFN_Click", Nothing, EventArgs.Empty)
-            Dim s As SubMenuGraphPanel = p.SubMenuGraphPanels("SFN")
-            CType(Ctl(s.Items.First(Function(i) i.VarName = "Dyn Dly"), "NumericUpDown"), NumericUpDown).Value = 1.5D
+            Raise(p, "sbtModulator_Click", Nothing, EventArgs.Empty)
+            Dim s As SubMenuGraphPanel = p.SubMenuGraphPanels("Modulator")
+            CType(Ctl(s.Items.First(Function(i) i.VarName = "SFN En"), "ComboBox"), ComboBox).SelectedItem = "Off"
             Raise(s, "btnApply_Click", Nothing, EventArgs.Empty)
-            Assert.Equal("1.5", F.LiveValue(0, "Dyn Dly"))
+            Assert.Equal("Off", F.LiveValue(0, "SFN En"))
         Finally
             m.Close()
         End Try

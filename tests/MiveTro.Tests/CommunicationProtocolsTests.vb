@@ -261,9 +261,9 @@ Public Class FrameClientsTests
         emp.DeleteFile("/tmp/emp_dir/a.bin")
         Assert.False(emp.FileExists("/tmp/emp_dir/a.bin"))
         Assert.Equal("rw", emp.Access)
-        ' Meas En: slot 1 (node 3), 3rd VAR line, oidpart -1 -> part 2 + 3.
-        emp.SetVariable("1.3.6.1.4.1.19222.1.3.5", "On")
-        Assert.Equal("On", emp.GetVariable("1.3.6.1.4.1.19222.1.3.5"))
+        ' Meas En: slot 1 (node 3), 2nd VAR line, oidpart -1 -> part 1 + 3.
+        emp.SetVariable("1.3.6.1.4.1.19222.1.3.4", "On")
+        Assert.Equal("On", emp.GetVariable("1.3.6.1.4.1.19222.1.3.4"))
         emp.Disconnect()
     End Sub
 

@@ -28,6 +28,8 @@ Public Class ManagerFrameFixture
     ''' <summary>Opens the manager as the program does, logged in as the given program user, in Debug mode (remote menus only).</summary>
     Public Function OpenManager(ByVal user As String, ByVal password As String, Optional ByVal owner As frmMain = Nothing) As frmManager
         Common.LoggedUser = New EKSecurity.User With {.Username = user, .Password = password}
+        ' The program's start (frmMain) makes the application-data folder that the tools download into.
+        Directory.CreateDirectory(Common.GetAppDataFolder())
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, FtpPort, 0, TelnetPort, SnmpPort, False, 3, True)
         Dim m As New frmManager(owner, gm, False)
         m.tsbDebugMode.Checked = True

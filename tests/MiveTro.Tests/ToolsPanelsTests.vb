@@ -159,10 +159,10 @@ Public Class ToolsPanelsTests
         Try
             Dim p As MibCompilerPanel = OpenTool(Of MibCompilerPanel)(m, "tsbMIBCompiler")
             Dim slot1 As TreeNode = p.trvMenu.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("Slot1"))
-            Dim v As TreeNode = slot1.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = "Tx Freq")
+            Dim v As TreeNode = slot1.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = "Bit Rate")
             Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Invoke(p, "btnApply_Click")
-            Assert.Contains("[Tx Freq]", FrameFile("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_MC"))
+            Assert.Contains("[Bit Rate]", FrameFile("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_MC"))
             Dim key As String = v.FullPath
             p.trvMIB.Nodes.Clear()
             p.Download()

@@ -73,16 +73,16 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
-            ' A failed download closes this main window and the manager is never shown.
-            Me.Close()
+            ' The manager is never shown; a failed download closes this main window only when no other manager is open.
+            If ManagerForms.Count = 0 Then Me.Close()
             Exit Sub
         End Try
         GraphicFrame.StartRefresh()
 
         ' The handler is attached before Show so the close of the manager is always seen.
         AddHandler manager.FormClosed, AddressOf manager_Closed
-        manager.Show()
-        ManagerForms.Add(manager)
+        ' A manager that does not open (Login cancelled, no answer) goes as a closed one.
+        If manager.Show() Then ManagerForms.Add(manager) Else manager_Closed(manager, EventArgs.Empty)
     End Sub
 
     ''' <summary>The frame of a manager opened alone: "ip [ftp snmp telnet]", as on the command line. The

@@ -150,8 +150,8 @@ Partial Public Class frmMain
                     SiteFrame.StartRefresh()
                     Dim manager As New frmManager(Me, SiteFrame, False)
                     AddHandler manager.FormClosed, AddressOf manager_Closed
-                    manager.Show()
-                    ManagerForms.Add(manager)
+                    ' A manager that does not open (Login cancelled, no answer) goes as a closed one: the copy ends.
+                    If manager.Show() Then ManagerForms.Add(manager) Else manager_Closed(manager, EventArgs.Empty)
                     Text = "eNMS"
                     Opacity = 0
                     bLoaded = True

@@ -186,4 +186,22 @@ Public Class FrameManagerTests
             Assert.False(frame.RefreshThread.IsAlive)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ALoneManagerWhoseLoginIsCancelledGoesAsAClosedOneAndItsFrameStopsPolling()
+        ' The same hand-over, with Cancel at the Login: the manager never opens. Its frame is the one the
+        ' connecting status box (owned by the manager) stands for.
+        Common.LoggedUser = Nothing
+        Dim frame As GraphicMainframe = Nothing
+        Using main As New frmMain, answers As New DialogAnswerer
+            answers.WhenShown(Of dlgLogin)(Sub(d)
+                                               frame = CType(Application.OpenForms.OfType(Of dlgStatus).Single.Owner, frmManager).ParentMainframe
+                                               d.Cancel_Button.PerformClick()
+                                           End Sub)
+            DialogDriver.Invoke(main, "BS_StringOK", String.Join(" ", "127.0.0.1", F.FtpPort, F.SnmpPort, F.TelnetPort))
+            Assert.Empty(CType(DialogDriver.Field(main, "ManagerForms"), List(Of frmManager)))
+            Pump(5000, Function() Not frame.RefreshThread.IsAlive)
+            Assert.False(frame.RefreshThread.IsAlive)
+        End Using
+    End Sub
 End Class

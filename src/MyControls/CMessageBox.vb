@@ -37,9 +37,9 @@ Namespace Global.MyControls
                 left = 12 + 32 + 12
             End If
 
-            lblText.AutoSize = True
             lblText.MaximumSize = New Size(420, 0)
             lblText.Text = text
+            lblText.Size = lblText.GetPreferredSize(New Size(420, 0))
             lblText.Location = New Point(left, 18)
             Me.Controls.Add(lblText)
 
@@ -72,10 +72,10 @@ Namespace Global.MyControls
             Me.AcceptButton = CType(flpButtons.Controls(def), Button)
             Me.ActiveControl = flpButtons.Controls(def)
 
-            Dim textBottom As Integer = lblText.Top + lblText.PreferredHeight
+            Dim textBottom As Integer = lblText.Bottom
             If ico IsNot Nothing Then textBottom = Math.Max(textBottom, picIcon.Bottom)
             Dim buttonsWidth As Integer = flpButtons.PreferredSize.Width
-            Dim w As Integer = Math.Max(lblText.Left + lblText.PreferredWidth + 16, buttonsWidth + 24)
+            Dim w As Integer = Math.Max(lblText.Right + 16, buttonsWidth + 24)
             w = Math.Max(w, 160)
             flpButtons.Location = New Point(w - buttonsWidth - 12, textBottom + 16)
             Me.ClientSize = New Size(w, flpButtons.Top + flpButtons.PreferredSize.Height + 10)

@@ -78,6 +78,14 @@ Public Class MyControlsPart1Tests
             res = MyControls.CMessageBox.Show("Continue?", "Test", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
         End Using
         Assert.Equal(DialogResult.No, res)
+        ' A text with new lines (its first paragraph wrapped into two) shows all its lines above the buttons, inside an 800x600 screen.
+        Dim text = "Performing a restore process the current configuration of the EK-MFR frame 'Frame 1' (IP Address: 192.168.10.20) located on site 'Site 1' will be lost!" & vbNewLine & vbNewLine & "Continue with the restore process?"
+        Using box = CType(Activator.CreateInstance(GetType(MyControls.CMessageBox), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {text, "Test", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2}, Nothing), Form)
+            Dim lbl = box.Controls.OfType(Of Label).Single
+            Assert.True(lbl.Height >= 4 * lbl.Font.Height)
+            Assert.True(box.Controls.OfType(Of FlowLayoutPanel).Single.Top > lbl.Bottom)
+            Assert.True(box.Width <= 800)
+        End Using
     End Sub
 
 End Class

@@ -64,6 +64,10 @@ Public Class MainframeTests
         Assert.Same(ip, f.MainBoard.Variables("IP address"))
         Assert.Equal(TextFile.TextFileVariable.TextFileVariableType.TYPE_IP_ADDRESS, ip.Type)
         Assert.Null(f.MainBoard.Variables("No such variable"))
+        ' A name holding "/" (the DTX/2-T2's G/I), by its path with "\" or "/" between menus.
+        Dim gi As Board.MenuVariable = f.Slots.Board(1).Variables("BASE G/I")
+        Assert.Same(gi, f.Slots.Board(1).Variables("Settings\Modulator\BASE L1 PRE\BASE G/I"))
+        Assert.Same(gi, f.Slots.Board(1).Variables("Settings/Modulator/BASE L1 PRE/BASE G/I"))
         ' OIDs: the file's part, or index + 3; the node is slot + 2, 12 for the HP PSU.
         Assert.Equal("1.3.6.1.4.1.19222.1.1.1", f.MainBoard.Variables("Alarm Status").OID)
         Assert.Equal("1.3.6.1.4.1.19222.1.1.4", f.MainBoard.Variables("Sw Rev").OID)

@@ -216,7 +216,7 @@ Namespace Global.MyClasses
 
             Public Overloads Function IndexOf(ByVal Name As String) As Integer
                 Dim i As Integer = FindIndex(Function(v) v.Name = Name)
-                If i = -1 Then i = FindIndex(Function(v) v.Path & "\" & v.Name = Name.Replace("/", "\"))
+                If i = -1 Then i = FindIndex(Function(v) (v.Path & "\" & v.Name).Replace("/", "\") = Name.Replace("/", "\"))
                 Return i
             End Function
 

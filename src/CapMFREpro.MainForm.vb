@@ -31,8 +31,9 @@ Partial Public Class frmMain
         ManagerForms.Remove(sender)
         ' A lone manager's frame (ManagerFrame) lies on no site, so frmMain's closing never stops its polling:
         ' it stops with its manager, and a pass still under way (a rebooting frame) no longer holds the program open.
+        ' Its polling may have ended already: a manager its poll closed behind the Login comes here a second time.
         Dim frame As GraphicMainframe = sender.ParentMainframe
-        If frame.Parent Is Nothing Then
+        If frame.Parent Is Nothing AndAlso frame.RefreshThread.IsAlive Then
             frame.RefreshThread.IsBackground = True
             frame.StopRefreshThread()
         End If

@@ -202,6 +202,18 @@ Public Class FrameManagerTests
             Assert.Empty(CType(DialogDriver.Field(main, "ManagerForms"), List(Of frmManager)))
             Pump(5000, Function() Not frame.RefreshThread.IsAlive)
             Assert.False(frame.RefreshThread.IsAlive)
+            ' Once more, with the manager closed behind the Login (as its frame's poll closes it when the frame goes
+            ' offline) and its polling ended: the Cancel then hands the closed manager over a second time.
+            answers.WhenShown(Of dlgLogin)(Sub(d)
+                                               Dim m As frmManager = CType(Application.OpenForms.OfType(Of dlgStatus).Single.Owner, frmManager)
+                                               frame = m.ParentMainframe
+                                               m.Close()
+                                               Pump(5000, Function() Not frame.RefreshThread.IsAlive)
+                                               d.Cancel_Button.PerformClick()
+                                           End Sub)
+            DialogDriver.Invoke(main, "BS_StringOK", String.Join(" ", "127.0.0.1", F.FtpPort, F.SnmpPort, F.TelnetPort))
+            Assert.Empty(CType(DialogDriver.Field(main, "ManagerForms"), List(Of frmManager)))
+            Assert.False(frame.RefreshThread.IsAlive)
         End Using
     End Sub
 End Class

@@ -375,7 +375,7 @@ Partial Public Class frmMain
             Next
         End If
 
-        If MsgBox("The Site """ + sender.SiteName + """ and all its content will be removed." + vbCrLf + "Continue?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+        If MsgBox("The Site """ + sender.SiteName + """ and all its content will be removed." + vbCrLf + "Continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' First, remove all connections to and from mainframes of this site 
             For Each s As Site In Sites
                 If s IsNot sender Then

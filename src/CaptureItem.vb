@@ -84,6 +84,9 @@ Public Class CaptureItem
             dlgVerticalScaleSetup.nudMinimum.Minimum = menuVar.ContinuousProperties.BottomValue - range / 2
             dlgVerticalScaleSetup.nudMinimum.Maximum = menuVar.ContinuousProperties.UpperValue + range / 2
             dlgVerticalScaleSetup.nudMinimum.DecimalPlaces = menuVar.ContinuousProperties.DecimalPlaces
+            dlgVerticalScaleSetup.nudMaximum.Minimum = menuVar.ContinuousProperties.BottomValue - range / 2
+            dlgVerticalScaleSetup.nudMaximum.Maximum = menuVar.ContinuousProperties.UpperValue + range / 2
+            dlgVerticalScaleSetup.nudMaximum.DecimalPlaces = menuVar.ContinuousProperties.DecimalPlaces
             ' The Minimum and Maximum limits are set before each Value, because a NumericUpDown
             ' throws when Value falls outside its current limits.
             dlgVerticalScaleSetup.nudMinimum.Value = Pane.YAxis.Scale.Min

@@ -295,6 +295,7 @@ Partial Public Class ChartItem
             Dim HasChanged As Boolean = (value <> _LevelThreshold)
             _LevelThreshold = value
             If HasChanged = True Then
+                UpdateLimitBoxes()
                 Me.Invalidate()
             End If
         End Set
@@ -308,6 +309,7 @@ Partial Public Class ChartItem
             Dim HasChanged As Boolean = (value <> _LevelTheo)
             _LevelTheo = value
             If HasChanged = True Then
+                UpdateLimitBoxes()
                 Me.Invalidate()
             End If
         End Set
@@ -321,10 +323,29 @@ Partial Public Class ChartItem
             Dim HasChanged As Boolean = (value <> _MerLimit)
             _MerLimit = value
             If HasChanged = True Then
+                UpdateLimitBoxes()
                 Me.Invalidate()
             End If
         End Set
     End Property
+
+    Private Sub UpdateLimitBoxes()
+        ' The level pane holds the theo band at index 0 and the threshold band at index 1.
+        Dim levelPane As ZedGraph.GraphPane = Me.MasterPane.PaneList("Level [dBm]")
+        Dim merPane As ZedGraph.GraphPane = Me.MasterPane.PaneList("MER [dB]")
+        With levelPane.GraphObjList(1).Location
+            .Y = _LevelThreshold
+            .Height = _LevelThreshold - levelPane.YAxis.Scale.Min
+        End With
+        With levelPane.GraphObjList(0).Location
+            .Y = _LevelTheo
+            .Height = _LevelTheo - _LevelThreshold
+        End With
+        With merPane.GraphObjList(0).Location
+            .Y = _MerLimit
+            .Height = _MerLimit - levelPane.YAxis.Scale.Min
+        End With
+    End Sub
 
     Public Sub ClearAll()
         ' Panes are looked up by their title text, so changing the titles passed to the GraphPane

@@ -103,13 +103,14 @@ Public Class ConditionItem
         End Set
     End Property
 
+    Private _IsForceItem As Boolean
     Property IsForceItem As Boolean
         Get
-            ' Visible reads False while this row or one of its parents is hidden, so this returns
-            ' False until the row is actually shown.
-            Return chkForce.Visible
+            ' Returns the last value set, whether or not the row is currently shown.
+            Return _IsForceItem
         End Get
         Set(value As Boolean)
+            _IsForceItem = value
             btnMenu.Visible = (Not value)
             chkForce.Visible = value
             If value Then 'Hide all modify widgets and leave only unit target value
@@ -176,7 +177,7 @@ Public Class ConditionItem
 
 #Region "Configuration Item UI"
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnMenu.Click
-        ContextMenuStrip1.Show(btnMenu, 0, btnMenu.Width)
+        ContextMenuStrip1.Show(btnMenu, 0, btnMenu.Height)
     End Sub
 
     ''' <summary>

@@ -97,7 +97,9 @@ Public Class ConfigurationItem
                 _ConditionItems.RemoveAt(i)
             Next
 
-            For Each X As Control In Me.Controls
+            Dim ctrls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(ctrls, 0)
+            For Each X As Control In ctrls
                 If TypeOf X Is ConditionItem Then
                     If DirectCast(X, ConditionItem).Index > 0 Then
                         X.Dispose()
@@ -258,6 +260,7 @@ Public Class ConfigurationItem
         Next
 
         Me.Height -= 24
+        If _ConditionItems.Count = 1 Then _ConditionItems(0).tsmiRemove.Enabled = False
 
         RaiseEvent HeightChanged()
     End Sub
@@ -297,7 +300,6 @@ Public Class ConfigurationItem
         Me.Controls.Add(newCondition)
         Me.Height += newCondition.Height
         RaiseEvent HeightChanged()
-        _ConditionItems.Insert(index, newCondition)
 
         ' Copies the target setup from row 0 only once a parameter is chosen. Range is copied
         ' before Value for the same NumericUpDown reason.
@@ -316,6 +318,7 @@ Public Class ConfigurationItem
             newCondition.cmbValue.SelectedIndex = _ConditionItems(0).cmbValue.SelectedIndex
             newCondition.lblUnit.Text = _ConditionItems(0).lblUnit.Text
         End If
+        _ConditionItems.Insert(index, newCondition)
 
         ' With more than one row, any row may be removed.
         For Each cond In _ConditionItems

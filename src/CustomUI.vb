@@ -116,7 +116,7 @@
         If Asc(e.KeyChar) = Keys.Enter Then
             ' Enter commits the typed text through the Value setter, which clamps, rounds and
             ' reformats it.
-            Value = TextBox.Text
+            CommitText()
         End If
         ' Only digits, "-", the installed UI culture's decimal separator and Backspace reach the
         ' box. Everything else, including Enter, is marked handled, so no newline enters the
@@ -126,7 +126,15 @@
         End If
     End Sub
     Private Sub TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox.LostFocus
-        Value = TextBox.Text
+        CommitText()
+    End Sub
+    Private Sub CommitText()
+        Dim parsed As Decimal
+        If Decimal.TryParse(TextBox.Text, parsed) Then
+            Value = parsed
+        Else
+            SetText()
+        End If
     End Sub
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         MyBase.OnResize(e)
@@ -169,9 +177,10 @@
         strFormat.LineAlignment = StringAlignment.Center
         ControlPaint.DrawButton(e.Graphics, UpRect, CType(IIf(UpPressed, ButtonState.Pushed, ButtonState.Flat), ButtonState))
         ControlPaint.DrawButton(e.Graphics, DownRect, CType(IIf(DownPressed, ButtonState.Pushed, ButtonState.Flat), ButtonState))
-        e.Graphics.DrawString("+", Me.Font, New SolidBrush(Color.Black), UpRect, strFormat)
-        e.Graphics.DrawString("-", Me.Font, New SolidBrush(Color.Black), DownRect, strFormat)
+        e.Graphics.DrawString("+", Me.Font, Brushes.Black, UpRect, strFormat)
+        e.Graphics.DrawString("-", Me.Font, Brushes.Black, DownRect, strFormat)
         ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.WindowFrame, ButtonBorderStyle.Solid)
+        strFormat.Dispose()
     End Sub
     Private Sub tmrStartIncDec_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrStartIncDec.Tick
         tmrIncDec.Start()
@@ -277,7 +286,6 @@ Public Class MyTextbox
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.TextChanged
         If Not internal Then
             MyBase.Text = TextBox1.Text
-            MyBase.OnTextChanged(e)
         End If
     End Sub
 End Class

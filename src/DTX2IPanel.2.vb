@@ -137,8 +137,11 @@ Partial Public Class DTX2IPanel
                     ' Compare before assigning, so somethingChanged is set only when the board's
                     ' value differs from what the port already shows. It decides whether trPanel
                     ' is repainted further down.
-                    If inputPort.ConnectionFrom <> CType(Board.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then somethingChanged = True
-                    inputPort.ConnectionFrom = CType(Board.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                    Dim portVar As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(inputPort.PortName)
+                    If portVar IsNot Nothing Then
+                        If inputPort.ConnectionFrom <> CType(portVar, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then somethingChanged = True
+                        inputPort.ConnectionFrom = CType(portVar, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                    End If
 
                     If inputPort.PortName.Contains("Int") Then
                         ' Port names are "Int Tx" or "Int Rx" plus a number, and those prefixes

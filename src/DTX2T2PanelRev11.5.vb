@@ -234,13 +234,14 @@ Partial Public Class DTX2T2PanelRev11
                 inPort.PortColor = Color.Transparent
             Else
                 'inPort.ConnectionFrom is an output port
-                Dim outPort As OutputPort
+                Dim outPort As OutputPort = Nothing
                 For Each outputPortName As String In OutputPortNames
                     If outputPortName = inPort.ConnectionFrom Then
                         outPort = GetOutputPortByPortName(outputPortName)
                         Exit For
                     End If
                 Next
+                If outPort Is Nothing Then Continue For
 
                 ' The line is shortened 5 px at each end so it does not overlap the port glyphs.
                 pn.Color = outPort.PortColor
@@ -277,7 +278,7 @@ Partial Public Class DTX2T2PanelRev11
     ''' since the line was drawn.
     ''' </summary>
     Private Sub RemoveReversibleLine()
-        If Not ConnectingOutput Is Nothing Then
+        If Not ConnectingOutput Is Nothing AndAlso Not Me.oldEndPoint.IsEmpty Then
             ControlPaint.DrawReversibleLine(ConnectingOutput.LinkPoint, oldEndPoint, tempColor)
         End If
         Me.oldEndPoint = Point.Empty

@@ -40,7 +40,7 @@ Partial Public Class DTX2TPanel
             Dim connectedOutput As New List(Of String)
             For k As Integer = 0 To Me.InputPortNames.Count - 1
                 Dim inputPort As InputPort = Me.GetInputPortByPortName(Me.InputPortNames(k))
-                If inputPort IsNot Nothing Then
+                If inputPort IsNot Nothing AndAlso bd.Variables(inputPort.PortName) IsNot Nothing Then
                     ' Flags that the board's value differs from what the panel last showed, so the
                     ' drawn lines need redrawing.
                     If inputPort.ConnectionFrom <> CType(bd.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
@@ -329,7 +329,9 @@ Partial Public Class DTX2TPanel
 
         ' Removed before ConnectingOutput is cleared, because the erase needs the output's link
         ' point.
-        Me.RemoveReversibleLine()
+        If Not Me.oldEndPoint.IsEmpty Then
+            Me.RemoveReversibleLine()
+        End If
         If Me.ConnectingOutput IsNot Nothing Then
             ' An output that already feeds an input keeps its colour; only an unused one is
             ' cleared.

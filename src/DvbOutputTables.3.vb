@@ -79,7 +79,7 @@ Partial Public Class DvbOutputTables
         ' trimmed so Contains matches the names shown in cmbCountries exactly.
         For i As Integer = 0 To 6 Step 1
             If text(i).Length <= 8 Then Exit For
-            Dim stringlist() As String = text(i).Substring(10).Split(",")
+            Dim stringlist() As String = text(i).Substring(Math.Min(10, text(i).Length)).Split(",")
             For Each country In stringlist
                 ColourMap(i).Add(country.Trim)
             Next
@@ -93,13 +93,13 @@ Partial Public Class DvbOutputTables
         ' skipped. CountryCodes and cmbCountries are filled together so their indexes stay
         ' aligned.
         For Each code In text
-            If code.Length < 87 Then Continue For
+            If code.Length < 89 Then Continue For
             Dim variab As New CountryDef
             variab.country = code.Substring(0, 48).Trim
             variab.A3 = code.Substring(56, 3)
             variab.code = code.Substring(64, 3)
-            variab.WinterOffset = New TimeSpan(code.Substring(72, 3), code.Substring(76, 2), 0)
-            variab.SummerOffset = New TimeSpan(code.Substring(83, 3), code.Substring(87, 2), 0)
+            variab.WinterOffset = SiTablePanel.ParseOffset(code.Substring(72, 3), code.Substring(76, 2))
+            variab.SummerOffset = SiTablePanel.ParseOffset(code.Substring(83, 3), code.Substring(87, 2))
             Me.CountryCodes.Add(variab)
             cmbCountries.Items.Add(variab.country)
         Next

@@ -45,7 +45,7 @@ Public Class DvbPacketFilterPanel
         Dim p As Point
         Dim dlgStatus As dlgStatus = Nothing
         If ShowUI Then
-            p = Me.PointToScreen(Me.Location)
+            p = Me.PointToScreen(New Point(0, 0))
             dlgStatus = New dlgStatus
             'Position dlg in center of control
             dlgStatus.Left = p.X + (Me.Width - dlgStatus.Width) / 2
@@ -321,7 +321,7 @@ Public Class DvbPacketFilterPanel
 
     Private Sub tsbDownload_Click(sender As Object, e As EventArgs) Handles tsbDownload.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim p As Point = Me.PointToScreen(Me.Location)
+        Dim p As Point = Me.PointToScreen(New Point(0, 0))
         'Position dlg in center of control
         Dim dlgConnecting As New dlgConnecting
         dlgConnecting.Top = p.Y + (Me.Height - dlgConnecting.Height) / 2
@@ -341,7 +341,7 @@ Public Class DvbPacketFilterPanel
 
     Private Sub tsbUpload_Click(sender As Object, e As EventArgs) Handles tsbUpload.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim p As Point = Me.PointToScreen(Me.Location)
+        Dim p As Point = Me.PointToScreen(New Point(0, 0))
         'Position dlg in center of control
         Dim dlgConnecting As New dlgConnecting
         dlgConnecting.Top = p.Y + (Me.Height - dlgConnecting.Height) / 2
@@ -352,11 +352,14 @@ Public Class DvbPacketFilterPanel
 
         Me.Enabled = False
         _ParentSlotPanel.ParentManager.DisableMenu()
-        Upload()
-        Me.Enabled = True
-        _ParentSlotPanel.ParentManager.EnableMenu()
-        dlgConnecting.Close()
-        Me.Cursor = Cursors.Default
+        Try
+            Upload()
+        Finally
+            Me.Enabled = True
+            _ParentSlotPanel.ParentManager.EnableMenu()
+            dlgConnecting.Close()
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -413,7 +416,7 @@ Public Class DvbPacketFilterPanel
     Private Sub ShowList(ByVal UI As Boolean)
         Dim p As Point
         If UI Then
-            p = Me.PointToScreen(Me.Location)
+            p = Me.PointToScreen(New Point(0, 0))
             'Position dlg in center of control
             dlgConnecting.Top = p.Y + (Me.Height - dlgConnecting.Height) / 2
             dlgConnecting.Left = p.X + (Me.Width - dlgConnecting.Width) / 2

@@ -43,9 +43,8 @@ Partial Public Class ENRPanel
         ' the MUX output are hidden.
         If parent.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(parent.BoardLocation).BoardName.Contains("ENR/1") Then
             pnlEncoder.Text = "ENCODER"
-            ' SetSystem reads the encoder 2 variables only while pnlEncoder2.Visible is True,
-            ' so hiding it here also stops those reads. Visible also reads False while any
-            ' parent is hidden.
+            ' SetSystem checks the same board name, so it never reads the encoder 2 variables
+            ' on these boards.
             pnlEncoder2.Visible = False
             Enc2OutPort.Visible = False
             MyPanel30.Visible = False
@@ -104,6 +103,7 @@ Partial Public Class ENRPanel
         ' Setting Checked below raises CheckedChanged. The handlers exit while Internal is
         ' True, so a refresh never sends the board's own value back to it as a command.
         Internal = True
+        Try
 
         ' The first refresh fills each input port's selectable sources from its variable's
         ' discrete values. It runs once so the lists do not gain duplicates on later
@@ -267,13 +267,13 @@ Partial Public Class ENRPanel
 
         '------------------------------ ENCODER 2 ------------------------------
 
-        If pnlEncoder2.Visible Then
+        If Not b.BoardName.Contains("ENR/1") Then
             '------------------------------ VIDEO 2 ------------------------------
 
             CurrentVar = CType(b.Variables("Video 2 In"), TextFileVariable).CurrentValue.Trim
 
-            ' Reached only while pnlEncoder2 is visible, so the encoder 2 variables are never
-            ' read on ENR/1 boards.
+            ' Reached only when the board name lacks "ENR/1", so the encoder 2 variables are
+            ' never read on ENR/1 boards.
             Select Case CurrentVar
                 Case "SFP3"
                     rdbSfp3Enc2.Checked = True
@@ -401,7 +401,9 @@ Partial Public Class ENRPanel
 
 
         '--------------------------------------------------------------------------------------
-        Internal = False
+        Finally
+            Internal = False
+        End Try
         If firstTime Then
             For i As Integer = 0 To InputPorts.Length - 1
                 Dim variable = b.Variables(InputPorts(i).PortName)
@@ -427,7 +429,7 @@ Partial Public Class ENRPanel
 
             ' A hidden input port keeps its previous ConnectionFrom and does not mark any
             ' output as used.
-            If InputPorts(i) Is Nothing OrElse InputPorts(i).Visible = False Then
+            If InputPorts(i) Is Nothing OrElse InputPorts(i).Visible = False OrElse Var Is Nothing Then
                 Continue For
             End If
 

@@ -254,7 +254,7 @@ Partial Public Class ENRPanel
         For i As Integer = 0 To Me.InputPorts.Length - 1
 
             Dim iP As InputPort = Me.InputPorts(i)
-            Dim oP As OutputPort
+            Dim oP As OutputPort = Nothing
 
             ' "None" marks an unconnected input. Its port is shown transparent and no line is
             ' drawn.
@@ -269,6 +269,8 @@ Partial Public Class ENRPanel
                         Exit For
                     End If
                 Next
+
+                If oP Is Nothing Then Continue For
 
                 LinkPen.Color = oP.PortColor
                 LinkPen.Width = 1
@@ -321,7 +323,7 @@ Partial Public Class ENRPanel
         Connecting = False
         ' This has to run before ConnectingOutput is cleared, because RemoveReversibleLine reads
         ' ConnectingOutput.LinkPoint.
-        RemoveReversibleLine()
+        If Not oldEndPoint.IsEmpty Then RemoveReversibleLine()
         ' Outputs that DrawRouterConnections marked as Connected keep their colour. Only an output
         ' with no link loses it.
         If Not ConnectingOutput.Connected Then ConnectingOutput.PortColored = False

@@ -21,19 +21,24 @@ Public Class EditControl
 
         'Tough choice here: Whether to use a solid brush fill instead of the DrawItem default 
         'to ensure the full item rectangle gets filled.
-        Dim LBItemFormat As New StringFormat
+        Using LBItemFormat As New StringFormat
         LBItemFormat.Alignment = StringAlignment.Center
         LBItemFormat.LineAlignment = StringAlignment.Center
         ' Selected row: Highlight fill, then text in the list's back colour so it reads as
         ' inverted.
         If (e.State And DrawItemState.Selected) <> 0 Then
-            e.Graphics.FillRectangle(New SolidBrush(SystemColors.Highlight), e.Bounds)
-            e.Graphics.DrawString(CStr(ListBox1.Items(e.Index)), ListBox1.Font, New SolidBrush(ListBox1.BackColor), e.Bounds, LBItemFormat)
+            e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
+            Using TextBrush As New SolidBrush(ListBox1.BackColor)
+                e.Graphics.DrawString(CStr(ListBox1.Items(e.Index)), ListBox1.Font, TextBrush, e.Bounds, LBItemFormat)
+            End Using
         Else
             If (e.State And DrawItemState.Focus) = 0 Then
-                e.Graphics.DrawString(CStr(ListBox1.Items(e.Index)), ListBox1.Font, New SolidBrush(ListBox1.ForeColor), e.Bounds, LBItemFormat)
+                Using TextBrush As New SolidBrush(ListBox1.ForeColor)
+                    e.Graphics.DrawString(CStr(ListBox1.Items(e.Index)), ListBox1.Font, TextBrush, e.Bounds, LBItemFormat)
+                End Using
             End If
         End If
+        End Using
 
     End Sub
 
@@ -78,7 +83,7 @@ Public Class EditControl
     Private Sub lklSet_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklSet.LinkClicked
 
         If ListBox1.Visible = True Then
-            RaiseEvent SetClick(ListBox1.SelectedItem.ToString)
+            If ListBox1.SelectedItem IsNot Nothing Then RaiseEvent SetClick(ListBox1.SelectedItem.ToString)
         ElseIf NumericUpDown1.Visible = True Then
             RaiseEvent SetClick(NumericUpDown1.Value)
         ElseIf TextBox1.Visible = True Then
@@ -110,9 +115,9 @@ Public Class EditControl
 
     Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown
 
-        ' Keys other than Enter, Up and Down are suppressed, so they never reach the list or its
+        ' Keys other than Enter, Up, Down and Escape are suppressed, so they never reach the list or its
         ' KeyPress handler.
-        If e.KeyValue <> Keys.Enter And e.KeyValue <> Keys.Down And e.KeyValue <> Keys.Up Then e.SuppressKeyPress = True
+        If e.KeyValue <> Keys.Enter And e.KeyValue <> Keys.Down And e.KeyValue <> Keys.Up And e.KeyValue <> Keys.Escape Then e.SuppressKeyPress = True
 
     End Sub
 

@@ -26,6 +26,7 @@ Public Class ElevationProfileControl
         If ElevProf.Length = 0 Then
             'No data
             Array.Resize(ElevationPoints, 0)
+            Invalidate()
             Exit Sub
         End If
 
@@ -203,11 +204,11 @@ Public Class ElevationProfileControl
         Else
 
             'Fill background and show No Data
-            e.Graphics.FillRectangle(New SolidBrush(BackColor), ClientRectangle)
+            e.Graphics.Clear(BackColor)
             Using sf As New StringFormat()
                 sf.Alignment = StringAlignment.Center
                 sf.LineAlignment = StringAlignment.Center
-                e.Graphics.DrawString("NO DATA", Font, New SolidBrush(Color.Black), ClientRectangle, sf)
+                e.Graphics.DrawString("NO DATA", Font, Brushes.Black, ClientRectangle, sf)
             End Using
         End If
     End Sub

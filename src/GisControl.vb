@@ -295,19 +295,21 @@ Public Class GisControl
 
         Dim TextSolidBrush As New SolidBrush(Color.Black)
         Dim TextSolidBrush2 As New SolidBrush(Color.White)
+        Dim InfoFont As New Font("Microsoft Sans Serif", 8)
 
         If MyBase.ShapeFileCount <> 0 Then
-            e.Graphics.DrawString("© OpenStreetMap contributors", New Font("Microsoft Sans Serif", 8), TextSolidBrush2, 6, Me.Height - 18)
+            e.Graphics.DrawString("© OpenStreetMap contributors", InfoFont, TextSolidBrush2, 6, Me.Height - 18)
         End If
 
 
         ' Black text offset by 1 px is drawn first. White text drawn on top gives it a shadow.
-        e.Graphics.DrawString(MouseGISY, New Font("Microsoft Sans Serif", 8), TextSolidBrush, Me.Width - 160, Me.Height - 17)
-        e.Graphics.DrawString(MouseGISX, New Font("Microsoft Sans Serif", 8), TextSolidBrush, Me.Width - 80, Me.Height - 17)
+        e.Graphics.DrawString(MouseGISY, InfoFont, TextSolidBrush, Me.Width - 160, Me.Height - 17)
+        e.Graphics.DrawString(MouseGISX, InfoFont, TextSolidBrush, Me.Width - 80, Me.Height - 17)
 
-        e.Graphics.DrawString(MouseGISY, New Font("Microsoft Sans Serif", 8), TextSolidBrush2, Me.Width - 161, Me.Height - 18)
-        e.Graphics.DrawString(MouseGISX, New Font("Microsoft Sans Serif", 8), TextSolidBrush2, Me.Width - 81, Me.Height - 18)
+        e.Graphics.DrawString(MouseGISY, InfoFont, TextSolidBrush2, Me.Width - 161, Me.Height - 18)
+        e.Graphics.DrawString(MouseGISX, InfoFont, TextSolidBrush2, Me.Width - 81, Me.Height - 18)
 
+        InfoFont.Dispose()
         TextSolidBrush2.Dispose()
         TextSolidBrush.Dispose()
 
@@ -328,7 +330,7 @@ Public Class GisControl
             'draw line between local location and remote location
             Dim LocPixelCoord As Point = GisPointToPixelCoord(_LocPoint.Lon, _LocPoint.Lat)
             Dim LOVPen As New Pen(Color.FromArgb(160, Color.Black), 1)
-            If _DrawLocalRemoteLine Then
+            If _DrawLocalRemoteLine AndAlso _RemPoint IsNot Nothing Then
                 Dim RemPixelCoord As Point = GisPointToPixelCoord(RemPoint.Lon, RemPoint.Lat)
                 g.DrawLine(LOVPen, LocPixelCoord, RemPixelCoord)
             End If
@@ -340,7 +342,7 @@ Public Class GisControl
             End If
 
 #Region "Draw Remote Point"
-            DrawRemotePoint(g)
+            If _RemPoint IsNot Nothing Then DrawRemotePoint(g)
 #End Region
 
 #Region "Draw Remote Persistence"
@@ -368,6 +370,7 @@ Public Class GisControl
             DrawOtherPoints(g)
 
         End If
+        g.Dispose()
 
     End Sub
     Private Sub _RemPoint_LatLonChanging() Handles _RemPoint.LatLonChanging
@@ -378,9 +381,9 @@ Public Class GisControl
                 RemotePersistencePoints(i) = RemotePersistencePoints(i - 1)
             Next
             ' After the shift, slot 0 still holds the previous head. A new sample is stored only
-            ' when both latitude and longitude differ from it. When both are equal, the head is
+            ' when latitude or longitude differs from it. When both are equal, the head is
             ' zeroed so the same position is not kept twice.
-            If Not _RemPoint.Lat = RemotePersistencePoints(0).Latitude And Not _RemPoint.Lon = RemotePersistencePoints(0).Longitude Then
+            If Not _RemPoint.Lat = RemotePersistencePoints(0).Latitude Or Not _RemPoint.Lon = RemotePersistencePoints(0).Longitude Then
                 RemotePersistencePoints(0).Latitude = _RemPoint.Lat
                 RemotePersistencePoints(0).Longitude = _RemPoint.Lon
             ElseIf _RemPoint.Lat = RemotePersistencePoints(0).Latitude And _RemPoint.Lon = RemotePersistencePoints(0).Longitude Then
@@ -395,9 +398,9 @@ Public Class GisControl
             For i As Integer = LocalPersistencePoints.Length - 1 To 1 Step -1
                 LocalPersistencePoints(i) = LocalPersistencePoints(i - 1)
             Next
-            ' Same rule as the remote track: both coordinates must differ from the previous head,
+            ' Same rule as the remote track: either coordinate must differ from the previous head,
             ' and an exact repeat is zeroed.
-            If Not _LocPoint.Lat = LocalPersistencePoints(0).Latitude And Not _LocPoint.Lon = LocalPersistencePoints(0).Longitude Then
+            If Not _LocPoint.Lat = LocalPersistencePoints(0).Latitude Or Not _LocPoint.Lon = LocalPersistencePoints(0).Longitude Then
                 LocalPersistencePoints(0).Latitude = _LocPoint.Lat
                 LocalPersistencePoints(0).Longitude = _LocPoint.Lon
             ElseIf _LocPoint.Lat = LocalPersistencePoints(0).Latitude And _LocPoint.Lon = LocalPersistencePoints(0).Longitude Then
@@ -575,11 +578,11 @@ Public Class GisControl
 
         Dim DeltaX As Double = GisUpperLeft_X_Rad - GisBottomRight_X_Rad
 
-        ' Central angle between the two view corners, computed as atan(sqrt(...) / (...)), the
+        ' Central angle between the two view corners, computed as atan2(sqrt(...), (...)), the
         ' Vincenty form of the great-circle angle. DeltaX is the longitude difference in radians.
-        Dim CentralAngle As Double = Math.Atan(Math.Sqrt(((Math.Cos(GisUpperLeft_Y_Rad) * Math.Sin(DeltaX)) ^ 2) + _
+        Dim CentralAngle As Double = Math.Atan2(Math.Sqrt(((Math.Cos(GisUpperLeft_Y_Rad) * Math.Sin(DeltaX)) ^ 2) + _
                                                          ((Math.Cos(GisBottomRight_Y_Rad) * Math.Sin(GisUpperLeft_Y_Rad) _
-                                                         - Math.Sin(GisBottomRight_Y_Rad) * Math.Cos(GisUpperLeft_Y_Rad) * Math.Cos(DeltaX)) ^ 2)) / _
+                                                         - Math.Sin(GisBottomRight_Y_Rad) * Math.Cos(GisUpperLeft_Y_Rad) * Math.Cos(DeltaX)) ^ 2)), _
                                                          (Math.Sin(GisBottomRight_Y_Rad) * Math.Sin(GisUpperLeft_Y_Rad) _
                                                          + Math.Cos(GisBottomRight_Y_Rad) * Math.Cos(GisUpperLeft_Y_Rad) * Math.Cos(DeltaX)))
 
@@ -613,6 +616,8 @@ Public Class GisControl
             g.DrawImage(bm, ScreenRemPoint.X - CInt(ImageWidth / 2), _
                 ScreenRemPoint.Y - CInt(ImageHeight / 2), ImageWidth, ImageHeight)
             gr_dest.Dispose()
+            tmat.Dispose()
+            bm.Dispose()
         Else
             g.DrawImage(_RemPoint.Image.Image, ScreenRemPoint.X - CInt(ImageWidth / 2), ScreenRemPoint.Y - CInt(ImageHeight / 2), ImageWidth, ImageHeight)
         End If
@@ -640,6 +645,8 @@ Public Class GisControl
             g.DrawImage(bm, ScreenLocPoint.X - CInt(ImageWidth / 2), _
                 ScreenLocPoint.Y - CInt(ImageHeight / 2), ImageWidth, ImageHeight)
             gr_dest.Dispose()
+            tmat.Dispose()
+            bm.Dispose()
 
         Else
             g.DrawImage(_LocPoint.Image.Image, ScreenLocPoint.X - CInt(ImageWidth / 2), ScreenLocPoint.Y - CInt(ImageHeight / 2), ImageWidth, ImageHeight)
@@ -654,10 +661,10 @@ Public Class GisControl
     Private Sub DrawRemotePersistence(ByVal g As Graphics)
 
         For i As Integer = 0 To RemotePersistencePoints.Length - 1
-            ' A zero coordinate marks an empty slot. Entries at the current position are skipped
+            ' A zero coordinate pair marks an empty slot. Entries at the current position are skipped
             ' so the track mark is not drawn under the icon.
-            If Not RemotePersistencePoints(i).Latitude = 0 And Not RemotePersistencePoints(i).Longitude = 0 _
-                And Not RemotePersistencePoints(i).Latitude = _RemPoint.Lat And Not RemotePersistencePoints(i).Longitude = _RemPoint.Lon Then
+            If Not (RemotePersistencePoints(i).Latitude = 0 And RemotePersistencePoints(i).Longitude = 0) _
+                And Not (RemotePersistencePoints(i).Latitude = _RemPoint.Lat And RemotePersistencePoints(i).Longitude = _RemPoint.Lon) Then
                 DrawPersistencePoint(g, RemotePersistencePoints(i))
             End If
         Next
@@ -704,7 +711,9 @@ Public Class GisControl
     Private Sub DrawLOV(ByVal g As Graphics)
 
         If Not _LineOfView Is Nothing Then
-            g.DrawCurve(New Pen(_LineOfView.LineColor), _LineOfView.Points)
+            Using LinePen As New Pen(_LineOfView.LineColor)
+                g.DrawCurve(LinePen, _LineOfView.Points)
+            End Using
         End If
 
     End Sub

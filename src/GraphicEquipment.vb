@@ -324,6 +324,7 @@ Public Class GraphicEquipment
         End If
 
         pen.Dispose()
+        sf.Dispose()
 
         ' Releases the LED bitmap fetched from My.Resources for this paint.
         st.Dispose()

@@ -51,14 +51,17 @@ Public Class GraphicEquipmentCollection
 
     Public Sub Remove(ByVal index As Integer)
         ' Raised while the device is still in the list and its refresh thread is still running.
-        RaiseEvent EquipmentRemoving(Me.List(index))
-        Me(index).StopRefreshThread()
+        Dim equipment As GraphicEquipment = Me(index)
+        RaiseEvent EquipmentRemoving(equipment)
+        equipment.StopRefreshThread()
         ' Waits for the refresh cycle to finish. DoEvents keeps the window responsive, and the
         ' wait has no timeout.
-        Do While Me(index).Refreshing
+        Do While equipment.Refreshing
             Application.DoEvents()
         Loop
-        Me.List.RemoveAt(index)
+        RemoveHandler equipment.NewIPChanged, AddressOf OnItemNewIPChanged
+        RemoveHandler equipment.LedStateChanged, AddressOf OnLedStateChanged
+        If Me.List.Contains(equipment) Then Me.List.Remove(equipment)
         RaiseEvent EquipmentRemoved()
     End Sub
 
@@ -82,6 +85,10 @@ Public Class GraphicEquipmentCollection
                 Application.DoEvents()
             Loop
         Next
+        For Each equipmnt As GraphicEquipment In Me.InnerList
+            RemoveHandler equipmnt.NewIPChanged, AddressOf OnItemNewIPChanged
+            RemoveHandler equipmnt.LedStateChanged, AddressOf OnLedStateChanged
+        Next
         Me.List.Clear()
         RaiseEvent Cleared()
     End Sub
@@ -101,11 +108,11 @@ Public Class GraphicEquipmentCollection
         Return Me.InnerList.Contains(equipment)
     End Function
 
-    Private Sub OnItemNewIPChanged(ByVal sender As GraphicEquipment)
+    Private Sub OnItemNewIPChanged(ByVal sender As IGraphicEquipment)
         RaiseEvent NewIPChanged(sender)
     End Sub
 
-    Private Sub OnLedStateChanged(sender As GraphicEquipment)
+    Private Sub OnLedStateChanged(sender As IGraphicEquipment)
         RaiseEvent LedStateChanged(sender)
     End Sub
 

@@ -115,11 +115,21 @@ Partial Public Class GraphicMainframe
         Dim fileContents As String = ""
 
         ' Chr maps each byte to one character, so the "menu2" check works on the raw bytes without
-        ' text decoding. A missing Permissions.txt throws here, and this method has no handler for
-        ' it.
-        For Each b In IO.File.ReadAllBytes(GetAppDataFolder() & "\tmp\" & AssociatedFrame.IpAddress & "\Permissions.txt")
-            fileContents = fileContents & Chr(b)
-        Next
+        ' text decoding. A missing Permissions.txt throws here, and the restore ends with a
+        ' message.
+        Try
+            For Each b In IO.File.ReadAllBytes(GetAppDataFolder() & "\tmp\" & AssociatedFrame.IpAddress & "\Permissions.txt")
+                fileContents = fileContents & Chr(b)
+            Next
+        Catch ex As Exception
+            If RestoreParameters.OwnerForm IsNot Nothing Then
+                CloseForm(ff)
+            End If
+            CMessageBox.Show("Error reading backup file: " & ex.Message, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            _RestoreResult = False
+            _Restoring = False
+            Exit Sub
+        End Try
 
         ' The backup is rejected before any session is opened, so the frame is not touched.
         If fileContents.Contains("menu2") Then 'Backup se contiene già grafici del menu2
@@ -217,8 +227,9 @@ Partial Public Class GraphicMainframe
 
             ' Only an MFR/2 backup onto an MFR/1 frame is refused. This exit runs after ff is
             ' closed and before ff1 exists, so there is no dialog to close.
-            If sMfrModel.Contains("MFR/2") And AssociatedFrame.MainBoard.BoardName.Contains("MFR/1") Then
+            If sMfrModel IsNot Nothing AndAlso sMfrModel.Contains("MFR/2") And AssociatedFrame.MainBoard.BoardName.Contains("MFR/1") Then
                 CMessageBox.Show("Is not possible to performe a restore process of an EK-MFR/1 frame with a backup file from EK-MFR/2 frame.", GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                DoRebootAsync(RestoreParameters.OwnerForm)
                 _RestoreResult = False
                 _Restoring = False
                 Exit Sub
@@ -378,7 +389,7 @@ l1:
                     AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Write("reboot", -1)
                 End If
             Catch ex As Exception
-                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
                     Continue Do
                 Else
                     If OwnerForm IsNot Nothing Then
@@ -403,7 +414,7 @@ pr1:
             Try
                 ProbeFrame(AssociatedFrame, False)
                 If iCnt > 6 Then
-                    If MsgBox("Reboot command not understood from server.", MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
+                    If MsgBox("Reboot command not understood from server.", MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel Or MsgBoxStyle.DefaultButton1) = MsgBoxResult.Retry Then
                         ' Jumping back to l1 re-enters the Do, so the Dim below runs again and
                         ' iCnt restarts from 0 for the resent command.
                         GoTo l1
@@ -587,10 +598,10 @@ prt:
         If MouseOverArrow Then
 
             If Not bConnecting Then
-                If PointToScreen(New Point(Me.Right, 0)).X < My.Computer.Screen.WorkingArea.Width Then
-                    cmsMenu.Show(PointToScreen(New Point(Me.Right, 0)))
+                If PointToScreen(New Point(Me.Width, 0)).X < My.Computer.Screen.WorkingArea.Width Then
+                    cmsMenu.Show(PointToScreen(New Point(Me.Width, 0)))
                 Else
-                    cmsMenu.Show(PointToScreen(New Point(ArrowRect.X - cmsMenu.Width, Me.Top)))
+                    cmsMenu.Show(PointToScreen(New Point(ArrowRect.X - cmsMenu.Width, 0)))
 
                 End If
             End If

@@ -98,7 +98,7 @@ Partial Public Class GraphicMainframe
                                 ' The ninth dot-separated OID component, minus 2, is the board
                                 ' location. For example, an OID whose ninth field is 5 maps to
                                 ' location 3. An OID with fewer than nine components throws here,
-                                ' and the outer Catch then returns whatever returnedValue holds.
+                                ' and the outer Catch then returns "Nothing" if no state was set.
                                 Dim BoardIndex As Mainframe.Board.BoardLocation = CType(CInt(Item.OID.Split("."c)(8)) - 2,
                                                                    Mainframe.Board.BoardLocation)
                                 If BoardIndex <> Mainframe.Board.BoardLocation.card_Main Then
@@ -271,7 +271,8 @@ Partial Public Class GraphicMainframe
             If IsFirstRefresh Then IsFirstRefresh = False
 
         Catch ex As Exception
-
+            If returnedValue Is Nothing Then returnedValue = "Nothing"
+            IsFirstRefresh = False
         End Try
         Return returnedValue
     End Function
@@ -330,7 +331,7 @@ Partial Public Class GraphicMainframe
         ' is moved left by the control width plus the dialog width. For example, with X at 1500, a
         ' dialog 400 wide, a control 200 wide and the screen edge at 1800, 1900 overflows and Left
         ' becomes 900.
-        Dim ScreenPointHoriz As Integer = Me.PointToScreen(New Point(Me.Right, 0)).X + dlgCurrentAlarmList.Width
+        Dim ScreenPointHoriz As Integer = Me.PointToScreen(New Point(Me.Width, 0)).X + dlgCurrentAlarmList.Width
         If ScreenPointHoriz <= My.Computer.Screen.WorkingArea.Right Then
             Left = ScreenPointHoriz - dlgCurrentAlarmList.Width
         Else
@@ -339,7 +340,7 @@ Partial Public Class GraphicMainframe
 
         ' Same rule vertically: if the dialog would overflow the bottom, it is shifted up by the
         ' dialog height less the site height.
-        Dim ScreenPointVertical As Integer = Me.PointToScreen(New Point(0, Me.Top)).Y + dlgCurrentAlarmList.Height
+        Dim ScreenPointVertical As Integer = Me.PointToScreen(New Point(0, 0)).Y + dlgCurrentAlarmList.Height
         If ScreenPointVertical <= My.Computer.Screen.WorkingArea.Bottom Then
             Top = ScreenPointVertical - dlgCurrentAlarmList.Height
         Else
@@ -534,14 +535,14 @@ Partial Public Class GraphicMainframe
         Dim Left As Integer
         Dim Top As Integer
 
-        Dim ScreenPointHoriz As Integer = Me.PointToScreen(New Point(Me.Right, 0)).X + dlgPing.Width
+        Dim ScreenPointHoriz As Integer = Me.PointToScreen(New Point(Me.Width, 0)).X + dlgPing.Width
         If ScreenPointHoriz <= My.Computer.Screen.WorkingArea.Right Then
             Left = ScreenPointHoriz - dlgPing.Width
         Else
             Left = ScreenPointHoriz - dlgPing.Width - (Me.Width) - dlgPing.Width
         End If
 
-        Dim ScreenPointVertical As Integer = Me.PointToScreen(New Point(0, Me.Top)).Y + dlgPing.Height
+        Dim ScreenPointVertical As Integer = Me.PointToScreen(New Point(0, 0)).Y + dlgPing.Height
         If ScreenPointVertical <= My.Computer.Screen.WorkingArea.Bottom Then
             Top = ScreenPointVertical - dlgPing.Height
         Else

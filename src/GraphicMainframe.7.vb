@@ -106,6 +106,7 @@ Partial Public Class GraphicMainframe
         Dim flag As Boolean
         Dim dlg As dlgStatus
         ' Each pass runs a new "ps", so the loop lasts as long as the command runs.
+        Try
         Do
             flag = False
             For Each p As ProcessStatus In GetProcessStatus(TelnetSession)
@@ -126,6 +127,7 @@ Partial Public Class GraphicMainframe
                 End If
             Next
         Loop Until flag = False
+        Finally
 
         ' The caller's dialog is shown again only if it was hidden for the status dialog.
         If dlg IsNot Nothing Then
@@ -137,6 +139,7 @@ Partial Public Class GraphicMainframe
         Try
             TelnetSession.Disconnect()
         Catch ex As Exception
+        End Try
         End Try
     End Sub
 

@@ -153,7 +153,9 @@ Public Class GraphicPanel
                 ' The bitmap takes this control's size, not the panel's, and shapes are drawn at
                 ' their Bounds inside the panel, so any part outside that area is lost.
                 Dim bmp As New Bitmap(Width, Height)
-                Graphics.FromImage(bmp).Clear(pnl.BackColor)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(pnl.BackColor)
+                End Using
 
                 ' The shapes must be drawn into the bitmap before the loop below removes and
                 ' disposes them.

@@ -123,12 +123,12 @@ Public Class GraphicThirdPartsEquipment
         ' area's width. Otherwise it opens to the left of the arrow.
         If MouseOverArrow Then
             'Show the context menu with custom position.
-            If PointToScreen(New Point(Me.Right, 0)).X < My.Computer.Screen.WorkingArea.Width Then
+            If PointToScreen(New Point(Me.Width, 0)).X < My.Computer.Screen.WorkingArea.Width Then
                 'Show the context menu on the right.
-                cmsMenu.Show(PointToScreen(New Point(Me.Right, 0)))
+                cmsMenu.Show(PointToScreen(New Point(Me.Width, 0)))
             Else
                 'Show the context menu on the left.
-                cmsMenu.Show(PointToScreen(New Point(ArrowRect.X - cmsMenu.Width, Me.Top)))
+                cmsMenu.Show(PointToScreen(New Point(ArrowRect.X - cmsMenu.Width, 0)))
             End If
         End If
     End Sub
@@ -193,7 +193,7 @@ Public Class GraphicThirdPartsEquipment
             End While
 
             'Show an indication if the timeout limit was exceeded.
-            If SnmpFaultCount = _AllowedSnmpFault Then
+            If SnmpFaultCount >= _AllowedSnmpFault Then
                 'The limit was exceeded -> show the offline indication.
                 If _OfflineAsAlarm Then
                     BackColor = "Red Offline"
@@ -401,14 +401,14 @@ CheckBackColor:
         ' Suppose the right edge maps to screen X 900, the dialog is 300 wide and the working area
         ' ends at 1280. Then 1200 fits and the dialog opens at X 900. At X 1100 it does not fit,
         ' and with a 200 wide control the dialog moves to 1400 - 300 - 200 - 300 = 600.
-        Dim RightSpace As Integer = PointToScreen(New Point(Me.Right, 0)).X + dlgPing.Width
+        Dim RightSpace As Integer = PointToScreen(New Point(Me.Width, 0)).X + dlgPing.Width
         If RightSpace <= My.Computer.Screen.WorkingArea.Right Then
             pingX = RightSpace - dlgPing.Width
         Else
             pingX = RightSpace - dlgPing.Width - Me.Width - dlgPing.Width
         End If
 
-        Dim BottomSpace As Integer = PointToScreen(New Point(0, Me.Top)).Y + dlgPing.Height
+        Dim BottomSpace As Integer = PointToScreen(New Point(0, 0)).Y + dlgPing.Height
         If BottomSpace <= My.Computer.Screen.WorkingArea.Bottom Then
             pingY = BottomSpace - dlgPing.Height
         Else
@@ -429,14 +429,14 @@ CheckBackColor:
         Dim curY As Integer
 
         ' Same placement rules as the ping dialog.
-        Dim RightSpace As Integer = PointToScreen(New Point(Me.Right, 0)).X + dlgCurrentAlarmList.Width
+        Dim RightSpace As Integer = PointToScreen(New Point(Me.Width, 0)).X + dlgCurrentAlarmList.Width
         If RightSpace <= My.Computer.Screen.WorkingArea.Right Then
             curX = RightSpace - dlgCurrentAlarmList.Width
         Else
             curX = RightSpace - dlgCurrentAlarmList.Width - Me.Width - dlgCurrentAlarmList.Width
         End If
 
-        Dim BottomSpace As Integer = PointToScreen(New Point(0, Me.Top)).Y + dlgCurrentAlarmList.Height
+        Dim BottomSpace As Integer = PointToScreen(New Point(0, 0)).Y + dlgCurrentAlarmList.Height
         If BottomSpace <= My.Computer.Screen.WorkingArea.Bottom Then
             curY = BottomSpace - dlgCurrentAlarmList.Height
         Else

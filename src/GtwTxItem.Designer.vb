@@ -107,8 +107,8 @@ Partial Class GtwTxItem
         '
         Me.nudFrequencyOffset.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.nudFrequencyOffset.Location = New System.Drawing.Point(559, 2)
-        Me.nudFrequencyOffset.Maximum = New Decimal(New Integer() {8388608, 0, 0, 0})
-        Me.nudFrequencyOffset.Minimum = New Decimal(New Integer() {8388607, 0, 0, -2147483648})
+        Me.nudFrequencyOffset.Maximum = New Decimal(New Integer() {8388607, 0, 0, 0})
+        Me.nudFrequencyOffset.Minimum = New Decimal(New Integer() {8388608, 0, 0, -2147483648})
         Me.nudFrequencyOffset.Name = "nudFrequencyOffset"
         Me.nudFrequencyOffset.Size = New System.Drawing.Size(68, 20)
         Me.nudFrequencyOffset.TabIndex = 37

@@ -220,7 +220,7 @@ Public Class HCT4Panel
             Next
 
             Dim statusDlg As New dlgStatus
-            statusDlg.Location = Me.PointToScreen(Me.Location) + New Point((Me.Width - statusDlg.Width) / 2, (Me.Height - statusDlg.Height) / 2)
+            statusDlg.Location = Me.PointToScreen(New Point(0, 0)) + New Point((Me.Width - statusDlg.Width) / 2, (Me.Height - statusDlg.Height) / 2)
             statusDlg.pct.Visible = True
             statusDlg.pBar.Value = 0
             statusDlg.pBar.Visible = True
@@ -295,10 +295,15 @@ Public Class HCT4Panel
                 statusDlg.Close()
                 Dim mapInfoCouriesSF As EGIS.ShapeFileLib.ShapeFile
                 ParentSlotPanel.ParentManager.Activate()
-                Dim mapCountryPath As String = Me.GisFolder + My.Computer.FileSystem.GetName(openDlg.FileName).Replace(".map", "").ToLower
-                mapInfoCouriesSF = New EGIS.ShapeFileLib.ShapeFile(mapCountryPath & "\land.shp")
-                ExtentList.Add(New KeyValuePair(Of RectangleF, String)(mapInfoCouriesSF.GetActualExtent(), mapCountryPath))
-                SetShapes()
+                Try
+                    Dim mapCountryPath As String = Me.GisFolder + My.Computer.FileSystem.GetName(openDlg.FileName).Replace(".map", "").ToLower
+                    mapInfoCouriesSF = New EGIS.ShapeFileLib.ShapeFile(mapCountryPath & "\land.shp")
+                    ExtentList.RemoveAll(Function(extent) String.Equals(extent.Value, mapCountryPath, StringComparison.OrdinalIgnoreCase))
+                    ExtentList.Add(New KeyValuePair(Of RectangleF, String)(mapInfoCouriesSF.GetActualExtent(), mapCountryPath))
+                    SetShapes()
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                End Try
             End If
 
             ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
@@ -955,6 +960,7 @@ Public Class HCT4Panel
 
         Dim filePath As String = fileName
         Dim SRTM_Fileobj As System.IO.FileStream = System.IO.File.OpenRead(filePath)
+        Try
         ' Samples per side of a square tile of 2-byte values. A 2,884,802-byte file gives 1201.
         Dim array_limit As Integer = Math.Sqrt((SRTM_Fileobj.Length / 2))
 
@@ -1235,11 +1241,15 @@ Public Class HCT4Panel
                     profileList.Clear()
                     Return profileList.ToArray
                 End If
+                SRTM_Fileobj.Close()
                 SRTM_Fileobj = System.IO.File.OpenRead(filePath)
             End If
         Loop
 
         Return profileList.ToArray
+        Finally
+            SRTM_Fileobj.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -1386,6 +1396,8 @@ Public Class HCT4Panel
                 End If
             End If
         Next
+
+        LoadImages()
 
         tstbMapOpacity.Value = mapOpacity
         ' Reception left on at the last save starts again.

@@ -6,6 +6,10 @@ Public Class HeadPanel
     Private FreezeRefresh As Boolean
     Private LastSnmpSetDate As Date
     ''' <summary>
+    ''' Knob values held back by the rate limit, sent when the freeze ends.
+    ''' </summary>
+    Private PendingSets As New Dictionary(Of String, Double)
+    ''' <summary>
     ''' Minimum gap between device sets, shared by all four knobs.
     ''' </summary>
     Private SnmpInterval As TimeSpan = TimeSpan.FromMilliseconds(800)
@@ -55,6 +59,9 @@ Public Class HeadPanel
         If LastSnmpSetDate + SnmpInterval < Now Then
             LastSnmpSetDate = Now
             board.Variables("Azimuth").Set(knbPan.Value, False)
+            PendingSets.Remove("Azimuth")
+        Else
+            PendingSets("Azimuth") = knbPan.Value
         End If
     End Sub
 
@@ -68,6 +75,9 @@ Public Class HeadPanel
         If LastSnmpSetDate + SnmpInterval < Now Then
             LastSnmpSetDate = Now
             board.Variables("Elevation").Set(knbTilt.Value, False)
+            PendingSets.Remove("Elevation")
+        Else
+            PendingSets("Elevation") = knbTilt.Value
         End If
     End Sub
 
@@ -81,6 +91,9 @@ Public Class HeadPanel
         If LastSnmpSetDate + SnmpInterval < Now Then
             LastSnmpSetDate = Now
             board.Variables("Azimuth Ofs").Set(knbPanOffset.Value, False)
+            PendingSets.Remove("Azimuth Ofs")
+        Else
+            PendingSets("Azimuth Ofs") = knbPanOffset.Value
         End If
     End Sub
 
@@ -94,12 +107,20 @@ Public Class HeadPanel
         If LastSnmpSetDate + SnmpInterval < Now Then
             LastSnmpSetDate = Now
             board.Variables("Elevation Ofs").Set(knbTiltOffset.Value, False)
+            PendingSets.Remove("Elevation Ofs")
+        Else
+            PendingSets("Elevation Ofs") = knbTiltOffset.Value
         End If
     End Sub
 
     Private Sub tmrFreeze_Tick(sender As System.Object, e As System.EventArgs) Handles tmrFreeze.Tick
         ' Stopped here so the timer fires once per freeze.
         tmrFreeze.Stop()
+        For Each kv As KeyValuePair(Of String, Double) In PendingSets
+            board.Variables(kv.Key).Set(kv.Value, False)
+        Next
+        If PendingSets.Count > 0 Then LastSnmpSetDate = Now
+        PendingSets.Clear()
         FreezeRefresh = False
     End Sub
 

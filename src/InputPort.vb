@@ -144,4 +144,9 @@ Public Class InputPort
         AnnulusPen.Dispose()
     End Sub
 
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then ToolTip.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
 End Class

@@ -200,7 +200,7 @@ Public Class LocalPanel
 					Me.lblTiltOffset.Cursor = Cursors.Default
 			End Select
 			' The jog and offset panel is hidden for the mode strings listed here.
-			Me.pnlPanTiltController.Visible = mode <> "Na" AndAlso mode <> "Off" AndAlso mode <> "Park"
+			Me.pnlPanTiltController.Visible = mode <> "Na" AndAlso mode <> "Off" AndAlso mode <> "Parking"
 			Internal = False
 		End If
 

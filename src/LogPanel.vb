@@ -74,7 +74,7 @@ Public Class LogPanel
     Public Sub AddLog(ByVal mfr As GraphicMainframe)
         'Create the waiting dialog ---------------------------------------------------
 
-        Dim pt As Point = Me.PointToScreen(Me.Location)
+        Dim pt As Point = Me.PointToScreen(New Point(0, 0))
         Me.dlgDownloadLog = New dlgDownloadLog
         Me.dlgDownloadLog.Text = mfr.GraphProperties.Label & " - " & mfr.GraphProperties.ParentSite.OneLineSiteName
         Me.dlgDownloadLog.Left = pt.X + (Me.Width - Me.dlgDownloadLog.Width) / 2
@@ -158,7 +158,7 @@ Public Class LogPanel
                 Catch ex As Exception
                     Me.Enabled = True
                     Me.dlgDownloadLog.Close()
-                    Throw New System.Exception("Error requesting current date to " & ip & ": " & bgwMessage)
+                    Throw New System.Exception("Error requesting current date to " & ip & ": " & ex.Message)
                 End Try
             Else
                 Try
@@ -171,11 +171,11 @@ Public Class LogPanel
                     Me.Enabled = True
                     Me.dlgDownloadLog.Close()
                     mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
-                    Throw New System.Exception("Error requesting current date to " & ip & ": " & bgwMessage)
+                    Throw New System.Exception("Error requesting current date to " & ip & ": " & ex.Message)
                 End Try
             End If
 
-            If currentDate.Length > 0 Then
+            If currentDate IsNot Nothing Then
 
                 If DateTime.TryParseExact(currentDate.Trim, "ddd MMM dd HH:mm:ss UTC yyyy", New System.Globalization.CultureInfo("en-US"), Globalization.DateTimeStyles.None, currentDateCheck) OrElse
                         DateTime.TryParseExact(currentDate, "ddd MMM  d HH:mm:ss UTC yyyy", New System.Globalization.CultureInfo("en-US"), Globalization.DateTimeStyles.None, currentDateCheck) Then
@@ -323,7 +323,7 @@ Public Class LogPanel
                 Catch ex As Exception
                     Me.Enabled = True
                     Me.dlgDownloadLog.Close()
-                    Throw New System.Exception("Error requesting current date to " & ip & ": " & bgwMessage)
+                    Throw New System.Exception("Error requesting current date to " & ip & ": " & ex.Message)
                 End Try
             Else
                 Try
@@ -336,11 +336,11 @@ Public Class LogPanel
                     Me.Enabled = True
                     Me.dlgDownloadLog.Close()
                     mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
-                    Throw New System.Exception("Error requesting current date to " & ip & ": " & bgwMessage)
+                    Throw New System.Exception("Error requesting current date to " & ip & ": " & ex.Message)
                 End Try
             End If
 
-            If currentDate.Length > 0 Then
+            If currentDate IsNot Nothing Then
 
 
                 If DateTime.TryParseExact(currentDate.Trim, "ddd MMM dd HH:mm:ss UTC yyyy", New System.Globalization.CultureInfo("en-US"), Globalization.DateTimeStyles.None, currentDateCheck) OrElse
@@ -440,6 +440,7 @@ Public Class LogPanel
     End Sub
 
     Private Sub tsbRefreshAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbRefreshAll.Click
+        Try
         Me.RefreshLog(0, tsbRefresh.Tag.Mfr)
 
         For i As Integer = 11 To ToolStrip1.Items.Count - 1
@@ -449,6 +450,9 @@ Public Class LogPanel
                 End With
             End If
         Next
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
     Private Sub tsbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
@@ -698,7 +702,7 @@ Public Class LogPanel
                                     Me.SetVisible(Me.dlgDownloadLog.pBar, True)
                                     Me.SetVisible(Me.dlgDownloadLog.btnStop, True)
                                 Else
-                                    Me.SetValue(Me.dlgDownloadLog.pBar, lastPctFinished)
+                                    Me.SetValue(Me.dlgDownloadLog.pBar, pctFinished)
                                 End If
                                 Me.SetText(Me.dlgDownloadLog.lbl2, eventIndex & "/" & eventCount)
                                 Application.DoEvents()

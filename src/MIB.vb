@@ -11,12 +11,12 @@ Module MIB
         ' The module name is the file name without its extension, spaces turned into hyphens,
         ' upper-cased: "my mibs.txt" gives "MY-MIBS-MIB". Replace drops every occurrence of the
         ' extension text, not only the trailing one.
-        sw.WriteLine(info.Name.Replace(info.Extension, "").Replace(" ", "-").ToUpper & "-MIB DEFINITIONS ::= BEGIN")
+        sw.WriteLine(If(info.Extension.Length > 0, info.Name.Replace(info.Extension, ""), info.Name).Replace(" ", "-").ToUpper & "-MIB DEFINITIONS ::= BEGIN")
         sw.WriteLine()
 
-        sw.WriteLine(vbTab & "IMPORTS enterprises FROM SNMPv2-SMI")
-        sw.WriteLine(vbTab & vbTab & "OBJECT-IDENTITY FROM RFC-1212")
-        sw.WriteLine(vbTab & vbTab & "OBJECT-TYPE FROM RFC-1212;")
+        sw.WriteLine(vbTab & "IMPORTS enterprises,")
+        sw.WriteLine(vbTab & vbTab & "OBJECT-IDENTITY,")
+        sw.WriteLine(vbTab & vbTab & "OBJECT-TYPE FROM SNMPv2-SMI;")
         sw.WriteLine()
 
         sw.WriteLine(vbTab & "ekRoot OBJECT IDENTIFIER ::= { enterprises 19222 }")
@@ -33,11 +33,11 @@ Module MIB
     Public Sub AddHeader(ByVal filePath As String)
         sw = New IO.StreamWriter(filePath)
         Dim info As New IO.FileInfo(filePath)
-        sw.WriteLine(info.Name.Replace(info.Extension, "").Replace(" ", "-").ToUpper & "-MIB DEFINITIONS ::= BEGIN")
+        sw.WriteLine(If(info.Extension.Length > 0, info.Name.Replace(info.Extension, ""), info.Name).Replace(" ", "-").ToUpper & "-MIB DEFINITIONS ::= BEGIN")
         sw.WriteLine()
 
-        sw.WriteLine(vbTab & "IMPORTS enterprises FROM SNMPv2-SMI")
-        sw.WriteLine(vbTab & vbTab & "OBJECT-TYPE FROM RFC-1212")
+        sw.WriteLine(vbTab & "IMPORTS enterprises,")
+        sw.WriteLine(vbTab & vbTab & "OBJECT-TYPE FROM SNMPv2-SMI")
         sw.WriteLine(vbTab & vbTab & "mainframe,")
         sw.WriteLine(vbTab & vbTab & "slot0,")
         sw.WriteLine(vbTab & vbTab & "slot1,")

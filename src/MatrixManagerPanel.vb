@@ -94,7 +94,7 @@ Public Class MatrixManagerPanel
         Me.AutoScroll = False
         Dim lines() As String
 
-        Dim pt As Point = Me.PointToScreen(Me.Location)
+        Dim pt As Point = Me.PointToScreen(Point.Empty)
 
 
         If ShowUI = True And Not NewSlots Is Nothing Then
@@ -127,6 +127,7 @@ Public Class MatrixManagerPanel
                         Continue Do
                     Else
                         dlg.Close()
+                        CloseButton.Enable(_ParentManager)
                         _ParentManager.EnableMenu()
                         Me.Enabled = True
                         Me.Cursor = Cursors.Default
@@ -186,6 +187,7 @@ Public Class MatrixManagerPanel
             s = Nothing
         Next
         Slots.Clear()
+        FpgaRevs.Clear()
         Expo1.Visible = False
         Expo1.VisiblePorts = EXPO.PortVisible.None
 
@@ -557,7 +559,11 @@ Public Class MatrixManagerPanel
     Private Sub tsbUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUpload.Click
 
         Dim mx() As String = BuildMatrix()
-        Upload(mx, False, True)
+        Try
+            Upload(mx, False, True)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         For i As Integer = 0 To 5
             If ManualRefs(i) = True Then
                 Download(True, ManualRefs)
@@ -622,7 +628,7 @@ Public Class MatrixManagerPanel
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             s = My.Computer.FileSystem.GetName(OpenFileDialog1.FileName)
 
-            If (My.Computer.FileSystem.FileExists(Application.StartupPath & "\MfrManager\Matrix Manager\Board Defs\" & s) = False) OrElse (MsgBox("The file " & s & " already exists. Overwrite it?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) <> MsgBoxResult.No) Then
+            If (My.Computer.FileSystem.FileExists(Application.StartupPath & "\MfrManager\Matrix Manager\Board Defs\" & s) = False) OrElse (MsgBox("The file " & s & " already exists. Overwrite it?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.No) Then
 
                 My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, Application.StartupPath & "\MfrManager\Matrix Manager\Board Defs\" & s, True)
                 LoadManageableBoards()
@@ -954,8 +960,12 @@ Public Class MatrixManagerPanel
 
                     Dim fs1 As IO.FileStream = File.Open(filetoload, IO.FileMode.Open)
                     Dim bin As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                    Dim brd As BoardDef = CType(bin.Deserialize(fs1), BoardDef)
-                    fs1.Close()
+                    Dim brd As BoardDef
+                    Try
+                        brd = CType(bin.Deserialize(fs1), BoardDef)
+                    Finally
+                        fs1.Close()
+                    End Try
 
                     Dim outCount As Integer = 0, inCount As Integer = 0
 
@@ -1189,7 +1199,7 @@ Public Class MatrixManagerPanel
         dlgStatus.lbl.Text = "Building routing file ..."
         dlgStatus.pct.Image = My.Resources.wait
 
-        Dim pt As Point = Me.PointToScreen(Me.Location)
+        Dim pt As Point = Me.PointToScreen(Point.Empty)
         dlgStatus.Left = pt.X + (Me.Width - dlgStatus.Width) / 2
         dlgStatus.Top = pt.Y + (Me.Height - dlgStatus.Height) / 2
         dlgStatus.Show(Me)
@@ -1302,10 +1312,12 @@ Public Class MatrixManagerPanel
 
         CloseButton.Disable(_ParentManager)
 
+        Dim uploadErr As Exception = Nothing
         Try
             _ParentManager.ParentMainframe.AssociatedFrame.UploadData(byteArray, "/user_flash/menu/Current/matrix.txt", Nothing)
         Catch ex As Exception
             CMessageBox.Show("Upload error: " & ex.Message, _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            uploadErr = ex
             GoTo FINE
         End Try
         Wait(150)
@@ -1375,6 +1387,8 @@ BOOTT:
             dlg.pBar.Visible = False
             dlg.pct.Image = Nothing
             dlg.lbl.Text = "Signal routing updated."
+            dlg.Show(_ParentManager)
+            Application.DoEvents()
 
             Wait(1000)
         End If
@@ -1386,6 +1400,7 @@ FINE:
         If Not _ParentManager.Container Is Nothing Then CloseButton.Enable(_ParentManager)
         Me.Cursor = Cursors.Default
         Me.Invalidate()
+        If Not uploadErr Is Nothing Then Throw New Exception("Upload error: " & uploadErr.Message, uploadErr)
 
 
     End Sub
@@ -1397,6 +1412,7 @@ FINE:
         oldEndPoint = endPoint
     End Sub
     Private Sub RemoveReversibleLine()
+        If oldEndPoint.IsEmpty Then Exit Sub
         ControlPaint.DrawReversibleLine(ConnectingOutput.LinkPoint, oldEndPoint, tempColor)
         oldEndPoint = Point.Empty
     End Sub

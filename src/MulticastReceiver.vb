@@ -3,6 +3,7 @@ Imports System.Net.Sockets
 Imports System.Net.NetworkInformation
 Imports System.Text
 Imports System.Threading
+Imports System.Globalization
 
 ''' <summary>
 ''' Joins a multicast group on every IPv4 address of each Ethernet interface that is up, with one
@@ -115,6 +116,7 @@ Public Class MulticastReceiver
         For i As Integer = 0 To ListeningInterfaces.Count - 1
             Sockets(i) = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
             ReceiverThreads(i) = New Thread(AddressOf ReceiverLoop)
+            ReceiverThreads(i).IsBackground = True
             ReceiverThreads(i).Start(New ReceiverLoopParameter(Sockets(i), ListeningInterfaces(i), Multicast, _Port))
         Next
         _ListendedAddresses = ListeningInterfaces.ToArray
@@ -177,13 +179,13 @@ Public Class MulticastReceiver
         Try
             Socket.Bind(EndPoint)
         Catch ex As Exception
-            ' A SocketException with error code 10048 is tolerated, and the thread goes on to join
-            ' the group. Any other bind failure disables the receiver and ends this thread.
+            ' A SocketException with error code 10048 ends only this thread, and the other
+            ' receivers go on. Any other bind failure disables the receiver and ends this thread.
             If Not (TypeOf ex Is System.Net.Sockets.SocketException) OrElse CType(ex, Net.Sockets.SocketException).ErrorCode <> 10048 Then
                 RaiseEvent ErrorOccurred(ex)
                 _Enabled = False
-                Exit Sub
             End If
+            Exit Sub
         End Try
 
         Try
@@ -230,10 +232,8 @@ Public Class MulticastReceiver
                         ' stays open and later bytes keep adding to the checksum.
                         If Buffer.Length > Index + 2 Then
                             ' Example: for payload bytes 0x41 and 0x42 the checksum is 0x03, so
-                            ' the digits must read "03". Non-hex digits throw, and that error
-                            ' stops the receiver.
-                            DesiredCheckSum = Convert.ToByte(Encoding.ASCII.GetString(Buffer, Index, 2), 16)
-                            If DesiredCheckSum = CheckSum Then
+                            ' the digits must read "03". Non-hex digits count as a mismatch.
+                            If Byte.TryParse(Encoding.ASCII.GetString(Buffer, Index, 2), NumberStyles.AllowHexSpecifier, CultureInfo.InvariantCulture, DesiredCheckSum) AndAlso DesiredCheckSum = CheckSum Then
                                 Array.Resize(SentencesStarts, SentencesStarts.Length + 1)
                                 ' Keeps only the payload, without the opening byte and the marker.
                                 ' Sentences whose checksum does not match are dropped.

@@ -64,7 +64,7 @@ Partial Public Class MuxPanel
                 'determine how to duplicate the pmt
                 If PMT.Tag.ServiceName IsNot Nothing And PMT.Tag.LCN <> 0 Then
                     'allow user to input a new service name and a new lcn for the duplicate
-                    Dim frm As New dlgDuplicatePMT
+                    Using frm As New dlgDuplicatePMT
                     frm.Height = 198
                     frm.nudLCN.Value = LcnToPreChange
                     frm.nudLCN.Visible = True
@@ -93,10 +93,11 @@ Partial Public Class MuxPanel
                     Dim df As New OutputStreamView.DuplicationFields With {.ServiceName = NewServiceName, .LCN = NewLCN}
                     OutputSW.DuplicatePMT(PMT, NewPmtPID, NewProgN, df)
                     Cursor = Cursors.Default
+                    End Using
 
                 ElseIf PMT.Tag.ServiceName IsNot Nothing And PMT.Tag.LCN = 0 Then
                     'allow user to input a new service name for the duplicate
-                    Dim frm As New dlgDuplicatePMT
+                    Using frm As New dlgDuplicatePMT
                     frm.Height = 153
                     frm.nudLCN.Visible = False
                     frm.lblLCN.Visible = False
@@ -110,10 +111,11 @@ Partial Public Class MuxPanel
                     Dim df As New OutputStreamView.DuplicationFields With {.ServiceName = NewServiceName}
                     OutputSW.DuplicatePMT(PMT, NewPmtPID, NewProgN, df)
                     Cursor = Cursors.Default
+                    End Using
 
                 ElseIf PMT.Tag.ServiceName Is Nothing And PMT.Tag.LCN <> 0 Then
                     'allow user to input a new lcn for the duplicate
-                    Dim frm As New dlgDuplicatePMT
+                    Using frm As New dlgDuplicatePMT
                     frm.Height = 153
                     frm.nudLCN.Value = LcnToPreChange
                     frm.nudLCN.Visible = True
@@ -133,6 +135,7 @@ Partial Public Class MuxPanel
                     Dim df As New OutputStreamView.DuplicationFields With {.LCN = NewLCN}
                     OutputSW.DuplicatePMT(PMT, NewPmtPID, NewProgN, df)
                     Cursor = Cursors.Default
+                    End Using
 
                 Else
                     'duplicate the pmt without any renaming
@@ -180,7 +183,7 @@ Partial Public Class MuxPanel
                 End If
 
                 ' allow user to input new source id, mj ch nr and mn ch nr for the duplicate
-                Dim frm As New dlgDuplicatePMTforATSC
+                Using frm As New dlgDuplicatePMTforATSC
                 frm.nudSourceId.Value = SrcIdToPreChange
                 frm.nudMjr.Value = MjNrToPreChange
                 frm.nudMnr.Value = MnNrToPreChange
@@ -201,6 +204,7 @@ Partial Public Class MuxPanel
                 Dim df As New OutputStreamView.DuplicationFields With {.ShortName = frm.txtShortName.Text, .SourceId = frm.nudSourceId.Value, .MajorChannelNumber = frm.nudMjr.Value, .MinorchannelNumber = frm.nudMnr.Value}
                 OutputSW.DuplicatePMT(PMT, NewPmtPID, NewProgN, df)
                 Cursor = Cursors.Default
+                End Using
 
         End Select
 
@@ -364,7 +368,7 @@ Partial Public Class MuxPanel
                 'not present in the stream for some reason
             Else
                 Dim sourcePMT As PMT = sender.InputStream.PMTs.GetByProgramN(PNMap.SourceProgN)(0)
-                Dim targetPMT As PMT
+                Dim targetPMT As PMT = Nothing
                 Dim x As PMTCollection = OutputSW.GetPMTsFrom(TabStrip1.Items(index).Text).GetByProgramN(PNMap.TargetProgN)
 
                 ' If no output PMT matches this mapping, the whole handler ends. That skips the
@@ -395,15 +399,19 @@ Partial Public Class MuxPanel
                 If targetPMT.ContainsCrypted Then
                     For Each targetECM As PMT.ECM In OutputSW.OutputStream.GetAllECMs
                         For Each sourceECM As PMT.ECM In sender.InputStream.ECMs
-                            targetECM.Rate = sourceECM.Rate
+                            If Remap(index).GetSourcePID(targetECM.PID, True) = sourceECM.PID Then targetECM.Rate = sourceECM.Rate
                         Next
                     Next
 
+                    If OutputSW.OutputStream.CAT IsNot Nothing Then
                     For Each targetEMM As CAT.EMM In OutputSW.OutputStream.CAT.AccessTable
+                        ' An EMM whose label was moved up to the CAT takes the CAT's input.
+                        Dim emmFrom As String = If(targetEMM.Tag IsNot Nothing AndAlso targetEMM.Tag.From IsNot Nothing, targetEMM.Tag.From, OutputSW.OutputStream.CAT.Tag)
                         For Each sourceEMM As CAT.EMM In sender.InputStream.CAT.AccessTable
-                            targetEMM.Rate = sourceEMM.Rate
+                            If emmFrom = TabStrip1.Items(index).Text AndAlso Remap(index).GetSourcePID(targetEMM.CA_PID, True) = sourceEMM.CA_PID Then targetEMM.Rate = sourceEMM.Rate
                         Next
                     Next
+                    End If
                 End If
             End If
         Next

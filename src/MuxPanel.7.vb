@@ -172,7 +172,7 @@ Step3:
                                         If service.ServiceId = ProgramNumber Then
                                             ' Only the first descriptor is read as the service
                                             ' descriptor.
-                                            If service.Descriptors.Count Then
+                                            If service.Descriptors.Count AndAlso TypeOf service.Descriptors(0) Is ServiceDescriptor Then
                                                 Dim descSer As ServiceDescriptor = service.Descriptors(0)
                                                 ServiceName = descSer.ServiceName
                                                 ProviderName = descSer.ServiceProviderName
@@ -279,7 +279,7 @@ Step3:
                                     ECM.Rate = SV.InputStream.Rates(ecmSourcePID)
                                     ECM.Tag.SourcePID = ecmSourcePID
                                 End If
-                                Dim EMM As DTVStream.MPEGTables.CAT.EMM = OutputSW.OutputStream.CAT.AccessTable.GetBySystemId(ECM.CASystemId)
+                                Dim EMM As DTVStream.MPEGTables.CAT.EMM = If(OutputSW.OutputStream.CAT Is Nothing, Nothing, OutputSW.OutputStream.CAT.AccessTable.GetBySystemId(ECM.CASystemId))
                                 If EMM IsNot Nothing Then
                                     ' EMMs are looked up by CA system id and shared between
                                     ' services, so only the first service to reach an EMM tags it;
@@ -342,7 +342,7 @@ Step3:
                                         ECM.Tag.SourcePID = ecmSourcePID
                                     End If
 
-                                    Dim EMM As DTVStream.MPEGTables.CAT.EMM = OutputSW.OutputStream.CAT.AccessTable.GetBySystemId(ECM.CASystemId)
+                                    Dim EMM As DTVStream.MPEGTables.CAT.EMM = If(OutputSW.OutputStream.CAT Is Nothing, Nothing, OutputSW.OutputStream.CAT.AccessTable.GetBySystemId(ECM.CASystemId))
                                     If EMM IsNot Nothing Then
                                         If EMM.Tag Is Nothing Then
                                             EMM.Tag = New DTVStream.MPEGTables.PMT.DefinitonTag
@@ -353,7 +353,7 @@ Step3:
                                                 EMM.Tag.SourcePID = emmSourcePid
                                             End If
 
-                                            EMM.Tag.From = OriginalStreamName
+                                            EMM.Tag.From = CurrentInputName
                                         End If
                                     End If
                                 Next

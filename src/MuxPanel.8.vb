@@ -59,7 +59,7 @@ Partial Public Class MuxPanel
         DeliveryType = MuxDeliveryType.Satellite
       End If
       OnlyPatOrigNetworkId = MyMath.FormatUInt16(ret(1), ret(2))
-      If ret.Length > 3 Then
+      If ret.Length > 4 Then
         CountryCode = MyMath.FormatUInt16(ret(3), ret(4))
       End If
     Else
@@ -222,7 +222,7 @@ Partial Public Class MuxPanel
             For Each item2 As Nexus.Windows.Forms.PieChartItem In PieChart1.Items
               Dim pmtExist = (item2.Tag IsNot Nothing AndAlso item2.Tag.ProgramExists(pPMT2))
               If pmtExist Then
-                If pPMT.Tag.ServiceName IsNot Nothing AndAlso pPMT.Tag.ServiceName.Length > 0 Then
+                If pPMT.Tag IsNot Nothing AndAlso pPMT.Tag.ServiceName IsNot Nothing AndAlso pPMT.Tag.ServiceName.Length > 0 Then
                   item2.ToolTipText += vbNewLine & pPMT.Tag.ServiceName
                 Else
                   item2.ToolTipText += vbNewLine & "Prog. " & CUInt(ProgNumber)

@@ -55,15 +55,17 @@ Partial Public Class MuxPanel
                 SW.OutputStream.SDT.OriginalNetworkId = pnlDvbOutTables.OriginalNetworkId
                 SW.OutputStream.SDT.TransportStreamId = pnlDvbOutTables.TransportStreamId
 
-                ' A name descriptor is added here only when the list is empty. Otherwise the first
+                ' A name descriptor is added here when the list holds none. Otherwise the first
                 ' existing name descriptor is removed and, if the name is not blank, re-added at
                 ' the end of the list.
                 If SW.OutputStream.NIT.NetworkDescriptors.Count = 0 AndAlso pnlDvbOutTables.NetworkName.Length > 0 Then
                     Dim nnDesc As New MyClasses.DTVStream.Descriptors.NetworkNameDescriptor(pnlDvbOutTables.NetworkName)
                     SW.OutputStream.NIT.NetworkDescriptors.Add(nnDesc)
                 Else
+                    Dim nnFound As Boolean = False
                     For Each Desc As MyClasses.DTVStream.Descriptors.Descriptor In SW.OutputStream.NIT.NetworkDescriptors
                         If TypeOf Desc Is MyClasses.DTVStream.Descriptors.NetworkNameDescriptor Then
+                            nnFound = True
                             SW.OutputStream.NIT.NetworkDescriptors.Remove(Desc)
                             If pnlDvbOutTables.NetworkName.Length > 0 Then
                                 Dim nnDesc As New MyClasses.DTVStream.Descriptors.NetworkNameDescriptor(pnlDvbOutTables.NetworkName)
@@ -74,6 +76,10 @@ Partial Public Class MuxPanel
                             Exit For
                         End If
                     Next Desc
+                    If Not nnFound AndAlso pnlDvbOutTables.NetworkName.Length > 0 Then
+                        Dim nnDesc As New MyClasses.DTVStream.Descriptors.NetworkNameDescriptor(pnlDvbOutTables.NetworkName)
+                        SW.OutputStream.NIT.NetworkDescriptors.Add(nnDesc)
+                    End If
                 End If
 
                 Dim TS As MyClasses.DTVStream.DVBTables.NIT.TransportStream

@@ -149,7 +149,8 @@ Partial Public Class MuxPanel
 				Dim element = OutputSW.GetDvbItemOf(tln)
 
 				If element Is Nothing Then
-					Exit Sub
+					If TypeOf DragData.Element IsNot DTVStream.Ghost Then Exit Sub
+					GoTo EndDrop
 				ElseIf TypeOf element IsNot DTVStream.MPEGTables.PMT AndAlso TypeOf element IsNot DTVStream.MPEGTables.PMT.ProgramDefinition AndAlso TypeOf element IsNot DTVStream.MPEGTables.PMT.ProgramClockReference Then
 					Exit Sub
 				Else
@@ -397,9 +398,10 @@ JumpToNextPID:
 		End If
 		Dim Index As Integer = TabStrip1.Items.IndexOfKey("tsb" & Input.Replace(" ", ""))
 		' Enable if NeedEnable	
-		Remap(Index)(newProg.Tag.SourcePID).EnablePacketOut = True
+		Dim SourcePID As UInt16 = If(newProg.Tag IsNot Nothing, newProg.Tag.SourcePID, newProg.ElementaryPID)
+		Remap(Index)(SourcePID).EnablePacketOut = True
 		' Verify if Remap
-		Dim ActualPID As UInt16 = Remap(Index)(newProg.Tag.SourcePID).PID
+		Dim ActualPID As UInt16 = Remap(Index)(SourcePID).PID
 		If ActualPID <> newProg.ElementaryPID Then
 			newProg.ElementaryPID = ActualPID
 		End If

@@ -80,11 +80,12 @@ Public Class MyComboBox
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        Dim sf As StringFormat = New StringFormat
-        sf.Alignment = StringAlignment.Center
-        sf.LineAlignment = StringAlignment.Center
-        ' The text is centred in the area to the left of the button.
-        e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), New Rectangle(0, 0, Width - Height, Height), sf)
+        Using sf As StringFormat = New StringFormat, br As New SolidBrush(Me.ForeColor)
+            sf.Alignment = StringAlignment.Center
+            sf.LineAlignment = StringAlignment.Center
+            ' The text is centred in the area to the left of the button.
+            e.Graphics.DrawString(Me.Text, Me.Font, br, New Rectangle(0, 0, Width - Height, Height), sf)
+        End Using
         ControlPaint.DrawComboButton(e.Graphics, ComboRect, IIf(ComboPressed, ButtonState.Pushed, ButtonState.Flat))
         ControlPaint.DrawBorder(e.Graphics, Me.ClientRectangle, SystemColors.WindowFrame, ButtonBorderStyle.Solid)
         ' The list opens only after the pushed button has been drawn. ComboPressed stays set until

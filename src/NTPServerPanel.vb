@@ -66,6 +66,7 @@ Public Class NTPServerPanel
         dlgConnecting.PictureBox1.Image = My.Resources.download
         dlgConnecting.Show(_ParentManager)
         _ParentManager.DisableMenu()
+        Try
 
         Application.DoEvents()
         ' Keeps messages pumping until the manager finishes its refresh, so the download does not
@@ -141,9 +142,11 @@ Public Class NTPServerPanel
 
 ' Common exit for both success and Cancel. It restores the cursor and menu and closes the dialog.
 Ex:
+        Finally
         Me.Cursor = Cursors.Default
         _ParentManager.EnableMenu()
         dlgConnecting.Close()
+        End Try
         Return
 
     End Sub
@@ -182,10 +185,13 @@ Ex:
         ElseIf ntbHours.TextLength = 0 And ntbMinutes.TextLength = 0 And ntbSeconds.TextLength = 0 Then
             CMessageBox.Show("Enter a refresh interval.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
+        ElseIf ntpdate Is Nothing OrElse resolv Is Nothing Then
+            CMessageBox.Show("Read the configuration from the unit first.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         Else
 
             ' Example: 1 h 2 m 5 s gives 3600 + 120 + 5 = 3725, the same value Download splits.
-            Dim refreshInterval As Integer = ntbHours.Text * 3600 + ntbMinutes.Text * 60 + ntbSeconds.Text
+            Dim refreshInterval As Integer = Conversion.Val(ntbHours.Text) * 3600 + Conversion.Val(ntbMinutes.Text) * 60 + Conversion.Val(ntbSeconds.Text)
 
             If refreshInterval = 0 Then
                 CMessageBox.Show("Enter a valid refresh interval.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -202,6 +208,8 @@ Ex:
 
             Application.DoEvents()
 
+            Dim val() As Byte = Array.CreateInstance(GetType(Byte), 0)
+            Try
             For i = 0 To ntpdate.Length - 1
 
                 If ntpdate(i).StartsWith("ntpdate_enable") Then
@@ -228,8 +236,6 @@ Ex:
                 resolv(1) = "options timeout:1"
             End If
 
-            Dim val() As Byte = Array.CreateInstance(GetType(Byte), 0)
-
             ' Empty lines are dropped, and each kept line ends with a line feed (10).
             For i = 0 To ntpdate.Length - 1
                 If ntpdate(i).Length <> 0 Then
@@ -241,6 +247,11 @@ Ex:
                     val(val.Length - 1) = 10
                 End If
             Next
+            Catch
+                dlgConnecting.Close()
+                _ParentManager.EnableMenu()
+                Throw
+            End Try
 
             Try
                 ' ntpdate.conf is written first. If this upload fails, resolv.conf is not written.

@@ -19,10 +19,10 @@ Module NewMIB
             ' The module name comes from the file name. Every occurrence of the extension text is
             ' removed, spaces and underscores become hyphens, and the result is upper-cased, so
             ' "my unit.mib" gives "MY-UNIT-MIB DEFINITIONS".
-            sw.WriteLine(mibFileInfo.Name.Replace(mibFileInfo.Extension, "").Replace(" ", "-").Replace("_", "-").ToUpper + "-MIB DEFINITIONS ::= BEGIN")
+            sw.WriteLine(If(mibFileInfo.Extension.Length > 0, mibFileInfo.Name.Replace(mibFileInfo.Extension, ""), mibFileInfo.Name).Replace(" ", "-").Replace("_", "-").ToUpper + "-MIB DEFINITIONS ::= BEGIN")
             sw.WriteLine()
-            sw.WriteLine("	IMPORTS enterprises, MODULE-IDENTITY, OBJECT-IDENTITY FROM SNMPv2-SMI")
-            sw.WriteLine("			OBJECT-TYPE FROM RFC-1212;")
+            sw.WriteLine("	IMPORTS enterprises, MODULE-IDENTITY, OBJECT-IDENTITY,")
+            sw.WriteLine("			OBJECT-TYPE FROM SNMPv2-SMI;")
             sw.WriteLine()
             sw.WriteLine("	ekIc MODULE-IDENTITY")
             ' The time part is always 0000Z. The En-US culture keeps the month name in English
@@ -99,12 +99,19 @@ Module NewMIB
                     End If
 
                     Dim SmiName As String = varNode.Text
-                    ' Only the bare name is tracked. A repeated name gets an access suffix, so "x"
-                    ' becomes "x-ro".
+                    ' Every written name is tracked. A repeated name gets an access suffix, so "x"
+                    ' becomes "x-ro", and a number is added when that name is taken as well.
                     If Not writtenVars.Contains(SmiName) Then
                         writtenVars.Add(SmiName)
                     Else
                         SmiName += "-" & IIf(varInfo.SourceVar.IsReadOnly, "ro", "rw")
+                        Dim baseName As String = SmiName
+                        Dim n As Integer = 2
+                        While writtenVars.Contains(SmiName)
+                            SmiName = baseName & n
+                            n += 1
+                        End While
+                        writtenVars.Add(SmiName)
                     End If
 
                     sw.WriteLine("	" + SmiName + " OBJECT-TYPE")

@@ -9,7 +9,7 @@ Module NewSMI
         sw.WriteLine("<smi>")
         ' The module name is the file name without its extension, with spaces turned into hyphens,
         ' in upper case. "my file.xml" gives "MY-FILE".
-        sw.WriteLine("  <module name=""" + yourFile.Name.Replace(yourFile.Extension, "").Replace(" ", "-").ToUpper + """ language=""SMIv2"" />")
+        sw.WriteLine("  <module name=""" + If(yourFile.Extension.Length > 0, yourFile.Name.Replace(yourFile.Extension, ""), yourFile.Name).Replace(" ", "-").ToUpper + """ language=""SMIv2"" />")
         sw.WriteLine("  <imports>")
         sw.WriteLine("    <imports module=""SNMPv2-SMI"" name=""enterprises"" />")
         sw.WriteLine("    <imports module=""SNMPv2-SMI"" name=""OBJECT-IDENTITY"" />")
@@ -29,7 +29,7 @@ Module NewSMI
                 ' with "3" there maps to node 5, leaving 1 for main.
                 nodeIndex = CDbl(treeNode.Text.Substring(4, 1)) + 2
             End If
-            sw.WriteLine("      <node name=""" + treeNode.Text + """ oid=""1.3.6.1.4.1.19222.1." + nodeIndex.ToString + """></node>")
+            sw.WriteLine("      <node name=""" + System.Security.SecurityElement.Escape(treeNode.Text) + """ oid=""1.3.6.1.4.1.19222.1." + nodeIndex.ToString + """></node>")
         Next
 
         ' automatically find out variable fixes
@@ -69,14 +69,22 @@ Module NewSMI
                     oidPart = mni.SourceVar.Index + 3
                 End If
                 Dim name As String = varNode.Text
-                ' The first variable with a name keeps it. Later ones get "-ro" or "-rw" appended.
+                ' The first variable with a name keeps it. Later ones get "-ro" or "-rw" appended,
+                ' followed by a number when that name is already taken.
                 If Not listTypes.Contains(name) Then
                     listTypes.Add(name)
                 Else
                     name = name & "-" & IIf(mni.SourceVar.IsReadOnly, "ro", "rw")
+                    Dim baseName As String = name
+                    Dim suffixNum As Integer = 2
+                    While listTypes.Contains(name)
+                        name = baseName & suffixNum.ToString
+                        suffixNum += 1
+                    End While
+                    listTypes.Add(name)
                 End If
 
-                sw.WriteLine("    <scalar name=""" + name + """ oid=""1.3.6.1.4.1.19222.1." + nodeIndex.ToString _
+                sw.WriteLine("    <scalar name=""" + System.Security.SecurityElement.Escape(name) + """ oid=""1.3.6.1.4.1.19222.1." + nodeIndex.ToString _
                              + "." + oidPart.ToString + """ status=""current"">")
                 sw.WriteLine("      <syntax>")
                 sw.WriteLine("        <type module="""" name=""" + dataTypeStr + """ />")
@@ -85,13 +93,13 @@ Module NewSMI
 
                 ' Units and description elements are left out when empty.
                 If mni.SourceVar.Unit.Length <> 0 Then
-                    sw.WriteLine("      <units>" + mni.SourceVar.Unit + "</units>")
+                    sw.WriteLine("      <units>" + System.Security.SecurityElement.Escape(mni.SourceVar.Unit) + "</units>")
                 End If
 
 
                 Dim strDescription As String = NewMIB.GetDescription(mni.SourceVar)
                 If strDescription.Length > 0 Then
-                    sw.WriteLine("      <description>" + strDescription + "</description>")
+                    sw.WriteLine("      <description>" + System.Security.SecurityElement.Escape(strDescription) + "</description>")
                 End If
 
                 sw.WriteLine("    </scalar>")

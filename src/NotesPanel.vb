@@ -90,6 +90,7 @@ Public Class NotesPanel
         Try
             RichTextBox1.LoadFile(ms, RichTextBoxStreamType.RichText)
         Catch ex As Exception
+            FillingTextBox = False
             CMessageBox.Show(ex.Message, _ParentManager.Text)
             GoTo [Stop]
         End Try
@@ -124,6 +125,7 @@ Public Class NotesPanel
         Try
             RichTextBox1.SaveFile(ms, RichTextBoxStreamType.RichText)
         Catch ex As Exception
+            tsbSave.Enabled = True
             CMessageBox.Show(ex.Message, _ParentManager.Text)
             GoTo [Stop]
         End Try
@@ -138,6 +140,7 @@ Public Class NotesPanel
                     Exit Do
                 Catch ex As Exception
                     If CMessageBox.Show(ex.Message, _ParentManager.Text, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+                        tsbSave.Enabled = True
                         GoTo [Stop]
                     End If
                 End Try
@@ -152,6 +155,7 @@ Public Class NotesPanel
                     ' deleted.
                     If ex.Message.Contains("[550]") = False Then
                         If CMessageBox.Show(ex.Message, _ParentManager.Text, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+                            tsbSave.Enabled = True
                             GoTo [Stop]
                         End If
                     Else
@@ -215,9 +219,7 @@ Public Class NotesPanel
     Private Sub tsmiDelete_Click(sender As Object, e As EventArgs) Handles tsmiDelete.Click
         ' Keeps the text before and after the selection, e.g. "abcdef" with start 2 and length 3
         ' becomes "ab" + "f".
-        Dim start = RichTextBox1.Text.Substring(0, RichTextBox1.SelectionStart)
-        Dim [end] = RichTextBox1.Text.Substring(RichTextBox1.SelectionStart + RichTextBox1.SelectionLength)
-        RichTextBox1.Text = start + [end]
+        RichTextBox1.SelectedText = ""
     End Sub
 
     Private Sub tsmiSelectAll_Click(sender As Object, e As EventArgs) Handles tsmiSelectAll.Click

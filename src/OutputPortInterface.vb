@@ -32,6 +32,7 @@ Public Class OutputPortInterface
         End Get
         Set(ByVal value As String)
             _InterfaceName = value
+            pnlInterface.Text = value
         End Set
     End Property
     Public Property VCVisible() As Boolean

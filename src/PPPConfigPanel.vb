@@ -122,6 +122,7 @@ Public Class PPPConfigPanel
             str = str & Chr(bt)
         Next
         ppp2way = str.Split(Chr(10))
+        Try
         ' The second line of ppp_2way.conf holds the address with a trailing ":". Trim removes
         ' colons at both ends, and the address is written back with ":" appended.
         txtAddress.Text = ppp2way(1).Trim(":"c)
@@ -140,6 +141,9 @@ Public Class PPPConfigPanel
             cmbModemSlot.Items.Add("Slot " & s2)
             cmbModemSlot.SelectedIndex = cmbModemSlot.Items.Count - 1
         End If
+        Catch ex As Exception
+            CMessageBox.Show(ex.Message, _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
 
 DwlErr:
 
@@ -155,6 +159,11 @@ DwlErr:
     End Sub
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
+
+        If slotsh Is Nothing OrElse (chkEnable.Checked AndAlso ppp2way Is Nothing) Then
+            CMessageBox.Show("Configuration not read.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
+        End If
 
         If chkEnable.Checked Then
             ' The address is only validated when the link is enabled, because it is only written
@@ -333,10 +342,16 @@ MD5tagain2:
         End If
         Dim str As String = mnf.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse
 
-        ' On an empty reply or a different digest, the hash is recomputed and md5sum is requested
-        ' again, with no limit on repeats.
-        If str.Length = 0 OrElse Not str.Substring(0, 32) = lclmd5 Then
-            GoTo MD5tagain1
+        ' On an empty or short reply or a different digest, the upload and copy can be repeated.
+        If str.Length < 32 OrElse Not str.Substring(0, 32) = lclmd5 Then
+            If CMessageBox.Show("MD5SUM of " & fname & " file does not match.", "", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
+                GoTo Tryagain
+            End If
+            dlg.Close()
+            _ParentManager.EnableMenu()
+            _ParentManager.Activate()
+            _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
+            Return
         End If
 
         dlg.pBar.Value = 51
@@ -375,7 +390,7 @@ RmTmp:
                     ppp2way(0) = ppp2way(0) & cmbModemSlot.SelectedItem.ToString().Substring(5) & " "
                 End If
             Next
-            ppp2way(0) = ppp2way(0) & pparr(pparr.Length - 1)
+            ppp2way(0) = ppp2way(0) & If(pparr.Length = 3, cmbModemSlot.SelectedItem.ToString().Substring(5), pparr(pparr.Length - 1))
             ppp2way(1) = txtAddress.Text & ":"
             Array.Resize(buff, 0)
             For Each line As String In ppp2way

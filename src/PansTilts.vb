@@ -82,16 +82,16 @@ Public Class PanControl
                     Dim AngleChangePerState As Single
                     ' Steps go the short way round. Example: start 170 and target -170 give a
                     ' difference of -340, so each step is +20/16 = +1.25 and the needle runs up
-                    ' through 180 to 188.75 rather than back across 0. A difference of exactly 180
+                    ' through 180 to 190 rather than back across 0. A difference of exactly 180
                     ' or -180 steps +11.25.
                     If difference > -180 And difference < 180 Then : AngleChangePerState = (difference) / AngleBuffer.Length
                     ElseIf difference > 180 Then : AngleChangePerState = -(360 - Math.Abs(difference)) / AngleBuffer.Length
                     Else : AngleChangePerState = (360 - Math.Abs(difference)) / AngleBuffer.Length
                     End If
 
-                    ' Slot 0 holds the start angle itself, and each later slot is one more step.
+                    ' Slot 0 holds the first step past the start angle, and each later slot is one more step.
                     For i = 0 To AngleBuffer.Length - 1 'set the angles
-                        AngleBuffer(i) = StartAngle + (AngleChangePerState * i)
+                        AngleBuffer(i) = StartAngle + (AngleChangePerState * (i + 1))
                     Next
                     BufferIndex = 0
                     tmrBuffer.Start()
@@ -145,7 +145,7 @@ Public Class PanControl
     Private Sub SetAngle(ByVal value As Single)
 
         If Single.IsNaN(LastValueOutsideBand) Then
-            If value > CounterClockWiseLimit.Angle OrElse value < ClockWiseLimit.Angle Then
+            If value > ClockWiseLimit.Angle OrElse value < CounterClockWiseLimit.Angle Then
                 ' Records the marker's angle from before this step, so later values above or below
                 ' it pick which alarm is raised.
                 LastValueOutsideBand = MyBase.PrimaryMarkerSet.Angle
@@ -155,7 +155,7 @@ Public Class PanControl
 
         If Not Single.IsNaN(LastValueOutsideBand) Then
             ' Alarms clear only once a value lies strictly between the two limit angles.
-            If value < CounterClockWiseLimit.Angle AndAlso value > ClockWiseLimit.Angle Then
+            If value < ClockWiseLimit.Angle AndAlso value > CounterClockWiseLimit.Angle Then
                 LastValueOutsideBand = Single.NaN
                 ClockWiseLimit.Alarmed = False
                 CounterClockWiseLimit.Alarmed = False
@@ -235,12 +235,12 @@ Public Class TiltControl
 
             If tmrBuffer IsNot Nothing Then
 
-                If _MovementSmoothingEnable = True Then
+                If _MovementSmoothingEnable = True AndAlso AngleBuffer.Length > 0 Then
                     tmrBuffer.Stop()
                     'Calculate the difference between the two angles. That difference over 8 states = the amount to add to the last angle every 0.05 seconds to result in a 0.4 second effort
                     Dim AngleChangePerState As Single = (value - _Angle) / AngleBuffer.Length
                     For i = 0 To AngleBuffer.Length - 1 'set the angles
-                        AngleBuffer(i) = _Angle + (AngleChangePerState * i)
+                        AngleBuffer(i) = _Angle + (AngleChangePerState * (i + 1))
                     Next
                     BufferIndex = 0
                     tmrBuffer.Start()
@@ -270,6 +270,10 @@ Public Class TiltControl
     End Property
 
     Private Sub tmrBuffer_Tick(sender As Object, e As EventArgs) Handles tmrBuffer.Tick
+        If BufferIndex >= AngleBuffer.Length Then
+            tmrBuffer.Stop()
+            Exit Sub
+        End If
         SetAngle(AngleBuffer(BufferIndex))
         BufferIndex += 1
         If BufferIndex = AngleBuffer.Length Then

@@ -175,13 +175,13 @@ Public Class PlpItem
         Dim Data(31) As Byte
 
         If PlpEnabled Then
-            Data(0) = 1 Or (Convert.ToInt64(nudID.Value) << 1) 'ID, enabled
+            Data(0) = 1 Or ((Convert.ToInt64(nudID.Value) << 1) And &HFE) 'ID, enabled
         Else
-            Data(0) = Convert.ToInt64(nudID.Value) << 1 'ID
+            Data(0) = (Convert.ToInt64(nudID.Value) << 1) And &HFE 'ID
         End If
 
         ' Byte 1 holds ID bit 7 in bit 0 and group ID bits 0 to 6 above it, matching SetItem.
-        Data(1) = (Convert.ToInt64(nudID.Value) >> 7) Or (Convert.ToInt64(nudGroupID.Value) << 1) 'ID, constellation group
+        Data(1) = (Convert.ToInt64(nudID.Value) >> 7) Or ((Convert.ToInt64(nudGroupID.Value) << 1) And &HFE) 'ID, constellation group
 
         Data(2) = (Convert.ToInt64(nudGroupID.Value) >> 7) Or ((cmbType.SelectedIndex << 1) And &HE) Or ((cmbCodeRate.SelectedIndex << 4) And &H70) Or ((cmbConstellation.SelectedIndex << 7) And &H80) 'constellation group, plp type, plp code rate, plp constellation
 
@@ -308,7 +308,7 @@ lbl_Success:
             pnlTop.BackColor = Color.Khaki
             pnlTop.BackColor2 = Color.DarkKhaki
             pnlTop.Invalidate()
-            ToolTip1.Hide(Me.Parent)
+            ToolTip1.Hide(Me)
         End If
     End Sub
 
@@ -453,9 +453,9 @@ lbl_Success:
         Dim TiLength As Integer = Math.Ceiling(_UsedCells / &H88000)
 
         nudTiLength.Minimum = TiLength
-        ' Minimum was just set to TiLength, so outside of Setting the value is always reset to the
-        ' minimum.
-        If (Not Setting) AndAlso TiLength >= nudTiLength.Minimum Then
+        ' Raising the minimum above the value lifts the value to it; a longer chosen length is
+        ' kept.
+        If (Not Setting) AndAlso TiLength > nudTiLength.Value Then
             nudTiLength.Value = TiLength
         End If
     End Sub

@@ -179,11 +179,15 @@ Public Class PolarChart
 
             Dim r As Single = g.MeasureString("00", Font).Width / 2
             Dim rec As New RectangleF(x - r, y - r, r * 2, r * 2)
-            g.FillEllipse(New SolidBrush(BackColor), rec)
-            g.DrawEllipse(New Pen(SystemColors.ActiveBorder), rec)
+            Using b As New SolidBrush(BackColor)
+                g.FillEllipse(b, rec)
+            End Using
+            Using pn As New Pen(SystemColors.ActiveBorder)
+                g.DrawEllipse(pn, rec)
+            End Using
             g.TranslateTransform(x, y)
 
-            g.DrawString(_SatId, Font, New SolidBrush(Color.Black), p)
+            g.DrawString(_SatId, Font, Brushes.Black, p)
             g.ResetTransform()
         End Sub
 

@@ -145,8 +145,10 @@ Public Class Input
 
         ' draw the arrow background
         e.Graphics.FillPath(SolidBrushColor, arrow)
+        SolidBrushColor.Dispose()
 
         ' draw the arrow outline
+        drawPen.Dispose()
         drawPen = New Pen(Brushes.DimGray, 1.0!)
         e.Graphics.DrawPath(drawPen, arrow)
 
@@ -210,20 +212,25 @@ Public Class Input
             End If
 
             e.Graphics.FillPath(fillBrush, path1)
+            fillBrush.Dispose()
 
             'outline it
+            drawPen.Dispose()
             drawPen = New Pen(Brushes.Black, 1.0!)
             e.Graphics.DrawPath(drawPen, path1)
 
             ' The text starts 2 px inside the badge's left edge, using the same 2 px top as the
             ' badge.
-            e.Graphics.DrawString(clkDt, drawFont, New SolidBrush(Color.Black), CSng(Width - (Math.Ceiling(curveDiam / 2)) - drawSize.Width - 2), CSng(Math.Ceiling(curveDiam / 2) + 1))
+            e.Graphics.DrawString(clkDt, drawFont, Brushes.Black, CSng(Width - (Math.Ceiling(curveDiam / 2)) - drawSize.Width - 2), CSng(Math.Ceiling(curveDiam / 2) + 1))
 
             path1.Dispose()
+            drawFont.Dispose()
         End If
 
         drawPen.Dispose()
         arrow.Dispose()
+        sf.Dispose()
+        textBrush.Dispose()
     End Sub
 
     ' Get the gradient rectangle as a curved rectangle

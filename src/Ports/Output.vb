@@ -144,8 +144,10 @@ Public Class Output
 
         Dim tabBrush As New Drawing2D.LinearGradientBrush(tabBnds, Color.White, arrowColor, Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillPath(tabBrush, tabPath)
+        tabBrush.Dispose()
 
         'Draw the Tab
+        pen.Dispose()
         pen = New Pen(Brushes.DimGray, 1)
         e.Graphics.DrawPath(pen, tabPath)
 
@@ -195,16 +197,21 @@ Public Class Output
                 clockBrush = New SolidBrush(Color.FromArgb(50, Color.Yellow.R, Color.Yellow.G, Color.Yellow.B))
             End If
             e.Graphics.FillPath(clockBrush, clockRoundedRectanglePath)
+            clockBrush.Dispose()
+            pen.Dispose()
             pen = New Pen(Brushes.DimGray, 1)
             e.Graphics.DrawPath(pen, clockRoundedRectanglePath)
             ' Ceiling(0.5) + 3 and Ceiling(0.5) + 1 put the text origin at (4, 2).
-            e.Graphics.DrawString(sClock, clockFont, New SolidBrush(Color.Black), Math.Ceiling(clockRoundSize / 2) + 3, Math.Ceiling(clockRoundSize / 2) + 1)
+            e.Graphics.DrawString(sClock, clockFont, Brushes.Black, Math.Ceiling(clockRoundSize / 2) + 3, Math.Ceiling(clockRoundSize / 2) + 1)
             clockRoundedRectanglePath.Dispose()
+            clockFont.Dispose()
         End If
 
         'Free Unmanaged Resources
         pen.Dispose()
         tabPath.Dispose()
+        fontBrush.Dispose()
+        format.Dispose()
 
     End Sub
 
@@ -284,8 +291,11 @@ Public Class Output
 
     Private Sub lConnectedTo_InputRemoved() Handles lConnectedTo.InputRemoved
 
-        ' Connected clears only when the last input goes, and no repaint is requested here.
-        If lConnectedTo.Count = 0 Then lConnected = False
+        ' Connected clears only when the last input goes, and the tile is then repainted.
+        If lConnectedTo.Count = 0 Then
+            lConnected = False
+            Me.Invalidate()
+        End If
 
     End Sub
 #End Region

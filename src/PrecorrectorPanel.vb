@@ -94,12 +94,12 @@ Public Class PrecorrectorPanel
             _ReadOnly = value
 
             '... Disable K Zoom & Offset adjustment
-            tkbOffsetK.Enabled = Not (value)
+            tkbOffsetK.Enabled = Not (value) AndAlso cmbScaleK.SelectedItem <> 1
             cmbScaleK.Enabled = Not (value)
             btnResetK.Enabled = Not (value)
 
             '... Disable P Zoom & Offset adjustment
-            tkbOffsetP.Enabled = Not (value)
+            tkbOffsetP.Enabled = Not (value) AndAlso cmbScaleP.SelectedItem <> 1
             cmbScaleP.Enabled = Not (value)
             btnResetP.Enabled = Not (value)
 
@@ -199,13 +199,19 @@ Public Class PrecorrectorPanel
         _ParentSlotPanel.ParentManager.StopRemoteMenuAcquisition()
 
         'Reset global K to 0
+        tkbOffsetK.Maximum = cmbScaleK.SelectedItem * 1000
+        tkbOffsetK.Minimum = -tkbOffsetK.Maximum
         tkbOffsetK.Value = 0
-        tkbOffsetK_Scroll(Me, EventArgs.Empty)
 
+        ' Each slider is opened to the full range so 0 fits, and the window is laid again after.
         For I As Integer = 1 To 6
             Dim tkbK As NoFocusCuesTrackBar = GetControlByName("tkbK" & I)
+            tkbK.Minimum = -1000
+            tkbK.Maximum = 1000
             tkbK.Value = 0
+            OldValueK(I - 1) = 0
         Next
+        tkbOffsetK_Scroll(Me, EventArgs.Empty)
         ' All six are sent after all are zeroed, whether or not Kchanged flags them.
         For I As Integer = 1 To 6
             SetK(I)
@@ -223,13 +229,18 @@ Public Class PrecorrectorPanel
         _ParentSlotPanel.ParentManager.StopRemoteMenuAcquisition()
 
         'Reset global P to 0
+        tkbOffsetP.Maximum = cmbScaleP.SelectedItem * 100
+        tkbOffsetP.Minimum = -tkbOffsetP.Maximum
         tkbOffsetP.Value = 0
-        tkbOffsetP_Scroll(Me, EventArgs.Empty)
 
         For I As Integer = 1 To 6
             Dim tkbP As NoFocusCuesTrackBar = GetControlByName("tkbP" & I)
+            tkbP.Minimum = -100
+            tkbP.Maximum = 100
             tkbP.Value = 0
+            OldValueP(I - 1) = 0
         Next
+        tkbOffsetP_Scroll(Me, EventArgs.Empty)
         For I As Integer = 1 To 6
             SetP(I)
         Next

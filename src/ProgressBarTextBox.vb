@@ -147,7 +147,7 @@ Public Class ProgressBarTextBox
 
             Dim onRangeLoc As New Rectangle(1, 1, pixelsOnRange, Me.Height - 1)
             Using onRangeBrush As New SolidBrush(segmentColor)
-                e.Graphics.FillRectangle(onRangeBrush, Me.ClientRectangle)
+                e.Graphics.FillRectangle(onRangeBrush, onRangeLoc)
             End Using
         End If
 
@@ -173,6 +173,8 @@ Public Class ProgressBarTextBox
             foreBrush = New SolidBrush(Color.FromArgb(180, textColor))
         End If
         e.Graphics.DrawString(textValue, Me.Font, foreBrush, Me.ClientRectangle, stringFormat)
+        foreBrush.Dispose()
+        stringFormat.Dispose()
 
     End Sub
 

@@ -77,9 +77,11 @@ Public Class SchedulerEventCollection
         Public Sub Clear()
             Me.SiteName = ""
             Me.FrameLabel = ""
+            Me.SnmpPort = 0
             Me.Slot = 0
             Me.BoardName = ""
             Me.VariableName = Nothing
+            Me.VariableType = Nothing
             ' 0 is Every_Day, the first member of DaysEnum.
             Me.Days = 0
             Me.TimeHour = 0

@@ -118,7 +118,7 @@ Public Class SchedulerItem
         ' order as the cmbSite items.
         Dim lSite As String = CType(Me.ParentForm, frmScheduler).SiteList(cmbSite.SelectedIndex)
         Dim lSiteIndex As Integer = frmMain.Sites.GetIndexOf(lSite)
-        For i As Byte = 0 To frmMain.Sites(lSiteIndex).GraphicEquipments.Count - 1
+        For i As Integer = 0 To frmMain.Sites(lSiteIndex).GraphicEquipments.Count - 1
             ' Only online units are offered.
             If frmMain.Sites(lSiteIndex).GraphicEquipments(i).GraphProperties.IsOnline Then
                 cmbMainframe.Items.Add(frmMain.Sites(lSiteIndex).GraphicEquipments(i).GraphProperties.Label)
@@ -234,6 +234,9 @@ Public Class SchedulerItem
                 cmbValue.Items.AddRange(lBrd.Variables(lVarIndex).DiscreteProperties.ValuesList)
                 cmbValue.Text = lBrd.Variables(lVarIndex).CurrentValue
                 cmbValue.Enabled = True
+                cmbValue.Visible = True
+                nudValue.Visible = False
+                lblUnit.Visible = False
             Else
                 nudValue.Minimum = lBrd.Variables(lVarIndex).ContinuousProperties.BottomValue
                 nudValue.Maximum = lBrd.Variables(lVarIndex).ContinuousProperties.UpperValue
@@ -261,6 +264,9 @@ Public Class SchedulerItem
                 cmbValue.Items.AddRange(lBrd.Variables(lVarIndex).DiscreteProperties.ValuesList)
                 cmbValue.Text = lBrd.Variables(lVarIndex).CurrentValue
                 cmbValue.Enabled = True
+                cmbValue.Visible = True
+                nudValue.Visible = False
+                lblUnit.Visible = False
                 lVariable = lBrd.Variables(lVarIndex)
             Else
                 nudValue.Minimum = lBrd.Variables(lVarIndex).ContinuousProperties.BottomValue

@@ -200,9 +200,11 @@ Public Class SetButton
         Dim fColor As Color
         If Enabled Then fColor = ForeColor Else fColor = Color.DimGray
 
-        For i As Integer = 0 To x.Length - 1
-            e.Graphics.DrawString(tokens(i), Font, New SolidBrush(fColor), CType(x(i), Single), CType(y(i), Single))
-        Next
+        Using textBrush As New SolidBrush(fColor)
+            For i As Integer = 0 To x.Length - 1
+                e.Graphics.DrawString(tokens(i), Font, textBrush, CType(x(i), Single), CType(y(i), Single))
+            Next
+        End Using
 
         Path.Dispose()
 

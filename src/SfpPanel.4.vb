@@ -208,6 +208,22 @@ Partial Public Class SfpPanel
             InputPorts(11) = MpaIn4Port
             InputPorts(12) = MpaIn5Port
             InputPorts(13) = MpaIn6Port
+        Else
+            InputPorts(0) = SfpTx1Port
+            InputPorts(1) = SfpTx2Port
+            InputPorts(2) = SfpTx3Port
+            InputPorts(3) = SfpTx4Port
+            InputPorts(4) = IntTx1Port
+            InputPorts(5) = IntTx2Port
+            InputPorts(6) = AswIn1Port
+            InputPorts(7) = AswIn2Port
+            InputPorts(8) = AswIn3Port
+            InputPorts(9) = MpaIn1Port
+            InputPorts(10) = MpaIn2Port
+            InputPorts(11) = MpaIn3Port
+            InputPorts(12) = MpaIn4Port
+            InputPorts(13) = MpaIn5Port
+            InputPorts(14) = MpaIn6Port
         End If
 
         Dim boardName As String = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).BoardName

@@ -38,7 +38,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
         For i As Integer = 0 To InputPorts.Length - 1
 
-            If InputPorts(i).Visible Then
+            If InputPorts(i).Visible AndAlso currentBoard.Variables(InputPorts(i).PortName) IsNot Nothing Then
 
                 Dim var As MyClasses.Mainframe.Board.MenuVariable
                 var = currentBoard.Variables(InputPorts(i).PortName)
@@ -621,7 +621,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         ' After cancelling, the output keeps its colour only if it already carries a real
         ' route.
         Connecting = False
-        Me.RemoveReversibleLine()
+        If Not oldEndPoint.IsEmpty Then Me.RemoveReversibleLine()
 
         If ConnectingOutput.Connected = False Then
             ConnectingOutput.PortColored = False

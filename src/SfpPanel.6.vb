@@ -305,9 +305,12 @@ Public Class CustomTrackBar
             Return NoFocusCuesTrackBar1.TickStyle
         End Get
         Set(ByVal value As System.Windows.Forms.TickStyle)
+            Dim wasBoth As Boolean = (NoFocusCuesTrackBar1.TickStyle = Windows.Forms.TickStyle.Both)
             NoFocusCuesTrackBar1.TickStyle = value
-            If value = Windows.Forms.TickStyle.Both Then
+            If value = Windows.Forms.TickStyle.Both AndAlso Not wasBoth Then
                 txtValue.Left += 9
+            ElseIf value <> Windows.Forms.TickStyle.Both AndAlso wasBoth Then
+                txtValue.Left -= 9
             End If
         End Set
     End Property
@@ -352,6 +355,7 @@ Public Class CustomTrackBar
     Private Sub NoFocusCuesTrackBar1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoFocusCuesTrackBar1.GotFocus
 
         lblTitle.BorderStyle = BorderStyle.FixedSingle
+        RaiseEvent GotFocus(Me, e)
     End Sub
 
     Private Sub NoFocusCuesTrackBar1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NoFocusCuesTrackBar1.KeyDown

@@ -46,7 +46,7 @@ Partial Public Class SiTablePanel
             ' of eight characters or fewer ends reading, and the later lists stay empty. Until
             ' then the file needs a line for each of the seven indexes.
             If lines(i).Length > 8 Then
-                For Each col As String In lines(i).Substring(10).Split(",")
+                For Each col As String In lines(i).Substring(Math.Min(10, lines(i).Length)).Split(",")
                     ColourMap(i).Add(col.Trim)
                 Next
             Else
@@ -59,15 +59,15 @@ Partial Public Class SiTablePanel
         For Each line As String In lines
             ' Fixed-width columns: name in 0-47, A3 at 56, code at 64, winter hours at 72 and
             ' minutes at 76, summer hours at 83 and minutes at 87. Shorter lines are skipped.
-            If line.Length >= 87 Then
+            If line.Length >= 89 Then
                 Dim c As New CountryInfo
                 c.country = line.Substring(0, 48).Trim
                 c.A3 = line.Substring(56, 3)
                 c.code = CUShort(line.Substring(64, 3))
-                ' The hour and minute text is converted to Integer and the two parts are added. So
-                ' "-03" and "30" give -2:30, not -3:30.
-                c.WinterOffset = New TimeSpan(line.Substring(72, 3), line.Substring(76, 2), 0)
-                c.SummerOffset = New TimeSpan(line.Substring(83, 3), line.Substring(87, 2), 0)
+                ' The hour and minute text is converted to Integer and the minutes take the sign of
+                ' the hours. So "-03" and "30" give -3:30.
+                c.WinterOffset = ParseOffset(line.Substring(72, 3), line.Substring(76, 2))
+                c.SummerOffset = ParseOffset(line.Substring(83, 3), line.Substring(87, 2))
 
                 CountryCodes.Add(c)
                 cmbCountries.Items.Add(c.country)
@@ -98,6 +98,12 @@ Partial Public Class SiTablePanel
         cmbRegions.SelectedIndex = 0
 
     End Sub
+
+    Friend Shared Function ParseOffset(ByVal hours As String, ByVal minutes As String) As TimeSpan
+        Dim m As Integer = CInt(minutes)
+        If hours.Trim.StartsWith("-") Then m = -m
+        Return New TimeSpan(CInt(hours), m, 0)
+    End Function
 
     ''' <summary>
     ''' Only upload and program editing are locked. Save, open and download stay available.
@@ -202,7 +208,7 @@ Partial Public Class SiTablePanel
             Exit Sub
         End If
 
-        Dim formloc As Point = Me.PointToScreen(Me.Location)
+        Dim formloc As Point = Me.PointToScreen(New Point(0, 0))
 
         Dim dlg As New dlgConnecting
         dlg.Top = formloc.Y + (Me.Height - dlg.Height) / 2

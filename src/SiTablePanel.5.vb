@@ -141,7 +141,7 @@ Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
                 End If
                 OnlyPatOrigNetworkId = MyMath.FormatUInt16(contents(1), contents(2))
 
-                If contents.Length > 3 Then CountryCode = MyMath.FormatUInt16(contents(3), contents(4))
+                If contents.Length > 4 Then CountryCode = MyMath.FormatUInt16(contents(3), contents(4))
 
             Catch ex As Exception
                 OnlyPatOrigNetworkId = 0
@@ -170,7 +170,7 @@ Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
                 End If
                 OnlyPatOrigNetworkId = MyMath.FormatUInt16(DELIVERY(1), DELIVERY(2))
 
-                If DELIVERY.Length > 3 Then CountryCode = MyMath.FormatUInt16(DELIVERY(3), DELIVERY(4))
+                If DELIVERY.Length > 4 Then CountryCode = MyMath.FormatUInt16(DELIVERY(3), DELIVERY(4))
             Catch ex As Exception
                 ' A missing delivery file only resets the network id. Any other error aborts the
                 ' download.
@@ -234,6 +234,7 @@ Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
 
             ' Download mux firmware version.
             If _Type <> SlotPanel.BoardType.MuxManagerV3 Then
+                Try
                 Dim content As Byte() = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadStream("/mnt/slot" & _ParentSlotPanel.BoardLocation & "/version", True)
                 Dim str As String = ""
                 For Each b As Byte In content
@@ -250,6 +251,10 @@ Partial Public Class SiTablePanel : Inherits System.Windows.Forms.UserControl
                     i -= 1
                 Loop
                 MuxManagerVersion = New FirmwareRevision(version.Split(" ")(0).Substring(4).Replace("_", "."))
+                Catch ex As Exception
+                    ' As on the multiplexing page, an unreadable version counts as 0.0.
+                    MuxManagerVersion = New FirmwareRevision("0.0")
+                End Try
             End If
 
             ' Generate stream for the panel.

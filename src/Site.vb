@@ -283,8 +283,8 @@ Public Class Site
     End Sub
 
     Private Sub GraphicEquipments_Cleared() Handles _GraphicEquipments.Cleared
-        For Each c As Control In Me.Controls
-            c.Dispose()
+        For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
         Next
         Me.Controls.Clear()
         Me.Height = 21
@@ -336,8 +336,8 @@ Public Class Site
             Using sBrush As New SolidBrush(_SiteNameBarColor)
                 .FillRectangle(sBrush, r)
             End Using
-            Using sBrush As New SolidBrush(Color.White)
-                .DrawString(_SiteName, New Font(Font, FontStyle.Bold), sBrush, r, sf)
+            Using sBrush As New SolidBrush(Color.White), bFont As New Font(Font, FontStyle.Bold)
+                .DrawString(_SiteName, bFont, sBrush, r, sf)
             End Using
 
             ' Draws the lighter backgound for the arrow if is hovering over it
@@ -450,9 +450,9 @@ Public Class Site
         ' If no mainframes or every mainframe is unused (that is, LedColor.black),
         ' _Leds will equal to 0 and a black led will be displayed.
 
-        If _GreenLeds = Me.GraphicEquipments.Count Then _Leds = LedColor.green
+        If _Leds <> LedColor.red AndAlso _GreenLeds > 0 Then _Leds = LedColor.green
         ' The black test runs after the green one, so an empty site ends up black. A mix of green
-        ' and black units with no red leaves _Leds at its default value.
+        ' and black units with no red gives green.
         If _BlackLeds = Me.GraphicEquipments.Count Then _Leds = LedColor.black
 
         ' LedStateChanged is raised only when the summary actually changes.

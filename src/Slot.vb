@@ -5,6 +5,7 @@ Imports MyControls
 Public Class Slot
     Public ReadOnly Property ParentPanel As MatrixManagerPanel
         Get
+            If Parent Is Nothing OrElse Parent.Parent Is Nothing Then Return Nothing
             Return CType(Parent.Parent.Parent, MatrixManagerPanel)
         End Get
     End Property
@@ -247,6 +248,7 @@ Public Class Slot
         Dim info As String() = Split(cmbBoards.SelectedItem, "/")
         Dim DirectoryName As String = Application.StartupPath & "\MfrManager\Matrix Manager\Board Defs"
         Dim MySearch As IO.FileInfo() = New IO.DirectoryInfo(DirectoryName).GetFiles(info(0) & info(1) & "*.rdf")
+        If MySearch.Length = 0 Then Exit Sub
         Dim usedRDF As String
         If MySearch.Length = 1 Then
             usedRDF = MySearch(0).FullName
@@ -273,8 +275,12 @@ Public Class Slot
 
         Dim fs As IO.FileStream = IO.File.Open(usedRDF, IO.FileMode.Open)
         Dim binary As Runtime.Serialization.Formatters.Binary.BinaryFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        Dim Board As Object = binary.Deserialize(fs)
-        fs.Close()
+        Dim Board As Object = Nothing
+        Try
+            Board = binary.Deserialize(fs)
+        Finally
+            fs.Close()
+        End Try
 
         Dim byteIndex As Integer = 0
         Dim bitIndex As Integer = 0

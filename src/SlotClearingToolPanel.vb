@@ -88,6 +88,7 @@ Public Class SlotClearingToolPanel
                 Catch ex As Exception
                     dlgCancel.Close()
                     CMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
                 End Try
             Else
                 Try
@@ -95,6 +96,7 @@ Public Class SlotClearingToolPanel
                 Catch ex As Exception
                     dlgCancel.Close()
                     CMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
                 End Try
             End If
             _ParentManager.ParentMainframe.AssociatedFrame.ClearSlot(BrdLoc)

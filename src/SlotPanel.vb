@@ -268,6 +268,19 @@ Public Class SlotPanel
             ' Destroy the panels
             MyTabControl1.Items.Clear()
         End If
+        If _GraphicPanel IsNot Nothing Then
+            _GraphicPanel.Dispose()
+            _GraphicPanel = Nothing
+        End If
+        _MuxPanel = Nothing
+        _SiTablePanel = Nothing
+        _DvbPacketFilterPanel = Nothing
+        _PrecorrectorPanel = Nothing
+        _SfnPanel = Nothing
+        GraphPanelOk = False
+        _FunctionOrGraphicPanelPresent = False
+        _WithoutControlSettings = False
+        MyTabControl1.Visible = True
 
         ' Vérification de la carte
         If _ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_BoardLocation).IsEmpty Then
@@ -416,7 +429,9 @@ Public Class SlotPanel
                         GraphPanelOk = True
                         _FunctionOrGraphicPanelPresent = True
                     Catch ex As Exception
-                        _GraphicPanel.Dispose()
+                        If _GraphicPanel IsNot Nothing Then
+                            _GraphicPanel.Dispose()
+                        End If
                         _GraphicPanel = Nothing
                         CMessageBox.Show("Error creating Map Panel of " & boardName & " board of slot " & CStr(slotNum) & ": " & ex.Message, , MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End Try
@@ -869,9 +884,11 @@ endsub:
                 var.Set(value, False)
             Catch ex As Exception
                 ' "Error = 4" in the exception message means another field keeps this variable at
-                ' its current value. Only that case is reported to the user here.
+                ' its current value. That case has its own message; any other error is shown as is.
                 If ex.Message.Contains("Error = 4") Then
                     MsgBox("Other field retain " & CType(var, TextFileVariable).Name & " to current value.", MsgBoxStyle.Information)
+                Else
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End If
             End Try
         End If
@@ -923,6 +940,9 @@ mainboard:
                     _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadFile("/tmp/user_ram/menu/Current/ekmfr.txt", GetAppDataFolder & "\ekmfr.txt", True)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                    dlg.Close()
+                    _ParentManager._ChangingIpAddress = False
+                    DoingIpAddressFormatSet = False
                     GoTo finish
                 End Try
                 Try
@@ -930,7 +950,7 @@ mainboard:
                 Catch ex As Exception
                     GoTo finish
                 End Try
-                For i As Byte = 0 To fileContent.Length - 1
+                For i As Integer = 0 To fileContent.Length - 1
                     If fileContent(i).Contains(CType(var, TextFileVariable).Name) Then
                         ' The value sits between "@" and "(". If there is no "@", it sits between
                         ' "^" and "(". Only the first line whose text contains the variable name
@@ -1072,6 +1092,7 @@ pingnewipaddress:
         DoingIpAddressFormatSet = False
 
 finish:
+        _RemoteMenuPanel.Cursor = Cursors.Default
         ' Stop then Start resets the 3000 ms countdown. This happens only when the mux panel has
         ' output PMTs and the variable name contains both "Enc" and "PID".
         If _MuxPanel IsNot Nothing AndAlso _MuxPanel.OutputSW.OutputStream.PMTs.Count <> 0 AndAlso CType(var, TextFileVariable).Name.Contains("Enc") AndAlso CType(var, TextFileVariable).Name.Contains("PID") Then
@@ -1306,6 +1327,7 @@ finish:
             Catch ex As Exception
                 clearSlotDlg.Close()
                 CMessageBox.Show(ex.Message, , MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                _ParentManager.StartRemoteMenuAcquisition()
                 Exit Sub
             End Try
         Else
@@ -1314,6 +1336,7 @@ finish:
             Catch ex As Exception
                 clearSlotDlg.Close()
                 CMessageBox.Show(ex.Message, , MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                _ParentManager.StartRemoteMenuAcquisition()
                 Exit Sub
             End Try
         End If
@@ -1326,6 +1349,8 @@ finish:
 
             _ParentManager.tsbReboot.PerformClick()
 
+        ElseIf Not _ParentManager.ParentMainframe.AssociatedFrame.UseEmp Then
+            _ParentManager.StartRemoteMenuAcquisition()
         End If
 
         If _ParentManager.ParentMainframe.AssociatedFrame.UseEmp Then

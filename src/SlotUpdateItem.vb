@@ -80,6 +80,7 @@ Public Class SlotUpdateItem
         ' no non-CPLD component has an available revision.
         Dim MandatoryUpdate As Boolean = True
         _UpdatePkg = Nothing
+        _NeedUpdate = False
 
         Dim HasRev As Boolean = False
         For i As Integer = 0 To SwName.Length - 1
@@ -114,13 +115,13 @@ Public Class SlotUpdateItem
         Dim CPLDRevExceeded As Boolean = False
 
         For i As Integer = 0 To SwName.Length - 1
-            Dim Image As Image
+            Dim Image As Image = Nothing
 
             ' When neither comparison holds, Image stays Nothing and the item shows no LED.
             If CurrentRev(i).IsGreaterOrEqualsTo(AvailableRev(i)) Then
                 Image = My.Resources.green11
             ElseIf CurrentRev(i).IsLowerThen(AvailableRev(i)) Then
-                If MandatoryUpdate AndAlso SwName(i) <> "CPLD" Then
+                If MandatoryUpdate AndAlso SwName(i).ToUpper <> "CPLD" Then
                     Image = My.Resources.yellow11
                 Else
                     Image = My.Resources.red11
@@ -128,11 +129,11 @@ Public Class SlotUpdateItem
 
                 ' An outdated CPLD never sets NeedUpdate. It only turns the header red when
                 ' everything else is current.
-                If SwName(i) <> "CPLD" Then NeedUpdate = True
-                If SwName(i) = "CPLD" Then CPLDRevExceeded = True
+                If SwName(i).ToUpper <> "CPLD" Then NeedUpdate = True
+                If SwName(i).ToUpper = "CPLD" Then CPLDRevExceeded = True
             End If
 
-            Dim AvailableRevision As String = IIf(Not AvailableRev(i) Is Nothing AndAlso Not AvailableRev(i).IsEmpty, AvailableRev(i).ToString, "")
+            Dim AvailableRevision As String = If(Not AvailableRev(i) Is Nothing AndAlso Not AvailableRev(i).IsEmpty, AvailableRev(i).ToString, "")
 
             ' Components with an empty current revision get no item. UpdatePkg is kept only if at
             ' least one item was added.
@@ -162,7 +163,8 @@ Public Class SlotUpdateItem
             If NeedUpdate Then
                 If Title.StartsWith("Main") OrElse Title.StartsWith("Controller") Then
                     Me.pctUpdateState.Image = My.Resources.yellow
-                    ' _NeedUpdate is only ever set to True here. Clear does not reset it.
+                    ' _NeedUpdate is set to True only here, and reset at the start of SetItem. Clear
+                    ' does not reset it.
                     _NeedUpdate = True
                 Else
                     Me.pctUpdateState.Image = My.Resources.yellow

@@ -394,6 +394,10 @@ Public Class Sta10Panel
             Try
                 byFull = fd.DownloadFile(configFile)
             Catch ex As Exception
+                Try
+                    fd.DeleteFile(configFile, True)
+                Catch
+                End Try
                 frmLoad.Close()
                 Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                 If Not fd.UseEmp Then fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -424,7 +428,7 @@ Public Class Sta10Panel
                 xmlDoc = Nothing
 
 
-                If MsgBox("Configuration file corrupted." & vbCrLf & "Do you want to load configuration from file?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If MsgBox("Configuration file corrupted." & vbCrLf & "Do you want to load configuration from file?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     GoTo LoadFromFile
 
                 End If

@@ -63,6 +63,9 @@ Public Class SubMenuGraphPanelCollection
     Private Sub Item_Closing(ByVal sender As SubMenuGraphPanel)
         sender.Parent.Controls.Remove(sender)
         MyBase.InnerList.Remove(sender) 'elimino la miniapplicazione
+        RemoveHandler sender.ApplyClick, AddressOf Item_ApplyClick
+        RemoveHandler sender.Closing, AddressOf Item_Closing
+        sender.Dispose()
     End Sub
 
 End Class

@@ -58,6 +58,7 @@ Public Class SubMenuPanel
     ''' MaxLabelWidth.
     ''' </summary>
     Public Function CreateMenu(ByVal RootName As String, ByVal MaxHeigth As Integer, Optional ByVal Excluded As List(Of String) = Nothing) As Size
+        DisposeMenuItems()
         Controls.Clear()
         MenuItems.Clear()
 
@@ -115,11 +116,10 @@ Public Class SubMenuPanel
                             Dim textWidth As Single = Graphic.MeasureString(Variabletext, DefaultFont, 200).Width
 
                             ' Must add the hierarchical size to the calculation to ensure the size is huge enough. This is important when displaying the menu.
-                            Dim lastMatch As Integer = variable.Path.IndexOf(RootName) + RootName.Length
+                            Dim lastMatch As Integer = Array.IndexOf(Path, RootName)
                             ' Depth below the root. For example, path "A\Net\IP" with root "Net"
-                            ' gives lastMatch 5, so Substring is "\IP", which splits into 2 parts,
-                            ' giving H = 1 and a 16 px indent.
-                            H = variable.Path.Substring(lastMatch).Split("\").Length - 1
+                            ' gives lastMatch 1 of 3 segments, giving H = 1 and a 16 px indent.
+                            H = Path.Length - 1 - lastMatch
                             textWidth += (16 * H)
 
                             If textWidth > MaxLabelWidth Then
@@ -173,8 +173,9 @@ SkipVariable:
                             If Not variable.IsReadOnly AndAlso Not variable.Path.Contains("Passwords") Then
                                 If Not variable.Name = RootName Then
                                     If Not variable.IsHidden OrElse _ShowHiddenFields Then
-                                        Dim lastMatch As Integer = variable.Path.IndexOf(RootName) + RootName.Length
-                                        H = variable.Path.Substring(lastMatch).Split("\").Length - 1
+                                        Dim lastMatch As Integer = Array.IndexOf(Path, RootName)
+                                        H = Path.Length - 1 - lastMatch
+                                        root = Nothing
 
                                         ' Variables directly under the root (last segment is the
                                         ' root) need no branch items.
@@ -186,7 +187,7 @@ SkipVariable:
                                                     ' two branches with the same name anywhere under the
                                                     ' root share one item.
                                                     If Not Path(i) = RootName AndAlso Not existingRoots.Contains(Path(i)) Then
-                                                        If Not Path(i) = RootName Then
+                                                        If i = RootIndex + 1 Then
                                                             ' Hierarchy is the depth below the root and
                                                             ' GraphicHierarchy is the absolute segment index.
                                                             ' For "A\Net\IP\V4" with root at 1, "IP" gets 1 and
@@ -201,7 +202,7 @@ SkipVariable:
                                                                     Exit For
                                                                 End If
                                                             Next
-                                                            Dim newRoot As SubMenuPanelItem = GetNewRoot(i, i, Path(i), MaxLabelWidth, root)
+                                                            Dim newRoot As SubMenuPanelItem = GetNewRoot(i - RootIndex, i, Path(i), MaxLabelWidth, root)
                                                             root.Children.Add(newRoot)
                                                             MenuItems.Add(newRoot)
                                                         End If
@@ -255,6 +256,7 @@ SkipItem:
         ArrangeMenu(MaxHeigth)
         CalculateSize()
 
+        If Not Controls.Count = 0 Then NewSize = Me.Size
         Return NewSize
     End Function
 
@@ -263,6 +265,7 @@ SkipItem:
     ''' appears as a segment. The first name in RootNames that matches wins.
     ''' </summary>
     Public Function CreateMenu(ByVal RootNames As String(), ByVal MaxHeigth As Integer, Optional ByVal Excluded As List(Of String) = Nothing) As Size
+        DisposeMenuItems()
         Controls.Clear()
         MenuItems.Clear()
 
@@ -323,10 +326,10 @@ Check:
                         Dim textWidth As Single = Graphic.MeasureString(Variabletext, DefaultFont, 200).Width
 
                         ' Must add the hierarchical size to the calculation to ensure the size is huge enough. This is important when displaying the menu.
-                        Dim lastMatch As Integer = variable.Path.IndexOf(RootName)
-                        ' The search starts at the root itself, not after it. "A\Net\IP" with root
-                        ' "Net" gives Substring "Net\IP", which splits into 2 parts, giving H = 1.
-                        H = variable.Path.Substring(lastMatch).Split("\").Length - 1
+                        Dim lastMatch As Integer = Array.LastIndexOf(Path, RootName)
+                        ' Depth below the last root segment, as in the creation pass. "A\Net\IP"
+                        ' with root "Net" gives lastMatch 1 of 3 segments, giving H = 1.
+                        H = Path.Length - 1 - lastMatch
                         textWidth += (16 * H)
 
                         If textWidth > MaxLabelWidth Then
@@ -386,6 +389,8 @@ Create:
                                         RootIndex = z
                                     End If
                                 Next
+
+                                H = Path.Length - 1 - RootIndex
 
                                 ' Find all new roots
                                 For i As Byte = RootIndex To Path.Length - 1
@@ -452,6 +457,7 @@ SkipItem:
         ArrangeMenu(MaxHeigth)
         CalculateSize()
 
+        If Not Controls.Count = 0 Then NewSize = Me.Size
         Return NewSize
     End Function
 
@@ -460,6 +466,7 @@ SkipItem:
     ''' are dropped. Read-only and password entries are not filtered here.
     ''' </summary>
     Public Function CreateMenu(ByVal Variables As Board.MenuVariable(), ByVal MaxHeigth As Integer) As Size
+        DisposeMenuItems()
         Controls.Clear()
         MenuItems.Clear()
 
@@ -511,6 +518,7 @@ SkipItem:
         ArrangeMenu(MaxHeigth)
         CalculateSize()
 
+        If Not Controls.Count = 0 Then NewSize = Me.Size
         Return NewSize
     End Function
 #End Region
@@ -541,6 +549,13 @@ SkipItem:
 
     Private Sub MenuItem_ValueChanged()
         RaiseEvent ItemValueChanged()
+    End Sub
+
+    Private Sub DisposeMenuItems()
+        For Each item As SubMenuPanelItem In MenuItems.ToArray
+            RemoveHandler item.ValueChanged, AddressOf MenuItem_ValueChanged
+            item.Dispose()
+        Next
     End Sub
 
     ''' <summary>
@@ -586,9 +601,14 @@ SkipItem:
             Next
 
             ' For example, 10 rows at 4 per column gives Ceiling(2.5) = 3 columns. MaxHeigth below
-            ' 31, or no visible item, leaves RowsPerColumn at 0. The division then gives infinity
-            ' or NaN, which cannot convert to Integer.
-            Columns = Math.Ceiling(RowCount / RowsPerColumn)
+            ' 31 leaves RowsPerColumn at 0, so each column then holds one row. No visible item
+            ' gives no columns.
+            If RowsPerColumn = 0 AndAlso RowCount > 0 Then RowsPerColumn = 1
+            If RowCount = 0 Then
+                Columns = 0
+            Else
+                Columns = Math.Ceiling(RowCount / RowsPerColumn)
+            End If
             Array.Resize(Of Integer)(ColumnHierarchy, Columns)
             Array.Resize(Of Integer)(ColumnLabelWidth, Columns)
             Array.Resize(Of Integer)(ColumnWidth, Columns)

@@ -18,7 +18,7 @@ Public Class SubMenuPanelItem
         ' This call is required by the designer.
         InitializeComponent()
 
-        _VarName = variable.Name
+        If variable IsNot Nothing Then _VarName = variable.Name
         _Hierarchy = hierarchy
         _IsRoot = False
         _ParentItem = parentItem
@@ -26,6 +26,11 @@ Public Class SubMenuPanelItem
         ' 150 gives 150 + 2 + 108 + 2 = 262.
         Me.Width = labelWidth + 2 + ComboBox.Width + 2
         Me.Panel.Width = labelWidth
+        ' Every editor sits 2 px right of the label panel, whichever one is visible.
+        Dim leftCtrl As Integer = Me.Panel.Left + Me.Panel.Width + 2
+        ComboBox.Left = leftCtrl
+        NumericUpDown.Left = leftCtrl
+        TextBox.Left = leftCtrl
         ' The label is indented 16 px per level. At hierarchy 2, Left goes from 1 to 33.
         Me.lbl.Left += 16 * hierarchy
 

@@ -47,7 +47,7 @@ Public Class T2Tables
         {"PP7", "PP4,PP6", "PP2,PP4,PP8", "PP2,PP4,PP8", "PP2,PP8", "PP2,PP8", "NA"}}
 
     Private Shared MisoPilotPatterns(,) As String = {
-        {"NA", "NA", "PP3", "NA", "PP1", "NA", "PP1"},
+        {"NA", "NA", "PP3", "NA", "PP1", "NA", "NA"},
         {"NA", "PP4,PP5", "PP3", "NA", "PP1", "NA", "NA"},
         {"NA", "PP4,PP5", "PP3", "NA", "PP1", "NA", "NA"},
         {"PP4,PP5,PP8", "PP4,PP5,PP8", "PP3,PP8", "PP3,PP8", "PP1,PP8", "PP1,PP8", "NA"},

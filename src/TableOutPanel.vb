@@ -64,7 +64,7 @@ Partial Public Class TableOutPanel
     Sub Download()
 
         'Displays a wait form
-        Dim screenLoc = PointToScreen(Me.Location)
+        Dim screenLoc = PointToScreen(Point.Empty)
         Dim frm = New dlgStatus
         frm.Left = screenLoc.X + (Me.Width - frm.Width) / 2
         frm.Top = screenLoc.Y + (Me.Height - frm.Height) / 2
@@ -100,6 +100,7 @@ Partial Public Class TableOutPanel
             _ParentSlotPanel.ParentManager.EnableMenu()
             _ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
             MyControls.CMessageBox.Show("Error downloading TableOut file: " & bgwMessage, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
 
         End If
 
@@ -196,7 +197,7 @@ Partial Public Class TableOutPanel
     End Sub
 
     Private Sub tsbScreenShot_Click(sender As Object, e As EventArgs) Handles tsbScreenShot.Click
-        Dim fbd = New FolderBrowserDialog
+        Using fbd = New FolderBrowserDialog
         fbd.RootFolder = Environment.SpecialFolder.Desktop
 
         'Takes a screenshot of the panel if the user selects save folder
@@ -207,10 +208,10 @@ Partial Public Class TableOutPanel
                 T2SettingsPanel.TabControl.SelectedItem = T2SettingsPanel.TabControl.Items(0)
                 T2SettingsPanel1.BaseL1PreAndPlpPanel.TabControl1.SelectedIndex = 0
                 Wait(250)
-                GetControlImage(T2SettingsPanel1).Save(fbd.SelectedPath & "\Base_L1Pre.bmp", Drawing.Imaging.ImageFormat.Bmp)
+                SaveControlImage(fbd.SelectedPath & "\Base_L1Pre.bmp")
                 T2SettingsPanel1.BaseL1PreAndPlpPanel.TabControl1.SelectedIndex = 1
                 Wait(250)
-                GetControlImage(T2SettingsPanel1).Save(fbd.SelectedPath & "\Base_PLP.bmp", Drawing.Imaging.ImageFormat.Bmp)
+                SaveControlImage(fbd.SelectedPath & "\Base_PLP.bmp")
             End If
 
             'Cycles through Lite L1Pre and Plp panels
@@ -218,14 +219,21 @@ Partial Public Class TableOutPanel
                 T2SettingsPanel.TabControl.SelectedItem = T2SettingsPanel.TabControl.Items(1)
                 T2SettingsPanel1.LiteL1PreAndPlpPanel.TabControl1.SelectedIndex = 0
                 Wait(250)
-                GetControlImage(T2SettingsPanel1).Save(fbd.SelectedPath & "\Lite_L1Pre.bmp", Drawing.Imaging.ImageFormat.Bmp)
+                SaveControlImage(fbd.SelectedPath & "\Lite_L1Pre.bmp")
                 T2SettingsPanel1.LiteL1PreAndPlpPanel.TabControl1.SelectedIndex = 1
                 Wait(250)
-                GetControlImage(T2SettingsPanel1).Save(fbd.SelectedPath & "\Lite_PLP.bmp", Drawing.Imaging.ImageFormat.Bmp)
+                SaveControlImage(fbd.SelectedPath & "\Lite_PLP.bmp")
             End If
 
         End If
+        End Using
 
+    End Sub
+
+    Private Sub SaveControlImage(ByVal path As String)
+        Using img = GetControlImage(T2SettingsPanel1)
+            img.Save(path, Drawing.Imaging.ImageFormat.Bmp)
+        End Using
     End Sub
 
     Private Sub imbClose_Click(sender As Object, e As EventArgs) Handles imbClose.Click
@@ -447,7 +455,7 @@ Partial Public Class TableOutPanel
         ErrorUploading = False
 
         'Displays a wait form
-        Dim screenLoc = PointToScreen(Me.Location)
+        Dim screenLoc = PointToScreen(Point.Empty)
         Dim frm = New dlgConnecting
         frm.Top = screenLoc.Y + (Me.Height - frm.Height) / 2
         frm.Left = screenLoc.X + (Me.Width - frm.Width) / 2
@@ -618,6 +626,8 @@ Partial Public Class TableOutPanel
             'Copies data into tableOutdata
             Array.Resize(TableOutData, Data.Length - 8)
             Array.Copy(Data, 8, TableOutData, 0, TableOutData.Length)
+        Else
+            Array.Resize(TableOutData, 0)
         End If
 
 

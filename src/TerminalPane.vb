@@ -74,7 +74,7 @@ Public Class TerminalPane
             ' Nothing is ignored; a non-Nothing value needs at least one existing line.
             If Value IsNot Nothing Then
                 Me.InnerLines.Item(Me.InnerLines.Count - 1) = Value.ToCharArray
-                Me.CaretIndex = Me.InnerLines.Item(Me.InnerLines.Count - 1).Length - 1
+                Me.CaretIndex = Me.InnerLines.Item(Me.InnerLines.Count - 1).Length
                 If Me.CaretIndex < 0 Then
                     Me.CaretIndex = 0
                 End If
@@ -153,14 +153,14 @@ Public Class TerminalPane
             GoTo Done
         End If
 
-        Dim TextBrush As New SolidBrush(Color.Black)
+        Dim TextBrush As Brush = Brushes.Black
         If Me.InnerLines.Count <= Me.VisibleRowCount Then
             For I As Integer = 0 To Me.InnerLines.Count - 1
                 e.Graphics.DrawString(New String(Me.InnerLines.Item(I)), Me.Font, TextBrush, New Point(0, Y))
                 Y += ROW_HEIGHT
             Next
         Else
-            ' Relies on the Maximum set in AddLine to keep the last drawn index within the list.
+            ' Relies on the Maximum set in AddLine and OnResize to keep the last drawn index within the list.
             For I As Integer = Me.VScroll.Value To Me.VScroll.Value + Me.VisibleRowCount - 1
                 e.Graphics.DrawString(New String(Me.InnerLines.Item(I)), Me.Font, TextBrush, New Point(0, Y))
                 Y += ROW_HEIGHT
@@ -176,6 +176,13 @@ Done:
         ' The 6 pixels cover the border and the 3-pixel top offset. Example: Height 100 gives 94 /
         ' 13 = 7.2, rounded to 7 rows.
         Me.VisibleRowCount = CInt((Me.Height - 6) / ROW_HEIGHT)
+        If Me.InnerLines.Count <= Me.VisibleRowCount Then
+            Me.VScroll.Enabled = False
+        Else
+            Me.VScroll.Maximum = Me.VScroll.LargeChange - Me.VScroll.SmallChange + (Me.InnerLines.Count - Me.VisibleRowCount)
+            Me.VScroll.Value = Me.VScroll.Maximum - Me.VScroll.LargeChange + Me.VScroll.SmallChange
+            Me.VScroll.Enabled = True
+        End If
     End Sub
 
     Private Sub VScroll_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VScroll.ValueChanged

@@ -39,7 +39,7 @@ Partial Public Class UNM3Panel
     Protected Overrides Sub EscapeConnecting()
         BbConnecting = False
         IfConnecting = False
-        RemoveReversibleLine()
+        If Not oldEndPoint.IsEmpty Then RemoveReversibleLine()
         If BbConnectingOutput IsNot Nothing Then
             If Not BbConnectingOutput.Connected Then BbConnectingOutput.PortColored = False
             BbConnectingOutput = Nothing
@@ -65,6 +65,7 @@ Partial Public Class UNM3Panel
             If tempInput.ConnectionFrom = "" Or tempInput.ConnectionFrom = "Off" Then
                 tempInput.PortColor = Color.Transparent
             Else
+                tempOutput = Nothing
                 For Each outputName As String In IfOutputPortNames
                     If outputName = tempInput.ConnectionFrom Then
                         tempOutput = GetIfOutputPortByPortName(outputName)

@@ -1,10 +1,13 @@
 Public Class Unm3OutputPortInterface
 
+  Private _BtsEnable As Boolean? = Nothing
   Public Property BtsEnable() As Boolean
     Get
+      If _BtsEnable.HasValue Then Return _BtsEnable.Value
       Return pnlMode.Visible
     End Get
     Set(ByVal value As Boolean)
+      _BtsEnable = value
       pnlMode.Visible = value
       sbtSet.Visible = value
       _ShapeControl12.Visible = value

@@ -173,7 +173,7 @@ Partial Class Unm4IpSwitchPortSettingsPanel
         Me.ntbPVID.DecimalPlaces = 0
         Me.ntbPVID.Hexadecimal = False
         Me.ntbPVID.Location = New System.Drawing.Point(197, 32)
-        Me.ntbPVID.MaxValue = New Decimal(New Integer() {4096, 0, 0, 0})
+        Me.ntbPVID.MaxValue = New Decimal(New Integer() {4094, 0, 0, 0})
         Me.ntbPVID.MinValue = New Decimal(New Integer() {1, 0, 0, 0})
         Me.ntbPVID.Name = "ntbPVID"
         Me.ntbPVID.Size = New System.Drawing.Size(60, 20)

@@ -56,6 +56,7 @@ Public Class Unm4IpSwitchPortSettingsPanel
             Next
             dgvStaticMacAddresses.Rows.Add(New Object() {buffer})
         Next
+        CheckAddStaticMacButtonEnable()
 
         ' A limit of 0 means the limiter is off. Apply writes 0 back when a box is unchecked.
         chkBroadcast.Checked = IIf(parentPort.BroadcastFrameLimit = 0, False, True)
@@ -187,6 +188,7 @@ Public Class Unm4IpSwitchPortSettingsPanel
     End Sub
 
     Private Sub dgvEthertypePriority_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvEthertypePriority.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf EthertypePriorityEditingControl_KeyPress
         AddHandler e.Control.KeyPress, AddressOf EthertypePriorityEditingControl_KeyPress
     End Sub
 
@@ -230,6 +232,7 @@ Public Class Unm4IpSwitchPortSettingsPanel
     End Sub
 
     Private Sub dgvStaticMacAddresses_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvStaticMacAddresses.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf StaticMacAddressesEditingControl_KeyPress
         AddHandler e.Control.KeyPress, AddressOf StaticMacAddressesEditingControl_KeyPress
     End Sub
 
@@ -342,6 +345,9 @@ Public Class Unm4IpSwitchPortSettingsPanel
     ''' A new ToolTip is made on each click. MouseLeave hides and disposes it.
     ''' </summary>
     Private Sub imbFrameCountHelp_Click(sender As Object, e As EventArgs) Handles imbFrameCountHelp.Click
+        If ToolTip IsNot Nothing Then
+            ToolTip.Dispose()
+        End If
         ToolTip = New ToolTip()
         ToolTip.InitialDelay = 0
         ToolTip.Show("Frame Count value is the maximum number of frames allowed" & vbCrLf & "in the time window depending on physical speed:" & vbCrLf & "100 ms for 10 Mbps" & vbCrLf & "10 ms for 100 Mbps" & vbCrLf & "1 ms for 1000 Mbps", imbFrameCountHelp, New Point(imbFrameCountHelp.Width, 0))
@@ -373,6 +379,13 @@ Public Class Unm4IpSwitchPortSettingsPanel
                 MsgBox("Enter at least one Ethertype / Priority pair value.", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
+            For Each r As DataGridViewRow In dgvEthertypePriority.Rows
+                Dim priority As Byte
+                If Not Byte.TryParse(Convert.ToString(r.Cells(1).Value), priority) Then
+                    MsgBox("Enter a valid priority value for Ethertype " & Convert.ToString(r.Cells(0).Value) & ".", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
+            Next
         End If
 
         ' Formats are checked before duplicates, so the pairwise text compare below only sees
@@ -418,7 +431,9 @@ Public Class Unm4IpSwitchPortSettingsPanel
 
         ' The lowercase strings mirror the mapping in the constructor.
         parentPort.PortMode = IIf(cmbPortMode.SelectedIndex = 0, "access", "trunk")
-        parentPort.PVID = CInt(ntbPVID.Text)
+        If cmbPortMode.SelectedItem = "Trunk" OrElse ntbPVID.IsTextValid Then
+            parentPort.PVID = CInt(ntbPVID.Text)
+        End If
 
         Select Case cmbQosScheme.SelectedIndex
             Case 0
@@ -433,11 +448,11 @@ Public Class Unm4IpSwitchPortSettingsPanel
             parentPort.PCP = ntbPcp.Text
         ElseIf cmbQosScheme.SelectedIndex = 2 Then
             ' Walks backwards so RemoveAt does not shift entries still to be visited. A stored
-            ' pair is dropped only when no grid row has its Ethertype.
+            ' pair is dropped only when no grid row has its Ethertype and priority.
             For i = parentPort.EthertypePriorityList.Count - 1 To 0 Step -1
                 Dim found As Boolean = True
                 For Each r As DataGridViewRow In dgvEthertypePriority.Rows
-                    If r.Cells(0).Value = parentPort.EthertypePriorityList(i).Key Then
+                    If r.Cells(0).Value = parentPort.EthertypePriorityList(i).Key AndAlso r.Cells(1).Value = parentPort.EthertypePriorityList(i).Value Then
                         found = False
                         Exit For
                     End If

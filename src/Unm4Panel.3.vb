@@ -199,6 +199,7 @@ Retry2:
             If Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                 status.Close()
                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
+                DeleteReadFile(Frame, msg)
                 Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                 Throw New Exception("Error reading configuration: " & Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage)
             End If
@@ -207,6 +208,7 @@ Retry2:
             If Not Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
                 status.Close()
                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
+                DeleteReadFile(Frame, msg)
                 Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                 Throw New Exception("Error in response: " & Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse)
             End If
@@ -216,6 +218,7 @@ Retry2:
         Catch ex As Exception
             status.Close()
             ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
+            DeleteReadFile(Frame, msg)
             Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
             Throw
         End Try
@@ -274,6 +277,13 @@ Retry2:
         status.Close()
         Return doc
     End Function
+    Private Sub DeleteReadFile(ByVal Frame As MyClasses.Mainframe, ByVal fileName As String)
+        Try
+            Frame.DeleteFile(fileName, True)
+        Catch ex As Exception
+
+        End Try
+    End Sub
     ''' <summary>
     ''' Labels whose variable is not found on the board keep their current state.
     ''' </summary>

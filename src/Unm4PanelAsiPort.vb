@@ -179,7 +179,7 @@ Public Class Unm4PanelAsiPort
 #End Region
 
     Private Sub slbState_TextChanged(sender As Object, e As EventArgs) Handles slbState.TextChanged
-        pnlOutputActive.Visible = (slbState.Text <> "Disabled")
+        OutputActive = (slbState.Text <> "Disabled")
     End Sub
 
 End Class

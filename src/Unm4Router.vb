@@ -503,6 +503,7 @@ Friend Class Unm4Router
 
     Private Sub _VIDs_CollectionChanged(sender As Object, e As Specialized.NotifyCollectionChangedEventArgs) Handles _VIDs.CollectionChanged
         CalculateXstep()
+        Invalidate()
     End Sub
 
     Private Sub Port_PortModeChanged(sender As Unm4RouterPort)

@@ -384,7 +384,7 @@ Partial Public Class frmMain
 
                     If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
                         If Retry > 1 Then
-                            File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage)
+                            File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
                             If MessageBox.Show(GetFailureMessageOnIpAddressBackup(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                                 GoTo MFR2
                             Else
@@ -456,12 +456,12 @@ Partial Public Class frmMain
 
                 ' The checks run in this order: session error, empty output, output shorter than
                 ' 32 characters, then the digest compare. OK on any failure deletes
-                ' /tmp/address_backup and continues to MFR2 with Ok False, while Cancel returns 1.
+                ' /tmp/ufs2/address_backup and continues to MFR2 with Ok False, while Cancel returns 1.
                 If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                     File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage)
                     If MessageBox.Show(GetFailureMessageOnIpAddressBackup(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                         Try
-                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/address_backup", True)
+                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/ufs2/address_backup", True)
                         Catch ex As Exception
                         End Try
                     Else
@@ -471,7 +471,7 @@ Partial Public Class frmMain
                     File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse)
                     If MessageBox.Show(GetFailureMessageOnIpAddressBackup(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                         Try
-                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/address_backup", True)
+                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/ufs2/address_backup", True)
                         Catch ex As Exception
                         End Try
                     Else
@@ -481,7 +481,7 @@ Partial Public Class frmMain
                     File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse)
                     If MessageBox.Show(GetFailureMessageOnIpAddressBackup(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                         Try
-                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/address_backup", True)
+                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/ufs2/address_backup", True)
                         Catch ex As Exception
                         End Try
                     Else
@@ -495,7 +495,7 @@ Partial Public Class frmMain
                         File.AppendAllText(LogFile, "MD5SUM mismatch.")
                         If MessageBox.Show(GetFailureMessageOnIpAddressBackup("MD5SUM mismatch."), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                             Try
-                                UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/address_backup", True)
+                                UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DeleteFile("/tmp/ufs2/address_backup", True)
                             Catch ex As Exception
                             End Try
                         Else
@@ -816,6 +816,7 @@ KernelFlash:
                 Try
                     Received = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Read
                 Catch ex As Exception
+                    Received = Nothing
                 End Try
 
                 If Received IsNot Nothing Then
@@ -831,6 +832,7 @@ KernelFlash:
                             Try
                                 Received = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Read
                             Catch ex As Exception
+                                Received = Nothing
                             End Try
                             If Received IsNot Nothing Then
                                 Response = Response & Received
@@ -849,10 +851,10 @@ KernelFlash:
                     LastLine = dlgUpdate.TerminalPane1.Lines(dlgUpdate.TerminalPane1.Lines.Count - 2)
                 End If
 
-                ' TryParse needs everything before the trailing '%' to be an integer. When it
-                ' fails it sets PercentComplete to 0.
-                If LastLine.EndsWith("%") Then
-                    Integer.TryParse(LastLine.TrimEnd("%"), PercentComplete)
+                ' TryParse needs the text after the last '(' and before the trailing '%' to be an
+                ' integer. When it fails it sets PercentComplete to 0.
+                If LastLine.TrimEnd(")"c).EndsWith("%") Then
+                    Integer.TryParse(LastLine.Substring(LastLine.LastIndexOf("(") + 1).TrimEnd(")"c).TrimEnd("%"c), PercentComplete)
                 End If
 
                 ' Phase ranges are Erasing 0–33, Writing 17–50 and Verifying 34–67. The bar maps
@@ -1263,6 +1265,8 @@ mfr2_fs_erase:
         Do
 
             Application.DoEvents()
+
+            If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then Exit Do
 
             If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AvailableBytes Then
                 Try

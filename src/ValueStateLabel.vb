@@ -43,12 +43,15 @@ Public Class ValueStateLabel
             Dim numText As String = Text.Split(" "c)(0)
             If IsNumeric(numText) Then
                 _Value = Double.Parse(numText, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"))
+            Else
+                _Value = Double.NaN
             End If
         Else
             _Value = Double.NaN
         End If
 
         _MaxValue = maxValue
+        Invalidate()
     End Sub
 
     Private OnRangeSegmentColor As Color = Color.FromArgb(55, 217, 60)
@@ -71,8 +74,8 @@ Public Class ValueStateLabel
                 Me._Value = Double.NaN
             End If
         Else
-            If IsNumeric(value) Then
-                Me._Value = CDbl(value)
+            If IsNumeric(Text) Then
+                Me._Value = Double.Parse(Text, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"))
             Else
                 Me._Value = Double.NaN
             End If
@@ -116,7 +119,7 @@ Public Class ValueStateLabel
             ' The fill never shows in the alarm colours, because it requires the normal
             ' background.
             If valueRowNumber > 0 AndAlso BackColor = NormalColor AndAlso Not Double.IsNaN(_Value) Then
-                Dim r As Rectangle = New Rectangle(1, 1, Width - 1, Height - 1)
+                Dim r As Rectangle = New Rectangle(1, 1, valueRowNumber, Height - 1)
                 Using b As Brush = New SolidBrush(OnRangeSegmentColor)
                     pevent.Graphics.FillRectangle(b, r)
                 End Using
@@ -136,6 +139,8 @@ Public Class ValueStateLabel
         End If
 
         pevent.Graphics.DrawString(Text, Font, b2, ClientRectangle, sf)
+        b2.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>

@@ -165,7 +165,7 @@ Public Class dlgMessageBox
         parent = System.Windows.Forms.Control.FromHandle(Owner.Handle)
         ' StartPosition is Manual, so this Location is used. The "/" yields a Double that is
         ' rounded to Integer. For example, (600-149)/2 = 225.5 becomes 226.
-        Me.Location = New System.Drawing.Point((parent.Width - Me.Width) / 2, (parent.Height - Me.Height) / 2)
+        Me.Location = New System.Drawing.Point(parent.Left + (parent.Width - Me.Width) / 2, parent.Top + (parent.Height - Me.Height) / 2)
 
         MyBase.Show(Owner)
     End Sub
@@ -178,17 +178,17 @@ Public Class dlgMessageBox
     End Sub
 
     Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn1.Click
-        Me.Close()
         _DialogResult = btn1.DialogResult
+        Me.Close()
     End Sub
 
     Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn2.Click
-        Me.Close()
         _DialogResult = btn2.DialogResult
+        Me.Close()
     End Sub
 
     Private Sub btn3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn3.Click
-        Me.Close()
         _DialogResult = btn3.DialogResult
+        Me.Close()
     End Sub
 End Class

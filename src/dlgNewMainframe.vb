@@ -64,6 +64,7 @@ Public Class dlgNewMainframe
 #Region "Form"
     Private Sub dlgNewMainframe_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The dialog always opens compact. btnAdvanced_Click adds the ports panel later.
+        bLoaded = False
         pnlPorts.Visible = False
         btnAdvanced.Enabled = True
         pnlEmpTest.BackColor = SystemColors.Control
@@ -99,8 +100,8 @@ Public Class dlgNewMainframe
             Me.Height = pnlPorts.Top + TableLayoutPanel1.Height + 51
         End If
 
-        ' With a remembered site the IP is filled directly. Otherwise selecting the last item
-        ' fills it through SelectedIndexChanged.
+        ' With a remembered site the IP is filled by calling the handler. Otherwise selecting the
+        ' last item fills it through SelectedIndexChanged.
         If Not ShowSmall Then
             If chkNewSite.Checked Then
                 txtIP.Text = ""
@@ -108,7 +109,7 @@ Public Class dlgNewMainframe
                 'se presente precedentemente aggiunto carico
                 If LastSite <> "" AndAlso frmMain.Sites.GetIndexOf(LastSite) <> -1 Then
                     cmbLocSite.Text = LastSite
-                    txtIP.Text = frmMain.Sites(frmMain.Sites.GetIndexOf(cmbLocSite.Text)).GetFirstFreeCurrentIpAddress.ToString
+                    cmbLocSite_SelectedIndexChanged(Nothing, EventArgs.Empty)
                     txtIP.SelectionStart = txtIP.Text.Length
                 Else
                     cmbLocSite.SelectedIndex = cmbLocSite.Items.Count - 1
@@ -203,7 +204,8 @@ Public Class dlgNewMainframe
             lblLocSite.Enabled = True
             cmbLocSite.Enabled = True
             If frmMain.Sites(frmMain.Sites.GetIndexOf(cmbLocSite.Text)).GraphicEquipments.Count Then
-                txtIP.Text = frmMain.Sites(frmMain.Sites.GetIndexOf(cmbLocSite.Text)).GetFirstFreeCurrentIpAddress.ToString
+                Dim ip As NetAddress = frmMain.Sites(frmMain.Sites.GetIndexOf(cmbLocSite.Text)).GetFirstFreeCurrentIpAddress
+                If ip IsNot Nothing Then txtIP.Text = ip.ToString
             End If
         End If
     End Sub

@@ -5,7 +5,7 @@ Public Class dlgRestore
 
         ' Centres when any edge falls outside the working area.
         If Me.Right > My.Computer.Screen.WorkingArea.Right OrElse Me.Bottom > My.Computer.Screen.WorkingArea.Bottom OrElse Me.Left < My.Computer.Screen.WorkingArea.Left OrElse Me.Top < My.Computer.Screen.WorkingArea.Top Then
-            Me.StartPosition = FormStartPosition.CenterScreen
+            Me.Location = New System.Drawing.Point(My.Computer.Screen.WorkingArea.Left + (My.Computer.Screen.WorkingArea.Width - Me.Width) \ 2, My.Computer.Screen.WorkingArea.Top + (My.Computer.Screen.WorkingArea.Height - Me.Height) \ 2)
         End If
     End Sub
 

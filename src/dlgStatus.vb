@@ -34,15 +34,24 @@ Public Class dlgStatus
 
 #Region "Private Subs"
 
+    Private _AnimatedImage As Image
+
     Private Sub dlgStatus_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
         ' Starts the frame timer for the animated wait image; without it only the first frame
         ' shows.
-        ImageAnimator.Animate(pct.Image, AddressOf OnFrameChanged)
+        _AnimatedImage = pct.Image
+        ImageAnimator.Animate(_AnimatedImage, AddressOf OnFrameChanged)
     End Sub
 
     Private Sub OnFrameChanged(o As System.Object, e As System.EventArgs)
         ' Forces a repaint so the picture box draws the frame that just advanced.
         pct.Invalidate()
+    End Sub
+
+    Private Sub dlgStatus_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Stops the frame timer started in Shown, on the image it was started for, so the animator
+        ' no longer holds this form.
+        ImageAnimator.StopAnimate(_AnimatedImage, AddressOf OnFrameChanged)
     End Sub
 
 #End Region

@@ -25,7 +25,9 @@ Public Class dlgUpdate
             Me.Bottom > My.Computer.Screen.WorkingArea.Bottom OrElse _
             Me.Left < My.Computer.Screen.WorkingArea.Left OrElse _
             Me.Top < My.Computer.Screen.WorkingArea.Top Then
-            Me.StartPosition = FormStartPosition.CenterScreen
+            Me.Location = New System.Drawing.Point( _
+                My.Computer.Screen.WorkingArea.Left + (My.Computer.Screen.WorkingArea.Width - Me.Width) \ 2, _
+                My.Computer.Screen.WorkingArea.Top + (My.Computer.Screen.WorkingArea.Height - Me.Height) \ 2)
         End If
 
     End Sub

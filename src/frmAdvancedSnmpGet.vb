@@ -3,6 +3,7 @@ Imports MyClasses.Mainframe
 Public Class frmAdvancedSnmpGet
     Private mSites As SiteCollection
     Private slot As Board.BoardLocation
+    Private FieldNameText As String
 
     ''' <summary>
     ''' mSites is set only here, so the form must be opened through this overload before Get is
@@ -34,6 +35,7 @@ Public Class frmAdvancedSnmpGet
         btnGet.Enabled = False
         Application.DoEvents()
 
+        FieldNameText = txtFieldName.Text
         Call bgwGet.RunWorkerAsync()
     End Sub
 
@@ -66,7 +68,7 @@ Public Class frmAdvancedSnmpGet
                                     ' A message containing "[550]" skips the prompt, and the loop
                                     ' then ends because the retry flag is already False.
                                     If ex.Message.Contains("[550]") = False Then
-                                        Select Case MsgBox("Error downloading slot" & slot & ".txt file: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical + MsgBoxStyle.Question, My.Forms.dlgStatus.Message_SecondLine)
+                                        Select Case CType(Me.Invoke(New Func(Of MsgBoxResult)(Function() MsgBox("Error downloading slot" & slot & ".txt file: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical, My.Forms.dlgStatus.Message_SecondLine))), MsgBoxResult)
                                             Case DialogResult.Abort
                                                 ' Jumps out of both loops; rows already reported
                                                 ' stay in the grid.
@@ -89,7 +91,7 @@ Public Class frmAdvancedSnmpGet
                         Loop
 
                         If brdBoard.BoardName IsNot Nothing Then
-                            Dim fldField As Board.MenuVariable = brdBoard.Variables(txtFieldName.Text)
+                            Dim fldField As Board.MenuVariable = brdBoard.Variables(FieldNameText)
 
                             If fldField IsNot Nothing Then
                                 Try
@@ -118,14 +120,19 @@ EndOfSearch:
     End Sub
 
     Private Sub bgwGet_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwGet.ProgressChanged
-        ' Only progress 0 adds a row; other values are ignored here.
+        ' Only progress 0 adds a row; other values are shown as a message.
         If e.ProgressPercentage = 0 Then
             Dim Result() As String = Split(e.UserState.ToString, "|")
             dgvList.Rows.Add(Result)
+        ElseIf e.UserState IsNot Nothing Then
+            MsgBox(e.UserState.ToString)
         End If
     End Sub
 
     Private Sub bgwGet_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwGet.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+        End If
         cmbSlot.Enabled = True
         txtFieldName.Enabled = True
         btnGet.Enabled = True

@@ -6,6 +6,8 @@ Public Class frmAdvancedSnmpSet
     Private slot As Board.BoardLocation
     Private ValueAsOctetString As Boolean
     Private DoubleValue As Double
+    Private FieldNameText As String
+    Private ValueText As String
 
     Public Shadows Sub Show(sites As SiteCollection)
         Me.ProjectSites = sites
@@ -40,13 +42,15 @@ Public Class frmAdvancedSnmpSet
 
         'Set up form
         cmbSlot.Enabled = False
-        ' The inputs stay disabled until RunWorkerCompleted because DoWork reads txtFieldName and
-        ' txtValue directly.
+        ' The inputs stay disabled until RunWorkerCompleted while DoWork sends the values copied
+        ' from txtFieldName and txtValue.
         txtFieldName.Enabled = False
         txtValue.Enabled = False
         btnSend.Enabled = False
 
         'Start work with backgroundworker thread
+        FieldNameText = txtFieldName.Text
+        ValueText = txtValue.Text
         bgwSend.RunWorkerAsync()
     End Sub
 
@@ -84,7 +88,7 @@ Public Class frmAdvancedSnmpSet
                                 If Not ex.Message.Contains("[550]") Then
                                     ' Abort ends the whole run, and Ignore moves on to the next
                                     ' equipment.
-                                    Select Case MsgBox("Error downloading slot" & slot & ".txt file: " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.AbortRetryIgnore, dlgStatus.Message_SecondLine)
+                                    Select Case CType(Me.Invoke(New Func(Of MsgBoxResult)(Function() MsgBox("Error downloading slot" & slot & ".txt file: " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.AbortRetryIgnore, dlgStatus.Message_SecondLine))), MsgBoxResult)
                                         Case MsgBoxResult.Abort
                                             Exit Sub
                                         Case MsgBoxResult.Retry
@@ -103,13 +107,13 @@ Public Class frmAdvancedSnmpSet
                         ' A board still without a name is skipped without a message.
                         If targetBoard.BoardName IsNot Nothing Then
                             'Find the field
-                            Dim field As Board.MenuVariable = targetBoard.Variables(txtFieldName.Text)
+                            Dim field As Board.MenuVariable = targetBoard.Variables(FieldNameText)
                             If field IsNot Nothing Then
 
                                 'Set the field
                                 Try
                                     If ValueAsOctetString Then
-                                        field.Set(txtValue.Text, False)
+                                        field.Set(ValueText, False)
                                     Else
                                         field.Set(DoubleValue, False)
                                     End If
@@ -120,7 +124,7 @@ Public Class frmAdvancedSnmpSet
                                 End Try
 
                             Else
-                                bgwSend.ReportProgress(-1, equipment.GraphProperties.ParentSite.SiteName & " - " & equipment.GraphProperties.Label & ": field " & txtFieldName.Text & " not found.")
+                                bgwSend.ReportProgress(-1, equipment.GraphProperties.ParentSite.SiteName & " - " & equipment.GraphProperties.Label & ": field " & FieldNameText & " not found.")
                             End If
                         End If
                     End If
@@ -139,6 +143,9 @@ Public Class frmAdvancedSnmpSet
     End Sub
 
     Private Sub bgwSend_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwSend.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+        End If
         cmbSlot.Enabled = True
         txtFieldName.Enabled = True
         txtValue.Enabled = True

@@ -56,6 +56,11 @@ Public Class frmBoardManager
     End Sub
 
     Private Sub ClearPorts()
+        For i As Integer = pnlPorts.Controls.Count - 1 To 0 Step -1
+            Dim ctl As Control = pnlPorts.Controls(i)
+            If TypeOf ctl Is BMPort Then RemoveHandler DirectCast(ctl, BMPort).ParameterChanged, AddressOf BMPort_ParameterChanged
+            ctl.Dispose()
+        Next
         pnlPorts.Controls.Clear()
     End Sub
 
@@ -210,9 +215,9 @@ Public Class frmBoardManager
                         If lenght <> -1 Then text = text.Substring(0, lenght)
                         lenght = -1
                         If BMP.cmbType.SelectedItem = "Output" Then
-                            lenght = cmbDx(k).Text.IndexOf(" (Out)")
+                            lenght = text.IndexOf(" (Out)")
                         ElseIf BMP.cmbType.SelectedItem = "Input" Then
-                            lenght = cmbDx(k).Text.IndexOf(" (In)")
+                            lenght = text.IndexOf(" (In)")
                         End If
                         If lenght <> -1 Then text = text.Substring(0, lenght)
                         If text = PortDef.Name Then
@@ -226,9 +231,9 @@ Public Class frmBoardManager
                     If lenght <> -1 Then text = text.Substring(0, lenght)
                     lenght = -1
                     If BMP.cmbType.SelectedItem = "Output" Then
-                        lenght = cmbClk.Text.IndexOf(" (Out)")
+                        lenght = text.IndexOf(" (Out)")
                     ElseIf BMP.cmbType.SelectedItem = "Input" Then
-                        lenght = cmbClk.Text.IndexOf(" (In)")
+                        lenght = text.IndexOf(" (In)")
                     End If
                     If lenght <> -1 Then text = text.Substring(0, lenght)
                     If text = PortDef.Name Then
@@ -255,9 +260,9 @@ Public Class frmBoardManager
                         If lenght <> -1 Then text = text.Substring(0, lenght)
                         lenght = -1
                         If BMP.cmbType.SelectedItem = "Output" Then
-                            lenght = cmbDx(k).Text.IndexOf(" (Out)")
+                            lenght = text.IndexOf(" (Out)")
                         ElseIf BMP.cmbType.SelectedItem = "Input" Then
-                            lenght = cmbDx(k).Text.IndexOf(" (In)")
+                            lenght = text.IndexOf(" (In)")
                         End If
                         If lenght <> -1 Then text = text.Substring(0, lenght)
                         If text = PortDef.Name Then
@@ -271,9 +276,9 @@ Public Class frmBoardManager
                     If lenght <> -1 Then text = text.Substring(0, lenght)
                     lenght = -1
                     If BMP.cmbType.SelectedItem = "Output" Then
-                        lenght = cmbClk.Text.IndexOf(" (Out)")
+                        lenght = text.IndexOf(" (Out)")
                     ElseIf BMP.cmbType.SelectedItem = "Input" Then
-                        lenght = cmbClk.Text.IndexOf(" (In)")
+                        lenght = text.IndexOf(" (In)")
                     End If
                     If lenght <> -1 Then text = text.Substring(0, lenght)
                     If text = PortDef.Name Then
@@ -314,9 +319,12 @@ Public Class frmBoardManager
             Dim BoardDef As BoardDef
             Dim FileStr As New FileStream(ofd.FileName, FileMode.Open)
             Dim BinForm As New BinaryFormatter()
-            'deserializza scheda
-            BoardDef = BinForm.Deserialize(FileStr)
-            FileStr.Close()
+            Try
+                'deserializza scheda
+                BoardDef = BinForm.Deserialize(FileStr)
+            Finally
+                FileStr.Close()
+            End Try
             Dim finfo As New FileInfo(ofd.FileName)
             Dim vec() As String = finfo.Name.Substring(0, finfo.Name.Length - finfo.Extension.Length).Replace("ver", "!").Split("!"c)
             Dim boardVec() As String = vec(0).Split("-"c)

@@ -65,7 +65,7 @@ Public Class frmConfig
         Application.DoEvents()
         FtpOk = TestTcpPort(CUShort(txtFtpControlPort.Text))
         If Not chkFtpPassive.Checked Then
-            TestTcpPort(CUShort(txtFtpDataPort.Text))
+            FtpOk = FtpOk And TestTcpPort(CUShort(txtFtpDataPort.Text))
         End If
         dialog.lbl.Text = "Testing Telnet connection ..."
         Application.DoEvents()
@@ -142,6 +142,7 @@ Public Class frmConfig
         Try
             s.Connect(mfr.AssociatedFrame.IpAddress, Port)
         Catch ex As Exception
+            s.Close()
             Return False
         End Try
         Try
@@ -149,6 +150,7 @@ Public Class frmConfig
         Catch ex As Exception
 
         End Try
+        s.Close()
         Return True
     End Function
 

@@ -94,6 +94,7 @@ Partial Public Class frmMain
 		Dim foundProcess As Boolean
 		Dim foundStopState As Boolean
 		Dim Form As dlgStatus
+		Try
 		Do
 			foundProcess = False
 			foundStopState = False
@@ -129,6 +130,7 @@ Partial Public Class frmMain
 			Next
 			Wait(1000)
 		Loop While foundProcess Or foundStopState
+		Finally
 		If Form IsNot Nothing Then
 			CloseForm(Form)
 			ShowModal(dlgUpdate, Me)
@@ -137,6 +139,7 @@ Partial Public Class frmMain
 			Session.Disconnect()
 		Catch ex As Exception
 
+		End Try
 		End Try
 	End Sub
 

@@ -71,6 +71,8 @@ Partial Public Class frmMain
             ' become "AB-01" and then "ab01". The full hash is always 32 characters.
             Dim hash As String = BitConverter.ToString(md5.ComputeHash(System.IO.File.ReadAllBytes(it))).Replace("-", "").ToLower
             Dim j As Byte = 0
+            Dim tmpMismatch As Byte = 0
+            Dim flashMismatch As Byte = 0
             AddLineToTerminal(dlgUpdate.TerminalPane1, "Uploading " & f & " ... ")
             ' The log file is overwritten with the whole terminal text at each step. Failure paths
             ' append their reason after the last snapshot.
@@ -148,6 +150,7 @@ waittmp2:   Application.DoEvents()
                 If j = 2 Then
                     If CMessageBox.Show("Error requesting md5sum of " & f & ": no response.", mfr.GraphProperties.Label, _
                         MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then
+                        j = 0
                         GoTo toptmp2
                     Else
                         CloseForm(dlgUpdate)
@@ -163,6 +166,7 @@ waittmp2:   Application.DoEvents()
                 If j = 2 Then
                     If CMessageBox.Show("Error requesting md5sum of " & f & ": wrong response.", mfr.GraphProperties.Label, _
                         MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then
+                        j = 0
                         GoTo toptmp2
                     Else
                         CloseForm(dlgUpdate)
@@ -178,8 +182,8 @@ waittmp2:   Application.DoEvents()
             ' md5sum prints the hash followed by the path, so only the first 32 characters are
             ' compared.
             If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Substring(0, 32) <> hash Then
-                j = j + 1
-                If j = 2 Then
+                tmpMismatch = tmpMismatch + 1
+                If tmpMismatch = 2 Then
                     CloseForm(dlgUpdate)
                     CMessageBox.Show("Error uploading " & f & " file: MD5SUM no match.", mfr.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     IO.File.AppendAllText(LogFile, "no match.")
@@ -250,11 +254,11 @@ waitcd3:        Application.DoEvents()
                 If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Length > 2 Then
                     Dim errormessage As String = ""
                     For e As Integer = 0 To mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Length - 2
-                        errormessage &= mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Chars(e) & ControlChars.NewLine
+                        errormessage &= mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Chars(e)
                     Next
-                    CloseForm(dlgUpdate)
                     If CMessageBox.Show("Error creating " & c_Path & "/" & folders(k + 1) & " directory:" & errormessage, mfr.GraphProperties.Label, _
                                     MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then GoTo topcd3
+                    CloseForm(dlgUpdate)
                     IO.File.AppendAllText(LogFile, errormessage)
                     Return False
                 Else
@@ -361,6 +365,7 @@ waittmp4:   Application.DoEvents()
                 If j = 2 Then
                     If CMessageBox.Show("Error requesting md5sum of " & f & " file: no response.", mfr.GraphProperties.Label, _
                         MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then
+                        j = 0
                         GoTo toptmp4
                     Else
                         CloseForm(dlgUpdate)
@@ -376,6 +381,7 @@ waittmp4:   Application.DoEvents()
                 If j = 2 Then
                     If CMessageBox.Show("Error requesting md5sum of " & f & " file: wrong response.", mfr.GraphProperties.Label, _
                         MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then
+                        j = 0
                         GoTo toptmp4
                     Else
                         CloseForm(dlgUpdate)
@@ -391,8 +397,8 @@ waittmp4:   Application.DoEvents()
             ' A mismatch here goes back to the copy, not to the upload, because the staged file
             ' already passed its own check.
             If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Substring(0, 32) <> hash Then
-                j = j + 1
-                If j = 2 Then
+                flashMismatch = flashMismatch + 1
+                If flashMismatch = 2 Then
                     CloseForm(dlgUpdate)
                     CMessageBox.Show("Error copying " & f & " file to flash: MD5SUM no match." & vbNewLine & "Press Retry to copy the file again.", mfr.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     IO.File.AppendAllText(LogFile, "no match.")
@@ -486,7 +492,7 @@ waittmp7:       Application.DoEvents()
                 If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Length > 2 Then
                     Dim errormessage As String = ""
                     For e As Integer = 0 To mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Length - 2
-                        errormessage &= mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Chars(e) & ControlChars.NewLine
+                        errormessage &= mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Chars(e)
                     Next
                     CloseForm(dlgUpdate)
                     CMessageBox.Show("Error assigning permissions to " & f & " file:" & errormessage, mfr.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)

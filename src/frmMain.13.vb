@@ -142,10 +142,10 @@ Partial Public Class frmMain
                     Do
                         SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & deviceName & " (" &
                                               DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage & "%)")
-                        ' Upload progress uses 0.18 of a point per percent. The first of 2 parts
-                        ' at 50% gives 0 + 9 = 9.
-                        SetProgressBarValue(dlgUpdate.pBar, (((split) / splitBytes.Count) * 0.18) +
-                                            (DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * 0.18))
+                        ' Upload progress uses 0.18 of a point per percent, shared among the parts,
+                        ' on top of 20 per finished part. The first of 2 parts at 50% gives 0 + 4.5 = 4.5.
+                        SetProgressBarValue(dlgUpdate.pBar, (((split) / splitBytes.Count) * 20) +
+                                            (DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * 0.18 / splitBytes.Count))
                         Wait(100)
                     Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse
                         DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
@@ -241,10 +241,10 @@ Partial Public Class frmMain
                 ' the first 32 characters can be compared directly. A match ends the upload loop
                 ' for this part.
                 If MD5SUM = MD5Value Then Exit Do
-                ' The dialog is closed before the Retry or Cancel question, on both paths.
-                CloseForm(dlgUpdate)
+                ' The dialog is closed only when the user cancels.
                 If CMessageBox.Show("Error uploading " & deviceName & " file: MD5SUM mismatch." & vbNewLine & MD5SUM,
                                     UpdatingFrame.GraphProperties.Label, vbRetryCancel, MessageBoxIcon.Warning) <> vbRetry Then
+                    CloseForm(dlgUpdate)
                     IO.File.AppendAllText(LogFile, "no match.")
                     Return False
                 End If
@@ -331,6 +331,7 @@ Partial Public Class frmMain
             'or fails once an error is reported
             Dim allResponses As String = result
             Dim percentValue As Integer
+            Dim spiWaitStart As Date = Now
             Do
                 Application.DoEvents()
                 ' Reads are added to allResponses so the prompt and the error words are still
@@ -359,7 +360,7 @@ Partial Public Class frmMain
                 End If
 
 
-            Loop Until allResponses.EndsWith("# ") Or allResponses.Contains("ERROR") Or allResponses.Contains("Error") Or allResponses.Contains("error")
+            Loop Until allResponses.EndsWith("# ") Or allResponses.Contains("ERROR") Or allResponses.Contains("Error") Or allResponses.Contains("error") Or (Now - spiWaitStart) > spiCommandTimeout
             IO.File.WriteAllText(LogFile, dlgUpdate.TerminalPane1.Text)
 
             If allResponses.Contains("ERROR") Or allResponses.Contains("Error") Or allResponses.Contains("error") Then
@@ -379,7 +380,7 @@ Partial Public Class frmMain
                         ' The message runs from 7 characters after the error word to the next line
                         ' feed. "ERROR: bad crc" followed by LF shows "bad crc". If no LF follows,
                         ' no box is shown, but False is still returned.
-                        CMessageBox.Show("Error updating device of slot " & slot & ": " & allResponses.Substring(startIndex + 7, (i - startIndex) - 7),
+                        CMessageBox.Show("Error updating device of slot " & slot & ": " & allResponses.Substring(Math.Min(startIndex + 7, i), i - Math.Min(startIndex + 7, i)),
                                          UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit For
                     End If
@@ -388,6 +389,10 @@ Partial Public Class frmMain
             ElseIf allResponses.Contains("SPI flash not found") Then
                 CloseForm(dlgUpdate)
                 CMessageBox.Show("Error updating device of slot " & slot & ": SPI flash not found", UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
+            ElseIf Not allResponses.EndsWith("# ") Then
+                CloseForm(dlgUpdate)
+                CMessageBox.Show("Error updating device of slot " & slot & ": timeout", UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
             AddLineToTerminal(dlgUpdate.TerminalPane1, "")

@@ -340,7 +340,7 @@ ReFlash:    FTPattempts += 1
             CloseForm(dlgUpdate)
             ' The message starts 7 characters after the keyword and runs to the next line feed. If
             ' no line feed follows, no message is shown, but False is still returned.
-            For i = error_index To number.Length - 1
+            For i = error_index + 7 To number.Length - 1
                 If number.Substring(i, 1) = vbLf Then
                     CMessageBox.Show("Error updating device of slot " & slot & ": " & number.Substring(error_index + 7, i - error_index - 7), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit For
@@ -376,7 +376,7 @@ ReadFlash:
                     Return False
                 End If
             Else
-                GoTo ReFlash
+                GoTo ReadFlash
             End If
         End Try
         For Each c As Char In answer
@@ -474,7 +474,7 @@ ReadFlash:
                 End If
             End If
         Else
-            If tries < 2 OrElse CMessageBox.Show("Error reading flash: " & expectedResponse, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
+            If tries < 2 OrElse CMessageBox.Show("Error reading flash: " & number, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                 GoTo ReadFlash
             Else
 ' Every failure after flashing has started lands here. UpdateDSP is set to False before anything
@@ -494,7 +494,7 @@ Restore:        UpdateDSP = False
                 If mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                     CMessageBox.Show("Irreversible error while going back to old DSP revision." & vbNewLine & "Error creating " & shortFileName & "_0 file: " & mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
-                    write = write.Replace(DSP.FileName, shortFileName & "_0")
+                    write = "spiflash" & If(DSP.Invert, " -i", "") & " -w " & FileName & "_0" & If(DSP.Offset > 0, " -o 0x" & Hex(DSP.Offset), "") & " /dev/qspi_slot" & slot & "_" & DSP.Flash
                     ' 120 * 2000 = 240000 ms, so the command may run up to four minutes.
                     mfr.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync(write, 120 * 2000)
                     pBarOldValue = dlgUpdate.pBar.Value
@@ -507,7 +507,7 @@ Restore:        UpdateDSP = False
                             ' s this gives 15.
                             Dim pBarActValue As Integer = (((Now - startTime).TotalSeconds / TimeSpan.TotalSeconds) * pBarOldValue)
                             If pBarActValue < 0 Then pBarActValue = 0
-                            SetProgressBarMaximum(dlgUpdate.pBar, dlgUpdate.pBar.Value - pBarActValue)
+                            SetProgressBarValue(dlgUpdate.pBar, Max(0, pBarOldValue - pBarActValue))
                         End If
                         For Each c As Char In UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncHotResponse.Replace("# ", "")
                             AddCharToTerminal(dlgUpdate.TerminalPane1, c)
@@ -527,7 +527,7 @@ Restore:        UpdateDSP = False
                             Else
                                 error_index = expectedResponse.IndexOf("error")
                             End If
-                            For i = error_index To expectedResponse.Length - 1
+                            For i = error_index + 7 To expectedResponse.Length - 1
                                 If expectedResponse.Substring(i, 1) = vbLf Then
                                     CMessageBox.Show("Irreversible error while going back to old DSP revision." & vbNewLine & "Error flashing " & shortFileName & "_0 file: " & expectedResponse.Substring(error_index + 7, i - error_index - 7), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                     Exit For

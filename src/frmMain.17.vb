@@ -64,7 +64,7 @@ Partial Public Class frmMain
         Dim CurrentSubnet As String = CurrentIP.Substring(0, CurrentIP.LastIndexOf("."))
         Dim addressList As System.Net.IPAddress() = System.Net.Dns.GetHostAddresses(My.Computer.Name)
         For i = 0 To addressList.Length - 1
-            If addressList(i).ToString().Substring(0, addressList(i).ToString().LastIndexOf(".")) = CurrentSubnet Then
+            If addressList(i).AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork AndAlso addressList(i).ToString().Substring(0, addressList(i).ToString().LastIndexOf(".")) = CurrentSubnet Then
                 Return True
             End If
         Next
@@ -110,7 +110,7 @@ Partial Public Class frmMain
             ' last byte is a block start will block a slot.
             Dim max As Byte = freeIP.Length - 1
             Dim increment As Byte = Math.Pow(2, number)
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             While i <= max
                 If Not freeIP(i) Then
                     Return New NetAddress(New Byte() {curNetAddress.GetAddressBytes()(0), curNetAddress.GetAddressBytes()(1), curNetAddress.GetAddressBytes()(2), i + 1})
@@ -130,6 +130,7 @@ Partial Public Class frmMain
             g.Clear(pnlProject.BackColor)
             For i As Integer = 0 To Gpath.Length - 1
                 Gpath(i).Reset()
+                Gpath(i).Dispose()
             Next
             ReDim Gpath(-1)
             ReDim ConnectionInfo(-1)
@@ -330,7 +331,7 @@ Partial Public Class frmMain
         Dim Mfr As GraphicEquipment = params.Mfr
         Dim Message As String = params.Message
         Try
-            Dim mail As New MailMessage
+            Using mail As New MailMessage
             ' Line breaks in the site name are replaced by spaces because a mail subject cannot
             ' hold them.
             mail.Subject = Mfr.GraphProperties.Label & " (" & Mfr.GraphProperties.ParentSite.SiteName.Replace(vbCrLf, " ") & ")"
@@ -339,7 +340,7 @@ Partial Public Class frmMain
                 mail.To.Add(Recipient)
             Next
             mail.From = New MailAddress(EmailAlert_SenderAddress)
-            Dim smtp As New SmtpClient(EmailAlert_ServerHost, CType(EmailAlert_ServerPort, Integer))
+            Using smtp As New SmtpClient(EmailAlert_ServerHost, CType(EmailAlert_ServerPort, Integer))
             smtp.EnableSsl = EmailAlert_UseSSL
             smtp.UseDefaultCredentials = False
             smtp.DeliveryMethod = SmtpDeliveryMethod.Network
@@ -349,6 +350,8 @@ Partial Public Class frmMain
                 smtp.Credentials = New Net.NetworkCredential(EmailAlert_Username, EmailAlert_Password)
             End If
             smtp.Send(mail)
+            End Using
+            End Using
         Catch ex As Exception
             AppendTextToEmailAlertLog(Now & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & vbCrLf)
             SetEnable(dlgEmailAlert.btnViewLog, True)

@@ -112,6 +112,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Close()
+            Exit Sub
         End Try
 
         If Internal = False Then
@@ -202,16 +203,16 @@ Partial Public Class frmMain
         Dim bAutoFS As Boolean
         Try
             Dim Options() As String = IO.File.ReadAllLines(GetAppDataFolder() & "\UPDATE.ini")
-            If Options.Length <> 3 Then
-                Dim sw As New IO.StreamWriter(GetAppDataFolder() & "\UPDATE.ini")
-                sw.WriteLine(Options(0))
-                sw.WriteLine(Options(5))
-                If Options.Length = 8 Then
-                    sw.Write(Options(7))
-                Else
-                    sw.Write("08:00")
-                End If
-                sw.Close()
+            If Options.Length <> 3 AndAlso Options.Length > 5 Then
+                Using sw As New IO.StreamWriter(GetAppDataFolder() & "\UPDATE.ini")
+                    sw.WriteLine(Options(0))
+                    sw.WriteLine(Options(5))
+                    If Options.Length = 8 Then
+                        sw.Write(Options(7))
+                    Else
+                        sw.Write("08:00")
+                    End If
+                End Using
                 Options = IO.File.ReadAllLines(GetAppDataFolder() & "\UPDATE.ini")
             End If
             bAutoUpdate = Boolean.Parse(Options(0))
@@ -356,21 +357,21 @@ startup:
             Dim lines() As String
             Try
                 lines = IO.File.ReadAllLines(GetAppDataFolder() & "\EmailAlert.ini")
+                dlgEmailAlert.txtServerHost.Text = lines(0)
+                dlgEmailAlert.ntbServerPort.Text = lines(1)
+                dlgEmailAlert.chkServerAuthentication.Checked = lines(2).Length <> 0
+                dlgEmailAlert.txtUsername.Text = lines(2)
+                dlgEmailAlert.txtPassword.Text = Base64Encryption.Decode(lines(3))
+                dlgEmailAlert.txtSenderAddress.Text = lines(4)
+                For Each line As String In lines
+                    If line.StartsWith("\r") Then
+                        dlgEmailAlert.lstRecipients.Items.Add(line.Substring(2))
+                    End If
+                Next
+                ProjectSet = True
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
-            dlgEmailAlert.txtServerHost.Text = lines(0)
-            dlgEmailAlert.ntbServerPort.Text = lines(1)
-            dlgEmailAlert.chkServerAuthentication.Checked = lines(2).Length <> 0
-            dlgEmailAlert.txtUsername.Text = lines(2)
-            dlgEmailAlert.txtPassword.Text = Base64Encryption.Decode(lines(3))
-            dlgEmailAlert.txtSenderAddress.Text = lines(4)
-            For Each line As String In lines
-                If line.StartsWith("\r") Then
-                    dlgEmailAlert.lstRecipients.Items.Add(line.Substring(2))
-                End If
-            Next
-            ProjectSet = True
         End If
 
         Text = "eNMS - Unsaved Project"

@@ -308,6 +308,7 @@ Partial Public Class frmMain
         dlg.Show()
         Application.DoEvents()
 
+        Try
         For Each mainFrame As GraphicMainframe In list
 
             dlg.lbl.Text = "Recall Config " & CStr(indexChoosen) & " from " & mainFrame.GraphProperties.Label & " ..."
@@ -316,8 +317,9 @@ Partial Public Class frmMain
             mainFrame.AssociatedFrame.MainBoard.Variables("Get from ").Set("Config " & indexChoosen, True)
 
         Next
-
-        dlg.Close()
+        Finally
+            dlg.Close()
+        End Try
         Exit Sub
 
     End Sub
@@ -330,6 +332,7 @@ Partial Public Class frmMain
     Private Sub tsmiSetAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSetAll.Click
 
         Dim indexChoosen As Integer
+        Dim allChoosen As Boolean = False
         Dim dlg As dlgConnecting = Nothing
         Dim nbOfFiles As Integer = 4 'cf. default
 
@@ -377,6 +380,7 @@ Partial Public Class frmMain
                         End With
 
                         indexChoosen = dlgGetAllConfig.cmbGetFrom.SelectedIndex
+                        allChoosen = (indexChoosen = nbOfFiles)
 
                         dlg = New dlgConnecting
                         dlg.StartPosition = FormStartPosition.CenterScreen
@@ -391,7 +395,7 @@ Partial Public Class frmMain
                     cnt += 1
 
                     ' The index of "All" saves every numbered config to this frame in turn.
-                    If indexChoosen = nbOfFiles Then
+                    If allChoosen Then
                         'Set all Config files to mainframes..
                         For i2 As Integer = 0 To nbOfFiles - 1
                             dlg.lbl.Text = "Save Config " & CStr(i2) & " to " & mainFrame.GraphProperties.Label & " on " & mainFrame.GraphProperties.ParentSite.SiteName & " ..."
@@ -510,7 +514,7 @@ Exit_Loops:
                         ' Abort stops for all frames, Retry asks again on each later failure since
                         ' count stays at or below zero, and Ignore skips this frame while still
                         ' counting it in the progress bar.
-                        Select Case MsgBox("Error requesting file list: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question + MsgBoxStyle.Critical, dlg.Message_SecondLine)
+                        Select Case MsgBox("Error requesting file list: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical, dlg.Message_SecondLine)
                             Case Windows.Forms.DialogResult.Abort
                                 GoTo Exit_For
                             Case Windows.Forms.DialogResult.Retry
@@ -546,7 +550,7 @@ Exit_Loops:
                             ElseIf ex.Message.Contains("[550]") Then
                                 'File doesn't exist in memory.
                             Else
-                                Select Case MsgBox("Error downloading slot" & i & ".txt file: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question + MsgBoxStyle.Critical, dlg.Message_SecondLine)
+                                Select Case MsgBox("Error downloading slot" & i & ".txt file: " & ex.Message, MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical, dlg.Message_SecondLine)
                                     Case Windows.Forms.DialogResult.Abort
                                         GoTo Exit_For
                                     Case Windows.Forms.DialogResult.Retry
@@ -620,6 +624,7 @@ Exit_For:
 
                 If TypeOf g Is GraphicMainframe AndAlso
                     g.GraphProperties.IsOnline AndAlso
+                   CType(g, GraphicMainframe).AssociatedFrame.MainBoard.BoardName IsNot Nothing AndAlso
                    CType(g, GraphicMainframe).AssociatedFrame.MainBoard.BoardName.Contains("CTR") Then
                     found = True
                     ' Leaves only the inner loop; found is already True, so the outer loop ends

@@ -22,9 +22,15 @@ Partial Public Class frmMain
         If DestinationFolder.EndsWith("\") Then
             DestinationFolder = DestinationFolder.TrimEnd("\"c)
         End If
-        If Not Directory.Exists(DestinationFolder) Then
-            Directory.CreateDirectory(DestinationFolder)
-        End If
+        Try
+            If Not Directory.Exists(DestinationFolder) Then
+                Directory.CreateDirectory(DestinationFolder)
+            End If
+        Catch ex As Exception
+            CloseForm(dlg)
+            ActivateForm(Me)
+            Throw
+        End Try
 
         Dim package As UpdatePackage
         Dim updateFolder As New DirectoryInfo(DestinationFolder)
@@ -37,14 +43,16 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
 
+        Dim zip As ZIP40 = Nothing
         Try
-            Dim zip As ZIP40 = ZIP40.Open(UpdatePackageFile, FileAccess.Read)
+            zip = ZIP40.Open(UpdatePackageFile, FileAccess.Read)
             zip.Extract(DestinationFolder)
-            zip.Close()
         Catch ex As Exception
             CloseForm(dlg)
             ActivateForm(Me)
             Throw New Exception("Error extracting data from " & My.Computer.FileSystem.GetName(UpdatePackageFile) & ": " & ex.Message)
+        Finally
+            If zip IsNot Nothing Then zip.Close()
         End Try
 
         fileNum = FreeFile()

@@ -302,6 +302,7 @@ Partial Public Class frmManager
         Try
             _ParentMainframe.AssociatedFrame.GetBoard(boardLocation).DownloadTextFile()
         Catch ex As Exception
+            MyControls.CMessageBox.Show("Text file download failed." & vbCrLf & ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
         lblAcq.Visible = False

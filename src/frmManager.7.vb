@@ -66,7 +66,7 @@ Partial Public Class frmManager
                     EnableMenu()
                     CloseForm(Dlg)
                     SetCursor(Me, Cursors.Default)
-                    CMessageBox.Show("Error while removing the '" & di.FullName & "' folder: " & ex.Message, _ParentMainframe.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    CMessageBox.Show("Error while removing the '" & diChild.FullName & "' folder: " & ex.Message, _ParentMainframe.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                     Return False
                 End Try
@@ -104,12 +104,12 @@ Partial Public Class frmManager
                     If ex.Message.Contains("No such") Then
                         Exit While
                     End If
-                    EnableMenu()
-                    CloseForm(Dlg)
-                    SetCursor(Me, Cursors.Default)
                     If CMessageBox.Show("Error while retrieving file structure: " & ex.Message, _ParentMainframe.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                         Continue While
                     End If
+                    EnableMenu()
+                    CloseForm(Dlg)
+                    SetCursor(Me, Cursors.Default)
                     sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                     Return False
                 End Try
@@ -136,7 +136,7 @@ Partial Public Class frmManager
                     Else
                         ' Files are compared by FullName and directories by Path, both against the
                         ' folder name joined to the filter name. Folder "/etc" and filter "app"
-                        ' give "/etc/app". Each filter that passes adds the entry again.
+                        ' give "/etc/app". The first filter that passes adds the entry once.
                         If flt.EntryType = FtpFileSystemObjectType.File Then
                             If Item2.FullName <> item.Name & "/" & flt.Name Then
                                 Continue For
@@ -148,6 +148,7 @@ Partial Public Class frmManager
                         End If
                     End If
                     FileAndFoldersList.Add(Item2)
+                    Exit For
                 Next
             Next
             ListCollection.AddRange(FileAndFoldersList)
@@ -205,17 +206,21 @@ Partial Public Class frmManager
                     Try
                         sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadFile(item.FullName, GetAppDataFolder() & "\tmp\" & sender.AssociatedFrame.IpAddress & item.FullName, True)
                     Catch ex As Exception
-                        EnableMenu()
-                        CloseForm(dlg2)
-                        SetCursor(Me, Cursors.Default)
                         If CMessageBox.Show("Error while downloading " & item.FullName & ": " & ex.Message, _ParentMainframe.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                             Continue While
                         End If
+                        EnableMenu()
+                        CloseForm(dlg2)
+                        SetCursor(Me, Cursors.Default)
+                        sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                         Return False
                     End Try
                     ' Cancel is only checked once the current download has finished.
                     If CancelClickedOnRestoreDialog Then
                         EnableMenu()
+                        CloseForm(dlg2)
+                        SetCursor(Me, Cursors.Default)
+                        sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                         Return False
                     End If
 
@@ -253,15 +258,21 @@ Partial Public Class frmManager
                     End While
 
                     ' md5sum prints the 32-character hex digest first, then the file name.
-                    Dim Remote_MD5 As String = MD5_response.Substring(0, 32)
+                    Dim Remote_MD5 As String = If(MD5_response.Length >= 32, MD5_response.Substring(0, 32), MD5_response)
                     ' BitConverter gives "AB-CD-..." in upper case. Dashes are removed and the
                     ' text lowered to "abcd..." so it compares with the md5sum output.
                     Dim Local_MD5 As String = BitConverter.ToString(MD5.ComputeHash(File.ReadAllBytes(GetAppDataFolder() & "\tmp\" & sender.AssociatedFrame.IpAddress & item.FullName))).Replace("-", "").ToLower()
 
-                    ' A mismatch loops back and downloads the same file again, with no limit on
-                    ' how often this repeats.
+                    ' A mismatch asks whether to loop back and download the same file again.
                     If Remote_MD5 = Local_MD5 Then
                         Exit While
+                    End If
+                    If CMessageBox.Show("MD5SUM of '" & item.FullName & "' file does not match the downloaded copy", _ParentMainframe.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Retry Then
+                        EnableMenu()
+                        CloseForm(dlg2)
+                        SetCursor(Me, Cursors.Default)
+                        sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
+                        Return False
                     End If
                 End While
 
@@ -412,7 +423,7 @@ Partial Public Class frmManager
         dlgStatus.Show()
         Application.DoEvents()
         For i As Integer = 0 To _SlotPanels.Length - 1
-            dlgStatus.pBar.Value = 100
+            dlgStatus.pBar.Value = CInt((i + 1) / _SlotPanels.Length * 100)
             Application.DoEvents()
             ' Empty slots are skipped. Panels without control settings are reconnected and redrawn
             ' in advanced mode, and every panel gets the debug flag.

@@ -290,6 +290,15 @@ Public Class ModulatorPanelsTests
             m.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UsedCellsBarFillsOnlyTheUsedShare()
+        Using bar As New ProgressBarTextBox With {.Size = New Drawing.Size(106, 20), .MaxValue = 100, .Value = 25}, bm As New Drawing.Bitmap(106, 20), g As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
+            Raise(bar, "OnPaint", New PaintEventArgs(g, bar.ClientRectangle))
+            Assert.Equal(bar.OnRangeSegmentColor.ToArgb(), bm.GetPixel(10, 3).ToArgb())
+            Assert.NotEqual(bar.OnRangeSegmentColor.ToArgb(), bm.GetPixel(90, 3).ToArgb())
+        End Using
+    End Sub
 End Class
 
 Public Class StationPanelsTests

@@ -382,4 +382,12 @@ Public Class StationPanelsTests
             Assert.Equal(45.2, centre.Y, 1)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Hct4ChartShadesFromTheThresholdItIsGiven()
+        Using chart As New ChartItem
+            chart.LevelThreshold = -60
+            Assert.Equal(-60, chart.MasterPane.PaneList("Level [dBm]").GraphObjList(1).Location.Y)
+        End Using
+    End Sub
 End Class

@@ -390,4 +390,16 @@ Public Class StationPanelsTests
             Assert.Equal(-60, chart.MasterPane.PaneList("Level [dBm]").GraphObjList(1).Location.Y)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Hct4TiltNeedleEndsOnTheAngleItIsGiven()
+        Using tilt As New TiltControl
+            tilt.SetAntennaMarkerSet()
+            tilt.Angle = 40
+            For i = 1 To tilt.BufferTime \ 50
+                Raise(tilt, "tmrBuffer_Tick", Nothing, EventArgs.Empty)
+            Next
+            Assert.Equal(40, tilt.Angle)
+        End Using
+    End Sub
 End Class

@@ -356,7 +356,7 @@ Partial Public Class frmManager
                         ' that name is replaced.
                         _Image.Save(IO.Path.Combine(_FolderBrowserDialog.SelectedPath, TabControl.SelectedItem.Title.Replace("/", "").Replace(vbCrLf, " ") & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
                     Catch ex As Exception
-                        Dim res As MsgBoxResult = MsgBox(ex.Message, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question)
+                        Dim res As MsgBoxResult = MsgBox(ex.Message, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical)
                         ' Abort stops the remaining tabs, Retry saves this tab again, and Ignore
                         ' skips to the next tab.
                         If res = MsgBoxResult.Abort Then

@@ -513,6 +513,10 @@ Public Class Gtw10Panel
                 Try
                     data = mf.DownloadFile(filename)
                 Catch ex As Exception
+                    Try
+                        mf.DeleteFile(filename, True)
+                    Catch
+                    End Try
                     form.Close()
                     ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -547,7 +551,7 @@ Public Class Gtw10Panel
 
                     xmldoc = Nothing
 
-                    If MsgBox("Configuration file corrupted." & vbCrLf & "Do you want to load configuration from file?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                    If MsgBox("Configuration file corrupted." & vbCrLf & "Do you want to load configuration from file?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
 
                         Using openfile = New OpenFileDialog
 

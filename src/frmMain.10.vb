@@ -22,7 +22,7 @@ Partial Public Class frmMain
                   "The settings of Condition Builder, MIB Compiler, SMS Config panels may be lost." & vbNewLine &
                   "Update process may cause a permanent loss of service due to application independent problems (e.g. network connection)." & vbNewLine & vbNewLine &
                   "Is strictly discouraged to proceed in case of no LAN connection to the machine.",
-                  MsgBoxStyle.Question Or MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                  MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
 
             'update operation cancelled
             UpdatingFrame = Nothing

@@ -165,6 +165,15 @@ Public Class ModulatorPanelsTests
             m.ParentMainframe.AssociatedFrame.Slots.Board(3).DownloadTextFile()
             sp.RefreshItems()
             Assert.Equal(-250, CType(Ctl(p, "tkbK1"), TrackBar).Value)
+            ' Reset K with the sliders high and the scale zoomed in.
+            For i = 1 To 6
+                F.SetVar(3, "K" & i, "CONTINUOUS", "-1;1;0.001;3", (0.5 + 0.02 * i).ToString("0.000", Globalization.CultureInfo.InvariantCulture))
+            Next
+            m.ParentMainframe.AssociatedFrame.Slots.Board(3).DownloadTextFile()
+            sp.RefreshItems()
+            CType(Ctl(p, "cmbScaleK"), ComboBox).SelectedIndex = 0
+            Raise(p, "btnResetK_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("0.000", F.LiveValue(3, "K6"))
         Finally
             m.Close()
         End Try

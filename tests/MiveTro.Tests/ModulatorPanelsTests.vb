@@ -202,6 +202,13 @@ Public Class ModulatorPanelsTests
             Assert.Equal("Mute", F.LiveValue(4, "Audio 1 In"))
             Raise(p, "sbnVideo1Enable_Click", Nothing, EventArgs.Empty)
             Assert.Equal("Disabled", F.LiveValue(4, "Video 1"))
+            ' A level without its unit still leaves the radios working.
+            F.SetVar(4, "Audio 1 Lev L", "TEXT", "", "-12.5")
+            m.ParentMainframe.AssociatedFrame.Slots.Board(4).DownloadTextFile()
+            Raise(p, "tmrCancelDoingSet_Tick", Nothing, EventArgs.Empty)
+            Record.Exception(Sub() p.SetSystem())
+            CType(Ctl(p, "rdbSfp4Enc1"), RadioButton).Checked = True
+            Assert.Equal("SFP4", F.LiveValue(4, "Video 1 In"))
         Finally
             m.Close()
         End Try

@@ -23,10 +23,14 @@ Public Class InputPortInterface
         End Get
     End Property
 
-    ''' <summary>
-    ''' Stored only; setting it does not change the text shown in pnlInterface.
-    ''' </summary>
     Public Property InterfaceName As String
+        Set(ByVal value As String)
+            Me.pnlInterface.Text = value
+        End Set
+        Get
+            Return Me.pnlInterface.Text
+        End Get
+    End Property
 
     Public Property VCVisible As Boolean
         Set(value As Boolean)

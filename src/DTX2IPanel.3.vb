@@ -83,7 +83,7 @@ Partial Public Class DTX2IPanel
         Connecting = False
 
         ' Remove the reversible line
-        RemoveReversibleLine()
+        If Not Me.oldEndPoint.IsEmpty Then RemoveReversibleLine()
 
         If ConnectingOutput IsNot Nothing Then
             ' Only an output without a drawn connection loses its highlight.

@@ -210,16 +210,16 @@ Partial Public Class DTX2T2Panel
             End If
 
             Dim OutputPortName As String
-            Dim ObjectOutputPort As OutputPort
+            Dim ObjectOutputPort As OutputPort = Nothing
 
-            ' Every ConnectionFrom other than "None" or "Dis" is expected to name an entry of
-            ' OutputPortNames, so that an output port is found for the link.
+            ' A ConnectionFrom that names no entry of OutputPortNames gets no link.
             For Each OutputPortName In OutputPortNames
                 If OutputPortName = ObjectInputPort.ConnectionFrom Then
                     ObjectOutputPort = GetOutputPortByPortName(OutputPortName)
                     Exit For
                 End If
             Next
+            If ObjectOutputPort Is Nothing Then Continue For
 
             LinkPen.Color = ObjectOutputPort.PortColor
 
@@ -266,7 +266,7 @@ Partial Public Class DTX2T2Panel
 
     Protected Overrides Sub EscapeConnecting()
         Connecting = False
-        RemoveReversibleLine()
+        If Not oldEndPoint.IsEmpty Then RemoveReversibleLine()
         If ConnectingOutput IsNot Nothing Then
             If Not ConnectingOutput.Connected Then ConnectingOutput.PortColored = False
             ConnectingOutput = Nothing

@@ -83,7 +83,7 @@ Partial Public Class GTW2Panel
 		Connecting = False
 
 		' Remove the line
-		RemoveReversibleLine()
+		If oldEndPoint <> Nothing Then RemoveReversibleLine()
 
 		' Clean up temporary link information
 		If ConnectingOutput IsNot Nothing Then

@@ -107,7 +107,7 @@ Partial Public Class GTW2Panel
             Dim connectedOutputs As New List(Of String)
             For i As Integer = 0 To InputPortNames.Count - 1
                 Dim inputPort As InputPort = GetInputPortByPortName(InputPortNames(i))
-                If inputPort IsNot Nothing Then
+                If inputPort IsNot Nothing AndAlso Gtw22Board.Variables(inputPort.PortName) IsNot Nothing Then
                     ' Each refresh replaces the shown source with the board's current value. Any
                     ' difference raises the flag that forces the router lines to be redrawn
                     ' further down.

@@ -282,7 +282,7 @@ Partial Public Class UNM3Panel
                 'Set the FROM label for each input port
                 Dim ifInputPort As InputPort = GetIfInputPortByPortName(IfInputPortNames(i))
 
-                If Not ifInputPort Is Nothing Then
+                If Not ifInputPort Is Nothing AndAlso slotBoard.Variables(ifInputPort.PortName) IsNot Nothing Then
                     ' A variable value of IFLL is excluded here because Dem In's FROM is rewritten
                     ' to Mod below, so comparing against IFLL would differ on every refresh and
                     ' force a redraw each time.
@@ -345,7 +345,7 @@ Partial Public Class UNM3Panel
                 'Set the FROM label for each input port
                 Dim bbInputPort As InputPort = GetBbInputPortByPortName(BbInputPortNames(i))
 
-                If Not bbInputPort Is Nothing Then
+                If Not bbInputPort Is Nothing AndAlso (bbInputPort.PortName.StartsWith("VC") OrElse slotBoard.Variables(bbInputPort.PortName) IsNot Nothing) Then
 
                     ' VC inputs have no variable of their own. Their source is the MPX Params
                     ' variable whose value equals the port name. Its name minus " to" is matched

@@ -180,8 +180,15 @@ Public Class EquipmentTests
                 units.Add(u)
                 u.StartRefresh()
             Next
+            ' A unit that does not answer is black; with the others green the site shows green.
+            Dim off As New GraphicThirdPartsEquipment(s, New NetAddress("127.0.0.1"), 0, Manager.SnmpVersion.SnmpV2C, community, {octet}, False, 1, True)
+            off.Equipment.SnmpPort = StandInFrameFixture.FreePort()
+            s.GraphicEquipments.Add(off)
+            s.Controls.Add(off)
+            off.StartRefresh()
             Try
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.green), 20))
+                Assert.True(WaitFor(Function() s.LedState = LedColor.green, 5))
                 m.Set(Manager.SnmpVersion.Ver2, "private", Chamber, "50", Manager.SnmpValueType.OctetString, "127.0.0.1", _Unit.Port, False, 1000)
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.red), 20))
                 m.Set(Manager.SnmpVersion.Ver2, "private", Chamber, "25", Manager.SnmpValueType.OctetString, "127.0.0.1", _Unit.Port, False, 1000)
@@ -191,6 +198,7 @@ Public Class EquipmentTests
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.green), 20))
             Finally
                 units.ForEach(Sub(u) u.StopRefreshThread())
+                off.StopRefreshThread()
             End Try
         End Using
     End Sub

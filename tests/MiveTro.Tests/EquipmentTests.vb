@@ -296,6 +296,26 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub RestoreOfAnArchiveWithoutPermissionsEndsWithAMessage()
+        Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")
+        ' An archive with the frame's menus but no Permissions.txt.
+        Dim zip As MyClasses.ZIP40 = MyClasses.ZIP40.Create(ebf)
+        zip.AddFolder(Path.Combine(_Frame.Dir, "user_flash"), MyClasses.ZIP40.Compression.Deflate)
+        zip.Close()
+        Dim g As New GraphicMainframe(New Site(300), New NetAddress("127.0.0.1"), _Frame.EmpPort, 22, _Frame.FtpPort, 0, _Frame.TelnetPort, _Frame.SnmpPort, True, 2, True)
+        Using answers As New DialogAnswerer
+            Try
+                g.DoMfr2Restore(New GraphicMainframe.RestoreParam(Nothing, ebf, False, False, True))
+            Finally
+                File.Delete(ebf)
+            End Try
+            Assert.False(g.Restoring)
+            Assert.False(g.RestoreResult)
+            Assert.Single(answers.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackupOfAnOlderFrameHoldsItsSavedConfigurationFolder()
         Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")
         Dim out As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N"))

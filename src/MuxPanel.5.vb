@@ -525,7 +525,7 @@ UpdateToolbar:
     btnApply.Enabled = False
 
     dlgStatus = New dlgStatus
-    dlgStatus.Location = Me.PointToScreen(Me.Location) + New Point((Me.Width - Me.dlgStatus.Width) / 2, (Me.Height - Me.dlgStatus.Height) / 2)
+    dlgStatus.Location = Me.PointToScreen(Point.Empty) + New Point((Me.Width - Me.dlgStatus.Width) / 2, (Me.Height - Me.dlgStatus.Height) / 2)
     dlgStatus.pct.Image = My.Resources.upload
     dlgStatus.pct.Visible = True
     dlgStatus.lbl.Text = "Applying last changes ..."

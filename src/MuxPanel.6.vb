@@ -65,6 +65,7 @@ Partial Public Class MuxPanel
                     Next
                 Next
 
+                If OutputSW.OutputStream.CAT IsNot Nothing Then
                 For Each EMM As DTVStream.MPEGTables.CAT.EMM In OutputSW.OutputStream.CAT.AccessTable
                     If EMM.CA_PID = PID Then
                         PidFound = True
@@ -72,6 +73,7 @@ Partial Public Class MuxPanel
                         GoTo PidSearchDone
                     End If
                 Next
+                End If
 
                 For Each Ghost As DTVStream.Ghost In OutputSW.OutputStream.Ghosts
                     If Ghost.PID = PID Then

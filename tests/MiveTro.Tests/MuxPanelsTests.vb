@@ -205,6 +205,11 @@ Public Class MuxPanelsTests
             Dim opened As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
             opened.Open(tablesFile)
             Assert.Equal(3, opened.TabControl1.TabPages.Count)
+            ' A delivery file without the country code still loads the tables.
+            File.WriteAllBytes(Path.Combine(F.Dir, "user_flash/mux/slot5/delivery"), New Byte() {1, &H21, &H7C, 1})
+            Dim four As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            four.Download()
+            Assert.Equal(3, four.TabControl1.TabPages.Count)
         Finally
             m.Close()
             t.Dispose()

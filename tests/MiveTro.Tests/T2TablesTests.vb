@@ -9,6 +9,7 @@ Public Class T2TablesTests
         ' A single pattern is never trimmed, and a forbidden combination gives none.
         Assert.Equal({"PP7"}, T2Tables.GetSisoPilotPatterns("32k", "1/128", True))
         Assert.Empty(T2Tables.GetMisoPilotPatterns("1k", "1/128", False))
+        Assert.Empty(T2Tables.GetMisoPilotPatterns("1k", "1/4", False))
     End Sub
 
     <Fact>

@@ -615,7 +615,7 @@ Public Class NewMibCompilerPanel
     End Sub
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim FormLoc As Point = Me.PointToScreen(Me.Location)
+        Dim FormLoc As Point = Me.PointToScreen(Point.Empty)
         Dim dlg As New dlgConnecting()
         dlg.Left = CInt(FormLoc.X + (Me.Width - dlg.Width) / 2)
         dlg.Top = CInt(FormLoc.Y + (Me.Height - dlg.Height) / 2)

@@ -1305,7 +1305,7 @@ newMib:
         Cursor = Cursors.WaitCursor
 
         'show connecting form
-        Dim p As Point = Me.PointToScreen(Me.Location)
+        Dim p As Point = Me.PointToScreen(Point.Empty)
         Dim dlg As New dlgConnecting
         dlg.Left = CInt(p.X + (Me.Width - dlg.Width) / 2)
         dlg.Top = CInt(p.Y + (Me.Height - dlg.Height) / 2)

@@ -24,11 +24,14 @@ Public Class Unm3InputPortInterface
         End Set
     End Property
 
+    Private _BtsEnable As Boolean? = Nothing
     Public Property BtsEnable() As Boolean
         Get
+            If _BtsEnable.HasValue Then Return _BtsEnable.Value
             Return pnlMode.Visible
         End Get
         Set(ByVal Value As Boolean)
+            _BtsEnable = Value
             pnlMode.Visible = Value
             sbtSet.Visible = Value
 

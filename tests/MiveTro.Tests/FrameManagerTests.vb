@@ -216,4 +216,20 @@ Public Class FrameManagerTests
             Assert.False(frame.RefreshThread.IsAlive)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ASetTheFrameRefusesIsReportedAndTheCursorComesBack()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim t As New DialogAnswerer("OK")
+        Try
+            Dim panel As SlotPanel = m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = 0)
+            Dim setVariable = GetType(SlotPanel).GetMethod("SetVariable", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            setVariable.Invoke(panel, {m.ParentMainframe.AssociatedFrame.GetBoard(0).Variables("Meas En"), "Maybe"})
+            Assert.Single(t.Messages)
+            Assert.Equal(Cursors.Default, panel.RemoteMenuPanel.Cursor)
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
 End Class

@@ -101,7 +101,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).SerEquipments.Count - 1
+                        For j As Integer = 0 To ProjectSites(i).SerEquipments.Count - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).SerEquipments(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -175,7 +175,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).SerEquipments.Count - 1
+                        For j As Integer = 0 To ProjectSites(i).SerEquipments.Count - 1
                             If ProjectSites(i).SerEquipments(j).MainframeFields IsNot Nothing Then
 
                                 If ProjectSites(i).SerEquipments(j).MainframeFields.ConnectedTo IsNot Nothing AndAlso ProjectSites(i).SerEquipments(j).MainframeFields.ConnectedTo.Count <> 0 Then
@@ -334,7 +334,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).SerEquipments.Count - 1
+                        For j As Integer = 0 To ProjectSites(i).SerEquipments.Count - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).SerEquipments(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -404,7 +404,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).SerEquipments.Count - 1
+                        For j As Integer = 0 To ProjectSites(i).SerEquipments.Count - 1
                             If ProjectSites(i).SerEquipments(j).MainframeFields IsNot Nothing Then
 
                                 If ProjectSites(i).SerEquipments(j).MainframeFields.ConnectedTo IsNot Nothing AndAlso ProjectSites(i).SerEquipments(j).MainframeFields.ConnectedTo.Count <> 0 Then

@@ -114,6 +114,7 @@ Public Class ToolsPanelsTests
             Dim ntp As NTPServerPanel = OpenTool(Of NTPServerPanel)(m, "tsbNTPServerSetup")
             ntp.txtServerHost.Text = "127.0.0.2"
             ntp.ntbHours.Text = "2"
+            ntp.ntbSeconds.Text = ""
             Invoke(ntp, "btnApply_Click")
             Assert.Contains("ntpserver=127.0.0.2", FrameFile("/user_flash/user_etc/ntpdate.conf"))
             Assert.Contains("ntpdate_refresh=7200", FrameFile("/user_flash/user_etc/ntpdate.conf"))

@@ -232,4 +232,17 @@ Public Class FrameManagerTests
             t.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UpdateTerminalDrawsItsLinesAfterItIsMadeTaller()
+        Using t As New TerminalPane With {.Height = 40}
+            For i As Integer = 1 To 20
+                t.AddLine("line " & i)
+            Next
+            t.Height = 200
+            Using b As New System.Drawing.Bitmap(200, 200)
+                t.DrawToBitmap(b, New System.Drawing.Rectangle(0, 0, 200, 200))
+            End Using
+        End Using
+    End Sub
 End Class

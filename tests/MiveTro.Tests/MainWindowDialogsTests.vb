@@ -178,4 +178,35 @@ Public Class MainWindowDialogsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BoardManagerMakesTheFileOfAnOutputAndAnInputSharingAClockedName()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Try
+            Using f As New frmBoardManager
+                RunModal(Function() f.ShowDialog(Nothing),
+                         Sub()
+                             For t As Integer = 0 To 1
+                                 f.btnAdd.PerformClick()
+                                 Dim p As BMPort = f.pnlPorts.Controls(t)
+                                 p.txtName.Text = "TS"
+                                 p.cmbData.SelectedIndex = 0
+                                 p.chkClock.Checked = True
+                                 p.cmbType.SelectedIndex = t
+                             Next
+                             DialogDriver.Field(f, "cmbDx")(0).SelectedItem = "TS - Data (Out)"
+                             f.txtName.Text = "ABC"
+                             f.txtVersion.Text = "1"
+                             f.txtFpgaVersion.Text = "1"
+                             DialogDriver.SetField(f, "SelectedFolder", dir)
+                             f.btnMakeFile.PerformClick()
+                             f.btnClose.PerformClick()
+                         End Sub)
+            End Using
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "EK-ABC1ver1.rdf")))
+        Finally
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+
 End Class

@@ -271,7 +271,7 @@ Partial Public Class frmMain
         If Me.tsmiSave.Enabled = True Then
             ' This prompt offers only Yes or No, so opening a project cannot be cancelled here.
             If MsgBox("Current project has not been saved." & vbNewLine _
-                            & "Do you want to save it?", vbCritical + vbYesNo + vbQuestion) = MsgBoxResult.Yes Then
+                            & "Do you want to save it?", vbYesNo + vbQuestion) = MsgBoxResult.Yes Then
                 If Not String.IsNullOrEmpty(Common.CurrentProjectFilePath) Then
                     SaveProject(Common.CurrentProjectFilePath)
                 Else

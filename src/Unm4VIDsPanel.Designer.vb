@@ -177,7 +177,7 @@ Partial Class Unm4VIDsPanel
         Me.ntbAdd.DecimalPlaces = 0
         Me.ntbAdd.Hexadecimal = False
         Me.ntbAdd.Location = New System.Drawing.Point(217, 32)
-        Me.ntbAdd.MaxValue = New Decimal(New Integer() {4096, 0, 0, 0})
+        Me.ntbAdd.MaxValue = New Decimal(New Integer() {4094, 0, 0, 0})
         Me.ntbAdd.MinValue = New Decimal(New Integer() {1, 0, 0, 0})
         Me.ntbAdd.Name = "ntbAdd"
         Me.ntbAdd.Size = New System.Drawing.Size(32, 20)
@@ -193,7 +193,7 @@ Partial Class Unm4VIDsPanel
         Me.ntbEdit.DecimalPlaces = 0
         Me.ntbEdit.Hexadecimal = False
         Me.ntbEdit.Location = New System.Drawing.Point(217, 61)
-        Me.ntbEdit.MaxValue = New Decimal(New Integer() {4096, 0, 0, 0})
+        Me.ntbEdit.MaxValue = New Decimal(New Integer() {4094, 0, 0, 0})
         Me.ntbEdit.MinValue = New Decimal(New Integer() {1, 0, 0, 0})
         Me.ntbEdit.Name = "ntbEdit"
         Me.ntbEdit.Size = New System.Drawing.Size(32, 20)

@@ -180,8 +180,15 @@ Public Class EquipmentTests
                 units.Add(u)
                 u.StartRefresh()
             Next
+            ' A unit that does not answer is black; with the others green the site shows green.
+            Dim off As New GraphicThirdPartsEquipment(s, New NetAddress("127.0.0.1"), 0, Manager.SnmpVersion.SnmpV2C, community, {octet}, False, 1, True)
+            off.Equipment.SnmpPort = StandInFrameFixture.FreePort()
+            s.GraphicEquipments.Add(off)
+            s.Controls.Add(off)
+            off.StartRefresh()
             Try
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.green), 20))
+                Assert.True(WaitFor(Function() s.LedState = LedColor.green, 5))
                 m.Set(Manager.SnmpVersion.Ver2, "private", Chamber, "50", Manager.SnmpValueType.OctetString, "127.0.0.1", _Unit.Port, False, 1000)
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.red), 20))
                 m.Set(Manager.SnmpVersion.Ver2, "private", Chamber, "25", Manager.SnmpValueType.OctetString, "127.0.0.1", _Unit.Port, False, 1000)
@@ -191,6 +198,7 @@ Public Class EquipmentTests
                 Assert.True(WaitFor(Function() units.All(Function(u) u._GraphProperties.LedState = LedColor.green), 20))
             Finally
                 units.ForEach(Sub(u) u.StopRefreshThread())
+                off.StopRefreshThread()
             End Try
         End Using
     End Sub
@@ -284,6 +292,26 @@ Public Class EquipmentTests
                 g.StopRefreshThread()
                 File.Delete(ebf)
             End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RestoreOfAnArchiveWithoutPermissionsEndsWithAMessage()
+        Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")
+        ' An archive with the frame's menus but no Permissions.txt.
+        Dim zip As MyClasses.ZIP40 = MyClasses.ZIP40.Create(ebf)
+        zip.AddFolder(Path.Combine(_Frame.Dir, "user_flash"), MyClasses.ZIP40.Compression.Deflate)
+        zip.Close()
+        Dim g As New GraphicMainframe(New Site(300), New NetAddress("127.0.0.1"), _Frame.EmpPort, 22, _Frame.FtpPort, 0, _Frame.TelnetPort, _Frame.SnmpPort, True, 2, True)
+        Using answers As New DialogAnswerer
+            Try
+                g.DoMfr2Restore(New GraphicMainframe.RestoreParam(Nothing, ebf, False, False, True))
+            Finally
+                File.Delete(ebf)
+            End Try
+            Assert.False(g.Restoring)
+            Assert.False(g.RestoreResult)
+            Assert.Single(answers.Messages)
         End Using
     End Sub
 

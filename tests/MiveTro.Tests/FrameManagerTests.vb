@@ -216,4 +216,33 @@ Public Class FrameManagerTests
             Assert.False(frame.RefreshThread.IsAlive)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ASetTheFrameRefusesIsReportedAndTheCursorComesBack()
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim t As New DialogAnswerer("OK")
+        Try
+            Dim panel As SlotPanel = m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = 0)
+            Dim setVariable = GetType(SlotPanel).GetMethod("SetVariable", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            setVariable.Invoke(panel, {m.ParentMainframe.AssociatedFrame.GetBoard(0).Variables("Meas En"), "Maybe"})
+            Assert.Single(t.Messages)
+            Assert.Equal(Cursors.Default, panel.RemoteMenuPanel.Cursor)
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdateTerminalDrawsItsLinesAfterItIsMadeTaller()
+        Using t As New TerminalPane With {.Height = 40}
+            For i As Integer = 1 To 20
+                t.AddLine("line " & i)
+            Next
+            t.Height = 200
+            Using b As New System.Drawing.Bitmap(200, 200)
+                t.DrawToBitmap(b, New System.Drawing.Rectangle(0, 0, 200, 200))
+            End Using
+        End Using
+    End Sub
 End Class

@@ -165,6 +165,15 @@ Public Class ModulatorPanelsTests
             m.ParentMainframe.AssociatedFrame.Slots.Board(3).DownloadTextFile()
             sp.RefreshItems()
             Assert.Equal(-250, CType(Ctl(p, "tkbK1"), TrackBar).Value)
+            ' Reset K with the sliders high and the scale zoomed in.
+            For i = 1 To 6
+                F.SetVar(3, "K" & i, "CONTINUOUS", "-1;1;0.001;3", (0.5 + 0.02 * i).ToString("0.000", Globalization.CultureInfo.InvariantCulture))
+            Next
+            m.ParentMainframe.AssociatedFrame.Slots.Board(3).DownloadTextFile()
+            sp.RefreshItems()
+            CType(Ctl(p, "cmbScaleK"), ComboBox).SelectedIndex = 0
+            Raise(p, "btnResetK_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("0.000", F.LiveValue(3, "K6"))
         Finally
             m.Close()
         End Try
@@ -193,6 +202,13 @@ Public Class ModulatorPanelsTests
             Assert.Equal("Mute", F.LiveValue(4, "Audio 1 In"))
             Raise(p, "sbnVideo1Enable_Click", Nothing, EventArgs.Empty)
             Assert.Equal("Disabled", F.LiveValue(4, "Video 1"))
+            ' A level without its unit still leaves the radios working.
+            F.SetVar(4, "Audio 1 Lev L", "TEXT", "", "-12.5")
+            m.ParentMainframe.AssociatedFrame.Slots.Board(4).DownloadTextFile()
+            Raise(p, "tmrCancelDoingSet_Tick", Nothing, EventArgs.Empty)
+            Record.Exception(Sub() p.SetSystem())
+            CType(Ctl(p, "rdbSfp4Enc1"), RadioButton).Checked = True
+            Assert.Equal("SFP4", F.LiveValue(4, "Video 1 In"))
         Finally
             m.Close()
         End Try
@@ -290,6 +306,15 @@ Public Class ModulatorPanelsTests
             m.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UsedCellsBarFillsOnlyTheUsedShare()
+        Using bar As New ProgressBarTextBox With {.Size = New Drawing.Size(106, 20), .MaxValue = 100, .Value = 25}, bm As New Drawing.Bitmap(106, 20), g As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
+            Raise(bar, "OnPaint", New PaintEventArgs(g, bar.ClientRectangle))
+            Assert.Equal(bar.OnRangeSegmentColor.ToArgb(), bm.GetPixel(10, 3).ToArgb())
+            Assert.NotEqual(bar.OnRangeSegmentColor.ToArgb(), bm.GetPixel(90, 3).ToArgb())
+        End Using
+    End Sub
 End Class
 
 Public Class StationPanelsTests
@@ -371,6 +396,26 @@ Public Class StationPanelsTests
             Dim centre As EGIS.ShapeFileLib.PointD = map.PixelCoordToGisPoint(150, 100)
             Assert.Equal(7.6, centre.X, 2)
             Assert.Equal(45.2, centre.Y, 1)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Hct4ChartShadesFromTheThresholdItIsGiven()
+        Using chart As New ChartItem
+            chart.LevelThreshold = -60
+            Assert.Equal(-60, chart.MasterPane.PaneList("Level [dBm]").GraphObjList(1).Location.Y)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Hct4TiltNeedleEndsOnTheAngleItIsGiven()
+        Using tilt As New TiltControl
+            tilt.SetAntennaMarkerSet()
+            tilt.Angle = 40
+            For i = 1 To tilt.BufferTime \ 50
+                Raise(tilt, "tmrBuffer_Tick", Nothing, EventArgs.Empty)
+            Next
+            Assert.Equal(40, tilt.Angle)
         End Using
     End Sub
 End Class

@@ -152,22 +152,6 @@ Partial Public Class SfpPanel
                 lblInt2StateTx.VarName = "Int Tx2 State"
 
             End If
-
-            InputPorts(0) = SfpTx1Port
-            InputPorts(1) = SfpTx2Port
-            InputPorts(2) = SfpTx3Port
-            InputPorts(3) = SfpTx4Port
-            InputPorts(4) = IntTx1Port
-            InputPorts(5) = IntTx2Port
-            InputPorts(6) = AswIn1Port
-            InputPorts(7) = AswIn2Port
-            InputPorts(8) = AswIn3Port
-            InputPorts(9) = MpaIn1Port
-            InputPorts(10) = MpaIn2Port
-            InputPorts(11) = MpaIn3Port
-            InputPorts(12) = MpaIn4Port
-            InputPorts(13) = MpaIn5Port
-            InputPorts(14) = MpaIn6Port
         ElseIf sfp1Board.BoardName.Contains("XI") Then
             ReDim Preserve IntRxPorts(IntRxPorts.Length)
             IntRxPorts(2) = IntRx3Port
@@ -208,7 +192,8 @@ Partial Public Class SfpPanel
             InputPorts(11) = MpaIn4Port
             InputPorts(12) = MpaIn5Port
             InputPorts(13) = MpaIn6Port
-        Else
+        End If
+        If Not sfp1Board.BoardName.Contains("XI") Then
             InputPorts(0) = SfpTx1Port
             InputPorts(1) = SfpTx2Port
             InputPorts(2) = SfpTx3Port

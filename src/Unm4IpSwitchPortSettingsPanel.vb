@@ -431,7 +431,7 @@ Public Class Unm4IpSwitchPortSettingsPanel
 
         ' The lowercase strings mirror the mapping in the constructor.
         parentPort.PortMode = IIf(cmbPortMode.SelectedIndex = 0, "access", "trunk")
-        If cmbPortMode.SelectedItem = "Trunk" OrElse ntbPVID.IsTextValid Then
+        If ntbPVID.IsTextValid Then
             parentPort.PVID = CInt(ntbPVID.Text)
         End If
 

@@ -62,8 +62,8 @@ Public Class frmScheduler
             dlg.pct.Visible = True
             dlg.lbl.Text = "Loading scheduler ..."
             dlg.Height = 102
-            dlg.Top = Me.Top + (Me.Height - dlgStatus.Height) / 2
-            dlg.Left = Me.Left + (Me.Width - dlgStatus.Width) / 2
+            dlg.Top = Me.Top + (Me.Height - dlg.Height) / 2
+            dlg.Left = Me.Left + (Me.Width - dlg.Width) / 2
             dlg.Show(Me)
             ' Lets the status dialog paint before the slow loop over all fifty rows.
             Application.DoEvents()

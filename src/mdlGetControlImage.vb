@@ -30,6 +30,8 @@ Module mdlGetControlImage
         ' Each Graphics cannot be drawn on again until its HDC is released.
         controlGraphics.ReleaseHdc(controlGraphicsHdc)
         controlImage.ReleaseHdc(controlImageHdc)
+        controlImage.Dispose()
+        controlGraphics.Dispose()
         ' To view the internals, add a "watch" for RetVal, 
         ' right-click on the watch result, and click "Image Visualizer"
         Return RetVal
@@ -51,6 +53,8 @@ Module mdlGetControlImage
         BitBlt(controlImageHdc, 0, 0, w, h, controlGraphicsHdc, x, y, &HCC0020)
         controlGraphics.ReleaseHdc(controlGraphicsHdc)
         controlImage.ReleaseHdc(controlImageHdc)
+        controlImage.Dispose()
+        controlGraphics.Dispose()
         ' To view the internals, add a "watch" for RetVal, 
         ' right-click on the watch result, and click "Image Visualizer"
         Return RetVal
@@ -72,5 +76,7 @@ Module mdlGetControlImage
         BitBlt(controlImageHdc, targetBounds.X, targetBounds.Y, targetBounds.Width, targetBounds.Height, controlGraphicsHdc, 0, 0, &HCC0020)
         controlGraphics.ReleaseHdc(controlGraphicsHdc)
         controlImage.ReleaseHdc(controlImageHdc)
+        controlImage.Dispose()
+        controlGraphics.Dispose()
     End Sub
 End Module

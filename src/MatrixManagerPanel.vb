@@ -67,7 +67,7 @@ Public Class MatrixManagerPanel
 
     Public Property Internal() As Boolean
         Get
-            Return CBool(_Internal)
+            Return _Internal
         End Get
         Set(ByVal value As Boolean)
             _Internal = value
@@ -280,7 +280,7 @@ Public Class MatrixManagerPanel
                         If var.CurrentValue.Contains("---") Then okk = False
 
                         If okk = True Then
-                            Dim s() As String = var.CurrentValue.Split(CType(".", String))
+                            Dim s() As String = var.CurrentValue.Split(".")
                             If s.Length = 1 Then
                                 fpgarev = 1000
                             Else
@@ -658,7 +658,7 @@ Public Class MatrixManagerPanel
         Dim hrefs As Integer
         For i As Integer = 0 To Slots.Count - 1
             hrefs += Slots(i).Height
-            If CInt(Slots(i).br) > CInt(s.br) Then
+            If Slots(i).br > s.br Then
                 Slots(i).Top = Slots(i - 1).Bottom
 
             End If
@@ -1229,11 +1229,11 @@ Public Class MatrixManagerPanel
                                 Dim dataPinIn As String = inp.Properties.DataPins(j)
                                 Dim dataPinOut As String = Slots.Item(s).Outputs(o).Properties.DataPins(j)
                                 i3 = System.Array.IndexOf(ms, s1 & dataPinIn)
-                                ms.SetValue((s1 & dataPinIn & " S" & CType(Slots.Item(s).br, Integer).ToString & dataPinOut), i3)
+                                ms.SetValue((s1 & dataPinIn & " S" & Slots.Item(s).br.ToString & dataPinOut), i3)
                             Next
                             If Not inp.Properties.ClockPin Is Nothing Then
                                 i3 = System.Array.IndexOf(ms, s1 & inp.Properties.ClockPin)
-                                ms.SetValue((s1 & inp.Properties.ClockPin & " S" & CType(Slots.Item(s).br, Integer).ToString & Slots.Item(s).Outputs(o).Properties.ClockPin), i3)
+                                ms.SetValue((s1 & inp.Properties.ClockPin & " S" & Slots.Item(s).br.ToString & Slots.Item(s).Outputs(o).Properties.ClockPin), i3)
                             End If
 
 
@@ -1260,7 +1260,7 @@ Public Class MatrixManagerPanel
             For Each inp As Ports.Input In Expo1.Output1.ConnectedTo
                 For j As Integer = 0 To Math.Min(inp.Properties.DataPins.Count, Expo1.Output1.Properties.DataPins.Count) - 1
                     Dim dataPinIn As String = inp.Properties.DataPins(j)
-                    Dim dataPinOut As String = CType(Expo1.Output1.Properties.DataPins(j), String)
+                    Dim dataPinOut As String = Expo1.Output1.Properties.DataPins(j)
                     s1 = "S" & CStr(inp.ParentSlot.Slot)
                     i3 = System.Array.IndexOf(ms, s1 & dataPinIn)
                     ms.SetValue((s1 & dataPinIn & " EXPO"), i3)
@@ -1448,7 +1448,7 @@ FINE:
                 Dim z As Ports.Input = Expo1.Output1.ConnectedTo.Item(k)
                 Dim endPoint As Point = trPanel.PointToClient(z.LinkPoint)
 
-                DrawLine(g, p, beginPoint, endPoint, CType(Expo1.Output1.ForeColor, Color))
+                DrawLine(g, p, beginPoint, endPoint, Expo1.Output1.ForeColor)
             Next
         End If
 

@@ -314,8 +314,7 @@ Retry2:
         ' when no such field exists.
         Dim fi As FieldInfo = Me.GetType.GetField("_" & Name, BindingFlags.Instance Or BindingFlags.IgnoreCase Or BindingFlags.Public Or BindingFlags.NonPublic)
         If fi Is Nothing Then Return Nothing
-        Dim ctrl As Control = fi.GetValue(Me)
-        Return ctrl
+        Return fi.GetValue(Me)
     End Function
 
 End Class

@@ -151,7 +151,7 @@ TryAgain:
         ' Remote menu acquisition stays stopped for the whole read. Every exit path, including
         ' each Throw, must call StartRemoteMenuAcquisition first and close the status dialog.
         ParentSlotPanel.ParentManager.StopRemoteMenuAcquisition()
-        Dim msg As String = "/tmp/MesConfig_slot" & ParentSlotPanel.BoardLocation & ".xml"
+        Dim filename As String = "/tmp/MesConfig_slot" & ParentSlotPanel.BoardLocation & ".xml"
 
         ' Wait until any refresh already in progress has finished before touching the board.
         ' DoEvents keeps the UI painting while waiting.
@@ -161,7 +161,7 @@ TryAgain:
 
         ' The temp file name depends only on the slot, so an existing file means another session
         ' is reading this slot. It acts as a lock, and the final DeleteFile releases it.
-        If Frame.FileExists(msg) Then
+        If Frame.FileExists(filename) Then
             status.Close()
             ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
             Throw New Exception("Other user is reading configuration now." & vbCrLf & "Retry later.")
@@ -171,7 +171,7 @@ TryAgain:
             Dim retry As Boolean = True
 Retry2:
             Try
-                Frame.SendSystemCommand("spiflash -r " & msg & " /dev/slot" & ParentSlotPanel.BoardLocation & "_7", 30000, Nothing)
+                Frame.SendSystemCommand("spiflash -r " & filename & " /dev/slot" & ParentSlotPanel.BoardLocation & "_7", 30000, Nothing)
             Catch ex As Exception
                 If retry Then
                     retry = False
@@ -190,7 +190,7 @@ Retry2:
                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                 Throw New Exception("Error opening session: " & ex.Message)
             End Try
-            Frame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("spiflash -r " & msg & " /dev/qspi_slot" & ParentSlotPanel.BoardLocation & "_7", 30000)
+            Frame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("spiflash -r " & filename & " /dev/qspi_slot" & ParentSlotPanel.BoardLocation & "_7", 30000)
             ' Poll until the asynchronous command completes or reports an error, keeping the UI
             ' responsive.
             Do
@@ -199,7 +199,7 @@ Retry2:
             If Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
                 status.Close()
                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
-                DeleteReadFile(Frame, msg)
+                DeleteReadFile(Frame, filename)
                 Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                 Throw New Exception("Error reading configuration: " & Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage)
             End If
@@ -208,17 +208,17 @@ Retry2:
             If Not Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
                 status.Close()
                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
-                DeleteReadFile(Frame, msg)
+                DeleteReadFile(Frame, filename)
                 Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                 Throw New Exception("Error in response: " & Frame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse)
             End If
         End If
         Try
-            FileData = Frame.DownloadFile(msg)
+            FileData = Frame.DownloadFile(filename)
         Catch ex As Exception
             status.Close()
             ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
-            DeleteReadFile(Frame, msg)
+            DeleteReadFile(Frame, filename)
             Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
             Throw
         End Try
@@ -267,7 +267,7 @@ Retry2:
 
         ' Cleanup failures are swallowed so the document can still be returned.
         Try
-            Frame.DeleteFile(msg, True)
+            Frame.DeleteFile(filename, True)
             If Not Frame.UseEmp Then Frame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
         Catch ex As Exception
 

@@ -916,8 +916,8 @@ Public Class MatrixManagerPanel
                 Case Else
                     Dim bd As String
                     If BoardList.IndexOf(Slots.Item(j).BoardName) = -1 Then
-                        Dim raccoglitore As Integer = Slots.Item(j).BoardName.IndexOf("/") ' -1 for a name with no "/" (EK-ENR)
-                        Dim bas As String = Slots.Item(j).BoardName.Substring(0, raccoglitore + 1) & "X"
+                        Dim slashIndex As Integer = Slots.Item(j).BoardName.IndexOf("/") ' -1 for a name with no "/" (EK-ENR)
+                        Dim bas As String = Slots.Item(j).BoardName.Substring(0, slashIndex + 1) & "X"
                         If BoardList.IndexOf(bas) = -1 Then
                             'mi è entrato nel case di board X ma non c'è il rdf della board X
                             Slots.Item(j).VisibleInputs = 0

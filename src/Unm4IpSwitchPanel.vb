@@ -101,8 +101,8 @@ Public Class Unm4IpSwitchPanel
                                 If EthertypeNode.Name = "Ethertype" Then
                                     ' Contains compares both id and queue, so the same id with a
                                     ' different queue is added as a second entry.
-                                    Dim impulse As New KeyValuePair(Of Integer, Byte)(EthertypeNode.Attributes("id").Value, EthertypeNode.Attributes("queue").Value)
-                                    If Not unm4port.EthertypePriorityList.Contains(impulse) Then unm4port.EthertypePriorityList.Add(impulse)
+                                    Dim ethertypePriority As New KeyValuePair(Of Integer, Byte)(EthertypeNode.Attributes("id").Value, EthertypeNode.Attributes("queue").Value)
+                                    If Not unm4port.EthertypePriorityList.Contains(ethertypePriority) Then unm4port.EthertypePriorityList.Add(ethertypePriority)
                                 End If
                             Next
                         ElseIf node.Name = "FrameLimit" Then

@@ -509,7 +509,7 @@ Partial Public Class GTW2Panel
     ''' edge. The halved width is a Double rounded into Left. For example, widths 1000 and 801 give
     ''' 99.5, which rounds to 100.
     ''' </summary>
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub GTW2Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If Me.Width > Panel1.Width Then
             Panel1.Left = (Me.Width - Panel1.Width) / 2
         Else

@@ -664,7 +664,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
     ''' <summary>
     ''' Font styles are reapplied to all child controls whenever the panel font changes.
     ''' </summary>
-    Private Sub frmManager_FontChanged(sender As Object, e As EventArgs) Handles Me.FontChanged
+    Private Sub SfpPanel_FontChanged(sender As Object, e As EventArgs) Handles Me.FontChanged
         SetFontStyles()
     End Sub
 

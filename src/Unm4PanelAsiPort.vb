@@ -119,7 +119,7 @@ Public Class Unm4PanelAsiPort
 #End Region
 
 #Region " Private Methods "
-    Private Sub slbMode_AfterSet() Handles slbState.AfterSet
+    Private Sub slbState_AfterSet() Handles slbState.AfterSet
         ' For these two states the bitrate is hidden only while slbState is errored.
         If slbState.Text = "cage empty" OrElse slbState.Text = "Disabled" Then
             slbBR.Visible = Not slbState.IsErrored

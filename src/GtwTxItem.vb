@@ -133,10 +133,10 @@ Public Class GtwTxItem
         SetSelected()
         RaiseEvent FieldChanged()
     End Sub
-    Private Sub nudERP_Click(sender As Object, e As EventArgs) Handles nudPower.Click
+    Private Sub nudPower_Click(sender As Object, e As EventArgs) Handles nudPower.Click
         SetSelected()
     End Sub
-    Private Sub nudERP_ValueChanged(sender As Object, e As EventArgs) Handles nudPower.ValueChanged
+    Private Sub nudPower_ValueChanged(sender As Object, e As EventArgs) Handles nudPower.ValueChanged
         SetSelected()
         RaiseEvent FieldChanged()
     End Sub

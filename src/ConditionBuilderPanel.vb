@@ -756,9 +756,9 @@ TryRm2:
                 Dim varIndx As Integer = CInt(NAME_DEST.Substring(NAME_DEST.LastIndexOf(".") + 1))
                 Dim TargetVariable As String
                 If cf.cmbSlot.SelectedIndex = 0 Then
-                    TargetVariable = CType(cf.Mainframe.MainBoard.Variables.GetItemByOIDPart(varIndx), MyClasses.Mainframe.TextFile.TextFileVariable).Name
+                    TargetVariable = cf.Mainframe.MainBoard.Variables.GetItemByOIDPart(varIndx).Name
                 Else
-                    TargetVariable = CType(cf.Mainframe.Slots.Board(CByte(cf.Slot)).Variables.GetItemByOIDPart(varIndx), MyClasses.Mainframe.TextFile.TextFileVariable).Name
+                    TargetVariable = cf.Mainframe.Slots.Board(CByte(cf.Slot)).Variables.GetItemByOIDPart(varIndx).Name
                 End If
                 For Item = 0 To cf.cmbVariable.Items.Count - 1
                     If cf.cmbVariable.Items(Item) = TargetVariable Then
@@ -816,7 +816,7 @@ TryRm2:
                 Dim TargetVariable As MyClasses.Mainframe.Board.MenuVariable = TargetMenu.Variables.GetItemByOIDPart(indxVar)
 
                 If Not TargetVariable Is Nothing Then
-                    ci.cmbSrcVariable.SelectedIndex = CType(TargetVariable, MyClasses.Mainframe.TextFile.TextFileVariable).Index
+                    ci.cmbSrcVariable.SelectedIndex = TargetVariable.Index
                     ci.cmbSrcVariable_SelectedIndexChanged(Me, EventArgs.Empty)
                 Else
                     ' Variable index 1 with no matching variable selects the last source entry.
@@ -861,8 +861,8 @@ TryRm2:
                         ' A variable whose discrete list is exactly {"!", "!"} is handled as a
                         ' String source with a free-text value. Any other variable is handled as
                         ' Discrete.
-                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
-                           CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(1) = "!" Then
+                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse targetVar.DiscreteProperties.ValuesList.Length = 2 AndAlso targetVar.DiscreteProperties.ValuesList(0) = "!" AndAlso
+                           targetVar.DiscreteProperties.ValuesList(1) = "!" Then
                             ci.SourceType = MyClasses.Mainframe.Board.VariableType.String
                             If FORCE.StartsWith("!") Then
                                 ci.btnIfT.Text = "If Not" '-- CHECK IF NOT
@@ -895,7 +895,7 @@ TryRm2:
             End If
 
             If ci.TargetType = MyClasses.Mainframe.Board.VariableType.Discrete Then
-                CType(ci.cmbValue, ComboBox).SelectedItem = ValueDest
+                ci.cmbValue.SelectedItem = ValueDest
             Else
                 ci.nudValue.Value = Convert.ToDecimal(ValueDest, New System.Globalization.CultureInfo("En-US"))
             End If
@@ -1065,8 +1065,8 @@ TryRm2:
                         ci.cmbSrcValue.Text = FORCE
                     Else
 
-                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso
-                           CType(targetVar, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(1) = "!" Then
+                        If targetVar.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Text OrElse targetVar.DiscreteProperties.ValuesList.Length = 2 AndAlso targetVar.DiscreteProperties.ValuesList(0) = "!" AndAlso
+                           targetVar.DiscreteProperties.ValuesList(1) = "!" Then
                             ci.SourceType = MyClasses.Mainframe.Board.VariableType.String
                             If FORCE.StartsWith("!") Then
                                 ci.btnIfT.Text = "If Not" '-- CHECK IF NOT
@@ -1101,7 +1101,7 @@ TryRm2:
             End If
 
             If ci.TargetType = MyClasses.Mainframe.Board.VariableType.Discrete Then
-                CType(ci.cmbValue, ComboBox).SelectedItem = ValueDest
+                ci.cmbValue.SelectedItem = ValueDest
             ElseIf ci.TargetType = MyClasses.Mainframe.Board.VariableType.Numeric Then
                 ci.nudValue.Value = Convert.ToDecimal(ValueDest, New System.Globalization.CultureInfo("En-US"))
             Else
@@ -1218,7 +1218,7 @@ TryRm2:
 
                 Dim VALUE_DST As String
                 If conditionItem.TargetType = MyClasses.Mainframe.Board.VariableType.Discrete Then
-                    VALUE_DST = CType(conditionItem.cmbValue, ComboBox).Text
+                    VALUE_DST = conditionItem.cmbValue.Text
                 Else
                     VALUE_DST = (conditionItem.nudValue.Value).ToString("0." & StrDup(conditionItem.nudValue.DecimalPlaces, "0"), New System.Globalization.CultureInfo("En-US"))
                 End If
@@ -1328,7 +1328,7 @@ TryRm2:
 
                 Dim VALUE_DEST As String
                 If conditionItem.TargetType = MyClasses.Mainframe.Board.VariableType.Discrete Then
-                    VALUE_DEST = CType(conditionItem.cmbValue, ComboBox).Text
+                    VALUE_DEST = conditionItem.cmbValue.Text
                 ElseIf conditionItem.TargetType = MyClasses.Mainframe.Board.VariableType.Numeric Then
                     VALUE_DEST = (conditionItem.nudValue.Value).ToString("0." & StrDup(conditionItem.nudValue.DecimalPlaces, "0"), New System.Globalization.CultureInfo("En-US"))
                 Else

@@ -133,13 +133,13 @@ Public Class ConfigurationItem
         If cmbSlot.Text.StartsWith("Main") Then
             For i = 0 To Mainframe.MainBoard.Variables.Count - 1
                 ' Only writable parameters are offered.
-                If Not CType(Mainframe.MainBoard.Variables(i), Mainframe.TextFile.TextFileVariable).IsReadOnly Then cmbVariable.Items.Add(CType(Mainframe.MainBoard.Variables(i), Mainframe.TextFile.TextFileVariable).Name)
+                If Not Mainframe.MainBoard.Variables(i).IsReadOnly Then cmbVariable.Items.Add(Mainframe.MainBoard.Variables(i).Name)
             Next
             If CbModule.Enable_Delay_CbAlarm_Visible Then cmbVariable.Items.Add("CB Info")
         Else
             Dim slot As Byte = CByte(cmbSlot.Text.Substring(5, 1))
             For i = 0 To Mainframe.Slots.Board(slot).Variables.Count - 1
-                If Not CType(Mainframe.Slots.Board(slot).Variables.Item(i), Mainframe.TextFile.TextFileVariable).IsReadOnly Then cmbVariable.Items.Add(CType(Mainframe.Slots.Board(slot).Variables(i), Mainframe.TextFile.TextFileVariable).Name)
+                If Not Mainframe.Slots.Board(slot).Variables.Item(i).IsReadOnly Then cmbVariable.Items.Add(Mainframe.Slots.Board(slot).Variables(i).Name)
             Next
         End If
 
@@ -152,10 +152,10 @@ Public Class ConfigurationItem
             ' The parameter is looked up by its displayed name.
             Dim varIndex As Integer = Mainframe.MainBoard.Variables.IndexOf(cmbVariable.Text)
 
-            If CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
+            If Mainframe.MainBoard.Variables(varIndex).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
                 ' A discrete parameter whose value list is exactly two "!" entries is handled as a
                 ' Board_ target with a free-text value, not a list.
-                If CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList.Length = 2 AndAlso CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) = "!" AndAlso CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList(1) = "!" Then
+                If Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList.Length = 2 AndAlso Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList(0) = "!" AndAlso Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList(1) = "!" Then
                     TargetType = Mainframe.Board.VariableType.Board_
 
                     For Each cond In _ConditionItems
@@ -168,16 +168,16 @@ Public Class ConfigurationItem
                     For Each cond In _ConditionItems
                         cond.cmbValue.Items.Clear()
                         cond.cmbValue.Text = ""
-                        cond.cmbValue.Items.AddRange(CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList)
-                        cond.cmbValue.SelectedItem = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
+                        cond.cmbValue.Items.AddRange(Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList)
+                        cond.cmbValue.SelectedItem = Mainframe.MainBoard.Variables(varIndex).CurrentValue
                         cond.pnlTarget.Visible = True
                     Next
                 End If
-            ElseIf CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).Type <> Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+            ElseIf Mainframe.MainBoard.Variables(varIndex).Type <> Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                 ' Text and IP parameters take a free text value.
                 TargetType = Mainframe.Board.VariableType.Text
                 For Each cond In _ConditionItems
-                    cond.txtValue.Text = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
+                    cond.txtValue.Text = Mainframe.MainBoard.Variables(varIndex).CurrentValue
                     cond.pnlTarget.Visible = True
                 Next
             Else
@@ -187,12 +187,12 @@ Public Class ConfigurationItem
                     cond.cmbValue.Items.Clear()
                     ' Minimum and Maximum are set before Value. NumericUpDown throws if Value
                     ' falls outside the current range.
-                    cond.nudValue.Minimum = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.BottomValue
-                    cond.nudValue.Maximum = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.UpperValue
-                    cond.nudValue.Increment = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.StepValue
-                    cond.nudValue.DecimalPlaces = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.DecimalPlaces
-                    cond.nudValue.Value = MyMath.CDecimal(CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue)
-                    cond.lblUnit.Text = CType(Mainframe.MainBoard.Variables(varIndex), Mainframe.TextFile.TextFileVariable).Unit
+                    cond.nudValue.Minimum = Mainframe.MainBoard.Variables(varIndex).ContinuousProperties.BottomValue
+                    cond.nudValue.Maximum = Mainframe.MainBoard.Variables(varIndex).ContinuousProperties.UpperValue
+                    cond.nudValue.Increment = Mainframe.MainBoard.Variables(varIndex).ContinuousProperties.StepValue
+                    cond.nudValue.DecimalPlaces = Mainframe.MainBoard.Variables(varIndex).ContinuousProperties.DecimalPlaces
+                    cond.nudValue.Value = MyMath.CDecimal(Mainframe.MainBoard.Variables(varIndex).CurrentValue)
+                    cond.lblUnit.Text = Mainframe.MainBoard.Variables(varIndex).Unit
                     cond.pnlTarget.Visible = True
                 Next
             End If
@@ -201,30 +201,30 @@ Public Class ConfigurationItem
             ' the target editors hidden.
             Dim slot As Byte = CByte(cmbSlot.Text.Substring(5, 1))
             Dim varIndex As Integer = Mainframe.Slots.Board(slot).Variables.IndexOf(cmbVariable.Text)
-            If CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
+            If Mainframe.Slots.Board(slot).Variables.Item(varIndex).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
                 TargetType = Mainframe.Board.VariableType.Discrete
                 For Each cond In _ConditionItems
                     cond.cmbValue.Items.Clear()
-                    cond.cmbValue.Items.AddRange(CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList)
-                    cond.cmbValue.SelectedItem = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
+                    cond.cmbValue.Items.AddRange(Mainframe.Slots.Board(slot).Variables.Item(varIndex).DiscreteProperties.ValuesList)
+                    cond.cmbValue.SelectedItem = Mainframe.Slots.Board(slot).Variables.Item(varIndex).CurrentValue
                     cond.pnlTarget.Visible = True
                 Next
-            ElseIf CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+            ElseIf Mainframe.Slots.Board(slot).Variables.Item(varIndex).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                 TargetType = Mainframe.Board.VariableType.Continuous
                 For Each cond In _ConditionItems
                     cond.cmbValue.Items.Clear()
-                    cond.nudValue.Minimum = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.BottomValue
-                    cond.nudValue.Maximum = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.UpperValue
-                    cond.nudValue.Increment = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.StepValue
-                    cond.nudValue.DecimalPlaces = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).ContinuousProperties.DecimalPlaces
-                    cond.nudValue.Value = MyMath.CDecimal(CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue)
-                    cond.lblUnit.Text = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).Unit
+                    cond.nudValue.Minimum = Mainframe.Slots.Board(slot).Variables.Item(varIndex).ContinuousProperties.BottomValue
+                    cond.nudValue.Maximum = Mainframe.Slots.Board(slot).Variables.Item(varIndex).ContinuousProperties.UpperValue
+                    cond.nudValue.Increment = Mainframe.Slots.Board(slot).Variables.Item(varIndex).ContinuousProperties.StepValue
+                    cond.nudValue.DecimalPlaces = Mainframe.Slots.Board(slot).Variables.Item(varIndex).ContinuousProperties.DecimalPlaces
+                    cond.nudValue.Value = MyMath.CDecimal(Mainframe.Slots.Board(slot).Variables.Item(varIndex).CurrentValue)
+                    cond.lblUnit.Text = Mainframe.Slots.Board(slot).Variables.Item(varIndex).Unit
                     cond.pnlTarget.Visible = True
                 Next
             Else
                 TargetType = Mainframe.Board.VariableType.Text
                 For Each cond In _ConditionItems
-                    cond.txtValue.Text = CType(Mainframe.Slots.Board(slot).Variables.Item(varIndex), Mainframe.TextFile.TextFileVariable).CurrentValue
+                    cond.txtValue.Text = Mainframe.Slots.Board(slot).Variables.Item(varIndex).CurrentValue
                     cond.pnlTarget.Visible = True
                 Next
             End If

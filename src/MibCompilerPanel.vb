@@ -438,9 +438,9 @@ End_:
             End If
 
             vr.OID = s
-            If CType(v, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+            If v.Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                 vr.Format = "INTEGER"
-                vr.TrapThreshold = CType(v, TextFile.TextFileVariable).CurrentValue
+                vr.TrapThreshold = v.CurrentValue
             Else
                 vr.Format = "OCTET STRING"
                 vr.TrapThreshold = "NULL"
@@ -493,7 +493,7 @@ inserted:
             If cmbFormat.SelectedItem = "OCTET STRING" Then
                 ' A discrete variable whose first list value is "!" is handled like a free-text
                 ' field.
-                If CType(v, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Discrete AndAlso CType(v, TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) <> "!" Then
+                If v.Type = TextFile.TextFileVariable.TextFileVariableType.Discrete AndAlso v.DiscreteProperties.ValuesList(0) <> "!" Then
                     cmbThreshold.SelectedIndex = -1
                 Else
                     txtThreshold.Clear()
@@ -503,15 +503,15 @@ inserted:
                 Dim tmp As Decimal
                 ' Seeds the threshold with the current value, clamped into
                 ' BottomValue..UpperValue.
-                Decimal.TryParse(CType(v, TextFile.TextFileVariable).CurrentValue, NumberStyles.Float, New CultureInfo("En-US"), tmp)
-                If tmp < CType(v, TextFile.TextFileVariable).ContinuousProperties.BottomValue Then tmp = CType(v, TextFile.TextFileVariable).ContinuousProperties.BottomValue
-                If tmp > CType(v, TextFile.TextFileVariable).ContinuousProperties.UpperValue Then tmp = CType(v, TextFile.TextFileVariable).ContinuousProperties.UpperValue
+                Decimal.TryParse(v.CurrentValue, NumberStyles.Float, New CultureInfo("En-US"), tmp)
+                If tmp < v.ContinuousProperties.BottomValue Then tmp = v.ContinuousProperties.BottomValue
+                If tmp > v.ContinuousProperties.UpperValue Then tmp = v.ContinuousProperties.UpperValue
                 Me.nudThreshold.Value = tmp
                 tag.Row.TrapThreshold = Me.nudThreshold.Value.ToString(New CultureInfo("En-US"))
                 ' CInt rounds to the nearest index, so only a power-of-ten StepValue maps exactly:
                 ' step 0.01 gives index 6.
-                cmbScale.SelectedIndex = CInt(Math.Log10(CType(v, TextFile.TextFileVariable).ContinuousProperties.StepValue / cmbScale.Items(0)))
-                tag.Row.Scale = CType(v, TextFile.TextFileVariable).ContinuousProperties.StepValue
+                cmbScale.SelectedIndex = CInt(Math.Log10(v.ContinuousProperties.StepValue / cmbScale.Items(0)))
+                tag.Row.Scale = v.ContinuousProperties.StepValue
                 nudOffset.Value = 0
                 tag.Row.Offset = 0
             ElseIf cmbFormat.SelectedItem = "BOOLEAN" Then
@@ -799,10 +799,10 @@ end_:
                 Else
                     ' The description column must still match the variable name; a renamed field
                     ' is reported and skipped.
-                    If CType(v, TextFile.TextFileVariable).Name.Trim <> parts(11).Trim Then 'name changed on mfr!
+                    If v.Name.Trim <> parts(11).Trim Then 'name changed on mfr!
                         Dim s As String = "Slot " & slot
                         If slot = -1 Then s = "Main board"
-                        MsgBox("Field number " & var & " is relative to " & CType(v, TextFile.TextFileVariable).Name & "." & vbCrLf & "Database file relate it to " & parts(11) & ".", MsgBoxStyle.Exclamation)
+                        MsgBox("Field number " & var & " is relative to " & v.Name & "." & vbCrLf & "Database file relate it to " & parts(11) & ".", MsgBoxStyle.Exclamation)
                         GoTo next_
                     End If
                 End If
@@ -810,9 +810,9 @@ end_:
                 'expand tree if necessary
                 Dim nodes As TreeNode()
 again:
-                nodes = Me.trvMenu.Nodes.Find(key & "\" & CType(v, TextFile.TextFileVariable).Path & "\" & CType(v, TextFile.TextFileVariable).Name, True)
-                If CType(v, TextFile.TextFileVariable).Name = "Alarm Status" Then
-                    nodes = Me.trvMenu.Nodes.Find(key & "\" & CType(v, TextFile.TextFileVariable).Name, True)
+                nodes = Me.trvMenu.Nodes.Find(key & "\" & v.Path & "\" & v.Name, True)
+                If v.Name = "Alarm Status" Then
+                    nodes = Me.trvMenu.Nodes.Find(key & "\" & v.Name, True)
                 End If
 
                 If nodes.Length = 0 Then
@@ -961,12 +961,12 @@ next_:
             Decimal.TryParse(threshold, NumberStyles.Float, New CultureInfo("En-US"), d)
 
             Dim v As Board.MenuVariable = n.Tag.SourceVar
-            If CType(v, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+            If v.Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                 ' The control shows threshold * scale, so the stored value is first clamped to
                 ' BottomValue/scale .. UpperValue/scale. With scale 0.1 and a stored "250", the
                 ' control shows 25.0.
-                If d < CType(v, TextFile.TextFileVariable).ContinuousProperties.BottomValue / vr.Scale Then d = CType(v, TextFile.TextFileVariable).ContinuousProperties.BottomValue / vr.Scale
-                If d > CType(v, TextFile.TextFileVariable).ContinuousProperties.UpperValue / vr.Scale Then d = CType(v, TextFile.TextFileVariable).ContinuousProperties.UpperValue / vr.Scale
+                If d < v.ContinuousProperties.BottomValue / vr.Scale Then d = v.ContinuousProperties.BottomValue / vr.Scale
+                If d > v.ContinuousProperties.UpperValue / vr.Scale Then d = v.ContinuousProperties.UpperValue / vr.Scale
                 Me.nudThreshold.Value = d * vr.Scale
             Else
                 Me.nudThreshold.Value = d * vr.Scale
@@ -1063,11 +1063,11 @@ newMib:
             cmbThreshold.Items.Clear()
 
             If cmbFormat.SelectedItem = "OCTET STRING" Then
-                If CType(v, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Discrete AndAlso CType(v, TextFile.TextFileVariable).DiscreteProperties.ValuesList(0) <> "!" Then
+                If v.Type = TextFile.TextFileVariable.TextFileVariableType.Discrete AndAlso v.DiscreteProperties.ValuesList(0) <> "!" Then
                     txtThreshold.Visible = False
                     nudThreshold.Visible = False
                     cmbThreshold.Visible = True
-                    cmbThreshold.Items.AddRange(CType(v, TextFile.TextFileVariable).DiscreteProperties.ValuesList)
+                    cmbThreshold.Items.AddRange(v.DiscreteProperties.ValuesList)
                     cmbThreshold.SelectedIndex = 0
                 Else
                     txtThreshold.Visible = True
@@ -1086,10 +1086,10 @@ newMib:
                 NoEvent = True
 
                 If CType(tag.SourceVar, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
-                    nudThreshold.Minimum = CType(v, TextFile.TextFileVariable).ContinuousProperties.BottomValue
-                    nudThreshold.Maximum = CType(v, TextFile.TextFileVariable).ContinuousProperties.UpperValue
-                    nudThreshold.Increment = CType(v, TextFile.TextFileVariable).ContinuousProperties.StepValue
-                    nudThreshold.DecimalPlaces = CType(v, TextFile.TextFileVariable).ContinuousProperties.DecimalPlaces
+                    nudThreshold.Minimum = v.ContinuousProperties.BottomValue
+                    nudThreshold.Maximum = v.ContinuousProperties.UpperValue
+                    nudThreshold.Increment = v.ContinuousProperties.StepValue
+                    nudThreshold.DecimalPlaces = v.ContinuousProperties.DecimalPlaces
                 Else
                     nudThreshold.Minimum = Decimal.MinValue
                     nudThreshold.Maximum = Decimal.MaxValue
@@ -1100,15 +1100,15 @@ newMib:
 
                 NoEvent = False
 
-                If CType(v, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Discrete Then
+                If v.Type = TextFile.TextFileVariable.TextFileVariableType.Discrete Then
                     Dim d As Decimal
-                    Decimal.TryParse(CType(v, TextFile.TextFileVariable).CurrentValue.Trim, NumberStyles.Float, New CultureInfo("En-US"), d)
+                    Decimal.TryParse(v.CurrentValue.Trim, NumberStyles.Float, New CultureInfo("En-US"), d)
                     If d <> 0 Then
-                        If CType(v, TextFile.TextFileVariable).CurrentValue.Contains(".") Then
+                        If v.CurrentValue.Contains(".") Then
                             ' The scale comes from the decimals of the current value: "12.345"
                             ' gives 0.001, and 8 + Log10 gives index 5. It is clamped to 1E-8 so
                             ' the index is never below 0.
-                            tag.Row.Scale = CDec(10 ^ (-CType(v, TextFile.TextFileVariable).CurrentValue.Split("."c)(1).Length))
+                            tag.Row.Scale = CDec(10 ^ (-v.CurrentValue.Split("."c)(1).Length))
                             If tag.Row.Scale < 0.00000001 Then tag.Row.Scale = 0.00000001
                         Else
                             tag.Row.Scale = 1

@@ -135,26 +135,26 @@ Public Class NewMibCompilerPanel
         Dim Frame As MyClasses.Mainframe = _ParentManager.ParentMainframe.AssociatedFrame
         Dim Downloaded As Boolean = False
         Do
-            CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DownloadStreamAsync("/user_flash/SnmpDataBase/SnmpTrapDataBaseFile")
+            Frame.Mfr2Compatibility.FTP.PrimarySession.DownloadStreamAsync("/user_flash/SnmpDataBase/SnmpTrapDataBaseFile")
             ' Pumps messages until the transfer reports 100 percent or an async exception.
             Do
                 Application.DoEvents()
-            Loop While CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage <> 100 AndAlso CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException Is Nothing
+            Loop While Frame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso Frame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
 
-            If CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException Is Nothing Then
+            If Frame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then
                 Downloaded = True
                 Exit Do
             End If
             ' FTP reply 550 (file unavailable) ends the loop without a prompt, leaving the trap
             ' tree empty. Other errors offer Retry, which restarts the download.
-            If CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message.Contains("[550]") OrElse CMessageBox.Show("Error downloading SnmpTrapDataBaseFile file: " & CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message, _ParentManager.Text, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+            If Frame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message.Contains("[550]") OrElse CMessageBox.Show("Error downloading SnmpTrapDataBaseFile file: " & Frame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, _ParentManager.Text, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
                 Exit Do
             End If
         Loop
 
         If Downloaded Then
             Dim FileText As String = ""
-            For Each b As Byte In CType(Frame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).StreamAsync
+            For Each b As Byte In Frame.Mfr2Compatibility.FTP.PrimarySession.StreamAsync
                 FileText &= Chr(b)
             Next
             Dim lines As String() = FileText.Split(ControlChars.Lf)

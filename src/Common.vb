@@ -193,7 +193,7 @@ Public Module Common
             If ev.Slot = -1 Then board = frame.AssociatedFrame.MainBoard Else board = frame.AssociatedFrame.Slots.Board(CInt(ev.Slot))
             Dim value As Object = ev.Value
             If TypeOf value Is Decimal OrElse TypeOf value Is Double Then value = CDec(value).ToString(CultureInfo.InvariantCulture)
-            board.Variables(CStr(ev.VariableName)).Set(CStr(value), True)
+            board.Variables(ev.VariableName).Set(CStr(value), True)
         Next
     End Sub
 

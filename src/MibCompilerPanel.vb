@@ -845,7 +845,7 @@ again:
                     vr.Format = f
                     vr.TrueCondition = parts(2)
                     vr.FalseCondition = parts(3)
-                    vr.Scale = CDec(Convert.ToDecimal(parts(4), New CultureInfo("En-US")))
+                    vr.Scale = Convert.ToDecimal(parts(4), New CultureInfo("En-US"))
                     vr.Offset = Convert.ToInt32(Convert.ToDecimal(parts(5), New CultureInfo("En-US")))
                     vr.Trap = parts(6)
                     vr.TrapThreshold = parts(7)

@@ -68,7 +68,7 @@ Namespace Global.LogViewer
                         TotalEvents += 1
                     End If
                 End If
-                Dim percent As Integer = CInt((i + 1) * 100 \ lines.Length)
+                Dim percent As Integer = (i + 1) * 100 \ lines.Length
                 If progress IsNot Nothing AndAlso percent <> lastPercent Then progress(percent) : lastPercent = percent
             Next
             For Each item As StructuredLogItem In Items

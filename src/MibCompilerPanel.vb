@@ -976,7 +976,7 @@ next_:
         End If
 
         Dim brdVar As Board.MenuVariable = n.Tag.SourceVar
-        lblUnit.Text = CType(brdVar, TextFile.TextFileVariable).Unit
+        lblUnit.Text = brdVar.Unit
 
         ' Restores the threshold, which the control updates above may have overwritten.
         vr.TrapThreshold = threshold

@@ -480,12 +480,12 @@ skip:
             'Setting Row informations
             Dim row As New VirtualRow
             Dim ItemNumber As Integer
-            If DirectCast(board.Variables(sourceNode.Text), TextFileVariable).OIDPart <> -1 Then
-                ItemNumber = DirectCast(board.Variables(sourceNode.Text), TextFileVariable).OIDPart
+            If board.Variables(sourceNode.Text).OIDPart <> -1 Then
+                ItemNumber = board.Variables(sourceNode.Text).OIDPart
             Else
                 ' When OIDPart is -1, the item number comes from the index. An Index of 4 gives
                 ' item 7.
-                ItemNumber = DirectCast(board.Variables(sourceNode.Text), TextFileVariable).Index + 3
+                ItemNumber = board.Variables(sourceNode.Text).Index + 3
             End If
             ' The OID is the slot number plus 2, a dot, then the item number; Visual Basic
             ' evaluates + before &. The main board (slot -1) with item 12 gives "1.12", and slot 3
@@ -495,9 +495,9 @@ skip:
             row.OID = OID
             ' Continuous variables start as INTEGER with their current value as the threshold. All
             ' other variables start as OCTET STRING with "NULL".
-            If DirectCast(v, TextFileVariable).Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+            If v.Type = MyClasses.Mainframe.TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                 row.Format = "INTEGER"
-                row.TrapThreshold = DirectCast(v, TextFileVariable).CurrentValue
+                row.TrapThreshold = v.CurrentValue
             Else
                 row.Format = "OCTET STRING"
                 row.TrapThreshold = "NULL"
@@ -533,7 +533,7 @@ skip:
 
             '5a configurazione
             If cmbFormat.SelectedItem = "OCTET STRING" Then
-                If DirectCast(board.Variables(sourceNode.Text), TextFileVariable).Type = TextFileVariable.TextFileVariableType.Discrete AndAlso DirectCast(board.Variables(sourceNode.Text), TextFileVariable).DiscreteProperties.ValuesList(0) <> "!" Then
+                If board.Variables(sourceNode.Text).Type = TextFileVariable.TextFileVariableType.Discrete AndAlso board.Variables(sourceNode.Text).DiscreteProperties.ValuesList(0) <> "!" Then
                     '5b configurazione
                     cmbThreshold.SelectedIndex = -1
                 Else
@@ -546,18 +546,18 @@ skip:
                 Dim Value As Decimal
                 ' The current value is clamped into the variable's range before it is given to
                 ' nudThreshold. An out-of-range Value would throw ArgumentOutOfRangeException.
-                Decimal.TryParse(DirectCast(board.Variables(sourceNode.Text), TextFileVariable).CurrentValue, NumberStyles.Float, New CultureInfo("En-US"), Value)
-                If Value < DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.BottomValue Then
-                    Value = DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.BottomValue
+                Decimal.TryParse(board.Variables(sourceNode.Text).CurrentValue, NumberStyles.Float, New CultureInfo("En-US"), Value)
+                If Value < board.Variables(sourceNode.Text).ContinuousProperties.BottomValue Then
+                    Value = board.Variables(sourceNode.Text).ContinuousProperties.BottomValue
                 End If
-                If Value > DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.UpperValue Then
-                    Value = DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.UpperValue
+                If Value > board.Variables(sourceNode.Text).ContinuousProperties.UpperValue Then
+                    Value = board.Variables(sourceNode.Text).ContinuousProperties.UpperValue
                 End If
                 nudThreshold.Value = Value
                 tag.Row.TrapThreshold = nudThreshold.Value.ToString(New CultureInfo("En-US"))
                 'Detecting correct scale
-                cmbScale.SelectedIndex = Math.Log10(DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.StepValue / cmbScale.Items(0))
-                tag.Row.Scale = DirectCast(board.Variables(sourceNode.Text), TextFileVariable).ContinuousProperties.StepValue
+                cmbScale.SelectedIndex = Math.Log10(board.Variables(sourceNode.Text).ContinuousProperties.StepValue / cmbScale.Items(0))
+                tag.Row.Scale = board.Variables(sourceNode.Text).ContinuousProperties.StepValue
                 nudOffset.Value = 0
                 tag.Row.Offset = 0
             ElseIf cmbFormat.SelectedItem = "BOOLEAN" Then

@@ -1189,15 +1189,15 @@ skip:
         ' Upload, copy to /usr/etc and checksum repeat until the device's MD5 equals the local
         ' one.
         While True
-            DirectCast(Target.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadStreamAsync(byteArray, "/tmp/smsd.conf")
+            Target.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(byteArray, "/tmp/smsd.conf")
 
             ' DoEvents keeps the UI responsive. The loop ends at 100 percent or on an async
             ' exception.
             Do
                 Application.DoEvents()
-            Loop While Not DirectCast(Target.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 AndAlso DirectCast(Target.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException Is Nothing
-            If DirectCast(Target.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
-                If CMessageBox.Show("Error uploading smsd.conf file: " & DirectCast(Target.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message, "", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
+            Loop While Not Target.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 AndAlso Target.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
+            If Target.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
+                If CMessageBox.Show("Error uploading smsd.conf file: " & Target.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, "", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                     Continue While
                 Else
                     dlg.Close()
@@ -1382,7 +1382,7 @@ skip:
                 Dim bTarFileExists As Boolean
                 While True
                     Try
-                        bTarFileExists = (DirectCast(_ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient)).FileExists("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_" & MibName)
+                        bTarFileExists = _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.FileExists("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_" & MibName)
                     Catch ex As Exception
                         dlg.Close()
                         _ParentManager.EnableMenu()

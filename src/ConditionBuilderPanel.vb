@@ -919,9 +919,7 @@ TryRm2:
             If row.StartsWith("Init delay") Then
                 ' NumericUpDown throws when the value is outside 0 to 604800, the maximum set in
                 ' the designer (7 x 86400 seconds).
-                Dim val As Integer = CInt(row.Split("=")(1))
-
-                nudDelay.Value = val
+                nudDelay.Value = CInt(row.Split("=")(1))
                 Continue For
             End If
 

@@ -203,9 +203,7 @@ Module MIB
             Case TextFile.TextFileVariable.TextFileVariableType.Selection
                 desc = "Valid values: "
                 For Each Value As String In var.DiscreteProperties.ValuesList
-                    Dim str As String = Value
-
-                    desc &= str & ", "
+                    desc &= Value & ", "
                 Next
                 ' Strips the trailing ", ". With an empty list this cuts ": " and leaves "Valid
                 ' values".

@@ -212,9 +212,7 @@ Public Class MibCompilerPanel
         Dim j As Integer = sFile.IndexOf("_")
         ' The MIB name is the text after the first "_": "SnmpVirtualSlotDataBase_MIB" gives "MIB".
         MibName = sFile.Substring(j + 1)
-        Dim tmp As String() = File.ReadAllLines(Common.GetAppDataFolder() & "\" & sFile)
-
-        Call SetMibTreeFromFile(tmp)
+        Call SetMibTreeFromFile(File.ReadAllLines(Common.GetAppDataFolder() & "\" & sFile))
 
         ' Refreshes the settings panel for whatever node is selected after loading.
         Call trvMIB_AfterSelect(Nothing, Nothing)
@@ -1291,8 +1289,7 @@ newMib:
             MibName = sMibFileName
         End If
 
-        Dim tmp As String() = File.ReadAllLines(sMibFilePath)
-        Call SetMibTreeFromFile(tmp)
+        Call SetMibTreeFromFile(File.ReadAllLines(sMibFilePath))
 
         Call trvMIB_AfterSelect(Nothing, Nothing)
     End Sub

@@ -33,7 +33,7 @@ Module NewSMI
         Next
 
         ' automatically find out variable fixes
-        Dim listTypes As New List(Of String)
+        Dim writtenNames As New List(Of String)
 
         ' Repeats the first pass's index rule so each scalar's OID falls under the slot node
         ' written above.
@@ -71,17 +71,17 @@ Module NewSMI
                 Dim name As String = varNode.Text
                 ' The first variable with a name keeps it. Later ones get "-ro" or "-rw" appended,
                 ' followed by a number when that name is already taken.
-                If Not listTypes.Contains(name) Then
-                    listTypes.Add(name)
+                If Not writtenNames.Contains(name) Then
+                    writtenNames.Add(name)
                 Else
                     name = name & "-" & IIf(mni.SourceVar.IsReadOnly, "ro", "rw")
                     Dim baseName As String = name
                     Dim suffixNum As Integer = 2
-                    While listTypes.Contains(name)
+                    While writtenNames.Contains(name)
                         name = baseName & suffixNum.ToString
                         suffixNum += 1
                     End While
-                    listTypes.Add(name)
+                    writtenNames.Add(name)
                 End If
 
                 sw.WriteLine("    <scalar name=""" + System.Security.SecurityElement.Escape(name) + """ oid=""1.3.6.1.4.1.19222.1." + nodeIndex.ToString _

@@ -1168,8 +1168,8 @@ TryRm2:
 
                     ' The source variable is written as the last dot-separated segment of its OID,
                     ' which is what OpenFile reads back as the variable index.
-                    VariableSrc = CStr(SrcTarget.Variables.Item(conditionItem.cmbSrcVariable.SelectedItem).OID.Split(".") _
-                        (SrcTarget.Variables.Item(conditionItem.cmbSrcVariable.SelectedItem).OID.Split(".").Length - 1))
+                    VariableSrc = SrcTarget.Variables.Item(conditionItem.cmbSrcVariable.SelectedItem).OID.Split(".") _
+                        (SrcTarget.Variables.Item(conditionItem.cmbSrcVariable.SelectedItem).OID.Split(".").Length - 1)
 
                 End If
 

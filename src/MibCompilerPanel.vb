@@ -981,12 +981,10 @@ next_:
 
         NoEvent = True
 
-        Dim ss As String
         lstIpAddresses.Items.Clear()
         lnkRemoveIpAddress.Enabled = False
         For Each sIp As String In vr.IpTrapDest
-            ss = sIp
-            lstIpAddresses.Items.Add(ss)
+            lstIpAddresses.Items.Add(sIp)
         Next
         ' A row with trap "NO" is written with group and number 0, which is below the controls'
         ' minimum of 1. NumericUpDown throws for a value outside Minimum..Maximum, so 0 is not

@@ -473,7 +473,7 @@ Partial Public Class GraphicMainframe
         If Not _OfflineAsAlarm AndAlso Not _GraphProperties.IsOnline Then _GraphProperties.LedState = LedColor.black
         ' A changed address or port replaces the equipment and marks it offline with image -1, so
         ' the next refresh detects the unit again.
-        If CType(ipChanged Or PortChanged, Boolean) Then
+        If ipChanged Or PortChanged Then
             _Equipment = New MainframeEquipment(dlgNewMainframe.txtIP.Text)
             AssociatedFrame.EmpPort = CInt(dlgNewMainframe.ntbEmpPort.Text)
             AssociatedFrame.SshPort = CInt(dlgNewMainframe.ntbSshPort.Text)

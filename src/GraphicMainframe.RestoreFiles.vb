@@ -122,7 +122,7 @@ Partial Public Class GraphicMainframe
 
                     ' The merged file starts with the main board's current Sw Rev, before backup
                     ' values are copied in.
-                    If remoteMenuFile.Variables.Item("Sw Rev") IsNot Nothing Then remoteMenuFile.Variables.Item("Sw Rev").CurrentValue = DirectCast(AssociatedFrame.MainBoard.Variables.Item("Sw Rev"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue
+                    If remoteMenuFile.Variables.Item("Sw Rev") IsNot Nothing Then remoteMenuFile.Variables.Item("Sw Rev").CurrentValue = AssociatedFrame.MainBoard.Variables.Item("Sw Rev").CurrentValue
 
                     Try
                         For Each variable As MyClasses.Mainframe.TextFile.TextFileVariable In remoteMenuFile.Variables

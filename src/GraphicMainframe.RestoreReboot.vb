@@ -446,19 +446,19 @@ pr1:
             ' mode and credentials at the new address.
             Dim controlPort As UInt16 = AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort
             Dim bUsePassive As Boolean = AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive
-            Dim dataPort As UInt16 = CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort
+            Dim dataPort As UInt16 = AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort
             Dim snmpPort As UInt16 = AssociatedFrame.Mfr2Compatibility.SNMP.Port
             Dim telnetPort As UInt16 = AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port
             Dim empPort As Integer = AssociatedFrame.EmpPort, sshPort As Integer = AssociatedFrame.SshPort
 
 
             _Equipment = New MainframeEquipment(newIpAddress)
-            CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).Credentials = New Net.NetworkCredential("root", Common.Mfr2SyremexPassword)
+            AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", Common.Mfr2SyremexPassword)
             AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort = controlPort
             AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive = bUsePassive
             ' The data port is restored only in active mode, because passive mode does not use a
             ' fixed client data port.
-            If Not bUsePassive Then CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort = dataPort
+            If Not bUsePassive Then AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort = dataPort
             AssociatedFrame.Mfr2Compatibility.SNMP.Port = snmpPort
             AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port = telnetPort
             AssociatedFrame.EmpPort = empPort

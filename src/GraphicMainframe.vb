@@ -104,7 +104,7 @@ Partial Public Class GraphicMainframe
         _Equipment = New MainframeEquipment(CurrentIP.ToString)
 
         'Credentials by default
-        CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).Credentials = New Net.NetworkCredential(Common.SyremexUsername, Common.Mfr2SyremexPassword)
+        AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential(Common.SyremexUsername, Common.Mfr2SyremexPassword)
 
         ' Called before StartRefresh, so the offline state is in place before any refresh runs.
         Call SetAsOffline()
@@ -146,7 +146,7 @@ Partial Public Class GraphicMainframe
         AssociatedFrame.SshPort = SshPort
 
         'Credentials by default
-        CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).Credentials = New System.Net.NetworkCredential(Common.SyremexUsername, Common.Mfr2SyremexPassword)
+        AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New System.Net.NetworkCredential(Common.SyremexUsername, Common.Mfr2SyremexPassword)
 
         ' CUShort throws OverflowException for ports outside 0..65535, so a bad port fails
         ' construction here.
@@ -156,7 +156,7 @@ Partial Public Class GraphicMainframe
         ' fixed data port.
         If FtpDataPort <> 0 Then
             AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive = False
-            CType(AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort = FtpDataPort
+            AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort = FtpDataPort
         End If
 
         AssociatedFrame.Mfr2Compatibility.Telnet.Port = CUShort(TelnetPort)

@@ -105,7 +105,7 @@ Public Class LocalPanel
 		'Mode
 		If _ParentBoard IsNot Nothing AndAlso Not ToggleButtonFreeze Then
 			Internal = True
-			Dim mode As String = CType(Me._ParentBoard.Variables("Mode"), TextFile.TextFileVariable).CurrentValue.Trim
+			Dim mode As String = Me._ParentBoard.Variables("Mode").CurrentValue.Trim
 			Select Case mode
 				Case "Off"
 					Me.btnMan.BackColor = SystemColors.ControlLight
@@ -261,7 +261,7 @@ Public Class LocalPanel
 			Me.TiltControl1.MovementSmoothingEnable = False
 
 			'Hide GPS LL if no necessary
-			Dim FwRevision As New MyClasses.FirmwareRevision(CType(Me.ParentBoard.Variables("DSP"), TextFile.TextFileVariable).CurrentValue.Trim)
+			Dim FwRevision As New MyClasses.FirmwareRevision(Me.ParentBoard.Variables("DSP").CurrentValue.Trim)
 			' The GPS LL mode is offered only from DSP firmware 10.19 on. btnGPS_Click uses
 			' this visibility to pick the mode string.
 			Me.btnGPSLL.Visible = FwRevision.IsGreaterOrEqualsTo("10.19")
@@ -621,7 +621,7 @@ Public Class LocalPanel
 
 	Private Sub CalcManualStep()
 		'Manual step in degrees
-		Me.ManualStep = CDbl(CType(Me._ParentBoard.Variables("Speed Max"), TextFile.TextFileVariable).CurrentValue.Trim) / 60 * 360 * (Me.tmrManual.Interval / 1000) / 3
+		Me.ManualStep = CDbl(Me._ParentBoard.Variables("Speed Max").CurrentValue.Trim) / 60 * 360 * (Me.tmrManual.Interval / 1000) / 3
 		If Me.btnManualStep.Text = "Fine" Then Me.ManualStep /= 4
 	End Sub
 	''' <summary>

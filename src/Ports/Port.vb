@@ -149,7 +149,7 @@ Public Shadows Property BorderStyle() As BorderStyle
         Me.SetStyle(ControlStyles.ResizeRedraw, True)
         Me.SetStyle(ControlStyles.UserPaint, True)
         SuspendLayout()
-        MyBase.BackColor = Color.FromArgb(CType(41, Integer), CType(57, Integer), CType(85, Integer))
+        MyBase.BackColor = Color.FromArgb(41, 57, 85)
         Me.BorderStyle = Windows.Forms.BorderStyle.None
         ResumeLayout(False)
         tTip.InitialDelay = 0

@@ -381,8 +381,7 @@ Partial Public Class GraphicMainframe
         ' Lines are LF-separated with tab-separated fields. Only lines with exactly four fields
         ' become rows, so "3<TAB>Board<TAB>Temp<TAB>High" gives one row and a blank line gives
         ' none.
-        Dim ResultStrings As String() = Result.Split(New Char() {ControlChars.Lf})
-        For Each Line As String In ResultStrings
+        For Each Line As String In Result.Split(New Char() {ControlChars.Lf})
             Dim LineSubStrings As String() = Line.Split(New Char() {ControlChars.Tab})
             If LineSubStrings.Length <> AlarmDataTable.Columns.Count Then Continue For
             Dim newRow As DataRow = AlarmDataTable.NewRow()

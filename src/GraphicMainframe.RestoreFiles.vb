@@ -41,9 +41,7 @@ Partial Public Class GraphicMainframe
             ' The remote subdirectory names decide later which child folders need mkdir.
             Dim childRemoteDirectories As FtpListItem() = GetDirectoriesFromFtpList(FtpList)
 
-            Dim FileList As System.IO.FileInfo() = localDirectory.GetFiles
-
-            For Each localFile As System.IO.FileInfo In FileList
+            For Each localFile As System.IO.FileInfo In localDirectory.GetFiles
                 ' These files are restored only when the frame reports Sw Rev 1.83 or later.
                 If (localFile.Name = "passwd" OrElse localFile.Name = "lighttpd.conf" OrElse localFile.Name = "lighttpd.names") AndAlso (AssociatedFrame.MainBoard.Variables.Item("Sw Rev") Is Nothing OrElse AssociatedFrame.SwRev.IsLowerThen("1.83")) Then GoTo NextLocalFile
 

@@ -8,8 +8,7 @@ Friend Class MainframeEquipment
         Get
             ' The list is rebuilt from the main board's "Alarm Status" variable on every read, so
             ' changes made to the returned list are not kept.
-            Dim AlarmState As String = MainBoard.Variables("Alarm Status").OID
-            Dim CurrentField As New ThirdPartsAlarmField(AlarmState, ThirdPartsAlarmFieldType.OctetString)
+            Dim CurrentField As New ThirdPartsAlarmField(MainBoard.Variables("Alarm Status").OID, ThirdPartsAlarmFieldType.OctetString)
             ' "Actual" is the only octet-string value registered as an alarm condition.
             CurrentField.OctetStringAlarmConditions.Add("Actual")
 

@@ -15,18 +15,18 @@ Partial Public Class GraphicMainframe
         _Restoring = True
         _RestorePercentage = 0
 
-        Dim ff As dlgStatus
+        Dim dlg As dlgStatus
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            ff = New dlgStatus
-            ff.Left = RestoreParameters.OwnerForm.Left + (RestoreParameters.OwnerForm.Width - ff.Width) / 2
-            ff.Top = RestoreParameters.OwnerForm.Top + (RestoreParameters.OwnerForm.Height - ff.Height) / 2
-            ff.pBar.Style = ProgressBarStyle.Marquee
-            ff.lbl.Text = "Retrieving file structure .."
-            ff.pct.Image = My.Resources.wait
-            ff.pct.Visible = True
+            dlg = New dlgStatus
+            dlg.Left = RestoreParameters.OwnerForm.Left + (RestoreParameters.OwnerForm.Width - dlg.Width) / 2
+            dlg.Top = RestoreParameters.OwnerForm.Top + (RestoreParameters.OwnerForm.Height - dlg.Height) / 2
+            dlg.pBar.Style = ProgressBarStyle.Marquee
+            dlg.lbl.Text = "Retrieving file structure .."
+            dlg.pct.Image = My.Resources.wait
+            dlg.pct.Visible = True
 
-            ShowModal(ff, RestoreParameters.OwnerForm)
+            ShowModal(dlg, RestoreParameters.OwnerForm)
             If Not InvokeRequired Then Application.DoEvents()
         End If
 
@@ -46,7 +46,7 @@ Partial Public Class GraphicMainframe
                                 Continue While
                             Case Else
                                 If RestoreParameters.OwnerForm IsNot Nothing Then
-                                    CloseForm(ff)
+                                    CloseForm(dlg)
                                 End If
                                 _RestoreResult = False
                                 _Restoring = False
@@ -70,7 +70,7 @@ Partial Public Class GraphicMainframe
                                 Continue While
                             Case Else
                                 If RestoreParameters.OwnerForm IsNot Nothing Then
-                                    CloseForm(ff)
+                                    CloseForm(dlg)
                                 End If
                                 _RestoreResult = False
                                 _Restoring = False
@@ -92,7 +92,7 @@ Partial Public Class GraphicMainframe
             z = MyClasses.ZIP40.Open(RestoreParameters.RestoreFilePath, IO.FileAccess.Read)
         Catch ex As Exception
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff)
+                CloseForm(dlg)
             End If
             CMessageBox.Show("Error opening backup file: " & ex.Message, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             _RestoreResult = False
@@ -104,7 +104,7 @@ Partial Public Class GraphicMainframe
             z.Extract(GetAppDataFolder() & "\tmp\" & AssociatedFrame.IpAddress)
         Catch ex As Exception
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff)
+                CloseForm(dlg)
             End If
             CMessageBox.Show("Error decompressing backup file: " & ex.Message, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             _RestoreResult = False
@@ -123,7 +123,7 @@ Partial Public Class GraphicMainframe
             Next
         Catch ex As Exception
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff)
+                CloseForm(dlg)
             End If
             CMessageBox.Show("Error reading backup file: " & ex.Message, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             _RestoreResult = False
@@ -134,7 +134,7 @@ Partial Public Class GraphicMainframe
         ' The backup is rejected before any session is opened, so the frame is not touched.
         If fileContents.Contains("menu2") Then 'Backup se contiene già grafici del menu2
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff)
+                CloseForm(dlg)
             End If
             CMessageBox.Show("Backup package is too old.", GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             _RestoreResult = False
@@ -144,9 +144,9 @@ Partial Public Class GraphicMainframe
         End If
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            SetText(ff.lbl, "Opening session ...")
-            SetImage(ff.pct, My.Resources.connect)
-            SetVisible(ff.pBar, False)
+            SetText(dlg.lbl, "Opening session ...")
+            SetImage(dlg.pct, My.Resources.connect)
+            SetVisible(dlg.pBar, False)
 
             If Not InvokeRequired Then Application.DoEvents()
         End If
@@ -156,7 +156,7 @@ Partial Public Class GraphicMainframe
                 AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect("root", Common.Mfr2SyremexPassword)
             Catch ex As Exception
                 If RestoreParameters.OwnerForm IsNot Nothing Then
-                    CloseForm(ff)
+                    CloseForm(dlg)
                 End If
                 CMessageBox.Show("Error opening session: " & ex.Message, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 _RestoreResult = False
@@ -167,8 +167,8 @@ Partial Public Class GraphicMainframe
         End If
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            SetText(ff.lbl, "Stopping main service ...")
-            SetImage(ff.pct, My.Resources.wait)
+            SetText(dlg.lbl, "Stopping main service ...")
+            SetImage(dlg.pct, My.Resources.wait)
             If Not InvokeRequired Then Application.DoEvents()
         End If
 
@@ -183,7 +183,7 @@ Partial Public Class GraphicMainframe
         ' Boolean. This is the only exit that disconnects the Telnet session.
         If AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length Then
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff)
+                CloseForm(dlg)
             End If
             CMessageBox.Show("Error killing menu2: " & AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage, GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             _RestoreResult = False
@@ -193,11 +193,11 @@ Partial Public Class GraphicMainframe
         End If
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            SetProgressBarStyle(ff.pBar, ProgressBarStyle.Blocks)
-            SetVisible(ff.pBar, True)
-            SetProgressBarValue(ff.pBar, 0)
+            SetProgressBarStyle(dlg.pBar, ProgressBarStyle.Blocks)
+            SetVisible(dlg.pBar, True)
+            SetProgressBarValue(dlg.pBar, 0)
 
-            CloseForm(ff)
+            CloseForm(dlg)
 
         End If
 
@@ -218,15 +218,15 @@ Partial Public Class GraphicMainframe
         Else
             For Each d In drs
                 If d.Name = "user_flash" Then
-                    Dim ff2 As New MyClasses.Mainframe.TextFile(d.FullName & "\menu\Current\ekmfr.txt")
-                    sMfrModel = ff2.BoardName
+                    Dim menuFile As New MyClasses.Mainframe.TextFile(d.FullName & "\menu\Current\ekmfr.txt")
+                    sMfrModel = menuFile.BoardName
                     Exit For
                 End If
             Next
 
 
-            ' Only an MFR/2 backup onto an MFR/1 frame is refused. This exit runs after ff is
-            ' closed and before ff1 exists, so there is no dialog to close.
+            ' Only an MFR/2 backup onto an MFR/1 frame is refused. This exit runs after dlg is
+            ' closed and before dlgProgress exists, so there is no dialog to close.
             If sMfrModel IsNot Nothing AndAlso sMfrModel.Contains("MFR/2") And AssociatedFrame.MainBoard.BoardName.Contains("MFR/1") Then
                 CMessageBox.Show("Is not possible to performe a restore process of an EK-MFR/1 frame with a backup file from EK-MFR/2 frame.", GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 DoRebootAsync(RestoreParameters.OwnerForm)
@@ -236,18 +236,18 @@ Partial Public Class GraphicMainframe
             End If
         End If
 
-        Dim ff1 As dlgRestore
+        Dim dlgProgress As dlgRestore
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            ff1 = New dlgRestore
-            ff1.Left = RestoreParameters.OwnerForm.Left + (RestoreParameters.OwnerForm.Width - ff1.Width) / 2
-            ff1.Top = RestoreParameters.OwnerForm.Top + (RestoreParameters.OwnerForm.Height - ff1.Height) / 2
-            ff1.Text = "Restoring " & Me.Text & " ..."
-            ff1.lblTitle.Text = "Restoring files ..."
-            ff1.lblFile.Text = ""
-            ff1.vbrTotal.MaxValue = 100
-            ff1.vbrTotal.Unit = "%"
-            ff1.vbrFile.ShowValue = False
+            dlgProgress = New dlgRestore
+            dlgProgress.Left = RestoreParameters.OwnerForm.Left + (RestoreParameters.OwnerForm.Width - dlgProgress.Width) / 2
+            dlgProgress.Top = RestoreParameters.OwnerForm.Top + (RestoreParameters.OwnerForm.Height - dlgProgress.Height) / 2
+            dlgProgress.Text = "Restoring " & Me.Text & " ..."
+            dlgProgress.lblTitle.Text = "Restoring files ..."
+            dlgProgress.lblFile.Text = ""
+            dlgProgress.vbrTotal.MaxValue = 100
+            dlgProgress.vbrTotal.Unit = "%"
+            dlgProgress.vbrFile.ShowValue = False
 
         End If
 
@@ -255,9 +255,9 @@ Partial Public Class GraphicMainframe
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
 
-            ff1.vbrTotal.Value = 0
-            ff1.vbrFile.Value = 0
-            ShowModal(ff1, RestoreParameters.OwnerForm)
+            dlgProgress.vbrTotal.Value = 0
+            dlgProgress.vbrFile.Value = 0
+            ShowModal(dlgProgress, RestoreParameters.OwnerForm)
 
         End If
 
@@ -275,7 +275,7 @@ Partial Public Class GraphicMainframe
                         Continue While
                     Case Else
                         If RestoreParameters.OwnerForm IsNot Nothing Then
-                            CloseForm(ff1)
+                            CloseForm(dlgProgress)
                         End If
                         _RestoreResult = False
                         _Restoring = False
@@ -288,10 +288,10 @@ Partial Public Class GraphicMainframe
         End While
 
 l1:
-        If Not RestoreFiles(drs, fileContents, iTotalFileCount, True, ff1, sMfrModel) Then
+        If Not RestoreFiles(drs, fileContents, iTotalFileCount, True, dlgProgress, sMfrModel) Then
 
             If RestoreParameters.OwnerForm IsNot Nothing Then
-                CloseForm(ff1)
+                CloseForm(dlgProgress)
             End If
             _RestoreResult = False
             _Restoring = False
@@ -299,7 +299,7 @@ l1:
         End If
 
         If RestoreParameters.OwnerForm IsNot Nothing Then
-            CloseForm(ff1)
+            CloseForm(dlgProgress)
         End If
 
         If Not InvokeRequired Then Application.DoEvents()
@@ -347,19 +347,19 @@ l1:
 
     Friend Sub DoReboot(ByVal OwnerForm As Form, ByVal newIpAddress As String)
 
-        Dim ff As dlgStatus
+        Dim dlg As dlgStatus
 
         If OwnerForm IsNot Nothing Then
-            ff = New dlgStatus
-            ff.Left = OwnerForm.Left + (OwnerForm.Width - ff.Width) / 2
-            ff.Top = OwnerForm.Top + (OwnerForm.Height - ff.Height) / 2
-            ff.lbl.Text = "Rebooting the EK-MFR frame ..."
-            ff.pct.Image = My.Resources.wait
-            ff.pBar.Visible = True
-            ff.pBar.Style = ProgressBarStyle.Marquee
-            ff.pBar.Maximum = 100
+            dlg = New dlgStatus
+            dlg.Left = OwnerForm.Left + (OwnerForm.Width - dlg.Width) / 2
+            dlg.Top = OwnerForm.Top + (OwnerForm.Height - dlg.Height) / 2
+            dlg.lbl.Text = "Rebooting the EK-MFR frame ..."
+            dlg.pct.Image = My.Resources.wait
+            dlg.pBar.Visible = True
+            dlg.pBar.Style = ProgressBarStyle.Marquee
+            dlg.pBar.Maximum = 100
 
-            ShowModal(ff, OwnerForm)
+            ShowModal(dlg, OwnerForm)
             If Not InvokeRequired Then Application.DoEvents()
         End If
 
@@ -371,7 +371,7 @@ l1:
             Catch ex As Exception
                 MsgBox("Error opening session: " & ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.DefaultButton1 Or MsgBoxStyle.Exclamation)
                 If OwnerForm IsNot Nothing Then
-                    CloseForm(ff)
+                    CloseForm(dlg)
 
                 End If
                 _Rebooting = False
@@ -393,7 +393,7 @@ l1:
                     Continue Do
                 Else
                     If OwnerForm IsNot Nothing Then
-                        CloseForm(ff)
+                        CloseForm(dlg)
 
                     End If
                     AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -420,7 +420,7 @@ pr1:
                         GoTo l1
                     Else
                         If OwnerForm IsNot Nothing Then
-                            CloseForm(ff)
+                            CloseForm(dlg)
 
                         End If
                         Exit Sub
@@ -435,9 +435,9 @@ pr1:
         Loop
 
         If OwnerForm IsNot Nothing Then
-            SetText(ff.lbl, "Please wait for booting ...")
-            SetProgressBarStyle(ff.pBar, ProgressBarStyle.Blocks)
-            SetProgressBarValue(ff.pBar, 0)
+            SetText(dlg.lbl, "Please wait for booting ...")
+            SetProgressBarStyle(dlg.pBar, ProgressBarStyle.Blocks)
+            SetProgressBarValue(dlg.pBar, 0)
         End If
 
         If newIpAddress IsNot Nothing Then
@@ -476,23 +476,23 @@ pr1:
         bgwWaitBooting.RunWorkerAsync(AssociatedFrame)
         Do
             If OwnerForm IsNot Nothing Then
-                If ff.pBar.Value < 99 Then
-                    SetProgressBarValue(ff.pBar, ff.pBar.Value + 1)
+                If dlg.pBar.Value < 99 Then
+                    SetProgressBarValue(dlg.pBar, dlg.pBar.Value + 1)
                 Else
-                    SetProgressBarValue(ff.pBar, 0)
+                    SetProgressBarValue(dlg.pBar, 0)
                 End If
             End If
             Wait(1600)
         Loop Until bWaitBooting
 
         If OwnerForm IsNot Nothing Then
-            SetProgressBarValue(ff.pBar, 100)
+            SetProgressBarValue(dlg.pBar, 100)
             Wait(250)
 
         End If
 
         If OwnerForm IsNot Nothing Then
-            CloseForm(ff)
+            CloseForm(dlg)
 
         End If
 

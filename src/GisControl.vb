@@ -280,18 +280,18 @@ Public Class GisControl
         e.Graphics.FillRectangle(LinearGB, RectangularInfoArea)
         LinearGB.Dispose()
 
-        Dim TemporalInteger As Integer
-        Dim TemporalDouble As Double
+        Dim Minutes As Integer
+        Dim Seconds As Double
 
         ' Minutes are rounded to 3 decimals before truncation, so a float value such as 29.9999999
         ' becomes 30 and does not show as 29'59.99". Example: 12.5 gives 12°30'00.00".
-        TemporalInteger = Int(Math.Round(((Math.Abs(_MouseLoc.Y) - Int(Math.Abs(_MouseLoc.Y))) * 60), 3))
-        TemporalDouble = ((Math.Abs(_MouseLoc.Y) - Int(Math.Abs(_MouseLoc.Y))) * 60 - TemporalInteger) * 60
+        Minutes = Int(Math.Round(((Math.Abs(_MouseLoc.Y) - Int(Math.Abs(_MouseLoc.Y))) * 60), 3))
+        Seconds = ((Math.Abs(_MouseLoc.Y) - Int(Math.Abs(_MouseLoc.Y))) * 60 - Minutes) * 60
         ' Math.Sign of exactly 0 is not > 0, so 0 is labelled S here and W below.
-        Dim MouseGISY As String = Int(Math.Abs(_MouseLoc.Y)) & "°" & Format(TemporalInteger, "00") & "'" & Format(TemporalDouble, "00.00") & """" & IIf(Math.Sign(_MouseLoc.Y) > 0, "N", "S")
-        TemporalInteger = Int(Math.Round(((Math.Abs(_MouseLoc.X) - Int(Math.Abs(_MouseLoc.X))) * 60), 3))
-        TemporalDouble = ((Math.Abs(_MouseLoc.X) - Int(Math.Abs(_MouseLoc.X))) * 60 - TemporalInteger) * 60
-        Dim MouseGISX As String = Int(Math.Abs(_MouseLoc.X)) & "°" & Format(TemporalInteger, "00") & "'" & Format(TemporalDouble, "00.00") & """" & IIf(Math.Sign(_MouseLoc.X) > 0, "E", "W")
+        Dim MouseGISY As String = Int(Math.Abs(_MouseLoc.Y)) & "°" & Format(Minutes, "00") & "'" & Format(Seconds, "00.00") & """" & IIf(Math.Sign(_MouseLoc.Y) > 0, "N", "S")
+        Minutes = Int(Math.Round(((Math.Abs(_MouseLoc.X) - Int(Math.Abs(_MouseLoc.X))) * 60), 3))
+        Seconds = ((Math.Abs(_MouseLoc.X) - Int(Math.Abs(_MouseLoc.X))) * 60 - Minutes) * 60
+        Dim MouseGISX As String = Int(Math.Abs(_MouseLoc.X)) & "°" & Format(Minutes, "00") & "'" & Format(Seconds, "00.00") & """" & IIf(Math.Sign(_MouseLoc.X) > 0, "E", "W")
 
         Dim TextSolidBrush As New SolidBrush(Color.Black)
         Dim TextSolidBrush2 As New SolidBrush(Color.White)

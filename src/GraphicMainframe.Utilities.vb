@@ -218,7 +218,7 @@ Partial Public Class GraphicMainframe
             Next
             For Each alarm As Mainframe.AlarmItem In AssociatedFrame.AlarmList
                 ' A location of -1 means the main board.
-                If alarm.Location = -1 Then
+                If alarm.Location = Mainframe.Board.BoardLocation.card_Main Then
                     alarms.Add("Main" & vbTab & AssociatedFrame.MainBoard.BoardName & vbTab & alarm.VarName & vbTab & alarm.AlarmValue.Trim("!"c).Trim)
                 ElseIf alarm.Location = Mainframe.Board.BoardLocation.HpPsu Then
                     ' A PSU is labelled plain "PSU" when the other PSU has no board name, and

@@ -30,7 +30,7 @@ Public Class LocalPanel
 	Public Event ShowDirectionChanged(ByVal newValue As Boolean)
 	Public Event ShowPersistenceChanged(ByVal newValue As Boolean)
 
-	Private Sub MeasurementPanel_Load(sender As Object, e As EventArgs) Handles Me.Load
+	Private Sub LocalPanel_Load(sender As Object, e As EventArgs) Handles Me.Load
 		'Assign antenna markers
 		Me.PanControl1.SetAntennaMarkerSet()
 		Me.TiltControl1.SetAntennaMarkerSet()

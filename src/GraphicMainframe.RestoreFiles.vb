@@ -41,9 +41,7 @@ Partial Public Class GraphicMainframe
             ' The remote subdirectory names decide later which child folders need mkdir.
             Dim childRemoteDirectories As FtpListItem() = GetDirectoriesFromFtpList(FtpList)
 
-            Dim FileList As System.IO.FileInfo() = localDirectory.GetFiles
-
-            For Each localFile As System.IO.FileInfo In FileList
+            For Each localFile As System.IO.FileInfo In localDirectory.GetFiles
                 ' These files are restored only when the frame reports Sw Rev 1.83 or later.
                 If (localFile.Name = "passwd" OrElse localFile.Name = "lighttpd.conf" OrElse localFile.Name = "lighttpd.names") AndAlso (AssociatedFrame.MainBoard.Variables.Item("Sw Rev") Is Nothing OrElse AssociatedFrame.SwRev.IsLowerThen("1.83")) Then GoTo NextLocalFile
 
@@ -122,7 +120,7 @@ Partial Public Class GraphicMainframe
 
                     ' The merged file starts with the main board's current Sw Rev, before backup
                     ' values are copied in.
-                    If remoteMenuFile.Variables.Item("Sw Rev") IsNot Nothing Then remoteMenuFile.Variables.Item("Sw Rev").CurrentValue = DirectCast(AssociatedFrame.MainBoard.Variables.Item("Sw Rev"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue
+                    If remoteMenuFile.Variables.Item("Sw Rev") IsNot Nothing Then remoteMenuFile.Variables.Item("Sw Rev").CurrentValue = AssociatedFrame.MainBoard.Variables.Item("Sw Rev").CurrentValue
 
                     Try
                         For Each variable As MyClasses.Mainframe.TextFile.TextFileVariable In remoteMenuFile.Variables

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports MyClasses
 
 ''' <summary>
-''' The frame manager's tools (issue 19), each opened from the advanced tool strip on the frame
+''' The frame manager's tools, each opened from the advanced tool strip on the frame
 ''' stand-in of ManagerFrameFixture (FrameManagerTests.vb). Message boxes are answered Yes, else
 ''' Cancel, else OK.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports MiveTro
 
-Public Class MyControlsPart1Tests
+Public Class ComboTabAndMessageBoxTests
 
     Private Shared Function TypeKey(ByVal cmb As ComboBox, ByVal key As Char) As Boolean
         Dim e As New KeyPressEventArgs(key)

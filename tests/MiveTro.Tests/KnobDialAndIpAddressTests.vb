@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Windows.Forms
 Imports MyControls
 
-Public Class MyControls2Tests
+Public Class KnobDialAndIpAddressTests
 
     ''' <summary>
     ''' Exposes the mouse to drive a drag as the user does.

@@ -261,8 +261,8 @@ Tryagain:
         If mnf.Mfr2Compatibility.Telnet.PrimarySession.Connected = False Then
             Try
                 mnf.Mfr2Compatibility.Telnet.PrimarySession.Connect(SyremexUsername, Mfr2SyremexPassword)
-            Catch ex12 As Exception
-                CMessageBox.Show(ex12.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Catch ex As Exception
+                CMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 dlg.Close()
                 _ParentManager.EnableMenu()
                 _ParentManager.Activate()

@@ -83,7 +83,7 @@ Public Class SchedulerEventCollection
             Me.VariableName = Nothing
             Me.VariableType = Nothing
             ' 0 is Every_Day, the first member of DaysEnum.
-            Me.Days = 0
+            Me.Days = DaysEnum.Every_Day
             Me.TimeHour = 0
             Me.TimeMinute = 0
             Me.Value = ""

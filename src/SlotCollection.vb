@@ -17,7 +17,7 @@ Public Class SlotCollection
     End Property
 
     Public Sub Add(ByVal item As Slot)
-        InnerList.Add(CObj(item))
+        InnerList.Add(item)
     End Sub
 
     ''' <summary>

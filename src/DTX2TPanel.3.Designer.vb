@@ -1,4 +1,0 @@
-Partial Class DTX2TPanel
-    Inherits MiveTro.GraphicPanel
-
-End Class

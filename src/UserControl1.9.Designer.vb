@@ -1,4 +1,0 @@
-Partial Class UserControl1
-    Inherits System.Windows.Forms.UserControl
-
-End Class

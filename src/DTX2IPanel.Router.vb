@@ -33,7 +33,7 @@ Partial Public Class DTX2IPanel
         DrawRouterConnections()
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub DTX2IPanel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If Me.Width > Panel1.Width Then
             ' Centres Panel1, e.g. Width 800 and Panel1 600 give Left 100.
             Panel1.Left = CInt((Me.Width - Panel1.Width) / 2)
@@ -120,9 +120,9 @@ Partial Public Class DTX2IPanel
     Private Sub SetStateLabels(ByVal Board As MyClasses.Mainframe.Board)
         For Each Label As StateLabel In GetStateLabels(Me)
             ' Labels whose variable lookup yields Nothing keep their current state.
-            Dim UNM3Var As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(Label.VarName)
-            If UNM3Var IsNot Nothing Then
-                Label.SetState(UNM3Var)
+            Dim BoardVariable As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(Label.VarName)
+            If BoardVariable IsNot Nothing Then
+                Label.SetState(BoardVariable)
             End If
         Next
     End Sub

@@ -167,7 +167,7 @@ Partial Public Class DTX2T2Panel
         DrawRouterConnections()
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub DTX2T2Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If Me.Width > Panel1.Width Then
             ' Centres Panel1 when the panel is wider than it. For example, a width of 800 with
             ' Panel1 at 600 gives Left 100.

@@ -166,7 +166,7 @@ Partial Public Class DTX2T2PanelRev11
         Me.DrawRouterConnections()
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub DTX2T2PanelRev11_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If (Me.Width > Panel1.Width) Then
             ' VB "/" yields a Double that is rounded to even on assignment. Example: width 801,
             ' Panel1 600 gives 100.5, so Left is 100.

@@ -288,7 +288,7 @@ Partial Public Class DTX2TPanel
 
 #End Region
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub DTX2TPanel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         ' Centres Panel1 when there is room. For example, width 800 with a panel of 600 gives Left
         ' 100; a narrower control pins the panel to 0.
         If Me.Width > Me.Panel1.Width Then

@@ -171,7 +171,7 @@ Partial Public Class ENRPanel
         ToolTip1.Show(msg, sbnAudio1Enable, 20, -10, 5000)
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub ENRPanel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If Width > Panel1.Width Then
             ' For example, Width 801 and Panel1 600 give 201 / 2 = 100.5, which rounds to 100.
             ' When the control is narrower, Left 0 keeps the panel's left edge visible.

@@ -330,7 +330,7 @@ Partial Public Class GPS8Panel
         DrawRouterConnections()
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub GPS8Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         ' Centres Panel1 when the panel is wider than it. For example, width 1000 and Panel1 800
         ' gives Left 100. When it does not fit, Panel1 is pinned to the left edge.
         If Me.Width > Panel1.Width Then

@@ -34,7 +34,7 @@ Partial Public Class DTX2TPanel
             End If
 
             'modify internal port connections
-            Dim containsError As Boolean = False
+            Dim somethingChanged As Boolean = False
             ' Collects every output that is the source of some input. The loop below clears the
             ' colour and connected state of all the others.
             Dim connectedOutput As New List(Of String)
@@ -44,7 +44,7 @@ Partial Public Class DTX2TPanel
                     ' Flags that the board's value differs from what the panel last showed, so the
                     ' drawn lines need redrawing.
                     If inputPort.ConnectionFrom <> CType(bd.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                        containsError = True
+                        somethingChanged = True
                     End If
                     inputPort.ConnectionFrom = CType(bd.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
 
@@ -119,7 +119,7 @@ Partial Public Class DTX2TPanel
             Me.Int2OutputPortInterface.Enabled = (Me.IntTx2Port.PortColor <> Color.Transparent)
             Me.lblInt2StateTx.Visible = (Me.IntTx2Port.PortColor <> Color.Transparent)
 
-            If containsError Then
+            If somethingChanged Then
                 ' Hiding and showing the connection area forces a repaint. Its Paint handler then
                 ' restarts the timer that redraws the lines.
                 Me.trPanel.Visible = False
@@ -379,12 +379,12 @@ Partial Public Class DTX2TPanel
     Private Function GetStateLabels(ByVal ContainerControl As Control) As StateLabel()
 
         Dim lbls As New List(Of StateLabel)
-        For Each lbl As Control In ContainerControl.Controls
-            If TypeOf lbl Is StateLabel Then
-                lbls.Add(CType(lbl, StateLabel))
+        For Each ctrl As Control In ContainerControl.Controls
+            If TypeOf ctrl Is StateLabel Then
+                lbls.Add(CType(ctrl, StateLabel))
             End If
-            If lbl.Controls.Count <> 0 Then
-                lbls.AddRange(Me.GetStateLabels(lbl))
+            If ctrl.Controls.Count <> 0 Then
+                lbls.AddRange(Me.GetStateLabels(ctrl))
             End If
         Next
 

@@ -112,7 +112,7 @@ Partial Public Class DTX2IPanel
                     Dim var As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(inputPort.PortName)
                     If var IsNot Nothing Then
                         ' The cast throws if the variable is not a TextFileVariable.
-                        Dim allowedValues As String() = CType(CType(var, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList, String())
+                        Dim allowedValues As String() = CType(var, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList
 
                         For Each allowedValue In allowedValues
                             inputPort.ConnectableInputs.Add(allowedValue)

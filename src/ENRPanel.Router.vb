@@ -236,11 +236,9 @@ Partial Public Class ENRPanel
     Private Sub DrawRouterConnections()
 
 
-        Dim u3F As MyClasses.Mainframe = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame
-
         Dim board As MyClasses.Mainframe.Board = Nothing
 
-        board = u3F.GetBoard(ParentSlotPanel.BoardLocation)
+        board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
 
         ' Drawing through CreateGraphics does not persist. The links survive only because each
         ' Paint triggers this method again.

@@ -1335,19 +1335,19 @@ Public Class HCT4Panel
                 maxZoomFactor = CType(row.Split("="c)(1), Double)
             End If
             If row.StartsWith("MovementSmoothing=") Then
-                movementSmoothing = CType(row.Split("="c)(1), String) = "On"
+                movementSmoothing = row.Split("="c)(1) = "On"
             End If
             If row.StartsWith("Persistence=") Then
-                persistence = CType(row.Split("="c)(1), String) = "On"
+                persistence = row.Split("="c)(1) = "On"
             End If
             If row.StartsWith("LocalPersistence=") Then
-                localPers = CType(row.Split("="c)(1), String) = "On"
+                localPers = row.Split("="c)(1) = "On"
             End If
             If row.StartsWith("PersistenceDepth=") Then
                 Me.PersistenceDepth = CType(row.Split("="c)(1), Integer)
             End If
             If row.StartsWith("Nmea=") Then
-                nmeaOn = CType(row.Split("="c)(1), String) = "True"
+                nmeaOn = row.Split("="c)(1) = "True"
             End If
             If row.StartsWith("NmeaPort=") Then
                 Me.NmeaPort = CType(row.Split("="c)(1), Integer)
@@ -1442,7 +1442,7 @@ Public Class HCT4Panel
 
 
         ' A missing MaxZoomFactor leaves 0, which gives MaxZoomLevel 1.
-        Me.GisControl.MaxZoomLevel = 2 ^ CType(maxZoomFactor, Double)
+        Me.GisControl.MaxZoomLevel = 2 ^ maxZoomFactor
 
         ' Load settings in local pane
         LocalPanel1.MovementSmoothingEnable = movementSmoothing
@@ -1782,7 +1782,7 @@ Public Class HCT4Panel
                     End Try
                     Dim result1 As Double = receiveWindowLevel
                     Double.TryParse(CType(boardDatabase.Variables.Item("Rx lev"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
-                    receiveWindowLevel = CType(result1, Double)
+                    receiveWindowLevel = result1
 
                 ElseIf boardDatabase.BoardName.Contains("CDP") Then
                     Try
@@ -1792,7 +1792,7 @@ Public Class HCT4Panel
                     If Not CType(boardDatabase.Variables.Item("Power Rx"), TextFile.TextFileVariable).CurrentValue.Contains("---") Then
                         Dim result1 As Double = receiveWindowLevel
                         Double.TryParse(CType(boardDatabase.Variables.Item("Power Rx"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
-                        receiveWindowLevel = CType(result1, Double)
+                        receiveWindowLevel = result1
                     End If
                 End If
 
@@ -1829,7 +1829,7 @@ Public Class HCT4Panel
             ' MER stays 0 without a UNM board, and also becomes 0 when the value does not parse.
             Dim result1 As Double = receiveQualityLevel
             Double.TryParse(CType(boardDatabase.Variables.Item("MER"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
-            receiveQualityLevel = CType(result1, Double)
+            receiveQualityLevel = result1
 
         End If
 

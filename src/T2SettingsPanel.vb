@@ -149,7 +149,7 @@ Public Class T2SettingsPanel
             ' The label is "constellation - code rate", and it is blank when the profile or PLP is
             ' off.
             If Me.BaseEnabled And PlpItem.PlpEnabled Then
-                bitrate.ConfigurationLabel = CType(CType(PlpItem, PlpItem).cmbConstellation, ComboBox).SelectedItem & " - " & CType(CType(PlpItem, PlpItem).cmbCodeRate, ComboBox).SelectedItem
+                bitrate.ConfigurationLabel = PlpItem.cmbConstellation.SelectedItem & " - " & PlpItem.cmbCodeRate.SelectedItem
             Else
                 bitrate.ConfigurationLabel = ""
             End If
@@ -161,7 +161,7 @@ Public Class T2SettingsPanel
             Dim PlpItem As PlpItem = LiteL1PreAndPlpPanel(a + 1)
             Dim bitrate As PlpBitrateItem = GetControlByName("LitePlpBitrateItem" & (a + 1))
             If Me.LiteEnabled And PlpItem.PlpEnabled Then
-                bitrate.ConfigurationLabel = CType(CType(PlpItem, PlpItem).cmbConstellation, ComboBox).SelectedItem & " - " & CType(CType(PlpItem, PlpItem).cmbCodeRate, ComboBox).SelectedItem
+                bitrate.ConfigurationLabel = PlpItem.cmbConstellation.SelectedItem & " - " & PlpItem.cmbCodeRate.SelectedItem
             Else
                 bitrate.ConfigurationLabel = ""
             End If
@@ -180,7 +180,7 @@ Public Class T2SettingsPanel
             For PlpNumber As Integer = 1 To 6
                 Dim PlpItem As PlpItem = BaseL1PreAndPlpPanel(PlpNumber)
                 If BaseEnabled And PlpItem.PlpEnabled Then
-                    Dim Max As Double = (Convert.ToInt32((T2Tables.GetFecBits(CType(PlpItem.cmbFecType, ComboBox).SelectedItem, PlpItem.cmbCodeRate.SelectedIndex)) * PlpItem.nudFecBlocks.Value)) / BaseL1PreAndPlpPanel.T2FrameDuration / 1000000
+                    Dim Max As Double = (Convert.ToInt32((T2Tables.GetFecBits(PlpItem.cmbFecType.SelectedItem, PlpItem.cmbCodeRate.SelectedIndex)) * PlpItem.nudFecBlocks.Value)) / BaseL1PreAndPlpPanel.T2FrameDuration / 1000000
                     ' With both profiles on, each profile gets its share of the frames. Base 3 and
                     ' lite 1 frames scale base by 3/4 and lite by 1/4.
                     If BaseEnabled And LiteEnabled Then
@@ -196,7 +196,7 @@ Public Class T2SettingsPanel
             For PlpNumber As Integer = 1 To 6
                 Dim PlpItem As PlpItem = LiteL1PreAndPlpPanel(PlpNumber)
                 If LiteEnabled And PlpItem.PlpEnabled Then
-                    Dim Max As Double = (Convert.ToInt32((T2Tables.GetFecBits(CType(PlpItem.cmbFecType, ComboBox).SelectedItem, PlpItem.cmbCodeRate.SelectedIndex)) * PlpItem.nudFecBlocks.Value)) / LiteL1PreAndPlpPanel.T2FrameDuration / 1000000
+                    Dim Max As Double = (Convert.ToInt32((T2Tables.GetFecBits(PlpItem.cmbFecType.SelectedItem, PlpItem.cmbCodeRate.SelectedIndex)) * PlpItem.nudFecBlocks.Value)) / LiteL1PreAndPlpPanel.T2FrameDuration / 1000000
                     If BaseEnabled And LiteEnabled Then
                         Max *= (LiteL1PreAndPlpPanel.T2Frame / (LiteL1PreAndPlpPanel.T2Frame + BaseL1PreAndPlpPanel.T2Frame))
                     End If

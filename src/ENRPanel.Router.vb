@@ -171,7 +171,7 @@ Partial Public Class ENRPanel
         ToolTip1.Show(msg, sbnAudio1Enable, 20, -10, 5000)
     End Sub
 
-    Private Sub UNM3Panel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub ENRPanel_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If Width > Panel1.Width Then
             ' For example, Width 801 and Panel1 600 give 201 / 2 = 100.5, which rounds to 100.
             ' When the control is narrower, Left 0 keeps the panel's left edge visible.
@@ -236,11 +236,9 @@ Partial Public Class ENRPanel
     Private Sub DrawRouterConnections()
 
 
-        Dim u3F As MyClasses.Mainframe = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame
-
         Dim board As MyClasses.Mainframe.Board = Nothing
 
-        board = u3F.GetBoard(ParentSlotPanel.BoardLocation)
+        board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
 
         ' Drawing through CreateGraphics does not persist. The links survive only because each
         ' Paint triggers this method again.

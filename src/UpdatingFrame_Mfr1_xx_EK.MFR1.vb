@@ -375,17 +375,17 @@ Partial Public Class frmMain
 
                     ' The first FTP failure retries silently. Later failures ask OK/Cancel, and OK
                     ' abandons the backup rather than retrying.
-                    DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadStreamAsync(Bytes, "/tmp/address_backup")
+                    UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(Bytes, "/tmp/address_backup")
 
                     ' Only a progress value of exactly 100 or a set exception ends this wait.
                     Do
                         Application.DoEvents()
-                    Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
+                    Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
-                    If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
+                    If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
                         If Retry > 1 Then
-                            File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
-                            If MessageBox.Show(GetFailureMessageOnIpAddressBackup(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
+                            File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
+                            If MessageBox.Show(GetFailureMessageOnIpAddressBackup(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message), UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) <> DialogResult.Cancel Then
                                 GoTo MFR2
                             Else
                                 Return 1
@@ -647,22 +647,22 @@ mfr2_kernel_upload:
             Application.DoEvents()
             File.WriteAllText(LogFile, UdLContent + dlgUpdate.TerminalPane1.Text)
 
-            DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadFileAsync(FullPath, TempPath)
+            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadFileAsync(FullPath, TempPath)
 
             Do
                 ' The upload takes the first fifth of the bar; for example, 50% transferred shows
                 ' 10.
-                SetProgressBarValue(dlgUpdate.pBar, CInt(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * (1 / 5)))
-                SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+                SetProgressBarValue(dlgUpdate.pBar, CInt(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage * (1 / 5)))
+                SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
                 Wait(100)
 
-            Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
+            Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
-            If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
+            If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
                 Retry += 1
                 If Retry > 1 Then
-                    If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
-                        File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
+                    If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+                        File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
                         Return 1
                     Else
                         GoTo mfr2_kernel_upload
@@ -680,7 +680,7 @@ mfr2_kernel_upload:
 
             ' After a successful upload the bar is set to 20, whatever the last poll showed.
             SetProgressBarValue(dlgUpdate.pBar, 20)
-            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
 
             AddLineToTerminal(dlgUpdate.TerminalPane1, "")
             Application.DoEvents()
@@ -982,20 +982,20 @@ mfr2_fs_upload:
         AddLineToTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5)
         Application.DoEvents()
         File.WriteAllText(LogFile, UdLContent + dlgUpdate.TerminalPane1.Text)
-        DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadFileAsync(FullPath, TempPath)
+        UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadFileAsync(FullPath, TempPath)
 
         Do
             ' The upload fills 0–10 of the bar, and the checksum match then sets it to 15.
-            SetProgressBarValue(dlgUpdate.pBar, CInt(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * (1 / 10)))
-            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+            SetProgressBarValue(dlgUpdate.pBar, CInt(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage * (1 / 10)))
+            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
             Wait(100)
-        Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
+        Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
-        If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
+        If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
             Retry += 1
             If Retry > 1 Then
-                If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
-                    File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
+                If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+                    File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
                     If Not KernelFlashed Then
                         Return 1
                     Else
@@ -1013,7 +1013,7 @@ mfr2_fs_upload:
         End If
 
         SetProgressBarValue(dlgUpdate.pBar, 10)
-        SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+        SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
 
         AddLineToTerminal(dlgUpdate.TerminalPane1, "")
         Application.DoEvents()
@@ -1356,21 +1356,21 @@ mfr2_matrix_upload:
             Application.DoEvents()
             File.WriteAllText(LogFile, UdLContent + dlgUpdate.TerminalPane1.Text)
 
-            DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadFileAsync(FullPath, TempPath)
+            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadFileAsync(FullPath, TempPath)
 
             Do
                 ' The upload fills 0–10 of the bar, which jumps to 20 when the upload ends and to
                 ' 30 after the checksum matches.
-                SetProgressBarValue(dlgUpdate.pBar, CInt(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * (1 / 10)))
-                SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+                SetProgressBarValue(dlgUpdate.pBar, CInt(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage * (1 / 10)))
+                SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
                 Wait(100)
-            Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
+            Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
-            If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
+            If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
                 Retry += 1
                 If Retry > 1 Then
-                    If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
-                        File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
+                    If MyControls.CMessageBox.Show("Error uploading " & FileNameMd5 & " file: " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> DialogResult.Retry Then
+                        File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
                         If Not KernelFlashed Then
                             Return 1
                         Else
@@ -1388,7 +1388,7 @@ mfr2_matrix_upload:
             End If
 
             SetProgressBarValue(dlgUpdate.pBar, 20)
-            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage) & "%)")
+            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & FileNameMd5 & " (" & CStr(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage) & "%)")
 
             AddLineToTerminal(dlgUpdate.TerminalPane1, "")
             Application.DoEvents()

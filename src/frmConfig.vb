@@ -79,9 +79,9 @@ Public Class frmConfig
             If chkFtpPassive.Checked Then
                 ' A data port of 0 is stored for passive mode, so the typed data port is not
                 ' applied.
-                CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort = 0
+                mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort = 0
             Else
-                CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort = CInt(txtFtpDataPort.Text)
+                mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort = CInt(txtFtpDataPort.Text)
             End If
             mfr.AssociatedFrame.Mfr2Compatibility.SNMP.Port = CUShort(txtSnmpPort.Text)
             mfr.AssociatedFrame.Mfr2Compatibility.Telnet.Port = CUShort(txtTelnetPort.Text)

@@ -81,7 +81,7 @@ Partial Public Class frmMain
                                 .SshPort = mainframe.AssociatedFrame.SshPort
                                 .TelnetPort = mainframe.AssociatedFrame.Mfr2Compatibility.Telnet.Port
                                 .FtpControlPort = mainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort
-                                .FtpDataPort = CType(mainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).DataPort
+                                .FtpDataPort = mainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort
 
                                 If (Not eq.GraphProperties.ConnectedTo Is Nothing AndAlso eq.GraphProperties.ConnectedTo.Count) Then
                                     .ConnectedTo = New SerializationConnectionCollection

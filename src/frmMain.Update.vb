@@ -808,7 +808,7 @@ DspUpdated:
                             Dim boardFile As String = "/user_flash/menu/" & folder & "/slot" & BoardSlot & ".txt"
 
                             'check if board file does exist
-                            If Not DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).FileExists(boardFile) Then GoTo NextMenuFile
+                            If Not UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.FileExists(boardFile) Then GoTo NextMenuFile
 
                             'start download of new board menu file
                             AddLineToTerminal(d.TerminalPane1, "Restoring " & boardFile & " ... ")
@@ -816,18 +816,18 @@ RetryDownload:
                             ' The download is polled while pumping messages until it reaches
                             ' 100% or reports an exception. RetryDownload starts it again from
                             ' scratch.
-                            DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DownloadStreamAsync(boardFile)
+                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadStreamAsync(boardFile)
                             Do
 
                                 System.Windows.Forms.Application.DoEvents()
 
-                            Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage = 100 OrElse
-                                DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing
+                            Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse
+                                UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
                             'retry if a ftp exception occurred
-                            If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing Then
+                            If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
 
-                                If CMessageBox.Show("Error downloading " & boardFile & ": " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException.Message,
+                                If CMessageBox.Show("Error downloading " & boardFile & ": " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message,
                                                      "",
                                                      MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = DialogResult.Retry Then GoTo RetryDownload
                                 SetLastLineOnTerminal(d.TerminalPane1, d.TerminalPane1.LastLine & "failed")
@@ -838,7 +838,7 @@ RetryDownload:
 
                             Dim NewMenuFile As TextFile
                             Try
-                                NewMenuFile = New TextFile(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).StreamAsync)
+                                NewMenuFile = New TextFile(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.StreamAsync)
 
                             Catch ex As Exception
                                 CMessageBox.Show("Error parsing " & boardFile & ": " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -891,18 +891,18 @@ RetryDownload:
 
 Retry2:
                             'upload updated file
-                            DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).UploadStreamAsync(my_data, boardFile)
+                            UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(my_data, boardFile)
                             Do
 
                                 System.Windows.Forms.Application.DoEvents()
 
-                            Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage = 100 OrElse
-                                DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing
+                            Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse
+                                UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
                             'retry if a ftp exception occurred
-                            If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing Then
+                            If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
 
-                                If CMessageBox.Show("Error uploading " & boardFile & ": " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException.Message,
+                                If CMessageBox.Show("Error uploading " & boardFile & ": " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message,
                                                      "",
                                                      MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = DialogResult.Retry Then GoTo Retry2
 
@@ -1418,17 +1418,17 @@ ExitKernelCheck:
                         'restoring network parameters
                         Dim currentFtpControlPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort
                         Dim currentFtpUsePassive As Boolean = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive
-                        Dim currentFtpDataPort As UInt16 = CUShort(DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort)
+                        Dim currentFtpDataPort As UInt16 = CUShort(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
                         Dim currentSnmpPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.SNMP.Port
                         Dim currentTelnetPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port
 
                         ' At this point RemoteIpAddress equals OriginalIpAddress.
                         UpdatingFrame.Equipment.IpAddress = RemoteIpAddress
-                        DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New NetworkCredential(Common.SyremexUsername, Mfr2SyremexPassword)
+                        UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New NetworkCredential(Common.SyremexUsername, Mfr2SyremexPassword)
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort = currentFtpControlPort
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive = currentFtpUsePassive
                         ' A data port applies only in active mode.
-                        If Not currentFtpUsePassive Then DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort = currentFtpDataPort
+                        If Not currentFtpUsePassive Then UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort = currentFtpDataPort
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.SNMP.Port = currentSnmpPort
                         UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port = currentTelnetPort
 

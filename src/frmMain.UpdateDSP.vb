@@ -145,23 +145,23 @@ Upload:
         Application.DoEvents()
         File.WriteAllText(LogFile, dlgUpdate.TerminalPane1.Text)
         ' Upload file.
-        CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).UploadStreamAsync(DSP_bytes, FileName)
+        mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(DSP_bytes, FileName)
         Do
-            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & DSP.FileName & " (" & CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage & "%)")
+            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & DSP.FileName & " (" & mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage & "%)")
             ' Uploading covers 0 to 9 percent of the bar. For example, 50% uploaded gives 4.5.
-            SetProgressBarValue(dlgUpdate.pBar, CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage * 0.09)
+            SetProgressBarValue(dlgUpdate.pBar, mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage * 0.09)
             Wait(100)
-        Loop Until CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage = 100 OrElse CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing
-        If CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException IsNot Nothing Then
+        Loop Until mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
+        If mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
             FTPattempts += 1
             ' The first failure retries silently. The counter is not reset when the user chooses
             ' Retry, so every later failure asks again.
             If FTPattempts > 1 Then
-                If CMessageBox.Show("Error uploading " & shortFileName & " file: " & CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
+                If CMessageBox.Show("Error uploading " & shortFileName & " file: " & mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, UpdatingFrame.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Retry Then
                     GoTo Upload
                 Else
                     UpdateDSP = False
-                    File.AppendAllText(LogFile, CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).AsyncException.Message)
+                    File.AppendAllText(LogFile, mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
                     GoTo Finish2
                 End If
             Else
@@ -170,7 +170,7 @@ Upload:
                 GoTo Upload
             End If
         Else
-            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & DSP.FileName & " (" & CType(mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).ProgressPercentage & "%)")
+            SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & DSP.FileName & " (" & mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage & "%)")
             AddLineToTerminal(dlgUpdate.TerminalPane1, "")
             SetProgressBarValue(dlgUpdate.pBar, 9) ' 9%
             Application.DoEvents()

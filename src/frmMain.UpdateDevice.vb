@@ -138,19 +138,19 @@ Partial Public Class frmMain
                 Do
                     ' The upload runs in the background. Progress is polled every 100 ms until it
                     ' reaches 100% or AsyncException is set.
-                    Call DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).UploadStreamAsync(splitBytes(split), remotePath)
+                    Call UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadStreamAsync(splitBytes(split), remotePath)
                     Do
                         SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & deviceName & " (" &
-                                              DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage & "%)")
+                                              UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage & "%)")
                         ' Upload progress uses 0.18 of a point per percent, shared among the parts,
                         ' on top of 20 per finished part. The first of 2 parts at 50% gives 0 + 4.5 = 4.5.
                         SetProgressBarValue(dlgUpdate.pBar, (((split) / splitBytes.Count) * 20) +
-                                            (DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage * 0.18 / splitBytes.Count))
+                                            (UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage * 0.18 / splitBytes.Count))
                         Wait(100)
-                    Loop Until DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage = 100 OrElse
-                        DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing
+                    Loop Until UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage = 100 OrElse
+                        UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing
 
-                    If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException Is Nothing Then
+                    If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing Then
                         Exit Do
                     End If
 
@@ -159,10 +159,10 @@ Partial Public Class frmMain
                     ' below restarts the whole upload. Later failures offer Retry, which uploads
                     ' again inside this loop.
                     If attempt > 1 Then
-                        If CMessageBox.Show("Error uploading " & deviceName & " file: " & DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message,
+                        If CMessageBox.Show("Error uploading " & deviceName & " file: " & UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message,
                                             UpdatingFrame.GraphProperties.Label, vbRetryCancel, MessageBoxIcon.Warning) = vbRetry Then Continue Do
                         CloseForm(dlgUpdate)
-                        File.AppendAllText(LogFile, DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException.Message)
+                        File.AppendAllText(LogFile, UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message)
                         Return False
                     End If
 
@@ -171,14 +171,14 @@ Partial Public Class frmMain
 
                 ' Reached with an error only after the silent first failure. Continue Do goes back
                 ' to the outer loop and uploads again.
-                If DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).AsyncException IsNot Nothing Then
+                If UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
                     SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & deviceName & ": error. Retry now.")
                     AddLineToTerminal(dlgUpdate.TerminalPane1, "")
                     Continue Do
                 End If
 
                 SetLastLineOnTerminal(dlgUpdate.TerminalPane1, "Uploading " & deviceName & " (" &
-                                      DirectCast(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).ProgressPercentage & "%)")
+                                      UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage & "%)")
                 AddLineToTerminal(dlgUpdate.TerminalPane1, "")
                 Application.DoEvents()
                 IO.File.WriteAllText(LogFile, dlgUpdate.TerminalPane1.Text)

@@ -144,7 +144,7 @@ Partial Public Class frmMain
                 ' The file system file name must look like "<name>_<rev>.squashfs". For
                 ' example "fs_2.03.squashfs" gives revision "2.03". A name without an
                 ' underscore makes Split(...)(1) throw.
-                CurrentFSRev = New FirmwareRevision(My.Computer.FileSystem.GetName(CStr(UpdatePackage.Mfr2.FileSystemFile)).Replace(".squashfs", "").Split("_"c)(1))
+                CurrentFSRev = New FirmwareRevision(My.Computer.FileSystem.GetName(UpdatePackage.Mfr2.FileSystemFile).Replace(".squashfs", "").Split("_"c)(1))
 
                 If d IsNot Nothing Then CloseForm(d)
                 System.Windows.Forms.Application.DoEvents()
@@ -202,7 +202,7 @@ Partial Public Class frmMain
                         ' (codes 48 to 57) or a dot (46). For example a reply of "1.52"
                         ' followed by CR, LF and a "# " prompt becomes "1.52".
                         If Asc(c) > 47 And Asc(c) < 58 Or Asc(c) = 46 Then
-                            UnixRev = CStr(UnixRev & c)
+                            UnixRev = UnixRev & c
 
                         End If
 
@@ -527,7 +527,7 @@ ExitPppCheck:
                     If Not String.IsNullOrEmpty(UpdatePackage.Slots(BoardSlot).SwOption) AndAlso
                         UpdatePackage.Slots(BoardSlot).SwOption <> "Std" Then
 
-                        PkgBoardName &= CStr("-" & UpdatePackage.Slots(BoardSlot).SwOption)
+                        PkgBoardName &= "-" & UpdatePackage.Slots(BoardSlot).SwOption
 
                     End If
 
@@ -1263,7 +1263,7 @@ ExitKernelCheck:
                                 FwRevision = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Write("ps",
                                                                                                                 (10000))
 
-                                If DirectCast(FwRevision, String).Contains("dropbearkey") = False Then
+                                If FwRevision.Contains("dropbearkey") = False Then
 
                                     SshCount += 1
                                     If SshCount = 2 Then

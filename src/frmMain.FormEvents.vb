@@ -280,8 +280,7 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        Dim res As DialogResult = ofdProject.ShowDialog()
-        If res <> DialogResult.Cancel Then
+        If ofdProject.ShowDialog() <> DialogResult.Cancel Then
             ' The scheduler is stopped before the sites are cleared, so no tick runs against a
             ' half-loaded project. If OpenProject fails, it stays stopped and the site list stays
             ' empty.

@@ -398,7 +398,7 @@ Public Class dlgNewMainframe
 
 #Region "Fonts Style"
     'Set the font styles for this form
-    Private Sub frmManager_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FontChanged
+    Private Sub dlgNewMainframe_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FontChanged
         SetFontStyles()
     End Sub
 

@@ -196,7 +196,7 @@ Partial Public Class frmMain
             End If
         Next
     End Sub
-    Private Sub btnNewProject_Click(sender As Object, e As EventArgs) Handles tsmiNewProject.Click, tsbNewProject.Click
+    Private Sub tsmiNewProject_Click(sender As Object, e As EventArgs) Handles tsmiNewProject.Click, tsbNewProject.Click
         If tsmiSave.Enabled Then
             Dim response As DialogResult = CMessageBox.Show("Current project has not been saved." & vbNewLine & "Do you want to save it?", "eNMS", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
             If response = DialogResult.Cancel Then Exit Sub

@@ -83,7 +83,7 @@ Partial Public Class frmMain
 
 #End Region
 #Region "Font"
-    Private Sub frmManager_FontChanged(sender As Object, e As EventArgs) Handles Me.FontChanged
+    Private Sub frmMain_FontChanged(sender As Object, e As EventArgs) Handles Me.FontChanged
         SetFontStyles()
     End Sub
 

@@ -15,18 +15,18 @@ Partial Public Class frmMain
 
     Private Sub mfr_ReadSerialNumber(sender As GraphicMainframe)
 
-        Dim f3 As New dlgStatus
+        Dim statusDialog As New dlgStatus
         Dim sn As String
 
-        f3.Left = Left + (Width - f3.Width) / 2
-        f3.Top = Top + (Height - f3.Height) / 2
-        f3.Text = sender.GraphProperties.Label
+        statusDialog.Left = Left + (Width - statusDialog.Width) / 2
+        statusDialog.Top = Top + (Height - statusDialog.Height) / 2
+        statusDialog.Text = sender.GraphProperties.Label
         If sender.AssociatedFrame.UseEmp Then
-            f3.Message_FirstLine = "Reading Serial Number"
-            f3.pct.Image = My.Resources.wait
-            f3.pct.Visible = True
-            f3.pBar.Value = 0
-            f3.Show(Me)
+            statusDialog.Message_FirstLine = "Reading Serial Number"
+            statusDialog.pct.Image = My.Resources.wait
+            statusDialog.pct.Visible = True
+            statusDialog.pBar.Value = 0
+            statusDialog.Show(Me)
             Application.DoEvents()
             Dim rawData As Byte()
             Try
@@ -34,7 +34,7 @@ Partial Public Class frmMain
                 ' UTF-8 to give the serial number.
                 rawData = sender.AssociatedFrame.DownloadFile("/.config/.boot/sn")
             Catch ex As Exception
-                f3.Close()
+                statusDialog.Close()
                 Activate()
                 ' An error whose message contains "[550]" is reported as an unknown serial number.
                 ' Any other error shows its own message.
@@ -47,31 +47,31 @@ Partial Public Class frmMain
             End Try
             sn = System.Text.Encoding.UTF8.GetString(rawData)
         Else
-            f3.Message_FirstLine = "Connetting to " & sender.GraphProperties.Label
-            f3.Message_SecondLine = ""
-            f3.pct.Image = My.Resources.connect
-            f3.pct.Visible = True
-            f3.pBar.Value = 0
-            f3.Show(Me)
+            statusDialog.Message_FirstLine = "Connetting to " & sender.GraphProperties.Label
+            statusDialog.Message_SecondLine = ""
+            statusDialog.pct.Image = My.Resources.connect
+            statusDialog.pct.Visible = True
+            statusDialog.pBar.Value = 0
+            statusDialog.Show(Me)
             Application.DoEvents()
             If Not sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connected Then
                 Try
                     sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Connect(SyremexUsername, Mfr2SyremexPassword)
                 Catch ex As Exception
-                    f3.Close()
+                    statusDialog.Close()
                     Activate()
                     CMessageBox.Show(ex.Message, , , MessageBoxIcon.Exclamation)
                     Exit Sub
                 End Try
             End If
 
-            f3.pBar.Value = 25
+            statusDialog.pBar.Value = 25
             Application.DoEvents()
             If Not sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.IsConnected Then
                 Try
                     sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Connect()
                 Catch ex As Exception
-                    f3.Close()
+                    statusDialog.Close()
                     Activate()
                     CMessageBox.Show(ex.Message, , , MessageBoxIcon.Exclamation)
                     ' Telnet was already connected when FTP failed, so it is closed here before
@@ -82,9 +82,9 @@ Partial Public Class frmMain
             End If
 
 
-            f3.pBar.Value = 50
-            f3.pct.Image = My.Resources.wait
-            f3.Message_FirstLine = "Reading Serial Number"
+            statusDialog.pBar.Value = 50
+            statusDialog.pct.Image = My.Resources.wait
+            statusDialog.Message_FirstLine = "Reading Serial Number"
             Application.DoEvents()
             ' The boot data is copied to /tmp/boot through Telnet first, so the FTP download below
             ' has a file to fetch. These two steps must stay in this order.
@@ -95,7 +95,7 @@ Partial Public Class frmMain
                 Application.DoEvents()
             Loop While Not sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete AndAlso sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length = 0
             If sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length <> 0 Then
-                f3.Close()
+                statusDialog.Close()
                 Activate()
                 CMessageBox.Show(sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage, , , MessageBoxIcon.Exclamation)
                 sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -105,7 +105,7 @@ Partial Public Class frmMain
             ' the download.
             sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
 
-            f3.pBar.Value = 90
+            statusDialog.pBar.Value = 90
             Application.DoEvents()
             sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DownloadStreamAsync("/tmp/boot")
             ' Wait until the download reaches 100 percent or raises an exception.
@@ -113,12 +113,12 @@ Partial Public Class frmMain
                 Application.DoEvents()
             Loop While sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ProgressPercentage <> 100 AndAlso sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException Is Nothing
             If sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException IsNot Nothing Then
-                f3.Close()
+                statusDialog.Close()
                 Activate()
                 CMessageBox.Show(sender.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.AsyncException.Message, , , MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            f3.pBar.Value = 100
+            statusDialog.pBar.Value = 100
             Wait(100)
 
             ' Scan the downloaded bytes from the end, keeping a window of at most 20 characters.
@@ -139,13 +139,13 @@ Partial Public Class frmMain
                 End If
             Next
             ' Reaching here means no "serial_number=" key was found in the data.
-            f3.Close()
+            statusDialog.Close()
             Activate()
             CMessageBox.Show("Error parsing response.", sender.GraphProperties.Label, , MessageBoxIcon.Exclamation)
             Exit Sub
 Res:
         End If
-        f3.Close()
+        statusDialog.Close()
         Activate()
         CMessageBox.Show("Serial Number of " & sender.GraphProperties.Label & " is " & sn, sender.GraphProperties.Label)
     End Sub
@@ -358,11 +358,11 @@ Res:
     ''' exist.
     ''' </summary>
     Public Sub CopyDirectory(sourceDirPath As String, destinationDirPath As String)
-        Dim s0 As New DirectoryInfo(sourceDirPath)
+        Dim sourceDir As New DirectoryInfo(sourceDirPath)
         If Not Directory.Exists(destinationDirPath) Then
             Directory.CreateDirectory(destinationDirPath)
         End If
-        For Each fi As FileSystemInfo In s0.GetFileSystemInfos()
+        For Each fi As FileSystemInfo In sourceDir.GetFileSystemInfos()
             Dim destFilePath As String = Path.Combine(destinationDirPath, fi.Name)
             If TypeOf fi Is System.IO.FileInfo Then
                 File.Copy(fi.FullName, destFilePath, True)

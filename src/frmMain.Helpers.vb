@@ -168,46 +168,46 @@ Partial Public Class frmMain
                 Next
             End If
             If bConnecting Then
-                Dim bb As Pen = New Pen(Color.Black)
+                Dim LinkPen As Pen = New Pen(Color.Black)
                 'Stampo collegamento temporaneo
                 If MouseLocation.X >= RightPoint.X - StartConnectionSite.GraphicEquipments(StartConnectionMainframeIndex).Width / 2 Then  'se il mouse e' dalla parte destra
                     StartPointOfConnection = RightPoint
-                    bb.Width = 1.5
-                    bb.EndCap = Drawing2D.LineCap.Triangle
-                    g.DrawLine(bb, RightPoint, RightPoint + New Point(15, 0))
+                    LinkPen.Width = 1.5
+                    LinkPen.EndCap = Drawing2D.LineCap.Triangle
+                    g.DrawLine(LinkPen, RightPoint, RightPoint + New Point(15, 0))
                     If DuplexConnection Then
-                        bb.Width = 4
-                        bb.StartCap = Drawing2D.LineCap.ArrowAnchor
-                        g.DrawLine(bb, RightPoint + New Point(1, 0), RightPoint + New Point(5, 0))
+                        LinkPen.Width = 4
+                        LinkPen.StartCap = Drawing2D.LineCap.ArrowAnchor
+                        g.DrawLine(LinkPen, RightPoint + New Point(1, 0), RightPoint + New Point(5, 0))
                     End If
                 Else
                     StartPointOfConnection = LeftPoint
-                    bb.Width = 1.5
-                    bb.StartCap = Drawing2D.LineCap.Flat
-                    g.DrawLine(bb, LeftPoint, LeftPoint - New Point(15, 0))
+                    LinkPen.Width = 1.5
+                    LinkPen.StartCap = Drawing2D.LineCap.Flat
+                    g.DrawLine(LinkPen, LeftPoint, LeftPoint - New Point(15, 0))
                     If DuplexConnection Then
-                        bb.Width = 4
-                        bb.StartCap = Drawing2D.LineCap.ArrowAnchor
-                        g.DrawLine(bb, LeftPoint - New Point(1, 0), LeftPoint - New Point(5, 0))
+                        LinkPen.Width = 4
+                        LinkPen.StartCap = Drawing2D.LineCap.ArrowAnchor
+                        g.DrawLine(LinkPen, LeftPoint - New Point(1, 0), LeftPoint - New Point(5, 0))
                     End If
                 End If
                 'stampo la freccia mobile
                 If MouseOverMfr Is Nothing Then
-                    bb.Width = 1.5
-                    bb.StartCap = Drawing2D.LineCap.Flat
-                    bb.EndCap = Drawing2D.LineCap.Flat
-                    bb.DashStyle = DashStyle.Dot
+                    LinkPen.Width = 1.5
+                    LinkPen.StartCap = Drawing2D.LineCap.Flat
+                    LinkPen.EndCap = Drawing2D.LineCap.Flat
+                    LinkPen.DashStyle = DashStyle.Dot
                     If StartPointOfConnection = RightPoint Then
-                        g.DrawLine(bb, StartPointOfConnection + New Point(15, 0), MouseLocation)
+                        g.DrawLine(LinkPen, StartPointOfConnection + New Point(15, 0), MouseLocation)
                     Else
-                        g.DrawLine(bb, StartPointOfConnection - New Point(15, 0), MouseLocation)
+                        g.DrawLine(LinkPen, StartPointOfConnection - New Point(15, 0), MouseLocation)
                     End If
                 Else
                     ' While hovering over equipment, the preview is drawn as a real link but
                     ' dotted. Passing False keeps it out of Gpath and ConnectionInfo.
                     DrawLink(g, StartConnectionSite.GraphicEquipments(StartConnectionMainframeIndex), MouseOverMfr, DashStyle.Dot, False)
                 End If
-                bb.Dispose()
+                LinkPen.Dispose()
             End If
         End Using
     End Sub

@@ -41,8 +41,8 @@ Partial Public Class frmMain
                     .SerEquipments = Array.CreateInstance(GetType(SerEquipment_2), Me.Sites(i).GraphicEquipments.Count)
                     For j As Integer = 0 To Me.Sites(i).GraphicEquipments.Count - 1
                         Dim eq As GraphicEquipment = Me.Sites(i).GraphicEquipments(j)
-                        Dim Eq1 As New SerEquipment_2
-                        With Eq1
+                        Dim savedEquipment As New SerEquipment_2
+                        With savedEquipment
                             .Label = eq.GraphProperties.Label
                             .CurrentIP = New NetAddress(eq.Equipment.IpAddress)
                             .SnmpPort = eq.Equipment.SnmpPort
@@ -75,8 +75,8 @@ Partial Public Class frmMain
                         'If <> is type of mainframe we save more items
                         If TypeOf Me.Sites(i).GraphicEquipments(j) Is GraphicMainframe Then
                             Dim mainframe As GraphicMainframe = eq
-                            Eq1.MainframeFields = New SerMainframeFields_2
-                            With Eq1.MainframeFields
+                            savedEquipment.MainframeFields = New SerMainframeFields_2
+                            With savedEquipment.MainframeFields
                                 .EmpPort = mainframe.AssociatedFrame.EmpPort
                                 .SshPort = mainframe.AssociatedFrame.SshPort
                                 .TelnetPort = mainframe.AssociatedFrame.Mfr2Compatibility.Telnet.Port
@@ -105,7 +105,7 @@ Partial Public Class frmMain
                             End With
                         End If
                         'add the prepared eq to current site
-                        siteArray(i).SerEquipments(j) = Eq1
+                        siteArray(i).SerEquipments(j) = savedEquipment
                     Next
 
                 End With

@@ -1418,7 +1418,7 @@ ExitKernelCheck:
                         'restoring network parameters
                         Dim currentFtpControlPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort
                         Dim currentFtpUsePassive As Boolean = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UsePassive
-                        Dim currentFtpDataPort As UInt16 = CUShort(UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
+                        Dim currentFtpDataPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort
                         Dim currentSnmpPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.SNMP.Port
                         Dim currentTelnetPort As UInt16 = UpdatingFrame.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port
 

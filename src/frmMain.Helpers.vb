@@ -397,9 +397,9 @@ Partial Public Class frmMain
     End Function
 
     Public Sub VerifyUserObjects()
-        Dim guiI As Integer
+        Dim userObjects As Integer
         Try
-            guiI = GetGuiResources(Process.GetCurrentProcess.Handle, 1)
+            userObjects = GetGuiResources(Process.GetCurrentProcess.Handle, 1)
         Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
             ' Without user32 (Mono) there is no count of user objects to keep under the limit.
             Return
@@ -407,11 +407,11 @@ Partial Public Class frmMain
         ' The 3000 gap keeps the flag from flipping on every check. With a limit of 10000, slots
         ' start being destroyed above 10000 and stop only below 7000. Between the two values
         ' nothing changes.
-        If guiI > UserObjectsLimit Then
+        If userObjects > UserObjectsLimit Then
             For Each mgr As frmManager In ManagerForms
                 mgr.DestroyNotVisibleSlot = True
             Next
-        ElseIf guiI < UserObjectsLimit - 3000 Then
+        ElseIf userObjects < UserObjectsLimit - 3000 Then
             For Each mgr As frmManager In ManagerForms
                 mgr.DestroyNotVisibleSlot = False
             Next

@@ -41,20 +41,20 @@ Partial Public Class frmMain
         For n As Byte = 0 To Files.Count - 1
             ' ContainerFolder is joined directly to Name, so it must already end with a path
             ' separator.
-            Dim it As String = Files(n).ContainerFolder & Files(n).Name.TrimStart("\"c)
+            Dim localFile As String = Files(n).ContainerFolder & Files(n).Name.TrimStart("\"c)
             ' Only the bare file name is used remotely. Any subfolders in Name are dropped from
             ' both b_Path and r_Path.
             Dim f As String = My.Computer.FileSystem.GetName(Files(n).Name)
             ' This file is rewritten with the main board's IP address, netmask and gateway before
             ' anything else. The hash below is taken afterwards, so both remote checks compare
             ' against the edited content.
-            If it.EndsWith("ekmfr.txt") Then
-                Dim txt As New TextFile(it)
+            If localFile.EndsWith("ekmfr.txt") Then
+                Dim txt As New TextFile(localFile)
                 txt.Variables("IP address").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("IP address"), TextFile.TextFileVariable).CurrentValue
                 txt.Variables("IP netmask").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("IP netmask"), TextFile.TextFileVariable).CurrentValue
                 txt.Variables("GW address").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("GW address"), TextFile.TextFileVariable).CurrentValue
-                IO.File.Delete(it)
-                Dim fp As New IO.StreamWriter(it)
+                IO.File.Delete(localFile)
+                Dim fp As New IO.StreamWriter(localFile)
                 For Each l In txt.GetLines
                     Dim ll As String = l
                     ' Each line ends with a bare LF, the last one included, so the file has Unix
@@ -69,7 +69,7 @@ Partial Public Class frmMain
             Dim b_Path As String = "/tmp/" & f
             ' Lowercase hex without dashes, matching what md5sum prints. For example, bytes AB 01
             ' become "AB-01" and then "ab01". The full hash is always 32 characters.
-            Dim hash As String = BitConverter.ToString(md5.ComputeHash(System.IO.File.ReadAllBytes(it))).Replace("-", "").ToLower
+            Dim hash As String = BitConverter.ToString(md5.ComputeHash(System.IO.File.ReadAllBytes(localFile))).Replace("-", "").ToLower
             Dim j As Byte = 0
             Dim tmpMismatch As Byte = 0
             Dim flashMismatch As Byte = 0
@@ -79,7 +79,7 @@ Partial Public Class frmMain
             IO.File.WriteAllText(LogFile, dlgUpdate.TerminalPane1.Text)
 ' Retrying the prompt re-enters here and uploads the same local file again.
 toptmp:     Try
-                mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadFile(it, b_Path, True)
+                mfr.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.UploadFile(localFile, b_Path, True)
             Catch ex As Exception
                 If CMessageBox.Show("Error uploading " & Files(n).Name & " file: " & ex.Message, mfr.GraphProperties.Label, _
                                     MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Retry Then GoTo toptmp

@@ -178,10 +178,9 @@ Partial Public Class frmMain
             tsmiSave.PerformClick()
         End If
 
-        Dim Res As DialogResult = dlgProjectSecurity.ShowDialog()
         ' Any result other than Cancel stores the password and writes the project at once, so
         ' nothing is left to save afterwards.
-        If Res <> DialogResult.Cancel Then
+        If dlgProjectSecurity.ShowDialog() <> DialogResult.Cancel Then
             ProjectPassword = dlgProjectSecurity.txtPassword1.Text
             SaveProject(CurrentProjectFilePath)
             tsmiSave.Enabled = False

@@ -56,10 +56,9 @@ Partial Public Class frmMain
                 IO.File.Delete(localFile)
                 Dim fp As New IO.StreamWriter(localFile)
                 For Each l In txt.GetLines
-                    Dim ll As String = l
                     ' Each line ends with a bare LF, the last one included, so the file has Unix
                     ' line endings on the frame.
-                    fp.Write(ll & ControlChars.Lf)
+                    fp.Write(l & ControlChars.Lf)
                 Next
                 fp.Flush()
                 fp.Close()

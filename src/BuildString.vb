@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 ''' <summary>
 ''' Passes a text from a second copy of the program to the running one: PostString sends it to
 ''' the running window one character per message, then a 0; the window hands each message's
-''' LParam to s, which raises StringOK with the whole text at the 0.
+''' LParam to AddChar, which raises StringOK with the whole text at the 0.
 ''' </summary>
 Public Class BuildString
 
@@ -61,7 +61,7 @@ Public Class BuildString
     End Sub
 
     ''' <summary>Takes one character (a message's LParam); a 0 ends the text.</summary>
-    Public Sub s(ByVal lParam As IntPtr)
+    Public Sub AddChar(ByVal lParam As IntPtr)
         Dim c As Integer = lParam.ToInt32
         If c = 0 Then
             Dim result As String = _Buffer.ToString

@@ -58,7 +58,7 @@ Partial Public Class frmMain
         ' &H400 is WM_USER; only its LParam goes to BS, and this message is never passed to the
         ' base WndProc.
         If m.Msg = &H400 Then
-            BS.s(m.LParam)
+            BS.AddChar(m.LParam)
         Else
             MyBase.WndProc(m)
         End If

@@ -196,7 +196,7 @@ Partial Public Class frmMain
             End If
         Next
     End Sub
-    Private Sub btnNewProject_Click(sender As Object, e As EventArgs) Handles tsmiNewProject.Click, tsbNewProject.Click
+    Private Sub tsmiNewProject_Click(sender As Object, e As EventArgs) Handles tsmiNewProject.Click, tsbNewProject.Click
         If tsmiSave.Enabled Then
             Dim response As DialogResult = CMessageBox.Show("Current project has not been saved." & vbNewLine & "Do you want to save it?", "eNMS", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
             If response = DialogResult.Cancel Then Exit Sub
@@ -280,8 +280,7 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        Dim res As DialogResult = ofdProject.ShowDialog()
-        If res <> DialogResult.Cancel Then
+        If ofdProject.ShowDialog() <> DialogResult.Cancel Then
             ' The scheduler is stopped before the sites are cleared, so no tick runs against a
             ' half-loaded project. If OpenProject fails, it stays stopped and the site list stays
             ' empty.

@@ -418,7 +418,7 @@ REStartDeliverySystemDesc:
         Dim b(15) As Byte
         ' Bytes 0-3 and 8-11 are fixed constants. TSID and ONID fill only the low two bytes of
         ' their dword and the upper two are zeroed. In ATSC, bytes 12-15 stay 0.
-        Array.Copy(BitConverter.GetBytes(&H82005A5D), CType(b, Array), 4)
+        Array.Copy(BitConverter.GetBytes(&H82005A5D), b, 4)
         Array.Copy(BitConverter.GetBytes(&H82005A5E), 0, b, 8, 4)
         Select Case OutputSW.Standard
             Case MyClasses.DTVStream.DTVStandard.DVB

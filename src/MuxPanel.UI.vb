@@ -44,7 +44,7 @@ Partial Public Class MuxPanel
 
 			Else																							' if the element dragged is a ghost
 				Dim p As Point = OutputSW.PointToClient(New Point(e.X, e.Y))									' determine the drop point on the ElementaryStream ListView
-				Dim tln As TreeListNode = CType(OutputSW.GetItemAt(p), TreeListNode)							        ' determine the item where the ghost will be placed
+				Dim tln As TreeListNode = OutputSW.GetItemAt(p)							        ' determine the item where the ghost will be placed
 
 				' A non-ghost dropped on empty space or on a non-DVB row is refused; a ghost
 				' continues.
@@ -140,7 +140,7 @@ Partial Public Class MuxPanel
 			Dim DragData As StreamView.StreamView.DragData = e.Data.GetData("MyControls.StreamView.StreamView+DragData")
 
 			If TypeOf DragData.Element Is DTVStream.MPEGTables.PMT.ProgramDefinition OrElse TypeOf DragData.Element Is DTVStream.Ghost Then			' if an PIDInSequence is being dragged
-				Dim tln As TreeListNode = CType(OutputSW.GetItemAt(OutputSW.PointToClient(New Point(e.X, e.Y))), TreeListNode)		' determine the item on which the PIDInSequence will be dropped
+				Dim tln As TreeListNode = OutputSW.GetItemAt(OutputSW.PointToClient(New Point(e.X, e.Y)))		' determine the item on which the PIDInSequence will be dropped
 				' A ghost reaches DoDrop without ToPMT set, which makes it standalone.
 				If tln Is Nothing Then																								' if the ghost is being dropped directly on the PMT
 					If TypeOf DragData.Element IsNot DTVStream.Ghost Then Exit Sub

@@ -137,8 +137,8 @@ Partial Public Class SiTablePanel
                 Dim data1(4) As Byte
                 If rdbTerrestrial.Checked Then data1(0) = 1
                 Dim ctryinfo As CountryInfo = GetCountryInfo()
-                data1(1) = CType(NetworkId, UInt16).GetBytesFromUInt16(True)
-                data1(2) = CType(NetworkId, UInt16).GetBytesFromUInt16(False)
+                data1(1) = NetworkId.GetBytesFromUInt16(True)
+                data1(2) = NetworkId.GetBytesFromUInt16(False)
                 data1(3) = ctryinfo.code.GetBytesFromUInt16(True)
                 data1(4) = ctryinfo.code.GetBytesFromUInt16(False)
 
@@ -284,8 +284,8 @@ Partial Public Class SiTablePanel
                 If rdbTerrestrial.Checked Then Data(0) = 1
                 ' This branch takes OriginalNetworkId() and the CountryCode field. The other
                 ' branch takes the form value and GetCountryInfo.
-                Data(1) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(True) 'Original Network ID
-                Data(2) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(False) 'Original Network ID
+                Data(1) = OriginalNetworkId().GetBytesFromUInt16(True) 'Original Network ID
+                Data(2) = OriginalNetworkId().GetBytesFromUInt16(False) 'Original Network ID
                 Data(3) = GetCountryInfo().code.GetBytesFromUInt16(True)
                 Data(4) = GetCountryInfo().code.GetBytesFromUInt16(False)
                 ' This is not inside a Try, so an upload failure propagates to the caller.

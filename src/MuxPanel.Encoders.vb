@@ -113,7 +113,7 @@ Partial Public Class MuxPanel
                 ' Parsed with en-US rules so "." is the decimal separator whatever the machine
                 ' locale; "4.5" gives 4500000. The Double to UInteger conversion rounds, and
                 ' negative values or values past UInteger range throw.
-                Dim VideoRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).VideoBrVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
+                Dim VideoRateKbps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).VideoBrVariable.CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
                 If VideoRateKbps <> EncoderPmt.ProgramDefinitions.GetVideo.Rate Then
                     EncoderPmt.ProgramDefinitions.GetVideo.Rate = VideoRateKbps
                     ContainerUpdate = True
@@ -124,7 +124,7 @@ Partial Public Class MuxPanel
             'Audio Rate
             For AudioIndex As Integer = 0 To Encoders.Item(EncoderIndex).AudioPidVariables.Count - 1
                 ' Audio uses a factor of 1024, so "192" gives 196608.
-                Dim AudioRateKbps As UInteger = Double.Parse(DirectCast(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
+                Dim AudioRateKbps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
                 If AudioRateKbps <> EncoderPmt.ProgramDefinitions.GetAudio(0).Rate Then
                     EncoderPmt.ProgramDefinitions.GetAudio(0).Rate = AudioRateKbps
                     ContainerUpdate = True
@@ -152,27 +152,27 @@ Partial Public Class MuxPanel
                 EncodersName = "Encoder " & EncoderIndex + 1
             End If
 
-            If DirectCast(Encoders(EncoderIndex).EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionEncModes(EncoderIndex) Then
+            If Encoders(EncoderIndex).EncModeVariable.CurrentValue.Trim = FirstConnectionEncModes(EncoderIndex) Then
                 If FirstConnectionEncModes(EncoderIndex) = "TV" Then
                     ' Comparing a String with a UShort converts the string to a number, so "0100"
                     ' equals 100; text that is not a number throws.
-                    If DirectCast(Encoders(EncoderIndex).VideoPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = FirstConnectionVideoPIDs(EncoderIndex) Then
+                    If Encoders(EncoderIndex).VideoPidVariable.CurrentValue.Trim = FirstConnectionVideoPIDs(EncoderIndex) Then
                         For AudioIndex As Integer = 0 To Encoders(EncoderIndex).AudioPidVariables.Count - 1
-                            If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
+                            If Encoders(EncoderIndex).AudioPidVariables(AudioIndex).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
                         Next
                         ' Teletext is compared only when the snapshot holds teletext PIDs; then it
                         ' must have one entry per encoder index.
                         If FirstConnectionTTxPIDs.Count <> 0 Then
-                            If DirectCast(Encoders(EncoderIndex).TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
+                            If Encoders(EncoderIndex).TTxPidVariable.CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
                         End If
                         Continue For
                     End If
                 Else
                     For AudioIndex As Integer = 0 To Encoders(EncoderIndex).AudioPidVariables.Count - 1
-                        If DirectCast(Encoders(EncoderIndex).AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
+                        If Encoders(EncoderIndex).AudioPidVariables(AudioIndex).CurrentValue.Trim <> FirstConnectionAudioPIDs(EncoderIndex)(AudioIndex) Then GoTo PidsChanged
                     Next
                     If FirstConnectionTTxPIDs.Count <> 0 Then
-                        If DirectCast(Encoders(EncoderIndex).TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
+                        If Encoders(EncoderIndex).TTxPidVariable.CurrentValue.Trim <> FirstConnectionTTxPIDs(EncoderIndex) Then GoTo PidsChanged
                     End If
                     Continue For
                 End If
@@ -272,12 +272,12 @@ CheckNextPmt:
         OutputSW.OutputStream.PAT.AssociationTable.Insert(Index, NewPatAssociation)
 
         '** PMT
-        Dim NewPcrPid As UShort = DirectCast(EncoderSetting.PcrPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        Dim NewVideoPid As UShort = DirectCast(EncoderSetting.VideoPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-        Dim VideoBr As Double = Double.Parse(DirectCast(EncoderSetting.VideoBrVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim NewPcrPid As UShort = EncoderSetting.PcrPidVariable.CurrentValue.Trim
+        Dim NewVideoPid As UShort = EncoderSetting.VideoPidVariable.CurrentValue.Trim
+        Dim VideoBr As Double = Double.Parse(EncoderSetting.VideoBrVariable.CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
         Dim EnableDataSource As Boolean = EncoderSetting.TTxPidVariable IsNot Nothing
         Dim NovianHVttPid As UShort
-        If EnableDataSource Then NovianHVttPid = DirectCast(EncoderSetting.TTxPidVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        If EnableDataSource Then NovianHVttPid = EncoderSetting.TTxPidVariable.CurrentValue.Trim
         ' PID 8191 is the MPEG transport stream null packet PID, so a teletext PID set to it means
         ' no data component is added.
         If NovianHVttPid = 8191 Then EnableDataSource = False
@@ -287,7 +287,7 @@ CheckNextPmt:
         NewPmt.ProgramNumber = ProgramNumber
         NewPmt.PCR.PID = NewPcrPid
 
-        If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
+        If EncoderSetting.EncModeVariable.CurrentValue.Trim = "TV" Then
             Dim NewPmtVideoDef As New PMT.ProgramDefinition
             NewPmtVideoDef.ElementaryPID = NewVideoPid
             NewPmtVideoDef.Rate = VideoBr * 1000000
@@ -303,8 +303,8 @@ CheckNextPmt:
         End If
 
         For AudioIndex As Integer = 0 To EncoderSetting.AudioPidVariables.Count - 1
-            Dim NewAudioPid As UShort = DirectCast(EncoderSetting.AudioPidVariables(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
-            Dim AudioRate As Double = Double.Parse(DirectCast(EncoderSetting.AudioBrVariables.Item(AudioIndex), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+            Dim NewAudioPid As UShort = EncoderSetting.AudioPidVariables(AudioIndex).CurrentValue.Trim
+            Dim AudioRate As Double = Double.Parse(EncoderSetting.AudioBrVariables.Item(AudioIndex).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
             Dim NewPmtAudioDef As New PMT.ProgramDefinition
             NewPmtAudioDef.ElementaryPID = NewAudioPid
             ' Stream type 4 is MPEG-2 audio.
@@ -317,7 +317,7 @@ CheckNextPmt:
         Next
 
         ' Data is added after audio, so the component order is video, audio, data.
-        If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then
+        If EncoderSetting.EncModeVariable.CurrentValue.Trim = "TV" Then
             If EnableDataSource Then
                 Dim NewPmtDataDef As New PMT.ProgramDefinition
                 NewPmtDataDef.ElementaryPID = NovianHVttPid
@@ -362,7 +362,7 @@ CheckNextPmt:
                 Dim Type As Byte
                 ' Service type 1 is digital television and 2 is digital radio sound in DVB service
                 ' lists.
-                If DirectCast(EncoderSetting.EncModeVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TV" Then Type = 1 Else Type = 2
+                If EncoderSetting.EncModeVariable.CurrentValue.Trim = "TV" Then Type = 1 Else Type = 2
                 Dim NitService As New Descriptors.ServiceListDescriptor.Service(ProgramNumber, Type)
                 ' The tag links the NIT entry to the PMT it announces.
                 NitService.Tag = NewPmt
@@ -402,7 +402,7 @@ CheckNextPmt:
                     .AudioBrVariables.Add(ParentBoard.Variables("Audio BR"))
                     ' A missing or hidden TTx PID leaves TTxPidVariable Nothing, which later stops
                     ' a data component from being added.
-                    If ParentBoard.Variables("TTx PID") IsNot Nothing AndAlso Not DirectCast(ParentBoard.Variables("TTx PID"), MyClasses.Mainframe.TextFile.TextFileVariable).IsHidden Then
+                    If ParentBoard.Variables("TTx PID") IsNot Nothing AndAlso Not ParentBoard.Variables("TTx PID").IsHidden Then
                         .TTxPidVariable = ParentBoard.Variables("TTx PID")
                     End If
                 End With
@@ -441,8 +441,8 @@ CheckNextPmt:
         Dim ParentBoard As Board = _ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_ParentSlotPanel.BoardLocation)
 
         ' Convert.ToUInt16 throws if a bound is outside 0 to 65535.
-        Dim VideoPifBottomValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), MyClasses.Mainframe.TextFile.TextFileVariable).ContinuousProperties.BottomValue)
-        Dim VideoPifUpperValue As UInt16 = Convert.ToUInt16(DirectCast(ParentBoard.Variables("Enc Video PID"), MyClasses.Mainframe.TextFile.TextFileVariable).ContinuousProperties.UpperValue)
+        Dim VideoPifBottomValue As UInt16 = Convert.ToUInt16(ParentBoard.Variables("Enc Video PID").ContinuousProperties.BottomValue)
+        Dim VideoPifUpperValue As UInt16 = Convert.ToUInt16(ParentBoard.Variables("Enc Video PID").ContinuousProperties.UpperValue)
 
         Dim EncRemap As New Remap(InputIndex)
         ' The loop variable is Integer so that an upper bound of 65535 ends the loop instead of

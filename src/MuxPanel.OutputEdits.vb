@@ -197,7 +197,7 @@ Partial Public Class MuxPanel
         End If
       Case OutputStreamView.EditedItemType.RateChanged
         ' Column 4 is re-fitted because the new rate text can be wider.
-        CType(OutputSW, MyControls.TreeListView.ContainerListView).PerformeAutoSizeOfColumn(4)
+        OutputSW.PerformeAutoSizeOfColumn(4)
         RefreshRates()
       Case Else
     End Select

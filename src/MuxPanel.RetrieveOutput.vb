@@ -286,7 +286,7 @@ Step3:
                                     ' later services leave that tag as it is.
                                     If EMM.Tag Is Nothing Then
                                         EMM.Tag = New DTVStream.MPEGTables.PMT.DefinitonTag
-                                        Dim emmSourcePid As UShort = Remap(InputIndex).GetSourcePID(DirectCast(EMM, MyClasses.DTVStream.Descriptors.ConditionalAccessDescriptor).CA_PID, True)
+                                        Dim emmSourcePid As UShort = Remap(InputIndex).GetSourcePID(EMM.CA_PID, True)
                                         If emmSourcePid <> 8191 Then
                                             EMM.Rate = SV.InputStream.Rates(emmSourcePid)
                                             EMM.Tag.SourcePID = emmSourcePid
@@ -347,7 +347,7 @@ Step3:
                                         If EMM.Tag Is Nothing Then
                                             EMM.Tag = New DTVStream.MPEGTables.PMT.DefinitonTag
 
-                                            Dim emmSourcePid As UShort = Remap(CurrentInputIndex).GetSourcePID(DirectCast(EMM, MyClasses.DTVStream.Descriptors.ConditionalAccessDescriptor).CA_PID, True)
+                                            Dim emmSourcePid As UShort = Remap(CurrentInputIndex).GetSourcePID(EMM.CA_PID, True)
                                             If emmSourcePid <> 8191 Then
                                                 EMM.Rate = SV.InputStream.Rates(emmSourcePid)
                                                 EMM.Tag.SourcePID = emmSourcePid

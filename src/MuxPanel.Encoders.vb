@@ -113,9 +113,9 @@ Partial Public Class MuxPanel
                 ' Parsed with en-US rules so "." is the decimal separator whatever the machine
                 ' locale; "4.5" gives 4500000. The Double to UInteger conversion rounds, and
                 ' negative values or values past UInteger range throw.
-                Dim VideoRateKbps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).VideoBrVariable.CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
-                If VideoRateKbps <> EncoderPmt.ProgramDefinitions.GetVideo.Rate Then
-                    EncoderPmt.ProgramDefinitions.GetVideo.Rate = VideoRateKbps
+                Dim VideoRateBps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).VideoBrVariable.CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
+                If VideoRateBps <> EncoderPmt.ProgramDefinitions.GetVideo.Rate Then
+                    EncoderPmt.ProgramDefinitions.GetVideo.Rate = VideoRateBps
                     ContainerUpdate = True
                 End If
 
@@ -124,9 +124,9 @@ Partial Public Class MuxPanel
             'Audio Rate
             For AudioIndex As Integer = 0 To Encoders.Item(EncoderIndex).AudioPidVariables.Count - 1
                 ' Audio uses a factor of 1024, so "192" gives 196608.
-                Dim AudioRateKbps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
-                If AudioRateKbps <> EncoderPmt.ProgramDefinitions.GetAudio(0).Rate Then
-                    EncoderPmt.ProgramDefinitions.GetAudio(0).Rate = AudioRateKbps
+                Dim AudioRateBps As UInteger = Double.Parse(Encoders.Item(EncoderIndex).AudioBrVariables.Item(AudioIndex).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1024
+                If AudioRateBps <> EncoderPmt.ProgramDefinitions.GetAudio(0).Rate Then
+                    EncoderPmt.ProgramDefinitions.GetAudio(0).Rate = AudioRateBps
                     ContainerUpdate = True
                 End If
             Next

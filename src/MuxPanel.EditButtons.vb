@@ -213,7 +213,7 @@ Partial Public Class MuxPanel
     End Sub
 
 
-    Private Sub tsbNewService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCreateEmptyPMT.Click
+    Private Sub tsbCreateEmptyPMT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCreateEmptyPMT.Click
         'show form that assists in the creation of a new service
         If dlgNewEmptyPMT.ShowDialog <> DialogResult.Cancel Then
             'get new pid and id of the new service

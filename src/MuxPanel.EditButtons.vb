@@ -52,8 +52,7 @@ Partial Public Class MuxPanel
                 If PMT.Tag.LCN <> 0 Then
                     For Each cPMT As PMT In OutputSW.OutputStream.PMTs
                         If cPMT.Tag.LCN <> 0 Then
-                            Dim PmtLcn As UInt16 = cPMT.Tag.LCN
-                            UsedLcns.Add(PmtLcn)
+                            UsedLcns.Add(cPMT.Tag.LCN)
                         End If
                     Next
                     LcnToPreChange = PMT.Tag.LCN
@@ -159,8 +158,7 @@ Partial Public Class MuxPanel
                 If PMT.Tag.SourceId <> 0 Then
                     For Each cPMT As PMT In OutputSW.OutputStream.PMTs
                         If cPMT.Tag.SourceId <> 0 Then
-                            Dim PmtSouId As UInt16 = cPMT.Tag.SourceId
-                            UsedSourceIds.Add(PmtSouId)
+                            UsedSourceIds.Add(cPMT.Tag.SourceId)
                         End If
                     Next
                     SrcIdToPreChange = PMT.Tag.SourceId
@@ -172,8 +170,7 @@ Partial Public Class MuxPanel
                 If PMT.Tag.MinorChannelNumber <> 0 Then
                     For Each cPMT As PMT In OutputSW.OutputStream.PMTs
                         If cPMT.Tag.MinorChannelNumber <> 0 Then
-                            Dim PmtMinNr As UInt16 = cPMT.Tag.MinorChannelNumber
-                            UsedMnNrs.Add(PmtMinNr)
+                            UsedMnNrs.Add(cPMT.Tag.MinorChannelNumber)
                         End If
                     Next
                     MnNrToPreChange = PMT.Tag.MinorChannelNumber
@@ -392,8 +389,7 @@ Partial Public Class MuxPanel
                 ' Elementary rates are copied by position; source entries beyond the target's
                 ' count are dropped.
                 For i As Integer = 0 To sourcePMT.ProgramDefinitions.Count - 1
-                    Dim sourceESR As UInt32 = sourcePMT.ProgramDefinitions(i).Rate
-                    If targetPMT.ProgramDefinitions.Count > i Then targetPMT.ProgramDefinitions(i).Rate = sourceESR
+                    If targetPMT.ProgramDefinitions.Count > i Then targetPMT.ProgramDefinitions(i).Rate = sourcePMT.ProgramDefinitions(i).Rate
                 Next
 
                 If targetPMT.ContainsCrypted Then

@@ -204,7 +204,7 @@ Partial Class SiTablePanel
         Me.lblOrigNetIdS.Margin = New System.Windows.Forms.Padding(3)
         Me.lblOrigNetIdS.Name = "lblOrigNetIdS"
         Me.lblOrigNetIdS.Size = New System.Drawing.Size(97, 13)
-        Me.lblOrigNetIdS.TabIndex = PROGRAMS_COUNT
+        Me.lblOrigNetIdS.TabIndex = 100
         Me.lblOrigNetIdS.Tag = CType(1, Byte)
         Me.lblOrigNetIdS.Text = "Original Network Id"
         Me.lblOrigNetIdS.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -433,7 +433,7 @@ Partial Class SiTablePanel
         Me.Label3.Location = New System.Drawing.Point(8, 0)
         Me.Label3.Margin = New System.Windows.Forms.Padding(3)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(PROGRAMS_COUNT, 13)
+        Me.Label3.Size = New System.Drawing.Size(100, 13)
         Me.Label3.TabIndex = 64
         Me.Label3.Text = "Transport Stream Id"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -482,7 +482,7 @@ Partial Class SiTablePanel
         Me.Label9.Location = New System.Drawing.Point(20, 60)
         Me.Label9.Margin = New System.Windows.Forms.Padding(3)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(PROGRAMS_COUNT, 13)
+        Me.Label9.Size = New System.Drawing.Size(100, 13)
         Me.Label9.TabIndex = 57
         Me.Label9.Tag = CType(1, Byte)
         Me.Label9.Text = "Transport Stream Id"
@@ -1236,7 +1236,7 @@ Partial Class SiTablePanel
         Me.chkPAT.Checked = True
         Me.chkPAT.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkPAT.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkPAT.Location = New System.Drawing.Point(PROGRAMS_COUNT, 33)
+        Me.chkPAT.Location = New System.Drawing.Point(100, 33)
         Me.chkPAT.Name = "chkPAT"
         Me.chkPAT.Size = New System.Drawing.Size(47, 17)
         Me.chkPAT.TabIndex = 58

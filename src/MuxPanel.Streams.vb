@@ -335,21 +335,21 @@ REStartDeliverySystemDesc:
                 ' and TOT fields.
                 Array.Copy(pkt.GetBytes(), 0, DataTableErr, i32, &HBC)
                 If MyClasses.DTVStream.Packet.IsFirstPacketOfPAT(pkt) Then
-                    Err_us = 0.4!
+                    Err_us = RepetitionRates.PAT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfPMT(pkt) Then
-                    Err_us = 0.4!
+                    Err_us = RepetitionRates.PMT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfCAT(pkt) Then
-                    Err_us = 1.8!
+                    Err_us = RepetitionRates.CAT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfNITActual(pkt) Then
-                    Err_us = 1.8!
+                    Err_us = RepetitionRates.NIT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfSDTActual(pkt) Then
-                    Err_us = 1.8!
+                    Err_us = RepetitionRates.SDT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualPF(pkt) Then
-                    Err_us = 1.8!
+                    Err_us = RepetitionRates.EIT_PF
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualSchedule(pkt) Then
-                    Err_us = 8.0!
+                    Err_us = RepetitionRates.EIT_SCHEDULE
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfTOT(pkt) Then
-                    Err_us = 20.0!
+                    Err_us = RepetitionRates.TOT
                     ' The TOT offsets are written from the absolute hours and minutes, winter at
                     ' +192/193 and summer at +194/195. The sign is dropped, so -05:30 and +05:30
                     ' give the same bytes.
@@ -366,11 +366,11 @@ REStartDeliverySystemDesc:
                     DataTableErr(CInt(i32 + 194)) = MyClasses.MyMath.ToBCDbytes(HOffset, 2)(0)
                     DataTableErr(CInt(i32 + 195)) = MyClasses.MyMath.ToBCDbytes(MOffset, 2)(0)
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfMGT(pkt) Then
-                    Err_us = 0.15!
+                    Err_us = RepetitionRates.MGT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfTVCT(pkt) Then
-                    Err_us = 0.4!
+                    Err_us = RepetitionRates.VCT
                 ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfCVCT(pkt) Then
-                    Err_us = 0.4!
+                    Err_us = RepetitionRates.VCT
                 End If
                 ' PAT: (0.4 - 0.05)*27e6/32768 ≈ 288.4, stored as 288. EIT schedule:
                 ' 7.95*27e6/32768 ≈ 6550.6, stored as 6551. CUShort rounds to the nearest integer

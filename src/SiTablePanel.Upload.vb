@@ -216,19 +216,19 @@ Partial Public Class SiTablePanel
                         Array.Copy(packet.GetBytes, 0, TableOut, nextOffset, 188)
                         Dim timeStamp As Single
                         If MyClasses.DTVStream.Packet.IsFirstPacketOfPAT(packet) = True Then
-                            timeStamp = 0.4
+                            timeStamp = RepetitionRates.PAT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfPMT(packet) = True Then
-                            timeStamp = 0.4
+                            timeStamp = RepetitionRates.PMT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfCAT(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.CAT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfNITActual(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.NIT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfSDTActual(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.SDT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualPF(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.EIT_PF
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualSchedule(packet) = True Then
-                            timeStamp = 8.0
+                            timeStamp = RepetitionRates.EIT_SCHEDULE
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfTOT(packet) = True Then
                             timeStamp = 10.0
                             Dim ctryinfo As CountryInfo = GetCountryInfo()

@@ -146,7 +146,7 @@ Partial Public Class DvbOutputTables
             Exit Sub
         End If
 
-        Dim Neq, Req As Boolean
+        Dim TerrestrialChanged, SatelliteChanged As Boolean
 
         ' The name and physical fields are compared only when a NIT is generated, and they must be
         ' complete first.
@@ -171,7 +171,7 @@ Partial Public Class DvbOutputTables
                     cmbFecHP.SelectedItem <> OldFecHp OrElse
                     cmbFecLP.SelectedItem <> OldFecLp OrElse
                     cmbGuardInterval.SelectedItem <> OldGuardInterval OrElse
-                    cmbOtherFrequency.SelectedItem <> OldOtherFrequency Then Neq = True
+                    cmbOtherFrequency.SelectedItem <> OldOtherFrequency Then TerrestrialChanged = True
             Else
                 If txtNetworkName.Text <> OldNetworkName OrElse
                     nudFrequencyS.Value <> OldFrequencyS OrElse
@@ -182,14 +182,14 @@ Partial Public Class DvbOutputTables
                     cmbFEC.SelectedItem <> OldFec OrElse
                     cmbPolarization.SelectedItem <> OldPolarization OrElse
                     cmbModulationSystem.SelectedItem <> OldModulSystem OrElse
-                    cmbRollOff.SelectedItem <> OldRollOff Then Req = True
+                    cmbRollOff.SelectedItem <> OldRollOff Then SatelliteChanged = True
             End If
 
         Else
             ' Without NIT generation both flags are forced on. Apply and OK are then enabled
             ' whenever the country check passes and the control is not read-only.
-            Neq = True
-            Req = True
+            TerrestrialChanged = True
+            SatelliteChanged = True
         End If
 
         ' System type and the three identifiers are compared in every mode.
@@ -197,8 +197,8 @@ Partial Public Class DvbOutputTables
            OldOrigNetworkId <> OriginalNetworkId OrElse
            OldNetworkId <> NetworkId OrElse
            OldTransportStreamId <> TransportStreamId OrElse
-           Neq OrElse
-           Req Then
+           TerrestrialChanged OrElse
+           SatelliteChanged Then
             ' A read-only control keeps both buttons disabled even when values differ.
             btnApply.Enabled = Not _ReadOnly
             btnOK.Enabled = Not _ReadOnly

@@ -196,8 +196,8 @@ Step3:
                                                     End If
                                                 Next
                                             ElseIf TypeOf descr Is ServiceListDescriptor Then
-                                                Dim LCD As ServiceListDescriptor = descr
-                                                For Each serviceID As ServiceListDescriptor.Service In LCD.Services
+                                                Dim SLD As ServiceListDescriptor = descr
+                                                For Each serviceID As ServiceListDescriptor.Service In SLD.Services
                                                     If serviceID.ServiceId = ProgramNumber Then
                                                         serviceID.Tag = PMT
                                                         Exit For

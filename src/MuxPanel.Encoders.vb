@@ -294,9 +294,9 @@ CheckNextPmt:
             ' Stream type 2 is MPEG-2 video and 27 is H.264; other board types leave the default.
             Select Case _ParentBoardType
                 Case BoardType.ENSx
-                    NewPmtVideoDef.StreamType = 2
+                    NewPmtVideoDef.StreamType = DVBNetwork.DVBStreamType.MPEG2Video
                 Case BoardType.ENRx
-                    NewPmtVideoDef.StreamType = 27
+                    NewPmtVideoDef.StreamType = DVBNetwork.DVBStreamType.AVCVideo
             End Select
 
             NewPmt.ProgramDefinitions.Add(NewPmtVideoDef)
@@ -308,7 +308,7 @@ CheckNextPmt:
             Dim NewPmtAudioDef As New PMT.ProgramDefinition
             NewPmtAudioDef.ElementaryPID = NewAudioPid
             ' Stream type 4 is MPEG-2 audio.
-            NewPmtAudioDef.StreamType = 4
+            NewPmtAudioDef.StreamType = DVBNetwork.DVBStreamType.MPEG2Audio
             NewPmtAudioDef.Rate = AudioRate * 1024
             Dim NewPmtAudioDefIsoDescr As New Descriptors.ISO639LanguageDescriptor
             NewPmtAudioDefIsoDescr.Languages.Add(New ISO639LanguageDescriptor.Language("ita", 0))

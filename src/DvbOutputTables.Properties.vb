@@ -133,7 +133,7 @@ Partial Public Class DvbOutputTables
             End If
         End Get
         Set(ByVal value As UInt16)
-            If Me.SystemType <> 0 Then
+            If Me.SystemType <> SystemTypes.NotYetDefined Then
                 If rdbTerrestrial.Checked Then
                     Me.nudNetworkIdT.Value = value
                 Else

@@ -506,13 +506,13 @@ UpdateToolbar:
         ' DVB output needs a system type and network ID. When a NIT is generated, the physical
         ' parameters must also be valid. Otherwise the tables panel opens and the apply resumes
         ' when it closes.
-        If pnlDvbOutTables.SystemType = 0 OrElse pnlDvbOutTables.NetworkId = 0 OrElse (Not pnlDvbOutTables.PhysicalOk And pnlDvbOutTables.GenerateNIT) Then
+        If pnlDvbOutTables.SystemType = DvbOutputTables.SystemTypes.NotYetDefined OrElse pnlDvbOutTables.NetworkId = 0 OrElse (Not pnlDvbOutTables.PhysicalOk And pnlDvbOutTables.GenerateNIT) Then
           PerformeApply = True
           pnlDvbOutTables.Show()
           Exit Sub
         End If
       Case DTVStandard.ATSC
-        If pnlAtscOutTables.SystemType = 0 Then
+        If pnlAtscOutTables.SystemType = AtscOutputTables.SystemTypes.NotYetDefined Then
           PerformeApply = True
           pnlAtscOutTables.Show()
           Exit Sub

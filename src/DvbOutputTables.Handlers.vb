@@ -92,16 +92,16 @@ Partial Public Class DvbOutputTables
         ' offset hours at 72 and minutes at 76, summer offset at 83 and 87. Shorter lines are
         ' skipped. CountryCodes and cmbCountries are filled together so their indexes stay
         ' aligned.
-        For Each code In text
-            If code.Length < 89 Then Continue For
-            Dim variab As New CountryDef
-            variab.country = code.Substring(0, 48).Trim
-            variab.A3 = code.Substring(56, 3)
-            variab.code = code.Substring(64, 3)
-            variab.WinterOffset = SiTablePanel.ParseOffset(code.Substring(72, 3), code.Substring(76, 2))
-            variab.SummerOffset = SiTablePanel.ParseOffset(code.Substring(83, 3), code.Substring(87, 2))
-            Me.CountryCodes.Add(variab)
-            cmbCountries.Items.Add(variab.country)
+        For Each line In text
+            If line.Length < 89 Then Continue For
+            Dim entry As New CountryDef
+            entry.country = line.Substring(0, 48).Trim
+            entry.A3 = line.Substring(56, 3)
+            entry.code = line.Substring(64, 3)
+            entry.WinterOffset = SiTablePanel.ParseOffset(line.Substring(72, 3), line.Substring(76, 2))
+            entry.SummerOffset = SiTablePanel.ParseOffset(line.Substring(83, 3), line.Substring(87, 2))
+            Me.CountryCodes.Add(entry)
+            cmbCountries.Items.Add(entry.country)
         Next
 
         'regions codes

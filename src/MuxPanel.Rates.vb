@@ -175,7 +175,7 @@ Partial Public Class MuxPanel
         If pPMT.Tag IsNot Nothing AndAlso pPMT.Tag.ServiceName IsNot Nothing AndAlso pPMT.Tag.ServiceName.Length > 0 Then
           Item.Label = pPMT.Tag.ServiceName
         Else
-          Item.Label = "Prog. " & CUInt(ProgNumber)
+          Item.Label = "Prog. " & ProgNumber
         End If
         Item.Anchor = AnchorStyles.Top
         Item.Rate = PMTPayload
@@ -225,7 +225,7 @@ Partial Public Class MuxPanel
                 If pPMT.Tag IsNot Nothing AndAlso pPMT.Tag.ServiceName IsNot Nothing AndAlso pPMT.Tag.ServiceName.Length > 0 Then
                   item2.ToolTipText += vbNewLine & pPMT.Tag.ServiceName
                 Else
-                  item2.ToolTipText += vbNewLine & "Prog. " & CUInt(ProgNumber)
+                  item2.ToolTipText += vbNewLine & "Prog. " & ProgNumber
                 End If
 
                 Dim ort As OutRatesCtrl.OutRate = OutRatesCtrl1.GetItem(pPMT2)
@@ -261,7 +261,7 @@ AddPieItem:
         If pPMT.Tag IsNot Nothing AndAlso pPMT.Tag.ServiceName IsNot Nothing AndAlso pPMT.Tag.ServiceName.Length > 0 Then
           i2.ToolTipText = pPMT.Tag.ServiceName
         Else
-          i2.ToolTipText = "Prog. " & CUInt(ProgNumber)
+          i2.ToolTipText = "Prog. " & ProgNumber
         End If
         For Each str As String In sharedPrograms
           i2.ToolTipText += vbNewLine & str

@@ -324,7 +324,7 @@ NextPatProgram:
 
                                     For Each srv As MyClasses.DTVStream.Descriptors.LogicalChannelDescriptor.Service In l_c_d.Services
                                         If srv.ServiceId = tmpTabPage.nudProgN.Value Then
-                                            tmpTabPage.cmbLcnFlag.SelectedIndex = CInt(srv.VisibleServiceFlag)
+                                            tmpTabPage.cmbLcnFlag.SelectedIndex = srv.VisibleServiceFlag
                                             tmpTabPage.nudLcnNumber.Value = srv.LogicalChannelNumber
                                             Exit For
                                         End If
@@ -485,7 +485,7 @@ NextListedService:
                             If progTab.nudProgN.Value = srv.ServiceId Then
 
                                 'LCN
-                                progTab.cmbLcnFlag.SelectedIndex = CInt(srv.VisibleServiceFlag)
+                                progTab.cmbLcnFlag.SelectedIndex = srv.VisibleServiceFlag
                                 progTab.nudLcnNumber.value = srv.LogicalChannelNumber
                                 GoTo NextLcnService
                             End If
@@ -499,7 +499,7 @@ NextListedService:
                             With CType(TabControl1.TabPages(TabControl1.TabPages.Count - 2).Controls(0), ProgPanel)
                                 .chkEnable.Checked = True
                                 .nudProgN.Value = srv.ServiceId
-                                .cmbLcnFlag.SelectedIndex = CInt(srv.VisibleServiceFlag)
+                                .cmbLcnFlag.SelectedIndex = srv.VisibleServiceFlag
                                 .nudLcnNumber.Value = srv.LogicalChannelNumber
                             End With
 

@@ -137,8 +137,8 @@ Partial Public Class SiTablePanel
                 Dim data1(4) As Byte
                 If rdbTerrestrial.Checked Then data1(0) = 1
                 Dim ctryinfo As CountryInfo = GetCountryInfo()
-                data1(1) = CType(NetworkId, UInt16).GetBytesFromUInt16(True)
-                data1(2) = CType(NetworkId, UInt16).GetBytesFromUInt16(False)
+                data1(1) = NetworkId.GetBytesFromUInt16(True)
+                data1(2) = NetworkId.GetBytesFromUInt16(False)
                 data1(3) = ctryinfo.code.GetBytesFromUInt16(True)
                 data1(4) = ctryinfo.code.GetBytesFromUInt16(False)
 
@@ -216,19 +216,19 @@ Partial Public Class SiTablePanel
                         Array.Copy(packet.GetBytes, 0, TableOut, nextOffset, 188)
                         Dim timeStamp As Single
                         If MyClasses.DTVStream.Packet.IsFirstPacketOfPAT(packet) = True Then
-                            timeStamp = 0.4
+                            timeStamp = RepetitionRates.PAT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfPMT(packet) = True Then
-                            timeStamp = 0.4
+                            timeStamp = RepetitionRates.PMT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfCAT(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.CAT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfNITActual(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.NIT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfSDTActual(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.SDT
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualPF(packet) = True Then
-                            timeStamp = 1.8
+                            timeStamp = RepetitionRates.EIT_PF
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfEITActualSchedule(packet) = True Then
-                            timeStamp = 8.0
+                            timeStamp = RepetitionRates.EIT_SCHEDULE
                         ElseIf MyClasses.DTVStream.Packet.IsFirstPacketOfTOT(packet) = True Then
                             timeStamp = 10.0
                             Dim ctryinfo As CountryInfo = GetCountryInfo()
@@ -284,8 +284,8 @@ Partial Public Class SiTablePanel
                 If rdbTerrestrial.Checked Then Data(0) = 1
                 ' This branch takes OriginalNetworkId() and the CountryCode field. The other
                 ' branch takes the form value and GetCountryInfo.
-                Data(1) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(True) 'Original Network ID
-                Data(2) = CType(OriginalNetworkId(), UInt16).GetBytesFromUInt16(False) 'Original Network ID
+                Data(1) = OriginalNetworkId().GetBytesFromUInt16(True) 'Original Network ID
+                Data(2) = OriginalNetworkId().GetBytesFromUInt16(False) 'Original Network ID
                 Data(3) = GetCountryInfo().code.GetBytesFromUInt16(True)
                 Data(4) = GetCountryInfo().code.GetBytesFromUInt16(False)
                 ' This is not inside a Try, so an upload failure propagates to the caller.

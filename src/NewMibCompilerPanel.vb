@@ -742,7 +742,7 @@ Public Class NewMibCompilerPanel
         Dim slotText As String
         ' These names ("mainframe", "slotN") are the node names SetTrapTreeFromFile rebuilds and
         ' GetTrapFileContentFromGui parses back, so they must stay in step.
-        If Board.Location = -1 Then
+        If Board.Location = MyClasses.Mainframe.Board.BoardLocation.card_Main Then
             slotText = "mainframe"
         ElseIf Board.Location = MyClasses.Mainframe.Board.BoardLocation.HighPower Then
             slotText = "hppwu"

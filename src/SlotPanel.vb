@@ -312,7 +312,7 @@ Public Class SlotPanel
         End If
 
         ' Connexion à la carte if not PSU.
-        If _BoardLocation <> -1 And _BoardLocation <> Board.BoardLocation.HpPSU And _BoardLocation <> Board.BoardLocation.LpPSU Then
+        If _BoardLocation <> Board.BoardLocation.card_Main And _BoardLocation <> Board.BoardLocation.HpPSU And _BoardLocation <> Board.BoardLocation.LpPSU Then
 
             ' The slot number is passed as CByte, so board locations used here must be 0–255.
             Dim slotNum As Integer = CInt(_BoardLocation)
@@ -691,7 +691,7 @@ Public Class SlotPanel
 
         ' The Control / Setting tab is inserted at index 0 only when other pages exist, so every
         ' other page shifts up by one.
-        If _BoardLocation <> -1 AndAlso _FunctionOrGraphicPanelPresent Then
+        If _BoardLocation <> Board.BoardLocation.card_Main AndAlso _FunctionOrGraphicPanelPresent Then
             Dim tp As New MyControls.MyTabControl.MyTabPage
             tp.Dock = DockStyle.Fill
             tp.Title = "Control / Setting"
@@ -707,7 +707,7 @@ Public Class SlotPanel
             MyTabControl1.Items(0).Controls.Add(_RemoteMenuPanel)
         Else
             ' Location -1 and the PSU locations show no slot label or edit pencil.
-            If _BoardLocation = -1 OrElse _BoardLocation = Board.BoardLocation.LpPSU OrElse _BoardLocation = Board.BoardLocation.HpPSU Then
+            If _BoardLocation = Board.BoardLocation.card_Main OrElse _BoardLocation = Board.BoardLocation.LpPSU OrElse _BoardLocation = Board.BoardLocation.HpPSU Then
                 Me.lblSlotLabel.Visible = False
                 Me.pctEditSlotLabel.Visible = False
             End If
@@ -740,7 +740,7 @@ endsub:
         If _RemoteMenuPanel IsNot Nothing Then
             ' In this branch the panel is either docked in a tab page or on a PSU/-1 slot. All
             ' other cases position it by hand below the label row.
-            If _FunctionOrGraphicPanelPresent OrElse _BoardLocation = -1 OrElse _BoardLocation = Board.BoardLocation.LpPSU OrElse _BoardLocation = Board.BoardLocation.HpPSU Then
+            If _FunctionOrGraphicPanelPresent OrElse _BoardLocation = Board.BoardLocation.card_Main OrElse _BoardLocation = Board.BoardLocation.LpPSU OrElse _BoardLocation = Board.BoardLocation.HpPSU Then
                 ' Fill the tab page.
                 _RemoteMenuPanel.Dock = DockStyle.Fill
             Else
@@ -827,7 +827,7 @@ endsub:
                 _RemoteMenuPanel.Visible = True
             End If
             ' Matches Connect: location -1 and the PSU locations never show the label and pencil.
-            If _BoardLocation <> -1 AndAlso _BoardLocation <> Board.BoardLocation.LpPSU AndAlso _BoardLocation <> Board.BoardLocation.HpPSU Then
+            If _BoardLocation <> Board.BoardLocation.card_Main AndAlso _BoardLocation <> Board.BoardLocation.LpPSU AndAlso _BoardLocation <> Board.BoardLocation.HpPSU Then
                 lblSlotLabel.Visible = True
                 pctEditSlotLabel.Visible = True
             End If
@@ -876,7 +876,7 @@ endsub:
 
             ' IP-type variables at location -1 never go through var.Set here. They take the
             ' mainboard path, which may reboot the equipment.
-            If CType(var, TextFileVariable).Type = TextFileVariable.TextFileVariableType.IP AndAlso BoardLocation = -1 Then
+            If CType(var, TextFileVariable).Type = TextFileVariable.TextFileVariableType.IP AndAlso BoardLocation = Board.BoardLocation.card_Main Then
                 GoTo mainboard
             End If
 
@@ -911,7 +911,7 @@ mainboard:
 
         Dim mainboardBoardName As String = _ParentManager.ParentMainframe.AssociatedFrame.MainBoard.BoardName
         Dim mainboardSwRev As FirmwareRevision = _ParentManager.ParentMainframe.AssociatedFrame.SwRev
-        If _BoardLocation = -1 AndAlso CType(var, TextFileVariable).Name = "IP address" Then
+        If _BoardLocation = Board.BoardLocation.card_Main AndAlso CType(var, TextFileVariable).Name = "IP address" Then
             _ParentManager._ChangingIpAddress = True
         End If
         Dim rebooting As Boolean = False
@@ -1026,7 +1026,7 @@ mainboard:
 
         ' Check IP address in case of mainboard parameter.
         If rebooting Then
-            If _BoardLocation = -1 AndAlso CType(var, TextFileVariable).Name = "IP address" Then
+            If _BoardLocation = Board.BoardLocation.card_Main AndAlso CType(var, TextFileVariable).Name = "IP address" Then
 
                 ' Update form title.
                 _ParentManager.lblIpAddress.Text = value.ToString
@@ -1037,12 +1037,12 @@ mainboard:
                 End If
 
                 ' Update Ip in mainframe property
-                Dim lastCred As System.Net.NetworkCredential = CType(_ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).Credentials
+                Dim lastCred As System.Net.NetworkCredential = _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials
 
                 CType(_ParentManager.ParentMainframe.Equipment, MainframeEquipment).IpAddress = value.ToString
                 _ParentManager.ParentMainframe.Invalidate()
 
-                CType(_ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).Credentials = lastCred
+                _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = lastCred
 
                 ' Start retrieving menu
                 Dim dlgWaitingForConnection As New dlgStatus

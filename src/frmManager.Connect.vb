@@ -140,7 +140,7 @@ ConnectMfr2:
                 End If
             End If
         Else
-            CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New Net.NetworkCredential(Username, Password)
+            _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential(Username, Password)
             Try
                 _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Connect()
             Catch ex As Exception
@@ -161,7 +161,7 @@ ConnectMfr2:
             If Password <> Mfr2SyremexPassword Then
                 _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Disconnect()
 ConnectMfr2Syremex:
-                CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New Net.NetworkCredential("root", Mfr2SyremexPassword)
+                _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", Mfr2SyremexPassword)
                 Try
                     _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Connect()
                 Catch ex As Exception
@@ -227,8 +227,8 @@ ConnectMfr2Syremex:
             SetVisible(lblSnmpPort, False)
         Else
             SetText(lblFtpControlPort, "FTP: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort)
-            SetVisible(lblFtpDataPort, CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort)
-            SetText(lblFtpDataPort, "FTP D: " & CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort)
+            SetVisible(lblFtpDataPort, _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
+            SetText(lblFtpDataPort, "FTP D: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
             SetText(lblSnmpPort, "SNMP: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.SNMP.Port)
         End If
 

@@ -399,7 +399,7 @@ Partial Public Class frmManager
 
         ' The FTP session is disconnected only when connected, and errors are ignored so closing
         ' is not interrupted. The Telnet session below follows the same rule.
-        If _ParentMainframe.AssociatedFrame IsNot Nothing AndAlso CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, MyClasses.CommunicationProtocols.FtpClient.FtpClient).IsConnected Then
+        If _ParentMainframe.AssociatedFrame IsNot Nothing AndAlso _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.IsConnected Then
             Try
                 _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Disconnect()
             Catch ex As Exception

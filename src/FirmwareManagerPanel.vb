@@ -96,7 +96,7 @@ Public Class FirmwareManagerPanel
             If _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then CD.Close() : _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect() : Throw New Exception(_ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage)
             If _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Length < 32 Then CD.Close() : _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect() : Throw New Exception("MD5SUM error retrieving current File System revision.")
             Dim fsMd5Sum As String = _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Substring(0, 32)
-            CD.Close() : CType(_ParentManager, Form).Activate()
+            CD.Close() : _ParentManager.Activate()
 
             Dim revisionList = New List(Of FirmwareRevision)
             Dim tmplist = IO.File.ReadAllLines(LastUpdateFolder & boardName & "\mfr1_menu2_md5sum.txt")
@@ -108,7 +108,7 @@ Public Class FirmwareManagerPanel
             For Each rev In revisionList
                 If rev.Tag = fsMd5Sum Then curRev = rev : GoTo NextStep
             Next
-            CMessageBox.Show("Current File System revision is not in list.", CType(_ParentManager, Form).Text)
+            CMessageBox.Show("Current File System revision is not in list.", _ParentManager.Text)
             GoTo SlotsStep
 NextStep:   If System.IO.Directory.Exists(LastUpdateFolder & boardName) Then
                 Dim fsHash = BitConverter.ToString((New MD5CryptoServiceProvider()).ComputeHash(IO.File.ReadAllBytes(LastUpdateFolder & boardName & "\menu2"))).Replace("-", "").ToLower
@@ -184,7 +184,7 @@ NextStep:   If System.IO.Directory.Exists(LastUpdateFolder & boardName) Then
                         If rev.Tag = mtxMd5Sum Then currentMtxRev = rev : Exit For
                     Next
                     CD.Close()
-                    If currentMtxRev.IsEmpty Then CMessageBox.Show("Current Matrix revision is not in list.", CType(_ParentManager, Form).Text) : GoTo nextStepMfr2
+                    If currentMtxRev.IsEmpty Then CMessageBox.Show("Current Matrix revision is not in list.", _ParentManager.Text) : GoTo nextStepMfr2
                     Dim md5Obj As New System.Security.Cryptography.MD5CryptoServiceProvider, mtxFilename As String(), mtxHash As String
                     mtxFilename = System.IO.Directory.GetFiles(LastUpdateFolder & boardName, "Matrice*")
                     If mtxFilename.Length = 0 Then GoTo nextStepMfr2

@@ -528,7 +528,7 @@ Partial Public Class frmManager
     End Sub
 
     Private Sub tsbPuTTY_Click(sender As Object, e As EventArgs)
-        Process.Start(Application.StartupPath & "\putty.exe", "-telnet " & _ParentMainframe.AssociatedFrame.IpAddress & ":" & CStr(CUInt(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port)) & "/")
+        Process.Start(Application.StartupPath & "\putty.exe", "-telnet " & _ParentMainframe.AssociatedFrame.IpAddress & ":" & CStr(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Port) & "/")
     End Sub
 
     Private Sub tmrMenu_Tick(sender As Object, e As EventArgs) Handles tmrMenu.Tick

@@ -89,15 +89,15 @@ Public Class ValueStateLabel
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaintBackground(pevent)
 
-        Dim peg As Pen = New Pen(Color.FromArgb(160, 160, 160))
-        pevent.Graphics.DrawLine(peg, 0, Height - 1, 0, 0)
-        pevent.Graphics.DrawLine(peg, 0, 0, Width - 1, 0)
-        peg.Dispose()
+        Dim grayPen As Pen = New Pen(Color.FromArgb(160, 160, 160))
+        pevent.Graphics.DrawLine(grayPen, 0, Height - 1, 0, 0)
+        pevent.Graphics.DrawLine(grayPen, 0, 0, Width - 1, 0)
+        grayPen.Dispose()
 
-        Dim peb As Pen = New Pen(Brushes.White)
-        pevent.Graphics.DrawLine(peb, Width - 1, 0, Width - 1, Height - 1)
-        pevent.Graphics.DrawLine(peb, Width - 1, Height - 1, 0, Height - 1)
-        peb.Dispose()
+        Dim whitePen As Pen = New Pen(Brushes.White)
+        pevent.Graphics.DrawLine(whitePen, Width - 1, 0, Width - 1, Height - 1)
+        pevent.Graphics.DrawLine(whitePen, Width - 1, Height - 1, 0, Height - 1)
+        whitePen.Dispose()
 
 
         If Not Double.IsNaN(_Value) Then
@@ -130,16 +130,16 @@ Public Class ValueStateLabel
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
 
-        Dim b2 As SolidBrush
+        Dim textBrush As SolidBrush
         If Enabled Then
-            b2 = New SolidBrush(ForeColor)
+            textBrush = New SolidBrush(ForeColor)
         Else
             ' Disabled text is drawn in the fore colour at alpha 180.
-            b2 = New SolidBrush(Color.FromArgb(180, ForeColor))
+            textBrush = New SolidBrush(Color.FromArgb(180, ForeColor))
         End If
 
-        pevent.Graphics.DrawString(Text, Font, b2, ClientRectangle, sf)
-        b2.Dispose()
+        pevent.Graphics.DrawString(Text, Font, textBrush, ClientRectangle, sf)
+        textBrush.Dispose()
         sf.Dispose()
     End Sub
 

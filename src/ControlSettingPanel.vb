@@ -839,14 +839,14 @@ Public Class ControlSettingPanel : Inherits Control
 						' The address, netmask and gateway are edited together in a modal dialog
 						' and not in the drop-down.
 						If var.Name = "IP address" OrElse var.Name = "IP netmask" OrElse var.Name = "GW address" Then
-							Dim v1 As Mainframe.Board.MenuVariable = _Board.Variables("IP address")
-							Dim v2 As Mainframe.Board.MenuVariable = _Board.Variables("IP netmask")
-							Dim v3 As Mainframe.Board.MenuVariable = _Board.Variables("GW address")
+							Dim ipVariable As Mainframe.Board.MenuVariable = _Board.Variables("IP address")
+							Dim netmaskVariable As Mainframe.Board.MenuVariable = _Board.Variables("IP netmask")
+							Dim gatewayVariable As Mainframe.Board.MenuVariable = _Board.Variables("GW address")
 
-							If v1 IsNot Nothing AndAlso v2 IsNot Nothing AndAlso v3 IsNot Nothing Then
-								Dim originalIp As String = v1.CurrentValue.Trim
-								Dim originalMask As String = v2.CurrentValue.Trim
-								Dim originalGw As String = v3.CurrentValue.Trim
+							If ipVariable IsNot Nothing AndAlso netmaskVariable IsNot Nothing AndAlso gatewayVariable IsNot Nothing Then
+								Dim originalIp As String = ipVariable.CurrentValue.Trim
+								Dim originalMask As String = netmaskVariable.CurrentValue.Trim
+								Dim originalGw As String = gatewayVariable.CurrentValue.Trim
 
 								dlgEditNetwork.txtIpAddress.Text = _Board.Variables("IP address").CurrentValue.Trim
 								dlgEditNetwork.txtNetmask.Text = _Board.Variables("IP netmask").CurrentValue.Trim

@@ -483,8 +483,7 @@ Conclude:
             SetToolStripButtonVisible(tsbNTPServerSetup, False)
             SetToolStripButtonVisible(tsbSlotClearingTool, False)
         ElseIf Not _ParentMainframe.AssociatedFrame.UseEmp AndAlso Not _ParentMainframe.AssociatedFrame.MainBoard.Variables("Sw Rev") Is Nothing Then
-            Dim swRev As FirmwareRevision = _ParentMainframe.AssociatedFrame.SwRev
-            SetToolStripButtonVisible(tsbNTPServerSetup, swRev.IsGreaterOrEqualsTo("1.83"))
+            SetToolStripButtonVisible(tsbNTPServerSetup, _ParentMainframe.AssociatedFrame.SwRev.IsGreaterOrEqualsTo("1.83"))
             SetToolStripButtonVisible(tsbSlotClearingTool, _ParentMainframe.AssociatedFrame.IsAlarmListFeaturePresent)
         ElseIf _ParentMainframe.AssociatedFrame.UseEmp Then
             SetToolStripButtonVisible(tsbSlotClearingTool, False)

@@ -99,8 +99,7 @@ Public Class FirmwareManagerPanel
             CD.Close() : _ParentManager.Activate()
 
             Dim revisionList = New List(Of FirmwareRevision)
-            Dim tmplist = IO.File.ReadAllLines(LastUpdateFolder & boardName & "\mfr1_menu2_md5sum.txt")
-            For Each Line In tmplist
+            For Each Line In IO.File.ReadAllLines(LastUpdateFolder & boardName & "\mfr1_menu2_md5sum.txt")
                 Dim tmp As New FirmwareRevision(Line.Split(" "c)(1))
                 tmp.Tag = Line.Split(" "c)(0)
                 revisionList.Add(tmp)
@@ -174,8 +173,7 @@ NextStep:   If System.IO.Directory.Exists(LastUpdateFolder & boardName) Then
                     _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.WriteAsync("cd /", 5000) : Do : Application.DoEvents() : Loop Until (_ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete OrElse _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0)
 
                     Dim MtxRevisionList = New List(Of FirmwareRevision)
-                    Dim LinesMtxMd53 = IO.File.ReadAllLines(LastUpdateFolder & boardName & "\" & mtxMd5SumFile)
-                    For Each Line In LinesMtxMd53
+                    For Each Line In IO.File.ReadAllLines(LastUpdateFolder & boardName & "\" & mtxMd5SumFile)
                         Dim mtxRev As New FirmwareRevision(Line.Split(" "c)(1))
                         mtxRev.Tag = Line.Split(" "c)(0)
                         MtxRevisionList.Add(mtxRev)

@@ -235,12 +235,12 @@ Partial Public Class frmManager
                     End If
                 Else
                     ' The index comes from the board location, not from the page's TabIndex.
-                    Dim _PreviousTabIndex As Integer = GetTabIndexFromBoardLocation(_SelectedBoardLocation)
+                    Dim _SelectedTabIndex As Integer = GetTabIndexFromBoardLocation(_SelectedBoardLocation)
                     'Current select board
                     Dim _CurrentSelectedBoard As Board = _ParentMainframe.AssociatedFrame.GetBoard(_SelectedBoardLocation)
                     ' A rebuild is needed when panels are destroyed on switch, the entry is
                     ' missing, or the page hosts no control.
-                    If _DestroyNotVisibleSlot OrElse _SlotPanels.Length <= _PreviousTabIndex OrElse _SlotPanels(_PreviousTabIndex) Is Nothing OrElse e.Item.Controls.Count = 0 Then
+                    If _DestroyNotVisibleSlot OrElse _SlotPanels.Length <= _SelectedTabIndex OrElse _SlotPanels(_SelectedTabIndex) Is Nothing OrElse e.Item.Controls.Count = 0 Then
                         ' The array grows to fit, so TabIndex 5 with a length of 3 gives a length
                         ' of 6.
                         If _SlotPanels.Length <= e.Item.TabIndex Then Array.Resize(_SlotPanels, e.Item.TabIndex + 1)
@@ -254,12 +254,12 @@ Partial Public Class frmManager
                             ' The panel is added to the page only after its ReadOnly, DebugMode
                             ' and size are set. It stays 1x1 until Dock is set to Fill at the end
                             ' of this block.
-                            e.Item.Controls.Add(_SlotPanels(_PreviousTabIndex))
+                            e.Item.Controls.Add(_SlotPanels(_SelectedTabIndex))
                             'Connect only if module present
                             If Not _CurrentSelectedBoard.IsEmpty Then
                                 'This will also add RemotemenuPanel if present
                                 _SlotPanels(e.Item.TabIndex).Connect(True)
-                                If _SlotPanels(e.Item.TabIndex).RemoteMenuPanel IsNot Nothing Then _SlotPanels(_PreviousTabIndex).RemoteMenuPanel.DebugMode = DebugMode
+                                If _SlotPanels(e.Item.TabIndex).RemoteMenuPanel IsNot Nothing Then _SlotPanels(_SelectedTabIndex).RemoteMenuPanel.DebugMode = DebugMode
                                 'Looking for frm control
                                 _SlotPanels(e.Item.TabIndex).ShowPanels()
                             Else

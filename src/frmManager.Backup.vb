@@ -116,21 +116,21 @@ Partial Public Class frmManager
             End While
 
             Dim FileAndFoldersList as New List(Of FtpListItem)
-            For Each Item2 as FtpListItem in itemList
+            For Each listEntry as FtpListItem in itemList
                 ' Skip folders when recursive mode is not on
-                If item.Recursive = False And Item2.Type = FtpFileSystemObjectType.Directory Then
+                If item.Recursive = False And listEntry.Type = FtpFileSystemObjectType.Directory Then
                     Continue For
                 End If
                 ' Perform filtering
                 If item.Filters Is Nothing Then
-                    FileAndFoldersList.Add(Item2)
+                    FileAndFoldersList.Add(listEntry)
                     Continue For
                 End If
                 For Each flt As BackupFilter In item.Filters
                     If flt.Type = BackupFilter.FilterType.Exclude Then
                         ' A matching extension filter stops checking the remaining filters for
                         ' this entry without adding it.
-                        If flt.EntryType = Item2.Type AndAlso flt.Name = Item2.Name Then
+                        If flt.EntryType = listEntry.Type AndAlso flt.Name = listEntry.Name Then
                             Exit For
                         End If
                     Else
@@ -138,16 +138,16 @@ Partial Public Class frmManager
                         ' folder name joined to the filter name. Folder "/etc" and filter "app"
                         ' give "/etc/app". The first filter that passes adds the entry once.
                         If flt.EntryType = FtpFileSystemObjectType.File Then
-                            If Item2.FullName <> item.Name & "/" & flt.Name Then
+                            If listEntry.FullName <> item.Name & "/" & flt.Name Then
                                 Continue For
                             End If
                         Else
-                            If Item2.Path <> item.Name & "/" & flt.Name Then
+                            If listEntry.Path <> item.Name & "/" & flt.Name Then
                                 Continue For
                             End If
                         End If
                     End If
-                    FileAndFoldersList.Add(Item2)
+                    FileAndFoldersList.Add(listEntry)
                     Exit For
                 Next
             Next

@@ -158,17 +158,17 @@ Partial Public Class frmManager
         CloseForm(Dlg)
 
         ' Download all of them
-        Dim dlg2 As New dlgRestore()
-        dlg2.Text = DialogTitle
-        dlg2.Left = Left + (Width - dlg2.Width) / 2
-        dlg2.Top = Top + (Height - dlg2.Height) / 2
-        dlg2.lblTitle.Text = "Backing up " & Me.Text & " ..."
-        dlg2.lblFile.Text = ""
-        dlg2.vbrTotal.MaxValue = 100
-        dlg2.vbrTotal.Unit = "%"
-        dlg2.vbrFile.ShowValue = False
-        ShowModal(dlg2, Me)
-        SetEnable(dlg2.btnCancel, CancelEnabled)
+        Dim downloadDialog As New dlgRestore()
+        downloadDialog.Text = DialogTitle
+        downloadDialog.Left = Left + (Width - downloadDialog.Width) / 2
+        downloadDialog.Top = Top + (Height - downloadDialog.Height) / 2
+        downloadDialog.lblTitle.Text = "Backing up " & Me.Text & " ..."
+        downloadDialog.lblFile.Text = ""
+        downloadDialog.vbrTotal.MaxValue = 100
+        downloadDialog.vbrTotal.Unit = "%"
+        downloadDialog.vbrFile.ShowValue = False
+        ShowModal(downloadDialog, Me)
+        SetEnable(downloadDialog.btnCancel, CancelEnabled)
 
         For i As Integer = 0 To ListCollection.Count - 1
             Dim item As FtpListItem = ListCollection(i)
@@ -199,8 +199,8 @@ Partial Public Class frmManager
                     Continue For
                 End If
 
-                SetValueBarValue(dlg2.vbrFile, 0)
-                SetText(dlg2.lblFile, item.FullName)
+                SetValueBarValue(downloadDialog.vbrFile, 0)
+                SetText(downloadDialog.lblFile, item.FullName)
                 Application.DoEvents()
                 While True
                     Try
@@ -210,7 +210,7 @@ Partial Public Class frmManager
                             Continue While
                         End If
                         EnableMenu()
-                        CloseForm(dlg2)
+                        CloseForm(downloadDialog)
                         SetCursor(Me, Cursors.Default)
                         sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                         Return False
@@ -218,7 +218,7 @@ Partial Public Class frmManager
                     ' Cancel is only checked once the current download has finished.
                     If CancelClickedOnRestoreDialog Then
                         EnableMenu()
-                        CloseForm(dlg2)
+                        CloseForm(downloadDialog)
                         SetCursor(Me, Cursors.Default)
                         sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                         Return False
@@ -232,9 +232,9 @@ Partial Public Class frmManager
                         ' capped at 100, and doesn't reflect real progress.
                         Do
                             Application.DoEvents()
-                            If dlg2.vbrFile.Value < 100 Then dlg2.vbrFile.Value += 1
+                            If downloadDialog.vbrFile.Value < 100 Then downloadDialog.vbrFile.Value += 1
                         Loop While Not sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete
-                        SetValueBarValue(dlg2.vbrFile, 100)
+                        SetValueBarValue(downloadDialog.vbrFile, 100)
                         Application.DoEvents()
 
                         If sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
@@ -242,7 +242,7 @@ Partial Public Class frmManager
                                 Continue While
                             Else
                                 EnableMenu()
-                                CloseForm(dlg2)
+                                CloseForm(downloadDialog)
                                 SetCursor(Me, Cursors.Default)
                                 sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                                 Return False
@@ -269,7 +269,7 @@ Partial Public Class frmManager
                     End If
                     If CMessageBox.Show("MD5SUM of '" & item.FullName & "' file does not match the downloaded copy", _ParentMainframe.GraphProperties.Label, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Retry Then
                         EnableMenu()
-                        CloseForm(dlg2)
+                        CloseForm(downloadDialog)
                         SetCursor(Me, Cursors.Default)
                         sender.AssociatedFrame.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
                         Return False
@@ -278,7 +278,7 @@ Partial Public Class frmManager
 
                 ' Skipped entries and folders still count toward the total. Entry i = 0 of 3 gives
                 ' CInt(33.3) = 33.
-                SetValueBarValue(dlg2.vbrTotal, CInt((i + 1) / ListCollection.Count * 100))
+                SetValueBarValue(downloadDialog.vbrTotal, CInt((i + 1) / ListCollection.Count * 100))
                 Wait(25)
             End If
         Next
@@ -291,7 +291,7 @@ Partial Public Class frmManager
         File.WriteAllLines(GetAppDataFolder() & "\tmp\" & sender.AssociatedFrame.IpAddress & "\Permissions.txt", FilesPermissions.ToArray())
 
         EnableMenu()
-        CloseForm(dlg2)
+        CloseForm(downloadDialog)
         Return True
     End Function
 

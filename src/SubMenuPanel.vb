@@ -678,7 +678,7 @@ SkipItem:
             For Each item As SubMenuPanelItem In MenuItems
                 If Not item.Hidden Then
                     ' Set Item Location
-                    item.Location = New Point(x - SK, 4 + (RowHeight * y))
+                    item.Location = New Point(x - SK, VerBlankBorder + (RowHeight * y))
 
                     ' Set item labelwidth
                     item.SetWidth(ColumnLabelWidth(column))

@@ -45,8 +45,7 @@ Partial Public Class frmManager
     Private Sub ShowSlotPanels()
         ' Invoke marshals the call onto the UI thread and waits for it to finish before returning.
         If Me.InvokeRequired Then
-            Dim d As New ShowSlotPanelsCallback(AddressOf ShowSlotPanels)
-            Me.Invoke(d)
+            Me.Invoke(New ShowSlotPanelsCallback(AddressOf ShowSlotPanels))
             Exit Sub
         End If
         If Not (_SlotPanels(0) Is Nothing) Then

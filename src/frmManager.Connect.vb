@@ -140,7 +140,7 @@ ConnectMfr2:
                 End If
             End If
         Else
-            CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New Net.NetworkCredential(Username, Password)
+            _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential(Username, Password)
             Try
                 _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Connect()
             Catch ex As Exception
@@ -161,7 +161,7 @@ ConnectMfr2:
             If Password <> Mfr2SyremexPassword Then
                 _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Disconnect()
 ConnectMfr2Syremex:
-                CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).Credentials = New Net.NetworkCredential("root", Mfr2SyremexPassword)
+                _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Credentials = New Net.NetworkCredential("root", Mfr2SyremexPassword)
                 Try
                     _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.Connect()
                 Catch ex As Exception
@@ -227,8 +227,8 @@ ConnectMfr2Syremex:
             SetVisible(lblSnmpPort, False)
         Else
             SetText(lblFtpControlPort, "FTP: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.ControlPort)
-            SetVisible(lblFtpDataPort, CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort)
-            SetText(lblFtpDataPort, "FTP D: " & CType(_ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession, FtpClient).DataPort)
+            SetVisible(lblFtpDataPort, _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
+            SetText(lblFtpDataPort, "FTP D: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.FTP.PrimarySession.DataPort)
             SetText(lblSnmpPort, "SNMP: " & _ParentMainframe.AssociatedFrame.Mfr2Compatibility.SNMP.Port)
         End If
 
@@ -483,8 +483,7 @@ Conclude:
             SetToolStripButtonVisible(tsbNTPServerSetup, False)
             SetToolStripButtonVisible(tsbSlotClearingTool, False)
         ElseIf Not _ParentMainframe.AssociatedFrame.UseEmp AndAlso Not _ParentMainframe.AssociatedFrame.MainBoard.Variables("Sw Rev") Is Nothing Then
-            Dim swRev As FirmwareRevision = _ParentMainframe.AssociatedFrame.SwRev
-            SetToolStripButtonVisible(tsbNTPServerSetup, swRev.IsGreaterOrEqualsTo("1.83"))
+            SetToolStripButtonVisible(tsbNTPServerSetup, _ParentMainframe.AssociatedFrame.SwRev.IsGreaterOrEqualsTo("1.83"))
             SetToolStripButtonVisible(tsbSlotClearingTool, _ParentMainframe.AssociatedFrame.IsAlarmListFeaturePresent)
         ElseIf _ParentMainframe.AssociatedFrame.UseEmp Then
             SetToolStripButtonVisible(tsbSlotClearingTool, False)

@@ -318,7 +318,7 @@ Public Class MatrixManagerPanel
                 FpgaRevs.Add(New MyClasses.FirmwareRevision(x1 & "." & y1))
 
                 Dim sl As New Slot
-                sl.br = CType(i, Board.BoardLocation)
+                sl.SlotNumber = CType(i, Board.BoardLocation)
                 If Slots.Count = 0 Then
                     sl.TopPanelPartVisible = False
                 End If
@@ -658,7 +658,7 @@ Public Class MatrixManagerPanel
         Dim hrefs As Integer
         For i As Integer = 0 To Slots.Count - 1
             hrefs += Slots(i).Height
-            If Slots(i).br > s.br Then
+            If Slots(i).SlotNumber > s.SlotNumber Then
                 Slots(i).Top = Slots(i - 1).Bottom
 
             End If
@@ -676,7 +676,7 @@ Public Class MatrixManagerPanel
     ''' <param name="sender"></param>
     ''' <remarks></remarks>
     Private Sub Slot_ManualRefChanged(ByVal sender As Slot)
-        ManualRefs(sender.br) = True
+        ManualRefs(sender.SlotNumber) = True
     End Sub
 
 #End Region
@@ -1229,11 +1229,11 @@ Public Class MatrixManagerPanel
                                 Dim dataPinIn As String = inp.Properties.DataPins(j)
                                 Dim dataPinOut As String = Slots.Item(s).Outputs(o).Properties.DataPins(j)
                                 i3 = System.Array.IndexOf(ms, s1 & dataPinIn)
-                                ms.SetValue((s1 & dataPinIn & " S" & Slots.Item(s).br.ToString & dataPinOut), i3)
+                                ms.SetValue((s1 & dataPinIn & " S" & Slots.Item(s).SlotNumber.ToString & dataPinOut), i3)
                             Next
                             If Not inp.Properties.ClockPin Is Nothing Then
                                 i3 = System.Array.IndexOf(ms, s1 & inp.Properties.ClockPin)
-                                ms.SetValue((s1 & inp.Properties.ClockPin & " S" & Slots.Item(s).br.ToString & Slots.Item(s).Outputs(o).Properties.ClockPin), i3)
+                                ms.SetValue((s1 & inp.Properties.ClockPin & " S" & Slots.Item(s).SlotNumber.ToString & Slots.Item(s).Outputs(o).Properties.ClockPin), i3)
                             End If
 
 
@@ -1242,13 +1242,13 @@ Public Class MatrixManagerPanel
                 End Select
             Next
             If Slots.Item(s).Ref = Slot.RefValue.Yes Then
-                s1 = "S" & CStr(Slots.Item(s).br) & "RF"
+                s1 = "S" & CStr(Slots.Item(s).SlotNumber) & "RF"
                 i3 = System.Array.IndexOf(ms, s1)
                 ms.SetValue(s1 & " F10M", i3)
             End If
 
             If Not Slots.Item(s).Clk Is Nothing Then
-                s1 = "S" & CStr(Slots.Item(s).br) & "CK"
+                s1 = "S" & CStr(Slots.Item(s).SlotNumber) & "CK"
                 i3 = System.Array.IndexOf(ms, s1)
                 If i3 <> -1 Then ms.SetValue(s1 & " " & Slots.Item(s).Clk, i3)
             End If

@@ -10,7 +10,7 @@ Public Class Slot
         End Get
     End Property
 
-    Public Property br As Integer
+    Public Property SlotNumber As Integer
         Get
             Return lblSlot.Text.Substring(5)
         End Get
@@ -21,7 +21,7 @@ Public Class Slot
     ''' <summary>The slot number, as the routing file names it (BuildMatrix reads it through a port's ParentSlot).</summary>
     Public ReadOnly Property Slot As Integer
         Get
-            Return br
+            Return SlotNumber
         End Get
     End Property
     Private lRef As RefValue

@@ -21,12 +21,12 @@ Public Class SlotCollection
     End Sub
 
     ''' <summary>
-    ''' Scans the whole list and returns the first item whose br equals Slot, or Nothing if none
+    ''' Scans the whole list and returns the first item whose SlotNumber equals Slot, or Nothing if none
     ''' match.
     ''' </summary>
     Public Function GetItemBySlot(ByVal Slot As Integer) As Slot
         For Each item As Slot In InnerList
-            If item.br = Slot Then
+            If item.SlotNumber = Slot Then
                 Return item
             End If
         Next

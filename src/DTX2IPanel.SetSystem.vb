@@ -112,7 +112,7 @@ Partial Public Class DTX2IPanel
                     Dim var As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(inputPort.PortName)
                     If var IsNot Nothing Then
                         ' The cast throws if the variable is not a TextFileVariable.
-                        Dim allowedValues As String() = CType(var, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                        Dim allowedValues As String() = var.DiscreteProperties.ValuesList
 
                         For Each allowedValue In allowedValues
                             inputPort.ConnectableInputs.Add(allowedValue)
@@ -139,8 +139,8 @@ Partial Public Class DTX2IPanel
                     ' is repainted further down.
                     Dim portVar As MyClasses.Mainframe.Board.MenuVariable = Board.Variables(inputPort.PortName)
                     If portVar IsNot Nothing Then
-                        If inputPort.ConnectionFrom <> CType(portVar, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then somethingChanged = True
-                        inputPort.ConnectionFrom = CType(portVar, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                        If inputPort.ConnectionFrom <> portVar.CurrentValue.Trim Then somethingChanged = True
+                        inputPort.ConnectionFrom = portVar.CurrentValue.Trim
                     End If
 
                     If inputPort.PortName.Contains("Int") Then
@@ -230,7 +230,7 @@ Partial Public Class DTX2IPanel
             End If
 
             ' ************  IOP Style  **********
-            If CType(Board.Variables("Format"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "TS" Then
+            If Board.Variables("Format").CurrentValue.Trim = "TS" Then
                 BtsArrow.Visible = False
                 BtsLine.Visible = False
                 pnlAroundLayers.Visible = False
@@ -268,7 +268,7 @@ Partial Public Class DTX2IPanel
             ' *********************************
 
             ' ************** MFN -SFN ******************
-            If CType(Board.Variables("SFN En"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+            If Board.Variables("SFN En").CurrentValue.Trim = "En" Then
                 pnlSfnMode.Text = "SFN"
             Else
                 pnlSfnMode.Text = "MFN"
@@ -279,7 +279,7 @@ Partial Public Class DTX2IPanel
 
             Me.SetStateLabels(Board)
 
-            Dim temp As String = CType(Board.Variables("Board Temp"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim temp As String = Board.Variables("Board Temp").CurrentValue.Trim
             ' A value containing "--" is shown unchanged, with no unit.
             If temp.Contains("--") Then
                 ' Five leading spaces keep the text aligned with the parsed branch.
@@ -292,16 +292,16 @@ Partial Public Class DTX2IPanel
                 Single.TryParse(temp, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), t)
                 lblBoardTemp.Text = StrDup(5, " ") + Format(t, "0.0") & " °C"
             End If
-            Dim value As String = CType(Board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim value As String = Board.Variables("DSP").CurrentValue.Trim
             lblDSP.Text = value
 
-            value = CType(Board.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            value = Board.Variables("FPGA").CurrentValue.Trim
             lblFPGA.Text = value
 
-            value = CType(Board.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            value = Board.Variables("CPLD").CurrentValue.Trim
             lblCPLD.Text = value
 
-            value = CType(Board.Variables("RamDisk"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            value = Board.Variables("RamDisk").CurrentValue.Trim
             lblRamDisk.Text = value
         End If
 

@@ -18,7 +18,7 @@ Partial Public Class DTX2TPanel
                     Dim portIn As InputPort = Me.GetInputPortByPortName(Me.InputPortNames(k))
                     Dim vr = bd.Variables(portIn.PortName)
                     If vr IsNot Nothing Then
-                        For Each val As String In CType(vr, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                        For Each val As String In vr.DiscreteProperties.ValuesList
                             portIn.ConnectableInputs.Add(val)
                         Next
                     End If
@@ -43,10 +43,10 @@ Partial Public Class DTX2TPanel
                 If inputPort IsNot Nothing AndAlso bd.Variables(inputPort.PortName) IsNot Nothing Then
                     ' Flags that the board's value differs from what the panel last showed, so the
                     ' drawn lines need redrawing.
-                    If inputPort.ConnectionFrom <> CType(bd.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
+                    If inputPort.ConnectionFrom <> bd.Variables(inputPort.PortName).CurrentValue.Trim Then
                         somethingChanged = True
                     End If
-                    inputPort.ConnectionFrom = CType(bd.Variables(inputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                    inputPort.ConnectionFrom = bd.Variables(inputPort.PortName).CurrentValue.Trim
 
                     If inputPort.PortName.Contains("Int") Then
                         ' Skips the first six characters of the input name and keeps the rest as
@@ -129,14 +129,14 @@ Partial Public Class DTX2TPanel
             Me.SetStateLabels(bd)
 
             ' Only "Dis" greys the panel out; any other value shows it yellow.
-            If CType(bd.Variables("PF SL1"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+            If bd.Variables("PF SL1").CurrentValue.Trim = "Dis" Then
                 Me.pnlSL1.BackColor = Color.Gainsboro
                 Me.pnlSL1.BackColor2 = Color.DarkGray
             Else
                 Me.pnlSL1.BackColor = Color.Yellow
                 Me.pnlSL1.BackColor2 = Color.YellowGreen
             End If
-            If CType(bd.Variables("PF SL2"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+            If bd.Variables("PF SL2").CurrentValue.Trim = "Dis" Then
                 Me.pnlSL2.BackColor = Color.Gainsboro
                 Me.pnlSL2.BackColor2 = Color.DarkGray
             Else
@@ -145,13 +145,13 @@ Partial Public Class DTX2TPanel
             End If
 
             ' Only "En" means SFN; every other value, empty included, shows MFN.
-            If CType(bd.Variables("SFN"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+            If bd.Variables("SFN").CurrentValue.Trim = "En" Then
                 Me.pnlSfnMode.Text = "SFN"
             Else
                 Me.pnlSfnMode.Text = "MFN"
             End If
 
-            Dim ts As String = CType(bd.Variables("Board Temp"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim ts As String = bd.Variables("Board Temp").CurrentValue.Trim
             ' A reading containing "--" is shown as it stands.
             If ts.Contains("--") Then
                 Me.lblBoardTemp.Text = StrDup(5, " ") & ts
@@ -163,16 +163,16 @@ Partial Public Class DTX2TPanel
                 Me.lblBoardTemp.Text = StrDup(5, " ") & Format(f, "0.0") & " °C"
             End If
 
-            ts = CType(bd.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            ts = bd.Variables("DSP").CurrentValue.Trim
             Me.lblDSP.Text = ts
 
-            ts = CType(bd.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            ts = bd.Variables("FPGA").CurrentValue.Trim
             Me.lblFPGA.Text = ts
 
-            ts = CType(bd.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            ts = bd.Variables("CPLD").CurrentValue.Trim
             Me.lblCPLD.Text = ts
 
-            ts = CType(bd.Variables("RamDisk"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            ts = bd.Variables("RamDisk").CurrentValue.Trim
             Me.lblRamDisk.Text = ts
 
         End If

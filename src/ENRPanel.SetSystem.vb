@@ -112,7 +112,7 @@ Partial Public Class ENRPanel
             For i As Integer = 0 To InputPorts.Length - 1
                 Dim variable = b.Variables(InputPorts(i).PortName)
                 If variable IsNot Nothing Then
-                    For Each possValue As String In CType(variable, TextFileVariable).DiscreteProperties.ValuesList
+                    For Each possValue As String In variable.DiscreteProperties.ValuesList
                         InputPorts(i).ConnectableInputs.Add(possValue)
                     Next
                 End If
@@ -123,7 +123,7 @@ Partial Public Class ENRPanel
         '------------------------------ ENCODER 1 ------------------------------
         '------------------------------ VIDEO 1 ------------------------------
 
-        CurrentVar = CType(b.Variables("Video 1 In"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Video 1 In").CurrentValue.Trim
 
         ' A value matching no case leaves the previous radio selection unchanged.
         Select Case CurrentVar
@@ -141,7 +141,7 @@ Partial Public Class ENRPanel
 
         '------------------------------ AUDIO 1 ------------------------------
 
-        CurrentVar = CType(b.Variables("Audio 1 In"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Audio 1 In").CurrentValue.Trim
         ' Any real source turns the mute button back on. Its Tag, "On" or "Mute", records the
         ' state, and the image is swapped only when the state changes.
         Select Case CurrentVar
@@ -193,13 +193,13 @@ Partial Public Class ENRPanel
         ' "Mute" and unknown values disable it.
         pnlSdi1.Enabled = CurrentVar = "SDI"
 
-        CurrentVar = CType(b.Variables("Audio 1 Grp"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Audio 1 Grp").CurrentValue.Trim
         ' Strips the prefix for display, e.g. "GROUP1" shows as "1".
         slblAudio1Grp.Text = CurrentVar.Replace("GROUP", "")
 
         '--------------------------------------------------------------------------------------
         'LEVELS 
-        CurrentVar = CType(b.Variables("Audio 1 Lev L"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Audio 1 Lev L").CurrentValue.Trim
         ' A value containing "--" means no reading, and the meter and its label are hidden.
         ' Otherwise the value must have the form "<number> <unit>", e.g. "-12.5 dB" gives
         ' Value -12.5 and Unit "dB".
@@ -217,7 +217,7 @@ Partial Public Class ENRPanel
             vbrAudio1LevL.Visible = True
         End If
 
-        CurrentVar = CType(b.Variables("Audio 1 Lev R"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Audio 1 Lev R").CurrentValue.Trim
         If CurrentVar.Contains("--") Then
             lblRightLevel1.Visible = False
             vbrAudio1LevR.Visible = False
@@ -233,7 +233,7 @@ Partial Public Class ENRPanel
 
         '--------------------------------------------------------------------------------------
         'ENABLES 
-        CurrentVar = CType(b.Variables("Video 1"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Video 1").CurrentValue.Trim
         ' Only "Enabled" shows the plain icon. Any other text, including "--" or an empty
         ' value, shows the crossed icon.
         Select Case CurrentVar
@@ -249,7 +249,7 @@ Partial Public Class ENRPanel
                 End If
         End Select
 
-        CurrentVar = CType(b.Variables("Audio 1"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Audio 1").CurrentValue.Trim
         Select Case CurrentVar
             Case "Enabled"
                 If sbnAudio1Enable.Tag = "Disabled" Then
@@ -270,7 +270,7 @@ Partial Public Class ENRPanel
         If Not b.BoardName.Contains("ENR/1") Then
             '------------------------------ VIDEO 2 ------------------------------
 
-            CurrentVar = CType(b.Variables("Video 2 In"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Video 2 In").CurrentValue.Trim
 
             ' Reached only when the board name lacks "ENR/1", so the encoder 2 variables are
             ' never read on ENR/1 boards.
@@ -289,7 +289,7 @@ Partial Public Class ENRPanel
 
             '------------------------------ AUDIO 2 ------------------------------
 
-            CurrentVar = CType(b.Variables("Audio 2 In"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Audio 2 In").CurrentValue.Trim
             Select Case CurrentVar
                 Case "SDI"
                     rdbSdiEnc2.Checked = True
@@ -338,7 +338,7 @@ Partial Public Class ENRPanel
 
             '--------------------------------------------------------------------------------------
             'LEVELS 
-            CurrentVar = CType(b.Variables("Audio 2 Lev L"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Audio 2 Lev L").CurrentValue.Trim
             If CurrentVar.Contains("--") Then
                 lblLeftLevel2.Visible = False
                 vbrAudio2LevL.Visible = False
@@ -351,7 +351,7 @@ Partial Public Class ENRPanel
                 vbrAudio2LevL.Visible = True
             End If
 
-            CurrentVar = CType(b.Variables("Audio 2 Lev R"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Audio 2 Lev R").CurrentValue.Trim
             If CurrentVar.Contains("--") Then
                 lblRightLevel2.Visible = False
                 vbrAudio2LevR.Visible = False
@@ -363,14 +363,14 @@ Partial Public Class ENRPanel
                 vbrAudio2LevR.Visible = True
             End If
 
-            CurrentVar = CType(b.Variables("Audio 2 Grp"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Audio 2 Grp").CurrentValue.Trim
             slblAudio2Grp.Text = CurrentVar.Replace("GROUP", "")
 
             '--------------------------------------------------------------------------------------
 
             '--------------------------------------------------------------------------------------
             'ENABLES 
-            CurrentVar = CType(b.Variables("Video 2"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Video 2").CurrentValue.Trim
             Select Case CurrentVar
                 Case "Enabled"
                     If sbnVideo2Enable.Tag = "Disabled" Then
@@ -384,7 +384,7 @@ Partial Public Class ENRPanel
                     End If
             End Select
 
-            CurrentVar = CType(b.Variables("Audio 2"), TextFileVariable).CurrentValue.Trim
+            CurrentVar = b.Variables("Audio 2").CurrentValue.Trim
             Select Case CurrentVar
                 Case "Enabled"
                     If sbnAudio2Enable.Tag = "Disabled" Then
@@ -408,7 +408,7 @@ Partial Public Class ENRPanel
             For i As Integer = 0 To InputPorts.Length - 1
                 Dim variable = b.Variables(InputPorts(i).PortName)
                 If variable IsNot Nothing Then
-                    For Each possValue As String In CType(variable, TextFileVariable).DiscreteProperties.ValuesList
+                    For Each possValue As String In variable.DiscreteProperties.ValuesList
                         InputPorts(i).ConnectableInputs.Add(possValue)
                     Next
                 End If
@@ -435,10 +435,10 @@ Partial Public Class ENRPanel
 
             ' A changed source on any input port sets UpdateTree; the first refresh sets it
             ' for every port whose source is not empty.
-            If InputPorts(i).ConnectionFrom <> CType(b.Variables(Name), TextFileVariable).CurrentValue.Trim Then
+            If InputPorts(i).ConnectionFrom <> b.Variables(Name).CurrentValue.Trim Then
                 UpdateTree = True
             End If
-            InputPorts(i).ConnectionFrom = CType(b.Variables(Name), TextFileVariable).CurrentValue.Trim
+            InputPorts(i).ConnectionFrom = b.Variables(Name).CurrentValue.Trim
 
 
             For Each myOutputPort In OutputPorts
@@ -471,7 +471,7 @@ Partial Public Class ENRPanel
             trPanel.Visible = True
         End If
         '--------------------------------------------------------------------------------------
-        CurrentVar = CType(b.Variables("Board Temp"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("Board Temp").CurrentValue.Trim
         If CurrentVar.Contains("--") Then
             ' The five spaces are a left indent shared with the numeric case; "--" is shown as
             ' received.
@@ -483,13 +483,13 @@ Partial Public Class ENRPanel
             Single.TryParse(CurrentVar, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), Temp)
             lblBoardTemp.Text = StrDup(5, " ") & Format(Temp, "0.0") & " °C"
         End If
-        CurrentVar = CType(b.Variables("DSP"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("DSP").CurrentValue.Trim
         lblDSP.Text = CurrentVar
-        CurrentVar = CType(b.Variables("FPGA S6"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("FPGA S6").CurrentValue.Trim
         lblFpgaS6.Text = CurrentVar
-        CurrentVar = CType(b.Variables("FPGA V6"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("FPGA V6").CurrentValue.Trim
         lblFpgaV6.Text = CurrentVar
-        CurrentVar = CType(b.Variables("RamDisk"), TextFileVariable).CurrentValue.Trim
+        CurrentVar = b.Variables("RamDisk").CurrentValue.Trim
         lblRamDisk.Text = CurrentVar
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class GPS8Panel
         '---------------------------------------------------------------
         ' Various status labels
         '---------------------------------------------------------------
-        TempStr = CType(board.Variables("Board Temp"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempStr = board.Variables("Board Temp").CurrentValue.Trim
         ' A value containing "--" means there is no reading, and it is shown as text. Otherwise it
         ' is parsed with en-US rules so "." is the decimal separator, e.g. "41.27" shows as "
         ' 41.3 °C". If parsing fails, temp is 0 and the label shows "0.0 °C".
@@ -39,19 +39,19 @@ Partial Public Class GPS8Panel
             lblBoardTemp.Text = StrDup(5, " ") & Format(temp, "0.0") & " °C"
         End If
 
-        str = CType(board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        str = board.Variables("DSP").CurrentValue.Trim
         lblDSP.Text = str
 
-        str = CType(board.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        str = board.Variables("FPGA").CurrentValue.Trim
         lblFPGA.Text = str
 
-        str = CType(board.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        str = board.Variables("CPLD").CurrentValue.Trim
         lblCPLD.Text = str
 
-        str = CType(board.Variables("RamDisk"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        str = board.Variables("RamDisk").CurrentValue.Trim
         lblRamDisk.Text = str
 
-        str = CType(board.Variables("HW"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        str = board.Variables("HW").CurrentValue.Trim
         lblHW.Text = str
 
         '---------------------------------------------------------------
@@ -62,11 +62,11 @@ Partial Public Class GPS8Panel
 
         ' In Auto mode the active source is inferred from the alarm states, where a trailing "!"
         ' marks an alarm. GPS wins if it is clear, then Ext, otherwise "None".
-        If CType(board.Variables(RefInputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Auto" Then
+        If board.Variables(RefInputPort.PortName).CurrentValue.Trim = "Auto" Then
 
             ' Determine which input port the board is reflecting
             ' -----------------------------------------------------------
-            If Not CType(board.Variables("GPS State"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim.EndsWith("!") Then
+            If Not board.Variables("GPS State").CurrentValue.Trim.EndsWith("!") Then
                 GpsOutputPort.PortColored = True
                 GpsOutputPort.Connected = True
                 ExtOutputPort.PortColored = False
@@ -78,7 +78,7 @@ Partial Public Class GPS8Panel
                     RouterStateModified = True
                 End If
                 RefInputPort.ConnectionFrom = "GPS"
-            ElseIf Not CType(board.Variables("Ext State"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim.EndsWith("!") Then
+            ElseIf Not board.Variables("Ext State").CurrentValue.Trim.EndsWith("!") Then
                 GpsOutputPort.PortColored = False
                 GpsOutputPort.Connected = False
                 ExtOutputPort.PortColored = True
@@ -105,10 +105,10 @@ Partial Public Class GPS8Panel
         Else
             ' In fixed mode the ref variable's value is used directly as the source name. An
             ' output port is lit only when its PortName equals that value exactly.
-            If RefInputPort.ConnectionFrom <> CType(board.Variables(RefInputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
+            If RefInputPort.ConnectionFrom <> board.Variables(RefInputPort.PortName).CurrentValue.Trim Then
                 RouterStateModified = True
             End If
-            RefInputPort.ConnectionFrom = CType(board.Variables(RefInputPort.PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            RefInputPort.ConnectionFrom = board.Variables(RefInputPort.PortName).CurrentValue.Trim
 
             Dim OutputPort As OutputPort
             For Each PortName As String In OutputPortNames
@@ -129,12 +129,12 @@ Partial Public Class GPS8Panel
         '---------------------------------------------------------------
         ' Various status labels
         '---------------------------------------------------------------
-        LinearGaugeControl1.Value = Double.Parse(CType(board.Variables("VCXO"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        LinearGaugeControl1.Value = Double.Parse(board.Variables("VCXO").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
 
         ' Eight 10 MHz outputs are found by name, pct10MHz1 to pct10MHz8. A trailing "!" shows
         ' red, exactly "Ok" shows green, and anything else shows black.
         For i As Integer = 1 To 8
-            str = CType(board.Variables("State " & i), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            str = board.Variables("State " & i).CurrentValue.Trim
             With DirectCast(GetControlByName("pct10MHz" & i), PictureBox)
                 If str.EndsWith("!") Then
                     .Image = My.Resources.red11
@@ -156,7 +156,7 @@ Partial Public Class GPS8Panel
         ' slot.
         For Each c As Char In "ABCDEFGHIJKLMNO".ToCharArray
             vsl = DirectCast(GetControlByName("vslSat" & c), ValueStateLabel)
-            str = CType(board.Variables("Info Sat " & c), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            str = board.Variables("Info Sat " & c).CurrentValue.Trim
             InfoSplit = str.Split(","c)
             ' Expected format is "id,elevation,azimuth,power". "---", an empty id or a single
             ' field hides the slot. Any other field count besides 4 leaves the label and slot as
@@ -209,11 +209,11 @@ Partial Public Class GPS8Panel
         If board.BoardName.Contains("ATD") Then
             mv = board.Variables("Local Lat NS")
             If mv IsNot Nothing Then
-                StateLabel1.Text &= " " & CType(mv, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                StateLabel1.Text &= " " & mv.CurrentValue.Trim
             End If
             mv = board.Variables("Local Long WE")
             If mv IsNot Nothing Then
-                StateLabel2.Text &= " " & CType(mv, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                StateLabel2.Text &= " " & mv.CurrentValue.Trim
             End If
         End If
 
@@ -221,7 +221,7 @@ Partial Public Class GPS8Panel
         ' when the reference state label is red, and green when it is not. All eight use the same
         ' image.
         Dim GpsIndicator As Image
-        If CType(board.Variables("Out Impedance"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "High Z" Then
+        If board.Variables("Out Impedance").CurrentValue.Trim = "High Z" Then
             GpsIndicator = My.Resources.black11
         Else
 
@@ -270,7 +270,7 @@ Partial Public Class GPS8Panel
     ''' including "None".
     ''' </summary>
     Private Sub sbtAuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtAuto.Click
-        If (CType(board.Variables("Ref"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Auto") Then
+        If (board.Variables("Ref").CurrentValue.Trim <> "Auto") Then
             Me.Cursor = Cursors.WaitCursor
             Try
                 board.Variables("Ref").Set("Auto", False)

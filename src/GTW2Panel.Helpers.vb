@@ -134,7 +134,7 @@ Partial Public Class GTW2Panel
 				If v Is Nothing Then Continue For ' Variable not Present in this Breakout
 				' The rate comes from the companion variable named with "PLP Rate" in place of "In
 				' State". En-US parsing makes "1.5" read as one and a half on any machine culture.
-				Dim PLPRate As Double = Double.Parse(CType(Board.Variables(sl.VarName.Replace("In State", "PLP Rate")), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+				Dim PLPRate As Double = Double.Parse(Board.Variables(sl.VarName.Replace("In State", "PLP Rate")).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
 				sl.SetState(v, PLPRate)
 			End If
 		Next

@@ -63,7 +63,7 @@ Partial Public Class GTW2Panel
         ' through it.
         If Not ParentSlotPanel.ParentManager.IsDisposed Then
             Dim Gtw22Board As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-            Dim buffer As String = CType(Gtw22Board.Variables("Board Temp"), TextFile.TextFileVariable).CurrentValue.Trim
+            Dim buffer As String = Gtw22Board.Variables("Board Temp").CurrentValue.Trim
             ' A reading containing "--" is shown as it stands instead of being parsed.
             If buffer.Contains("--") Then
                 lblBoardTemp.Text = StrDup(5, " ") + buffer
@@ -76,18 +76,18 @@ Partial Public Class GTW2Panel
                 lblBoardTemp.Text = StrDup(5, " ") + Format(tempFloat, "0.0") + " °C"
             End If
 
-            buffer = CType(Gtw22Board.Variables("DSP"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("DSP").CurrentValue.Trim
             lblDSP.Text = buffer
             Dim DSPRevision As New FirmwareRevision(buffer)
-            buffer = CType(Gtw22Board.Variables("FPGA"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("FPGA").CurrentValue.Trim
             lblFPGA.Text = buffer
-            buffer = CType(Gtw22Board.Variables("CPLD"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("CPLD").CurrentValue.Trim
             lblCPLD.Text = buffer
-            buffer = CType(Gtw22Board.Variables("RamDisk"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("RamDisk").CurrentValue.Trim
             lblRamDisk.Text = buffer
-            buffer = CType(Gtw22Board.Variables("T2"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("T2").CurrentValue.Trim
             lblT2.Text = buffer
-            buffer = CType(Gtw22Board.Variables("HW"), TextFile.TextFileVariable).CurrentValue.Trim
+            buffer = Gtw22Board.Variables("HW").CurrentValue.Trim
             lblHW.Text = buffer
 
             ' Connectable inputs come from the discrete value list of the board variable named
@@ -97,7 +97,7 @@ Partial Public Class GTW2Panel
                     Dim port As InputPort = GetInputPortByPortName(InputPortNames(i))
                     Dim vr As Board.MenuVariable = Gtw22Board.Variables(port.PortName)
                     If vr IsNot Nothing Then
-                        For Each connItem As String In CType(vr, TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                        For Each connItem As String In vr.DiscreteProperties.ValuesList
                             port.ConnectableInputs.Add(connItem)
                         Next
                     End If
@@ -111,10 +111,10 @@ Partial Public Class GTW2Panel
                     ' Each refresh replaces the shown source with the board's current value. Any
                     ' difference raises the flag that forces the router lines to be redrawn
                     ' further down.
-                    If inputPort.ConnectionFrom <> CType(Gtw22Board.Variables(inputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim Then
+                    If inputPort.ConnectionFrom <> Gtw22Board.Variables(inputPort.PortName).CurrentValue.Trim Then
                         connectionChangedFlag = True
                     End If
-                    inputPort.ConnectionFrom = CType(Gtw22Board.Variables(inputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim
+                    inputPort.ConnectionFrom = Gtw22Board.Variables(inputPort.PortName).CurrentValue.Trim
                     If inputPort.PortName.Contains("Int") Then
                         ' Substring(6) drops the six-character "Int Tx" or "Int Rx" prefix, so
                         ' "Int Tx2" gives "2". Internal port names must keep that prefix length
@@ -201,7 +201,7 @@ Partial Public Class GTW2Panel
 
             For i As Integer = 1 To 4
                 Dim currentInputPort As InputPortInterface = GetControlByName("Sfp" & i & "InputPortInterface")
-                Dim vcFound As String = CType(Gtw22Board.Variables(currentInputPort.InterfaceName + " DMA VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                Dim vcFound As String = Gtw22Board.Variables(currentInputPort.InterfaceName + " DMA VC").CurrentValue.Trim
                 ' "Dis" hides the VC tag. Any other value is shown with a "VC" prefix, for example
                 ' "3" gives "VC3". The board variable name is the interface name plus " DMA VC".
                 If vcFound = "Dis" Then
@@ -211,7 +211,7 @@ Partial Public Class GTW2Panel
                     currentInputPort.VCVisible = True
                 End If
                 Dim currentOutputPort As OutputPortInterface = GetControlByName("Sfp" & i & "OutputPortInterface")
-                vcFound = CType(Gtw22Board.Variables(currentOutputPort.InterfaceName + " DMA VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                vcFound = Gtw22Board.Variables(currentOutputPort.InterfaceName + " DMA VC").CurrentValue.Trim
                 If vcFound = "Dis" Then
                     currentOutputPort.VCVisible = False
                 Else
@@ -221,7 +221,7 @@ Partial Public Class GTW2Panel
             Next
             For i As Integer = 1 To 3
                 Dim currentInputPort As InputPortInterface = GetControlByName("Int" & i & "InputPortInterface")
-                Dim vcFound As String = CType(Gtw22Board.Variables(currentInputPort.InterfaceName + " DMA VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                Dim vcFound As String = Gtw22Board.Variables(currentInputPort.InterfaceName + " DMA VC").CurrentValue.Trim
                 If vcFound = "Dis" Then
                     currentInputPort.VCVisible = False
                 Else
@@ -229,7 +229,7 @@ Partial Public Class GTW2Panel
                     currentInputPort.VCVisible = True
                 End If
                 Dim currentOutputPort As OutputPortInterface = GetControlByName("Int" & i & "OutputPortInterface")
-                vcFound = CType(Gtw22Board.Variables(currentOutputPort.InterfaceName + " DMA VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                vcFound = Gtw22Board.Variables(currentOutputPort.InterfaceName + " DMA VC").CurrentValue.Trim
                 If vcFound = "Dis" Then
                     currentOutputPort.VCVisible = False
                 Else
@@ -250,14 +250,14 @@ Partial Public Class GTW2Panel
             ' pnlBasePlp1Vc..pnlBasePlp6Vc and pnlLitePlp1Vc..pnlLitePlp6Vc are found by name and
             ' must exist.
             For i As Integer = 1 To 6
-                basePlpVcFound = CType(Gtw22Board.Variables("BASE DMA " & i & " VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                basePlpVcFound = Gtw22Board.Variables("BASE DMA " & i & " VC").CurrentValue.Trim
                 If basePlpVcFound = "Dis" Then
                     GetControlByName("pnlBasePlp" & i & "Vc").Visible = False
                 Else
                     GetControlByName("pnlBasePlp" & i & "Vc").Text = "VC" + basePlpVcFound
                     GetControlByName("pnlBasePlp" & i & "Vc").Visible = True
                 End If
-                Dim litePlpVcFound As String = CType(Gtw22Board.Variables("LITE DMA " & i & " VC"), TextFile.TextFileVariable).CurrentValue.Trim
+                Dim litePlpVcFound As String = Gtw22Board.Variables("LITE DMA " & i & " VC").CurrentValue.Trim
                 If litePlpVcFound = "Dis" Then
                     GetControlByName("pnlLitePlp" & i & "Vc").Visible = False
                 Else
@@ -268,22 +268,22 @@ Partial Public Class GTW2Panel
 
             ' PAT, PMT and PCR are only highlighted while SI is "En". Otherwise all three are
             ' grey, whatever their own values.
-            If CType(Gtw22Board.Variables("SI"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
-                If CType(Gtw22Board.Variables("PAT"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+            If Gtw22Board.Variables("SI").CurrentValue.Trim = "En" Then
+                If Gtw22Board.Variables("PAT").CurrentValue.Trim = "En" Then
                     pnlPAT.BackColor = Color.Yellow
                     pnlPAT.BackColor2 = Color.YellowGreen
                 Else
                     pnlPAT.BackColor = Color.Gainsboro
                     pnlPAT.BackColor2 = Color.DarkGray
                 End If
-                If CType(Gtw22Board.Variables("PMT"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+                If Gtw22Board.Variables("PMT").CurrentValue.Trim = "En" Then
                     pnlPMT.BackColor = Color.Yellow
                     pnlPMT.BackColor2 = Color.YellowGreen
                 Else
                     pnlPMT.BackColor = Color.Gainsboro
                     pnlPMT.BackColor2 = Color.DarkGray
                 End If
-                If CType(Gtw22Board.Variables("PCR"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+                If Gtw22Board.Variables("PCR").CurrentValue.Trim = "En" Then
                     pnlPCR.BackColor = Color.Yellow
                     pnlPCR.BackColor2 = Color.YellowGreen
                 Else
@@ -303,7 +303,7 @@ Partial Public Class GTW2Panel
             pnlPMT.Invalidate()
             pnlPCR.Invalidate()
 
-            If CType(Gtw22Board.Variables("SFN En"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+            If Gtw22Board.Variables("SFN En").CurrentValue.Trim = "En" Then
                 pnlSfnMode.Text = "SFN"
             Else
                 pnlSfnMode.Text = "MFN"
@@ -311,7 +311,7 @@ Partial Public Class GTW2Panel
 
             ' The BASE enable state drives the T2 settings panel and every StateLabel inside
             ' pnlBasePlp.
-            Dim baseState As Boolean = CType(Gtw22Board.Variables("BASE En"), TextFile.TextFileVariable).CurrentValue.Trim = "En"
+            Dim baseState As Boolean = Gtw22Board.Variables("BASE En").CurrentValue.Trim = "En"
             pnlTableOut.T2SettingsPanel1.BaseEnabled = baseState
             For Each basePlpControl As Control In pnlBasePlp.Controls
                 If TypeOf basePlpControl Is StateLabel Then
@@ -328,7 +328,7 @@ Partial Public Class GTW2Panel
             pnlBaseIndicator.Invalidate()
 
             ' LITE follows the same rules as BASE, using its own variable and panel.
-            Dim liteState As Boolean = CType(Gtw22Board.Variables("LITE En"), TextFile.TextFileVariable).CurrentValue.Trim = "En"
+            Dim liteState As Boolean = Gtw22Board.Variables("LITE En").CurrentValue.Trim = "En"
             pnlTableOut.T2SettingsPanel1.LiteEnabled = liteState
             For Each litePlpControl As Control In pnlLitePlp.Controls
                 If TypeOf litePlpControl Is StateLabel Then

@@ -103,7 +103,7 @@ Public Class Gtw10Panel
             Dim dbl As Single
 
             'Board temp
-            temp = DirectCast(board.Variables("Board Temp"), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            temp = board.Variables("Board Temp").CurrentValue.Trim
             If temp.Contains("--") Then
                 ' The leading spaces leave room for the thermometer image drawn at the left of the
                 ' label. A value containing "--" has no reading and is shown unchanged.
@@ -125,7 +125,7 @@ Public Class Gtw10Panel
                     Dim ipPort As Unm4PanelIpPort = DirectCast(Me.GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If ipPort IsNot Nothing Then
                         ' A port is enabled only when the value is exactly "yes".
-                        ipPort.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "yes"
+                        ipPort.Enabled = variable.CurrentValue.Trim = "yes"
                     End If
                 End If
 
@@ -135,7 +135,7 @@ Public Class Gtw10Panel
                     Dim ipPort As Unm4PanelIpPort = DirectCast(Me.GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If ipPort IsNot Nothing Then
                         ' Output is shown active for any state other than "Disabled".
-                        ipPort.OutputActive = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                        ipPort.OutputActive = variable.CurrentValue.Trim <> "Disabled"
                     End If
                 End If
 
@@ -150,7 +150,7 @@ Public Class Gtw10Panel
                 If i < 9 AndAlso variable IsNot Nothing Then
                     Dim ipPort As Unm4PanelIpPort = DirectCast(Me.GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If ipPort IsNot Nothing Then
-                        ipPort.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "yes"
+                        ipPort.Enabled = variable.CurrentValue.Trim = "yes"
                     End If
                 End If
 
@@ -158,7 +158,7 @@ Public Class Gtw10Panel
                 If variable IsNot Nothing Then
                     Dim ipPort As Unm4PanelIpPort = DirectCast(Me.GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If ipPort IsNot Nothing Then
-                        ipPort.OutputActive = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                        ipPort.OutputActive = variable.CurrentValue.Trim <> "Disabled"
                     End If
                 End If
 
@@ -172,7 +172,7 @@ Public Class Gtw10Panel
                 If variable IsNot Nothing Then
                     Dim asiPort As Unm4PanelAsiPort = DirectCast(Me.GetControlByName("AsiPort" & i & "Rx"), Unm4PanelAsiPort)
                     If asiPort IsNot Nothing Then
-                        asiPort.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                        asiPort.Enabled = variable.CurrentValue.Trim <> "Disabled"
                     End If
                 End If
 
@@ -181,7 +181,7 @@ Public Class Gtw10Panel
                 If variable IsNot Nothing Then
                     Dim asiPort As Unm4PanelAsiPort = DirectCast(Me.GetControlByName("AsiPort" & i & "Tx"), Unm4PanelAsiPort)
                     If asiPort IsNot Nothing Then
-                        asiPort.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                        asiPort.Enabled = variable.CurrentValue.Trim <> "Disabled"
                     End If
                 End If
 
@@ -190,30 +190,30 @@ Public Class Gtw10Panel
 
             variable = board.Variables("R11 mode")
             If variable IsNot Nothing Then
-                Me.AsiPort11Rx.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                Me.AsiPort11Rx.Enabled = variable.CurrentValue.Trim <> "Disabled"
             End If
 
 
             variable = board.Variables("T11 mode")
             If variable IsNot Nothing Then
-                Me.AsiPort11Tx.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                Me.AsiPort11Tx.Enabled = variable.CurrentValue.Trim <> "Disabled"
             End If
 
 
             variable = board.Variables("P10 en")
             If variable IsNot Nothing Then
                 ' Unlike the IP ports, the STM-1 group is enabled for any value other than "no".
-                Me.pnlSTM1.Enabled = DirectCast(variable, Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "no"
+                Me.pnlSTM1.Enabled = variable.CurrentValue.Trim <> "no"
             End If
 
 
-            temp = DirectCast(board.Variables("DSP"), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            temp = board.Variables("DSP").CurrentValue.Trim
             Me.lblDSP.Text = temp
 
-            temp = DirectCast(board.Variables("FPGA"), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            temp = board.Variables("FPGA").CurrentValue.Trim
             Me.lblFPGA.Text = temp
 
-            temp = DirectCast(board.Variables("HW"), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            temp = board.Variables("HW").CurrentValue.Trim
             Me.lblHW.Text = temp
 
         End If

@@ -1415,21 +1415,21 @@ Public Class HCT4Panel
         Dim myboard As Board = Me.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(Me.ParentSlotPanel.BoardLocation)
         ' Re-centres on the local unit only when neither unit is inside the restored view. Zoom
         ' and centre are set first so the pixel test uses that view.
-        Dim remLat As Double = BoardLatToDouble(CType(myboard.Variables.Item("Remote Lat"), TextFile.TextFileVariable).CurrentValue.Trim)
-        If CType(myboard.Variables.Item("Remote Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "S" Then
+        Dim remLat As Double = BoardLatToDouble(myboard.Variables.Item("Remote Lat").CurrentValue.Trim)
+        If myboard.Variables.Item("Remote Lat NS").CurrentValue.Trim = "S" Then
             remLat = -remLat
         End If
-        Dim remLon As Double = BoardLonToDouble(CType(myboard.Variables.Item("Remote Long"), TextFile.TextFileVariable).CurrentValue.Trim)
-        If CType(myboard.Variables.Item("Remote Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "W" Then
+        Dim remLon As Double = BoardLonToDouble(myboard.Variables.Item("Remote Long").CurrentValue.Trim)
+        If myboard.Variables.Item("Remote Long WE").CurrentValue.Trim = "W" Then
             remLon = -remLon
         End If
 
-        Dim locLat As Double = BoardLatToDouble(CType(myboard.Variables.Item("Local Lat"), TextFile.TextFileVariable).CurrentValue.Trim)
-        If CType(myboard.Variables.Item("Local Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "S" Then
+        Dim locLat As Double = BoardLatToDouble(myboard.Variables.Item("Local Lat").CurrentValue.Trim)
+        If myboard.Variables.Item("Local Lat NS").CurrentValue.Trim = "S" Then
             locLat = -locLat
         End If
-        Dim locLon As Double = BoardLonToDouble(CType(myboard.Variables.Item("Local Long"), TextFile.TextFileVariable).CurrentValue.Trim)
-        If CType(myboard.Variables.Item("Local Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "W" Then
+        Dim locLon As Double = BoardLonToDouble(myboard.Variables.Item("Local Long").CurrentValue.Trim)
+        If myboard.Variables.Item("Local Long WE").CurrentValue.Trim = "W" Then
             locLon = -locLon
         End If
         Dim locPixelCoord As Point = Me.GisControl.GisPointToPixelCoord(locLon, locLat)
@@ -1577,7 +1577,7 @@ Public Class HCT4Panel
         If FirstTime Then
             ' Park is enabled only for DSP firmware 10.16 or later, and this is checked on the
             ' first update only.
-            Dim boardVersion As FirmwareRevision = New FirmwareRevision(CType(myboard.Variables.Item("DSP"), TextFile.TextFileVariable).CurrentValue.Trim)
+            Dim boardVersion As FirmwareRevision = New FirmwareRevision(myboard.Variables.Item("DSP").CurrentValue.Trim)
             LocalPanel1.btnPark.Enabled = boardVersion.IsGreaterOrEqualsTo("10.16")
             ' The first update loads the map layers for the view that GetSettings restored.
             SetShapes()
@@ -1585,7 +1585,7 @@ Public Class HCT4Panel
 
         ' Ottengo Lat & Long del FDM
 
-        boardLat = CType(myboard.Variables.Item("Remote Lat"), TextFile.TextFileVariable).CurrentValue.Trim
+        boardLat = myboard.Variables.Item("Remote Lat").CurrentValue.Trim
         ' Board coordinates keep the minutes in the last 7 characters and the degrees before them.
         ' "4530.5000" is 45 degrees and 30.5 minutes, and text of 7 characters or less is all
         ' minutes with 0 degrees.
@@ -1602,10 +1602,10 @@ Public Class HCT4Panel
 
         ' Degrees and minutes both take the hemisphere sign, so "4530.5000" with "S" gives remLat
         ' -45.5083. Any value other than "N" counts as south.
-        remLatDegree *= IIf(CType(myboard.Variables.Item("Remote Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "N", 1, -1)
+        remLatDegree *= IIf(myboard.Variables.Item("Remote Lat NS").CurrentValue.Trim = "N", 1, -1)
 
         remLatMin = Convert.ToDouble(boardLat.Substring(boardIntLat.Length), New System.Globalization.CultureInfo("En-US"))
-        remLatMin *= IIf(CType(myboard.Variables.Item("Remote Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "N", 1, -1)
+        remLatMin *= IIf(myboard.Variables.Item("Remote Lat NS").CurrentValue.Trim = "N", 1, -1)
 
         ' Int rounds down, so -30.5 minutes gives -31 here, and the next lines give 30 seconds.
         remLatMinInt = CType(Int(remLatMin), Integer)
@@ -1615,7 +1615,7 @@ Public Class HCT4Panel
         ' RemotePanel1.SetPanel.
         remLatMin = (remLatMin - remLatMinInt) * 60
 
-        boardLon = CType(myboard.Variables.Item("Remote Long"), TextFile.TextFileVariable).CurrentValue.Trim
+        boardLon = myboard.Variables.Item("Remote Long").CurrentValue.Trim
         boardIntLon = ""
         If boardLon.Length > 7 Then
             boardIntLon = boardLon.Substring(0, boardLon.Length - 7)
@@ -1625,17 +1625,17 @@ Public Class HCT4Panel
         remLonDegree = CType(result, Integer)
 
         ' Any value other than "E" counts as west.
-        remLonDegree *= IIf(CType(myboard.Variables.Item("Remote Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "E", 1, -1)
+        remLonDegree *= IIf(myboard.Variables.Item("Remote Long WE").CurrentValue.Trim = "E", 1, -1)
 
         remLonMin = Convert.ToDouble(boardLon.Substring(boardIntLon.Length), New System.Globalization.CultureInfo("En-US"))
-        remLonMin *= IIf(CType(myboard.Variables.Item("Remote Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "E", 1, -1)
+        remLonMin *= IIf(myboard.Variables.Item("Remote Long WE").CurrentValue.Trim = "E", 1, -1)
 
         remLonMinInt = CType(Int(remLonMin), Integer)
 
         remLon = remLonDegree + remLonMin / 60
         remLonMin = (remLonMin - remLonMinInt) * 60
 
-        remAlt = Convert.ToDouble(CType(myboard.Variables.Item("Remote Alt"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        remAlt = Convert.ToDouble(myboard.Variables.Item("Remote Alt").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
         ' The EGM96 geoid offset at this position is subtracted only when the geoid loaded.
         ' Otherwise the board altitude is used unchanged.
         If EGM96.Geoid.isInitilizeDone() Then
@@ -1643,11 +1643,11 @@ Public Class HCT4Panel
         End If
         ' remDist is used as kilometres: the path loss multiplies it by 1000, and
         ' LineOfView.KmLength takes it directly.
-        remDist = Convert.ToDouble(CType(myboard.Variables.Item("Remote Dist"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        remDist = Convert.ToDouble(myboard.Variables.Item("Remote Dist").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
 
         ' Ottengo Lat & Long del LDU
 
-        boardLat = CType(myboard.Variables.Item("Local Lat"), TextFile.TextFileVariable).CurrentValue.Trim
+        boardLat = myboard.Variables.Item("Local Lat").CurrentValue.Trim
         boardIntLat = ""
         If boardLat.Length > 7 Then
             boardIntLat = boardLat.Substring(0, boardLat.Length - 7)
@@ -1657,17 +1657,17 @@ Public Class HCT4Panel
         Double.TryParse(boardIntLat, result)
         locLatDegree = CType(result, Integer)
 
-        locLatDegree *= IIf(CType(myboard.Variables.Item("Local Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "N", 1, -1)
+        locLatDegree *= IIf(myboard.Variables.Item("Local Lat NS").CurrentValue.Trim = "N", 1, -1)
 
         locLatMin = Convert.ToDouble(boardLat.Substring(boardIntLat.Length), New System.Globalization.CultureInfo("En-US"))
-        locLatMin *= IIf(CType(myboard.Variables.Item("Local Lat NS"), TextFile.TextFileVariable).CurrentValue.Trim = "N", 1, -1)
+        locLatMin *= IIf(myboard.Variables.Item("Local Lat NS").CurrentValue.Trim = "N", 1, -1)
 
         locLatMinInt = CType(Int(locLatMin), Integer)
 
         locLat = locLatDegree + locLatMin / 60
         locLatMin = (locLatMin - locLatMinInt) * 60
 
-        boardLon = CType(myboard.Variables.Item("Local Long"), TextFile.TextFileVariable).CurrentValue.Trim
+        boardLon = myboard.Variables.Item("Local Long").CurrentValue.Trim
         boardIntLon = ""
         If boardLon.Length > 7 Then
             boardIntLon = boardLon.Substring(0, boardLon.Length - 7)
@@ -1677,16 +1677,16 @@ Public Class HCT4Panel
         Double.TryParse(boardIntLon, result)
         locLonDegree = CType(result, Integer)
 
-        locLonDegree *= IIf(CType(myboard.Variables.Item("Local Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "E", 1, -1)
+        locLonDegree *= IIf(myboard.Variables.Item("Local Long WE").CurrentValue.Trim = "E", 1, -1)
 
         locLonMin = Convert.ToDouble(boardLon.Substring(boardIntLon.Length), New System.Globalization.CultureInfo("En-US"))
-        locLonMin *= IIf(CType(myboard.Variables.Item("Local Long WE"), TextFile.TextFileVariable).CurrentValue.Trim = "E", 1, -1)
+        locLonMin *= IIf(myboard.Variables.Item("Local Long WE").CurrentValue.Trim = "E", 1, -1)
 
         locLonMinInt = CType(Int(locLonMin), Integer)
         locLon = locLonDegree + locLonMin / 60
         locLonMin = (locLonMin - locLonMinInt) * 60
 
-        locAlt = Convert.ToDouble(CType(myboard.Variables.Item("Local Alt"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        locAlt = Convert.ToDouble(myboard.Variables.Item("Local Alt").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
         If EGM96.Geoid.isInitilizeDone() Then
             locAlt -= EGM96.Geoid.getOffset(New EGM96.Location(locLat, locLon))
         End If
@@ -1702,14 +1702,14 @@ Public Class HCT4Panel
         Dim locAzimuth As Single
         Dim locElevation As Single
 
-        locAzimuth = Convert.ToSingle(CType(myboard.Variables.Item("Azim Actual"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
-        locElevation = Convert.ToSingle(CType(myboard.Variables.Item("Elev Actual"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        locAzimuth = Convert.ToSingle(myboard.Variables.Item("Azim Actual").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        locElevation = Convert.ToSingle(myboard.Variables.Item("Elev Actual").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
 
         Dim remAzimLimForCal As Single
-        remAzimLimForCal = Convert.ToSingle(CType(myboard.Variables.Item("Azimuth Ofs"), TextFile.TextFileVariable).CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
+        remAzimLimForCal = Convert.ToSingle(myboard.Variables.Item("Azimuth Ofs").CurrentValue.Trim, New System.Globalization.CultureInfo("En-US"))
 
         ' LED rule: "Disabled" is off, text containing "!" is red, and anything else is green.
-        Dim locTsStatus As String = CType(myboard.Variables.Item("TS state"), TextFile.TextFileVariable).CurrentValue.Trim
+        Dim locTsStatus As String = myboard.Variables.Item("TS state").CurrentValue.Trim
         Dim locTsLed As LocalPanel.LedStatus
         If locTsStatus = "Disabled" Then
             locTsLed = LocalPanel.LedStatus.Off
@@ -1719,7 +1719,7 @@ Public Class HCT4Panel
             locTsLed = LocalPanel.LedStatus.Red
         End If
 
-        Dim locRmStatus As String = CType(myboard.Variables.Item("RM state"), TextFile.TextFileVariable).CurrentValue.Trim
+        Dim locRmStatus As String = myboard.Variables.Item("RM state").CurrentValue.Trim
         Dim locRmLed As LocalPanel.LedStatus
         If locRmStatus = "Disabled" Then
             locRmLed = LocalPanel.LedStatus.Off
@@ -1729,7 +1729,7 @@ Public Class HCT4Panel
             locRmLed = LocalPanel.LedStatus.Red
         End If
 
-        Dim locLduStatus As String = CType(myboard.Variables.Item("Local Info"), TextFile.TextFileVariable).CurrentValue.Trim
+        Dim locLduStatus As String = myboard.Variables.Item("Local Info").CurrentValue.Trim
         Dim locLduLed As LocalPanel.LedStatus
         ' "!" is tested first, so an alarm shows red even when "No GPS" is also present.
         If locLduStatus.Contains("!") Then
@@ -1740,11 +1740,11 @@ Public Class HCT4Panel
             locLduLed = LocalPanel.LedStatus.Green
         End If
 
-        Dim locHduStatus As String = CType(myboard.Variables.Item("Head Info"), TextFile.TextFileVariable).CurrentValue.Trim
+        Dim locHduStatus As String = myboard.Variables.Item("Head Info").CurrentValue.Trim
         Dim locHduLed As LocalPanel.LedStatus
         ' A head alarm gives red in any mode. Otherwise Mode "Off" turns the LED off.
         If Not locHduStatus.Contains("!") Then
-            If CType(myboard.Variables.Item("Mode"), TextFile.TextFileVariable).CurrentValue.Trim = "Off" Then
+            If myboard.Variables.Item("Mode").CurrentValue.Trim = "Off" Then
                 locHduLed = LocalPanel.LedStatus.Off
             Else
                 locHduLed = LocalPanel.LedStatus.Green
@@ -1754,7 +1754,7 @@ Public Class HCT4Panel
         End If
 
         ' The line of view is drawn in every mode except "Off" and "Park".
-        Me.GisControl.DrawLineOfView = CType(myboard.Variables.Item("Mode"), TextFile.TextFileVariable).CurrentValue.Trim <> "Off" AndAlso CType(myboard.Variables.Item("Mode"), TextFile.TextFileVariable).CurrentValue.Trim <> "Park"
+        Me.GisControl.DrawLineOfView = myboard.Variables.Item("Mode").CurrentValue.Trim <> "Off" AndAlso myboard.Variables.Item("Mode").CurrentValue.Trim <> "Park"
 
         ' -100 remains only when no DCM or CDP board is found or CDP shows "---". A reading that
         ' fails to parse becomes 0, since TryParse sets its output to 0.
@@ -1762,7 +1762,7 @@ Public Class HCT4Panel
         Dim theoreticalWindowLevel As Double = -100
 
         'Get slot Rx
-        Dim databaseStr As String = CType(myboard.Variables.Item("Slot Rx"), TextFile.TextFileVariable).CurrentValue.Trim
+        Dim databaseStr As String = myboard.Variables.Item("Slot Rx").CurrentValue.Trim
         ' The slot number is the text after the first four characters, converted to Byte to index
         ' Slots.
         Dim slotNums As Integer = CType(databaseStr.Substring(4), Integer)
@@ -1781,7 +1781,7 @@ Public Class HCT4Panel
                     Catch ex As Exception
                     End Try
                     Dim result1 As Double = receiveWindowLevel
-                    Double.TryParse(CType(boardDatabase.Variables.Item("Rx lev"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
+                    Double.TryParse(boardDatabase.Variables.Item("Rx lev").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
                     receiveWindowLevel = result1
 
                 ElseIf boardDatabase.BoardName.Contains("CDP") Then
@@ -1789,9 +1789,9 @@ Public Class HCT4Panel
                         boardDatabase.Variables.Item("Power Rx").Get(False)
                     Catch ex As Exception
                     End Try
-                    If Not CType(boardDatabase.Variables.Item("Power Rx"), TextFile.TextFileVariable).CurrentValue.Contains("---") Then
+                    If Not boardDatabase.Variables.Item("Power Rx").CurrentValue.Contains("---") Then
                         Dim result1 As Double = receiveWindowLevel
-                        Double.TryParse(CType(boardDatabase.Variables.Item("Power Rx"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
+                        Double.TryParse(boardDatabase.Variables.Item("Power Rx").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
                         receiveWindowLevel = result1
                     End If
                 End If
@@ -1799,15 +1799,15 @@ Public Class HCT4Panel
                 ' Free-space path loss from "Freq Rx" in MHz and remDist in km. For example, 1000
                 ' MHz and 10 km give lambda 0.3 m and about -112.4 dB. Distances up to 1 km leave
                 ' loss at 0.
-                Dim freqrx As Double = Double.Parse(CType(boardDatabase.Variables.Item("Freq Rx"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
+                Dim freqrx As Double = Double.Parse(boardDatabase.Variables.Item("Freq Rx").CurrentValue.Trim, New Globalization.CultureInfo("En-US")) * 1000000
                 Dim lambda As Double = 300000000 / freqrx
                 Dim loss As Double = 0
                 If remDist > 1 Then
                     loss = 20 * Math.Log10(lambda / (4 * Math.PI * remDist * 1000))
                 End If
-                Dim powerTx As Double = Double.Parse(CType(myboard.Variables.Item("Power Tx"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-                Dim antGainTx As Double = Double.Parse(CType(myboard.Variables.Item("Ant Gain Tx"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-                Dim antGainRx As Double = Double.Parse(CType(myboard.Variables.Item("Ant Gain Rx"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+                Dim powerTx As Double = Double.Parse(myboard.Variables.Item("Power Tx").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+                Dim antGainTx As Double = Double.Parse(myboard.Variables.Item("Ant Gain Tx").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+                Dim antGainRx As Double = Double.Parse(myboard.Variables.Item("Ant Gain Rx").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
                 ' loss is negative, so adding it lowers the sum of transmit power and both antenna
                 ' gains.
                 theoreticalWindowLevel = powerTx + antGainTx + loss + antGainRx
@@ -1818,7 +1818,7 @@ Public Class HCT4Panel
         Dim receiveQualityLevel As Double = 0
 
         'Get Slot Mudem
-        databaseStr = CType(myboard.Variables.Item("Slot Demod"), TextFile.TextFileVariable).CurrentValue.Trim
+        databaseStr = myboard.Variables.Item("Slot Demod").CurrentValue.Trim
         slotNums = CType(databaseStr.Substring(4), Integer)
         boardDatabase = Me.ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.Slots(CType(slotNums, Byte))
         If Not boardDatabase.BoardName Is Nothing AndAlso boardDatabase.BoardName.Contains("UNM") Then
@@ -1828,20 +1828,20 @@ Public Class HCT4Panel
             End Try
             ' MER stays 0 without a UNM board, and also becomes 0 when the value does not parse.
             Dim result1 As Double = receiveQualityLevel
-            Double.TryParse(CType(boardDatabase.Variables.Item("MER"), TextFile.TextFileVariable).CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
+            Double.TryParse(boardDatabase.Variables.Item("MER").CurrentValue.Trim, Globalization.NumberStyles.Float, New Globalization.CultureInfo("En-US"), result1)
             receiveQualityLevel = result1
 
         End If
 
 
-        Dim thresholdRxLevel = Double.Parse(CType(myboard.Variables.Item("Thres Rx Lev"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim thresholdMER = Double.Parse(CType(myboard.Variables.Item("Thres MER"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remAzimLimOfs = Double.Parse(CType(myboard.Variables.Item("Azimuth Ofs"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remElevLimOfs = Double.Parse(CType(myboard.Variables.Item("Elevation Ofs"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remAzimLimCW = Double.Parse(CType(myboard.Variables.Item("Azim Lim CW"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remAzimLimCCW = Double.Parse(CType(myboard.Variables.Item("Azim Lim CCW"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remElevLimUP = Double.Parse(CType(myboard.Variables.Item("Elev Lim UP"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
-        Dim remElevLimLO = Double.Parse(CType(myboard.Variables.Item("Elev Lim LO"), TextFile.TextFileVariable).CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim thresholdRxLevel = Double.Parse(myboard.Variables.Item("Thres Rx Lev").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim thresholdMER = Double.Parse(myboard.Variables.Item("Thres MER").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remAzimLimOfs = Double.Parse(myboard.Variables.Item("Azimuth Ofs").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remElevLimOfs = Double.Parse(myboard.Variables.Item("Elevation Ofs").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remAzimLimCW = Double.Parse(myboard.Variables.Item("Azim Lim CW").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remAzimLimCCW = Double.Parse(myboard.Variables.Item("Azim Lim CCW").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remElevLimUP = Double.Parse(myboard.Variables.Item("Elev Lim UP").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
+        Dim remElevLimLO = Double.Parse(myboard.Variables.Item("Elev Lim LO").CurrentValue.Trim, New Globalization.CultureInfo("En-US"))
 
         LocalPanel1.SetPanel(locLatDegree, locLatMinInt, locLatMin, locLonDegree, locLonMinInt, locLonMin, CType(locAlt, Integer),
                              locAzimuth, locElevation, remAzimLimOfs, remElevLimOfs, locLduLed, locTsLed, locRmLed, locHduLed,
@@ -1861,7 +1861,7 @@ Public Class HCT4Panel
 
         ' In "Man" mode the line of view runs to infinity and the elevation profile is hidden. The
         ' profile and a line ending at the remote point also need a green head LED.
-        Dim polar As Boolean = CType(myboard.Variables.Item("Mode"), TextFile.TextFileVariable).CurrentValue.Trim = "Man"
+        Dim polar As Boolean = myboard.Variables.Item("Mode").CurrentValue.Trim = "Man"
 
 
         Me.GisControl.LineOfView.Angle = locAzimuth

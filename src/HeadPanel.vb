@@ -27,16 +27,16 @@ Public Class HeadPanel
 
             ' En-US culture makes "." the decimal separator whatever the system locale;
             ' Double.Parse throws on empty or non-numeric text.
-            Dim panc = Double.Parse(CType(board.Variables("Azimuth"), TextFileVariable).CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
+            Dim panc = Double.Parse(board.Variables("Azimuth").CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
             knbPan.Value = panc
 
-            Dim tiltc = Double.Parse(CType(board.Variables("Elevation"), TextFileVariable).CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
+            Dim tiltc = Double.Parse(board.Variables("Elevation").CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
             knbTilt.Value = tiltc
 
-            Dim pano = Double.Parse(CType(board.Variables("Azimuth Ofs"), TextFileVariable).CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
+            Dim pano = Double.Parse(board.Variables("Azimuth Ofs").CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
             knbPanOffset.Value = pano
 
-            Dim tilto = Double.Parse(CType(board.Variables("Elevation Ofs"), TextFileVariable).CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
+            Dim tilto = Double.Parse(board.Variables("Elevation Ofs").CurrentValue.Trim(), New System.Globalization.CultureInfo("En-US"))
             knbTiltOffset.Value = tilto
 
             [Internal] = False

@@ -1081,7 +1081,7 @@ newMib:
 
                 NoEvent = True
 
-                If CType(tag.SourceVar, TextFile.TextFileVariable).Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
+                If tag.SourceVar.Type = TextFile.TextFileVariable.TextFileVariableType.Continuous Then
                     nudThreshold.Minimum = v.ContinuousProperties.BottomValue
                     nudThreshold.Maximum = v.ContinuousProperties.UpperValue
                     nudThreshold.Increment = v.ContinuousProperties.StepValue

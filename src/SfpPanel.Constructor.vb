@@ -70,7 +70,7 @@ Partial Public Class SfpPanel
         InitializeComponent()
 
         Dim sfp1Board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-        Dim sfp1DspVer As String = CType(sfp1Board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        Dim sfp1DspVer As String = sfp1Board.Variables("DSP").CurrentValue.Trim
 
         SfpRxPorts(0) = SfpRx1Port
         SfpRxPorts(1) = SfpRx2Port

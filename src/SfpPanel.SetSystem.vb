@@ -10,7 +10,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         If ParentSlotPanel.ParentManager.IsDisposed Then Exit Sub
 
         Dim currentBoard As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-        Dim BoardDspRevision As String = DirectCast(currentBoard.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        Dim BoardDspRevision As String = currentBoard.Variables("DSP").CurrentValue.Trim
 
         ' Each input's allowed sources are filled once from the discrete values of its board
         ' variable. Later refreshes skip this step so the lists do not collect duplicates.
@@ -18,7 +18,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             For i As Integer = 0 To InputPorts.Length - 1
                 Dim variable As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables(InputPorts(i).PortName)
                 If (variable IsNot Nothing) Then
-                    For Each value As String In DirectCast(variable, MyClasses.Mainframe.TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                    For Each value As String In variable.DiscreteProperties.ValuesList
                         InputPorts(i).ConnectableInputs.Add(value)
                     Next
                 End If
@@ -43,11 +43,11 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 Dim var As MyClasses.Mainframe.Board.MenuVariable
                 var = currentBoard.Variables(InputPorts(i).PortName)
 
-                If InputPorts(i) IsNot Nothing AndAlso InputPorts(i).ConnectionFrom <> DirectCast(currentBoard.Variables(InputPorts(i).PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
+                If InputPorts(i) IsNot Nothing AndAlso InputPorts(i).ConnectionFrom <> currentBoard.Variables(InputPorts(i).PortName).CurrentValue.Trim Then
                     RedrawNeeded = True
                 End If
 
-                InputPorts(i).ConnectionFrom = DirectCast(currentBoard.Variables(InputPorts(i).PortName), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                InputPorts(i).ConnectionFrom = currentBoard.Variables(InputPorts(i).PortName).CurrentValue.Trim
 
                 ' This runs only on non-XI boards with DSP below 10.50. There, an internal Tx
                 ' input and the Rx output with the same number cannot both be used.
@@ -186,13 +186,13 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         For i As Integer = RxTxIndex To 3
 
             Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Rx" & CStr(i + 1) & " DMA VC")
-            If var Is Nothing OrElse DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+            If var Is Nothing OrElse var.CurrentValue.Trim = "Dis" Then
                 SfpRxInterfaces(i).VCVisible = False
             Else
                 ' The text is written only when it differs, and the tag is shown only in that
                 ' case.
-                If SfpRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                    SfpRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                If SfpRxInterfaces(i).VCText <> "VC" & var.CurrentValue.Trim Then
+                    SfpRxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                     SfpRxInterfaces(i).VCVisible = True
                 End If
             End If
@@ -201,11 +201,11 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
         For i As Integer = RxTxIndex To 3
             Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Tx" & CStr(i + 1) & " DMA VC")
-            If var Is Nothing OrElse DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+            If var Is Nothing OrElse var.CurrentValue.Trim = "Dis" Then
                 SfpTxInterfaces(i).VCVisible = False
             Else
-                If SfpTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                    SfpTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                If SfpTxInterfaces(i).VCText <> "VC" & var.CurrentValue.Trim Then
+                    SfpTxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                     SfpTxInterfaces(i).VCVisible = True
                 End If
             End If
@@ -223,14 +223,14 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 ' must be at least as many Rx interfaces as Tx ports.
                 For i As Integer = 0 To IntTxPorts.Length - 1
                     Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Int" & CStr(i + 1) & " DMA VC")
-                    If var Is Nothing OrElse DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+                    If var Is Nothing OrElse var.CurrentValue.Trim = "Dis" Then
                         IntRxInterfaces(i).VCVisible = False
                         IntTxInterfaces(i).VCVisible = False
                     Else
-                        If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                            IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                        If IntRxInterfaces(i).VCText <> "VC" & var.CurrentValue.Trim Then
+                            IntRxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                             IntRxInterfaces(i).VCVisible = True
-                            IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                            IntTxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                             IntTxInterfaces(i).VCVisible = True
                         End If
                     End If
@@ -240,11 +240,11 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
                 For i As Integer = 0 To IntRxPorts.Length - 1
                     Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Int Rx" & CStr(i + 1) & " DMA VC")
-                    If var Is Nothing OrElse DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+                    If var Is Nothing OrElse var.CurrentValue.Trim = "Dis" Then
                         IntRxInterfaces(i).VCVisible = False
                     Else
-                        If IntRxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                            IntRxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                        If IntRxInterfaces(i).VCText <> "VC" & var.CurrentValue.Trim Then
+                            IntRxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                             IntRxInterfaces(i).VCVisible = True
                         End If
                     End If
@@ -252,11 +252,11 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
                 For i As Integer = 0 To IntTxPorts.Length - 1
                     Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Int Tx" & CStr(i + 1) & " DMA VC")
-                    If var Is Nothing OrElse DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Dis" Then
+                    If var Is Nothing OrElse var.CurrentValue.Trim = "Dis" Then
                         IntTxInterfaces(i).VCVisible = False
                     Else
-                        If IntTxInterfaces(i).VCText <> "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim Then
-                            IntTxInterfaces(i).VCText = "VC" & DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                        If IntTxInterfaces(i).VCText <> "VC" & var.CurrentValue.Trim Then
+                            IntTxInterfaces(i).VCText = "VC" & var.CurrentValue.Trim
                             IntTxInterfaces(i).VCVisible = True
                         End If
                     End If
@@ -269,7 +269,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             ' Unlike the other branches, this one does not check for Nothing, so every "IntN
             ' DMA VC" and "Int4 DMA VC" variable must exist on XI boards.
             For i As Integer = 0 To IntRxPorts.Length - 1
-                Dim CurrentVCValue As String = DirectCast(currentBoard.Variables("Int" & CStr(i + 1) & " DMA VC"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                Dim CurrentVCValue As String = currentBoard.Variables("Int" & CStr(i + 1) & " DMA VC").CurrentValue.Trim
                 If CurrentVCValue = "Dis" Then
                     IntRxInterfaces(i).VCVisible = False
                 Else
@@ -280,7 +280,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
                 End If
             Next
 
-            Dim Int4CurrentVCValue As String = DirectCast(currentBoard.Variables("Int4 DMA VC"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim Int4CurrentVCValue As String = currentBoard.Variables("Int4 DMA VC").CurrentValue.Trim
             If Int4CurrentVCValue = "Dis" Then
                 IntTxInterfaces(0).VCVisible = False
             Else
@@ -296,7 +296,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         'MPA/ASW INPUTS VCs
 
         For i As Integer = 0 To 5
-            Dim CurrentVCValue As String = DirectCast(currentBoard.Variables("In" & CStr(i + 1) & " VC"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim CurrentVCValue As String = currentBoard.Variables("In" & CStr(i + 1) & " VC").CurrentValue.Trim
             ' "Waste" means the input is not multiplexed. Otherwise the VC tag is shown only
             ' while the MPA panel is enabled.
             If CurrentVCValue = "Waste" Then
@@ -310,7 +310,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
         Next
 
         For i As Integer = 0 To 2
-            Dim CurrentEnableValue As String = DirectCast(currentBoard.Variables("In" & CStr(i + 1) & " En"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim CurrentEnableValue As String = currentBoard.Variables("In" & CStr(i + 1) & " En").CurrentValue.Trim
             If CurrentEnableValue = "En" Then
                 AswInStates(i).Enabled = True
                 lblAswIn(i).Enabled = True
@@ -324,7 +324,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
         If DmaInVariable IsNot Nothing Then
 
-            Dim DmaInVCValue As String = DirectCast(DmaInVariable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim DmaInVCValue As String = DmaInVariable.CurrentValue.Trim
 
             If DmaInVCValue = "Dis" Then
                 pnlDmaInVC.Visible = False
@@ -347,11 +347,11 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
                 ' The back colour holds the laser state. A panel changes only when it is in
                 ' the opposite colour, so a panel with any other BackColor is left as it is.
-                If DirectCast(variable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "On" AndAlso LasPnl.BackColor = Color.Gainsboro Then
+                If variable.CurrentValue.Trim = "On" AndAlso LasPnl.BackColor = Color.Gainsboro Then
                     LasPnl.BackColor = Color.GreenYellow
                     LasPnl.Enabled = True
                     LasPnl.Invalidate()
-                ElseIf DirectCast(variable, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "Off" AndAlso LasPnl.BackColor = Color.GreenYellow Then
+                ElseIf variable.CurrentValue.Trim = "Off" AndAlso LasPnl.BackColor = Color.GreenYellow Then
                     LasPnl.BackColor = Color.Gainsboro
                     LasPnl.Enabled = False
                     LasPnl.Invalidate()
@@ -374,15 +374,15 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             For i As Integer = 1 To 4
                 Dim var As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Tx" & CStr(i) & " Mode")
                 If var IsNot Nothing Then
-                    GetControlByName("pnlTxGbe" & CStr(i)).Visible = DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Contains("Eth")
-                    GetControlByName("pnlLaser" & CStr(i)).Visible = DirectCast(var, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Contains("Eth")
+                    GetControlByName("pnlTxGbe" & CStr(i)).Visible = var.CurrentValue.Contains("Eth")
+                    GetControlByName("pnlLaser" & CStr(i)).Visible = var.CurrentValue.Contains("Eth")
                 Else
                     GetControlByName("pnlTxGbe" & CStr(i)).Visible = False
                     GetControlByName("pnlLaser" & CStr(i)).Visible = False
                 End If
                 Dim var2 As MyClasses.Mainframe.Board.MenuVariable = currentBoard.Variables("Rx" & CStr(i) & " Mode")
                 If var2 IsNot Nothing Then
-                    GetControlByName("pnlRxGbe" & CStr(i)).Visible = DirectCast(var2, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Contains("Eth")
+                    GetControlByName("pnlRxGbe" & CStr(i)).Visible = var2.CurrentValue.Contains("Eth")
                 Else
                     GetControlByName("pnlRxGbe" & CStr(i)).Visible = False
                 End If
@@ -395,7 +395,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
 
         Dim TempText As String
 
-        TempText = DirectCast(currentBoard.Variables("Board Temp"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempText = currentBoard.Variables("Board Temp").CurrentValue.Trim
         ' A value containing "--" is shown as it is. Otherwise it is parsed as en-US so '.' is
         ' always the decimal separator whatever the UI culture. If parsing fails, the value
         ' stays 0 and shows "0.0 °C". For example, "38.47" shows as "38.5 °C" after five
@@ -408,16 +408,16 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
             lblBoardTemp.Text = StrDup(5, " ") & Format(TempVar, "0.0") & " °C"
         End If
 
-        TempText = DirectCast(currentBoard.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempText = currentBoard.Variables("DSP").CurrentValue.Trim
         lblDSP.Text = TempText
 
-        TempText = DirectCast(currentBoard.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempText = currentBoard.Variables("FPGA").CurrentValue.Trim
         lblFPGA.Text = TempText
 
-        TempText = DirectCast(currentBoard.Variables("CPLD"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempText = currentBoard.Variables("CPLD").CurrentValue.Trim
         lblCPLD.Text = TempText
 
-        TempText = DirectCast(currentBoard.Variables("RamDisk"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+        TempText = currentBoard.Variables("RamDisk").CurrentValue.Trim
         lblRamDisk.Text = TempText
 
     End Sub
@@ -530,7 +530,7 @@ Partial Public Class SfpPanel : Inherits GraphicPanel
     Private Sub sbtEth_Click(sender As Object, e As EventArgs) Handles sbtEth.Click
         ' Boards with DSP 10.50 or above use the named statistics page. Older boards get a
         ' page built from the "Reset Stats" variable.
-        If RevisionResolver.IsGreaterOrEqualThan(DirectCast(ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim, "10.50") Then
+        If RevisionResolver.IsGreaterOrEqualThan(ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables("DSP").CurrentValue.Trim, "10.50") Then
             MyBase.ShowSetPanel("ETH Statistics", "ETH Statistics", Nothing)
         Else
             ShowSetPanel("ETH Statistics", New MyClasses.Mainframe.Board.MenuVariable() {ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation).Variables("Reset Stats")})

@@ -395,7 +395,7 @@ Public Class SlotPanel
                 End If
 
                 ' SFP
-                If boardName.Contains("EK-SFP/4") AndAlso New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo("10.10") AndAlso Not _DebugMode Then
+                If boardName.Contains("EK-SFP/4") AndAlso New FirmwareRevision(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP").CurrentValue.Trim).IsGreaterOrEqualsTo("10.10") AndAlso Not _DebugMode Then
                     _GraphicPanel = New SfpPanel(Me)
                     _GraphicPanel.ReadOnly = _ReadOnly
                     Try
@@ -440,7 +440,7 @@ Public Class SlotPanel
                 ' UNM/3.
                 If Not _DebugMode AndAlso boardName.Contains("EK-UNM/3") Then
                     ' UNM/3.
-                    If New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.23")) OrElse boardName = "EK-UNM/3S2" Then
+                    If New FirmwareRevision(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP").CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.23")) OrElse boardName = "EK-UNM/3S2" Then
                         ' new graphic panel
                         _GraphicPanel = New UNM3Panel(Me)
                         _GraphicPanel.ReadOnly = _ReadOnly
@@ -461,7 +461,7 @@ Public Class SlotPanel
                 End If
 
                 ' DTX/2-I.
-                If Not _DebugMode AndAlso boardName = "EK-DTX/2-I" AndAlso New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim()).IsGreaterOrEqualsTo("10.26") Then
+                If Not _DebugMode AndAlso boardName = "EK-DTX/2-I" AndAlso New FirmwareRevision(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP").CurrentValue.Trim()).IsGreaterOrEqualsTo("10.26") Then
                     ' new graphic panel
                     _GraphicPanel = New DTX2IPanel(Me)
                     _GraphicPanel.ReadOnly = _ReadOnly
@@ -481,10 +481,10 @@ Public Class SlotPanel
                 End If
 
                 ' DTX/2-T2.
-                If Not _DebugMode AndAlso boardName = "EK-DTX/2-T2" AndAlso New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("10.2")) Then
+                If Not _DebugMode AndAlso boardName = "EK-DTX/2-T2" AndAlso New FirmwareRevision(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP").CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("10.2")) Then
                     ' new graphic panel
                     ' DSP 11 and later add the BASE/LITE profiles.
-                    _GraphicPanel = If(New FirmwareRevision(CType(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.0")), CType(New DTX2T2PanelRev11(Me), GraphicPanel), New DTX2T2Panel(Me))
+                    _GraphicPanel = If(New FirmwareRevision(_ParentManager.ParentMainframe.AssociatedFrame.Slots.Board(CByte(slotNum)).Variables.Item("DSP").CurrentValue.Trim).IsGreaterOrEqualsTo(New FirmwareRevision("11.0")), CType(New DTX2T2PanelRev11(Me), GraphicPanel), New DTX2T2Panel(Me))
                     _GraphicPanel.ReadOnly = _ReadOnly
                     Try
                         _GraphicPanel.SetSystem()
@@ -863,12 +863,12 @@ endsub:
         _RemoteMenuPanel.Cursor = Cursors.WaitCursor
 
         If var IsNot Nothing Then
-            If _RemoteMenuPanel.Editing AndAlso CType(var, TextFileVariable).Type = TextFileVariable.TextFileVariableType.IP Then
+            If _RemoteMenuPanel.Editing AndAlso var.Type = TextFileVariable.TextFileVariableType.IP Then
                 ' Check ip format.
 
                 mc = System.Text.RegularExpressions.Regex.Match(value.ToString, pattern)
                 If Not mc.Success Then
-                    CMessageBox.Show("Invalid format.", CType(var, TextFileVariable).Name, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    CMessageBox.Show("Invalid format.", var.Name, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     _RemoteMenuPanel.CancelEditing()
                     GoTo finish
                 End If
@@ -876,7 +876,7 @@ endsub:
 
             ' IP-type variables at location -1 never go through var.Set here. They take the
             ' mainboard path, which may reboot the equipment.
-            If CType(var, TextFileVariable).Type = TextFileVariable.TextFileVariableType.IP AndAlso BoardLocation = Board.BoardLocation.card_Main Then
+            If var.Type = TextFileVariable.TextFileVariableType.IP AndAlso BoardLocation = Board.BoardLocation.card_Main Then
                 GoTo mainboard
             End If
 
@@ -886,7 +886,7 @@ endsub:
                 ' "Error = 4" in the exception message means another field keeps this variable at
                 ' its current value. That case has its own message; any other error is shown as is.
                 If ex.Message.Contains("Error = 4") Then
-                    MsgBox("Other field retain " & CType(var, TextFileVariable).Name & " to current value.", MsgBoxStyle.Information)
+                    MsgBox("Other field retain " & var.Name & " to current value.", MsgBoxStyle.Information)
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End If
@@ -911,7 +911,7 @@ mainboard:
 
         Dim mainboardBoardName As String = _ParentManager.ParentMainframe.AssociatedFrame.MainBoard.BoardName
         Dim mainboardSwRev As FirmwareRevision = _ParentManager.ParentMainframe.AssociatedFrame.SwRev
-        If _BoardLocation = Board.BoardLocation.card_Main AndAlso CType(var, TextFileVariable).Name = "IP address" Then
+        If _BoardLocation = Board.BoardLocation.card_Main AndAlso var.Name = "IP address" Then
             _ParentManager._ChangingIpAddress = True
         End If
         Dim rebooting As Boolean = False
@@ -951,7 +951,7 @@ mainboard:
                     GoTo finish
                 End Try
                 For i As Integer = 0 To fileContent.Length - 1
-                    If fileContent(i).Contains(CType(var, TextFileVariable).Name) Then
+                    If fileContent(i).Contains(var.Name) Then
                         ' The value sits between "@" and "(". If there is no "@", it sits between
                         ' "^" and "(". Only the first line whose text contains the variable name
                         ' is rewritten, because the loop exits after the reboot.
@@ -978,10 +978,10 @@ mainboard:
                         ' The reboot targets the new address when "IP address" itself changed.
                         ' Otherwise it uses the mainboard's current IP address.
                         Dim newIpAddress As String
-                        If CType(var, TextFileVariable).Name = "IP address" Then
+                        If var.Name = "IP address" Then
                             newIpAddress = value.ToString
                         Else
-                            newIpAddress = CType(_ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address"), TextFileVariable).CurrentValue.Trim
+                            newIpAddress = _ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address").CurrentValue.Trim
                         End If
                         _ParentManager.ParentMainframe.DoRebootAsync(newIpAddress)
                         ' After a fixed 5 s pause, messages keep being pumped until the mainframe
@@ -1002,7 +1002,7 @@ mainboard:
                     rebooting = True
                 Catch ex As Exception
                     If ex.Message.Contains("Error = 4") Then
-                        MsgBox("Other field retain " & CType(var, TextFileVariable).Name & " to current value.", MsgBoxStyle.Information)
+                        MsgBox("Other field retain " & var.Name & " to current value.", MsgBoxStyle.Information)
                         GoTo endfunc
                     Else
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation)
@@ -1015,7 +1015,7 @@ mainboard:
                 rebooting = True
             Catch ex As Exception
                 If ex.Message.Contains("Error = 4") Then
-                    MsgBox("Other field retain " & CType(var, TextFileVariable).Name & " to current value.", MsgBoxStyle.Information)
+                    MsgBox("Other field retain " & var.Name & " to current value.", MsgBoxStyle.Information)
                     GoTo endfunc
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
@@ -1026,14 +1026,14 @@ mainboard:
 
         ' Check IP address in case of mainboard parameter.
         If rebooting Then
-            If _BoardLocation = Board.BoardLocation.card_Main AndAlso CType(var, TextFileVariable).Name = "IP address" Then
+            If _BoardLocation = Board.BoardLocation.card_Main AndAlso var.Name = "IP address" Then
 
                 ' Update form title.
                 _ParentManager.lblIpAddress.Text = value.ToString
                 ' The window title is rewritten only when it starts with the current mainboard IP
                 ' address.
-                If _ParentManager.Text.StartsWith(CType(_ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address"), TextFileVariable).CurrentValue.Trim) Then
-                    _ParentManager.Text = _ParentManager.Text.Replace(CType(_ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address"), TextFileVariable).CurrentValue.Trim, value.ToString)
+                If _ParentManager.Text.StartsWith(_ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address").CurrentValue.Trim) Then
+                    _ParentManager.Text = _ParentManager.Text.Replace(_ParentManager.ParentMainframe.AssociatedFrame.MainBoard.Variables.Item("IP address").CurrentValue.Trim, value.ToString)
                 End If
 
                 ' Update Ip in mainframe property
@@ -1095,7 +1095,7 @@ finish:
         _RemoteMenuPanel.Cursor = Cursors.Default
         ' Stop then Start resets the 3000 ms countdown. This happens only when the mux panel has
         ' output PMTs and the variable name contains both "Enc" and "PID".
-        If _MuxPanel IsNot Nothing AndAlso _MuxPanel.OutputSW.OutputStream.PMTs.Count <> 0 AndAlso CType(var, TextFileVariable).Name.Contains("Enc") AndAlso CType(var, TextFileVariable).Name.Contains("PID") Then
+        If _MuxPanel IsNot Nothing AndAlso _MuxPanel.OutputSW.OutputStream.PMTs.Count <> 0 AndAlso var.Name.Contains("Enc") AndAlso var.Name.Contains("PID") Then
             tmrEncoderPIDMessage.Stop()
             tmrEncoderPIDMessage.Start()
         End If
@@ -1197,7 +1197,7 @@ finish:
         ' single message about 3 s after the second edit.
         If tmrEncoderPIDMessage.Enabled Then
             ' Any change on current video muxing board
-            If CType(var, TextFileVariable).Name.Contains("Enc") AndAlso CType(var, TextFileVariable).Name.Contains("PID") Then
+            If var.Name.Contains("Enc") AndAlso var.Name.Contains("PID") Then
                 tmrEncoderPIDMessage.Stop()
             End If
         End If
@@ -1214,19 +1214,19 @@ finish:
 
             ' Save IP address in text file.
             Dim b As Board = _ParentManager.ParentMainframe.AssociatedFrame.GetBoard(_BoardLocation)
-            Dim oldIp As String = CType(b.Variables("IP address"), TextFileVariable).CurrentValue.Trim
-            Dim oldMask As String = CType(b.Variables("IP netmask"), TextFileVariable).CurrentValue.Trim
-            Dim oldGw As String = CType(b.Variables("GW address"), TextFileVariable).CurrentValue.Trim
+            Dim oldIp As String = b.Variables("IP address").CurrentValue.Trim
+            Dim oldMask As String = b.Variables("IP netmask").CurrentValue.Trim
+            Dim oldGw As String = b.Variables("GW address").CurrentValue.Trim
             ' Only values that differ are written into the board variables before the file is
             ' saved.
             If newIp <> oldIp Then
-                CType(b.Variables("IP address"), TextFileVariable).CurrentValue = newIp
+                b.Variables("IP address").CurrentValue = newIp
             End If
             If newMask <> oldMask Then
-                CType(b.Variables("IP netmask"), TextFileVariable).CurrentValue = newMask
+                b.Variables("IP netmask").CurrentValue = newMask
             End If
             If newGw <> oldGw Then
-                CType(b.Variables("GW address"), TextFileVariable).CurrentValue = newGw
+                b.Variables("GW address").CurrentValue = newGw
             End If
             ' The file is saved locally under tmp and uploaded to the flash menu folder. If either
             ' step fails, the error is shown and there is no reboot.

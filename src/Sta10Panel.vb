@@ -72,7 +72,7 @@ Public Class Sta10Panel
 
             Dim state As Board.MenuVariable
 
-            Dim temperature As String = DirectCast(board.Variables("Board Temp"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            Dim temperature As String = board.Variables("Board Temp").CurrentValue.Trim
             ' A value containing "--" is shown as sent. Anything else is parsed with a dot as
             ' decimal separator and shown in the current culture, so "55.43" shows as "55,4 °C"
             ' under an Italian locale. If parsing fails, zero is shown.
@@ -96,7 +96,7 @@ Public Class Sta10Panel
                 If I < 9 AndAlso state IsNot Nothing Then
                     Dim pnlPort As Unm4PanelIpPort = Me.GetControlByName("Unm4PanelPort" & I)
                     If pnlPort IsNot Nothing Then
-                        pnlPort.Enabled = (DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "yes")
+                        pnlPort.Enabled = (state.CurrentValue.Trim = "yes")
                     End If
                 End If
 
@@ -104,7 +104,7 @@ Public Class Sta10Panel
                 If state IsNot Nothing Then
                     Dim pnlPort As Unm4PanelIpPort = Me.GetControlByName("Unm4PanelPort" & I)
                     If pnlPort IsNot Nothing Then
-                        pnlPort.OutputActive = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                        pnlPort.OutputActive = state.CurrentValue.Trim <> "Disabled"
                     End If
 
 
@@ -115,41 +115,41 @@ Public Class Sta10Panel
                 state = board.Variables("R" & I & " mode")
                 If state IsNot Nothing Then
                     Dim pnlPort As Unm4PanelAsiPort = Me.GetControlByName("AsiPort" & I & "Rx")
-                    If Not pnlPort Is Nothing Then pnlPort.Enabled = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    If Not pnlPort Is Nothing Then pnlPort.Enabled = state.CurrentValue.Trim <> "Disabled"
                 End If
 
                 state = board.Variables("T" & I & " mode")
                 If state IsNot Nothing Then
                     Dim pnlPort As Unm4PanelAsiPort = Me.GetControlByName("AsiPort" & I & "Tx")
-                    If Not pnlPort Is Nothing Then pnlPort.Enabled = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    If Not pnlPort Is Nothing Then pnlPort.Enabled = state.CurrentValue.Trim <> "Disabled"
                 End If
             Next
 
             state = board.Variables("R11 mode")
             If state IsNot Nothing Then
-                AsiPort11Rx.Enabled = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                AsiPort11Rx.Enabled = state.CurrentValue.Trim <> "Disabled"
             End If
             state = board.Variables("T11 mode")
             If state IsNot Nothing Then
-                AsiPort11Tx.Enabled = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "Disabled"
+                AsiPort11Tx.Enabled = state.CurrentValue.Trim <> "Disabled"
 
             End If
 
             state = board.Variables("P10 en")
             If state IsNot Nothing Then
                 ' The STM-1 block stays enabled unless the value is exactly "no".
-                Me.pnlSTM1.Enabled = DirectCast(state, MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim <> "no"
+                Me.pnlSTM1.Enabled = state.CurrentValue.Trim <> "no"
             End If
 
             Dim st As String
 
-            st = DirectCast(board.Variables("DSP"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            st = board.Variables("DSP").CurrentValue.Trim
             Me.lblDSP.Text = st
 
-            st = DirectCast(board.Variables("FPGA"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            st = board.Variables("FPGA").CurrentValue.Trim
             Me.lblFPGA.Text = st
 
-            st = DirectCast(board.Variables("HW"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+            st = board.Variables("HW").CurrentValue.Trim
             Me.lblHW.Text = st
 
         End If

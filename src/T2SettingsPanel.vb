@@ -219,7 +219,7 @@ Public Class T2SettingsPanel
         For PlpNumber As Integer = 1 To 6
             Dim bitrate As PlpBitrateItem = CType(GetControlByName("BasePlpBitrateItem" & PlpNumber), PlpBitrateItem)
             If bitrate.Enabled Then
-                Dim in_state As String = CType(Board.Variables("BASE In State " & PlpNumber), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                Dim in_state As String = Board.Variables("BASE In State " & PlpNumber).CurrentValue.Trim
                 Dim DblValue As Double
                 ' The board value may have text after the number. Only the first space-separated
                 ' token is parsed.
@@ -239,7 +239,7 @@ Public Class T2SettingsPanel
         For a As Integer = 1 To 6
             Dim bitrate As PlpBitrateItem = CType(GetControlByName("LitePlpBitrateItem" & a), PlpBitrateItem)
             If bitrate.Enabled Then
-                Dim in_state As String = CType(Board.Variables("LITE In State " & a), Mainframe.TextFile.TextFileVariable).CurrentValue.Trim
+                Dim in_state As String = Board.Variables("LITE In State " & a).CurrentValue.Trim
                 Dim DblValue As Double
                 If in_state.Trim.Split(" ").Length > 1 Then
                     Double.TryParse(in_state.Split(" ")(0), NumberStyles.Any, New CultureInfo("En-US"), DblValue)

@@ -262,7 +262,7 @@ Partial Public Class UNM3Panel
         Dim boardIndex As Integer = ParentSlotPanel.BoardLocation
         Dim board As MyClasses.Mainframe.Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(boardIndex)
         ' The current value is trimmed before CInt, which throws on a value that is not numeric.
-        pnlSetVcFilter.SetPanel(sender.InterfaceName & " VC Pass", CInt(CType(board.Variables(sender.InterfaceName & " VC Pass"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim))
+        pnlSetVcFilter.SetPanel(sender.InterfaceName & " VC Pass", CInt(board.Variables(sender.InterfaceName & " VC Pass").CurrentValue.Trim))
         ' Centres the set panel under the VC filter area of the interface and places it just below
         ' the interface. Example: Left 100, filter Left 20, filter Width 60, set panel Width 100
         ' gives x = 100 + 20 + (60 - 100) / 2 = 100.

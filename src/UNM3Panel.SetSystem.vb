@@ -33,7 +33,7 @@ Partial Public Class UNM3Panel
 
         ' The DSP version decides which controls and variables apply. The board must have a DSP
         ' variable of type TextFileVariable.
-        Dim currentDspVersion As New FirmwareRevision(DirectCast(slotBoard.Variables("DSP"), TextFile.TextFileVariable).CurrentValue.Trim)
+        Dim currentDspVersion As New FirmwareRevision(slotBoard.Variables("DSP").CurrentValue.Trim)
         ' This must run before the port loops below, so that on DSP versions under 11.80
         ' IntOut2RouterPort gets no entry in BbInputPortNames and no handlers.
         If currentDspVersion.IsLowerThen("11.80") Then
@@ -103,7 +103,7 @@ Partial Public Class UNM3Panel
         ElseIf slotBoard.BoardName = "EK-UNM/3S2" Then
             ' The constellation variable is picked from Mode Rx when the panel is built and again
             ' on the first refresh only. A later change of Rx mode does not switch it.
-            If CType(slotBoard.Variables("Mode Rx"), TextFile.TextFileVariable).CurrentValue.Trim = "DVBS" Then
+            If slotBoard.Variables("Mode Rx").CurrentValue.Trim = "DVBS" Then
                 slblConst.VarName = "Const SC S Rx"
             Else
                 slblConst.VarName = "Const S2 Rx"
@@ -173,7 +173,7 @@ Partial Public Class UNM3Panel
         If Not ParentSlotPanel.ParentManager.IsDisposed Then
 
             Dim slotBoard As Board = ParentSlotPanel.ParentManager.ParentMainframe.AssociatedFrame.GetBoard(ParentSlotPanel.BoardLocation)
-            Dim currentDspVersion As New FirmwareRevision(DirectCast(slotBoard.Variables("DSP"), TextFile.TextFileVariable).CurrentValue.Trim)
+            Dim currentDspVersion As New FirmwareRevision(slotBoard.Variables("DSP").CurrentValue.Trim)
 
             'Set the possible input port connections for each input port
             If firstTime Then
@@ -191,7 +191,7 @@ Partial Public Class UNM3Panel
                         ' inputs.
                         If Not menuVar Is Nothing Then
 
-                            For Each inputName As String In DirectCast(menuVar, TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                            For Each inputName As String In menuVar.DiscreteProperties.ValuesList
                                 port.ConnectableInputs.Add(inputName)
                             Next
 
@@ -213,7 +213,7 @@ Partial Public Class UNM3Panel
                     Dim menuVar As Board.MenuVariable = slotBoard.Variables(port.PortName)
 
                     If Not menuVar Is Nothing Then
-                        For Each inputName As String In DirectCast(menuVar, TextFile.TextFileVariable).DiscreteProperties.ValuesList
+                        For Each inputName As String In menuVar.DiscreteProperties.ValuesList
                             port.ConnectableInputs.Add(inputName)
                         Next
                     End If
@@ -247,7 +247,7 @@ Partial Public Class UNM3Panel
                     slblGI.Visible = False
                     slblChBw.Visible = False
 
-                    If CType(slotBoard.Variables("Mode Rx"), TextFile.TextFileVariable).CurrentValue.Trim = "DVBS" Then
+                    If slotBoard.Variables("Mode Rx").CurrentValue.Trim = "DVBS" Then
                         slblConst.VarName = "Const SC S Rx"
                     Else
                         slblConst.VarName = "Const S2 Rx"
@@ -286,11 +286,11 @@ Partial Public Class UNM3Panel
                     ' A variable value of IFLL is excluded here because Dem In's FROM is rewritten
                     ' to Mod below, so comparing against IFLL would differ on every refresh and
                     ' force a redraw each time.
-                    If ifInputPort.ConnectionFrom <> DirectCast(slotBoard.Variables(ifInputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim _
-                    And DirectCast(slotBoard.Variables(ifInputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim <> "IFLL" Then
+                    If ifInputPort.ConnectionFrom <> slotBoard.Variables(ifInputPort.PortName).CurrentValue.Trim _
+                    And slotBoard.Variables(ifInputPort.PortName).CurrentValue.Trim <> "IFLL" Then
                         updatePorts = True
                     End If
-                    ifInputPort.ConnectionFrom = DirectCast(slotBoard.Variables(ifInputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim
+                    ifInputPort.ConnectionFrom = slotBoard.Variables(ifInputPort.PortName).CurrentValue.Trim
                 End If
 
                 'If input port being updated is demodulator and connected from IFLL set the modulator to demodulator connection
@@ -352,10 +352,10 @@ Partial Public Class UNM3Panel
                     ' as a substring of the output names, e.g. a variable named "A to" selects the
                     ' first output whose name contains "A", so output order decides ties.
                     If Not bbInputPort.PortName.StartsWith("VC") Then
-                        If bbInputPort.ConnectionFrom <> DirectCast(slotBoard.Variables(bbInputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim Then
+                        If bbInputPort.ConnectionFrom <> slotBoard.Variables(bbInputPort.PortName).CurrentValue.Trim Then
                             updatePorts = True
                         End If
-                        bbInputPort.ConnectionFrom = DirectCast(slotBoard.Variables(bbInputPort.PortName), TextFile.TextFileVariable).CurrentValue.Trim
+                        bbInputPort.ConnectionFrom = slotBoard.Variables(bbInputPort.PortName).CurrentValue.Trim
                     Else
                         'MPX outputs are linked to VC input ports, use the variable to determine FROM for these input ports
                         Dim subMenu As Board.MenuVariableCollection = slotBoard.GetSubMenu("MPX Params")
@@ -363,7 +363,7 @@ Partial Public Class UNM3Panel
 
                         ' Only the first variable naming this VC port is used.
                         For Each menuVar As Board.MenuVariable In subMenu
-                            If DirectCast(menuVar, TextFile.TextFileVariable).CurrentValue.Trim = bbInputPort.PortName Then
+                            If menuVar.CurrentValue.Trim = bbInputPort.PortName Then
                                 Dim var As TextFile.TextFileVariable = menuVar
                                 Dim modeNumber As String = var.Name.Replace(" to", "")
 
@@ -428,8 +428,8 @@ Partial Public Class UNM3Panel
             ' this board and DSP version.
             SetStateLabels(slotBoard)
 
-            pnlModeTx.Text = CType(slotBoard.Variables("Mode Tx"), TextFile.TextFileVariable).CurrentValue.Trim
-            pnlModeRx.Text = CType(slotBoard.Variables("Mode Rx"), TextFile.TextFileVariable).CurrentValue.Trim
+            pnlModeTx.Text = slotBoard.Variables("Mode Tx").CurrentValue.Trim
+            pnlModeRx.Text = slotBoard.Variables("Mode Rx").CurrentValue.Trim
 
             If slotBoard.BoardName = "EK-UNM/3" Then
                 If currentDspVersion.IsGreaterOrEqualsTo("11.35") Then
@@ -465,24 +465,24 @@ Partial Public Class UNM3Panel
                 slblChBw.Enabled = False
             End If
 
-            AsiIn1PortInterface.VcFilter = CType(slotBoard.Variables("ASI 1 VC Pass"), TextFile.TextFileVariable).CurrentValue.Trim
-            AsiIn2PortInterface.VcFilter = CType(slotBoard.Variables("ASI 2 VC Pass"), TextFile.TextFileVariable).CurrentValue.Trim
-            IntIn1PortInterface.VcFilter = CType(slotBoard.Variables("INT 1 VC Pass"), TextFile.TextFileVariable).CurrentValue.Trim
-            IntIn2PortInterface.VcFilter = CType(slotBoard.Variables("INT 2 VC Pass"), TextFile.TextFileVariable).CurrentValue.Trim
+            AsiIn1PortInterface.VcFilter = slotBoard.Variables("ASI 1 VC Pass").CurrentValue.Trim
+            AsiIn2PortInterface.VcFilter = slotBoard.Variables("ASI 2 VC Pass").CurrentValue.Trim
+            IntIn1PortInterface.VcFilter = slotBoard.Variables("INT 1 VC Pass").CurrentValue.Trim
+            IntIn2PortInterface.VcFilter = slotBoard.Variables("INT 2 VC Pass").CurrentValue.Trim
 
             ' Stream type is only read on non-HS boards.
             If Not slotBoard.BoardName.Contains("HS") Then
-                AsiIn1PortInterface.StreamType = CType(slotBoard.Variables("ASI1 In Mode"), TextFile.TextFileVariable).CurrentValue.Trim
-                AsiIn2PortInterface.StreamType = CType(slotBoard.Variables("ASI2 In Mode"), TextFile.TextFileVariable).CurrentValue.Trim
-                AsiOut1PortInterface.StreamType = CType(slotBoard.Variables("ASI1 Out Mode"), TextFile.TextFileVariable).CurrentValue.Trim
-                AsiOut2PortInterface.StreamType = CType(slotBoard.Variables("ASI2 Out Mode"), TextFile.TextFileVariable).CurrentValue.Trim
+                AsiIn1PortInterface.StreamType = slotBoard.Variables("ASI1 In Mode").CurrentValue.Trim
+                AsiIn2PortInterface.StreamType = slotBoard.Variables("ASI2 In Mode").CurrentValue.Trim
+                AsiOut1PortInterface.StreamType = slotBoard.Variables("ASI1 Out Mode").CurrentValue.Trim
+                AsiOut2PortInterface.StreamType = slotBoard.Variables("ASI2 Out Mode").CurrentValue.Trim
             End If
 
             ' internal stays True only while the radio buttons are set from the board's value.
             internal = True
 
             ' Any value other than "En" checks Disable.
-            If CType(slotBoard.Variables("Meas En"), TextFile.TextFileVariable).CurrentValue.Trim = "En" Then
+            If slotBoard.Variables("Meas En").CurrentValue.Trim = "En" Then
                 rdbEnable.Checked = True
             Else
                 rdbDisable.Checked = True
@@ -493,7 +493,7 @@ Partial Public Class UNM3Panel
             lblRsBer15min.SetState(slotBoard.Variables("RS Ber 15 min"))
             lblRsBer24hrs.SetState(slotBoard.Variables("RS Ber 24 hrs"))
 
-            Dim value As String = CType(slotBoard.Variables("Board Temp"), TextFile.TextFileVariable).CurrentValue.Trim
+            Dim value As String = slotBoard.Variables("Board Temp").CurrentValue.Trim
             ' A value containing "--" is shown as it is, without parsing.
             If value.Contains("--") Then
                 lblBoardTemp.Text = value
@@ -507,16 +507,16 @@ Partial Public Class UNM3Panel
                 lblBoardTemp.Text = Format(temp, "0.0") & " °C"
             End If
 
-            value = CType(slotBoard.Variables("DSP"), TextFile.TextFileVariable).CurrentValue.Trim
+            value = slotBoard.Variables("DSP").CurrentValue.Trim
             lblDSP.Text = value
 
-            value = CType(slotBoard.Variables("FPGA"), TextFile.TextFileVariable).CurrentValue.Trim
+            value = slotBoard.Variables("FPGA").CurrentValue.Trim
             lblFPGA.Text = value
 
-            value = CType(slotBoard.Variables("CPLD"), TextFile.TextFileVariable).CurrentValue.Trim
+            value = slotBoard.Variables("CPLD").CurrentValue.Trim
             lblCPLD.Text = value
 
-            value = CType(slotBoard.Variables("RamDisk"), TextFile.TextFileVariable).CurrentValue.Trim
+            value = slotBoard.Variables("RamDisk").CurrentValue.Trim
             lblRamDisk.Text = value
 
         End If

@@ -89,7 +89,7 @@ Partial Public Class Unm4Panel
         Dim var As Board.MenuVariable
 
         Dim state As String
-        Dim tempStr = DirectCast(board.Variables.Item("Board Temp"), TextFileVariable).CurrentValue.Trim
+        Dim tempStr = board.Variables.Item("Board Temp").CurrentValue.Trim
         Dim versionStr As String
         Dim temp As Single
 
@@ -117,7 +117,7 @@ Partial Public Class Unm4Panel
             If var Is Nothing = False Then
                 Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                 If IpPortPanel Is Nothing = False Then
-                    IpPortPanel.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim = "yes"
+                    IpPortPanel.Enabled = var.CurrentValue.Trim = "yes"
                 End If
             End If
 
@@ -125,7 +125,7 @@ Partial Public Class Unm4Panel
             If var Is Nothing = False Then
                 Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                 If IpPortPanel Is Nothing = False Then
-                    IpPortPanel.OutputActive = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    IpPortPanel.OutputActive = var.CurrentValue.Trim <> "Disabled"
                 End If
             End If
         Next
@@ -138,7 +138,7 @@ Partial Public Class Unm4Panel
                 If var Is Nothing = False Then
                     Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                     If IpPortPanel Is Nothing = False Then
-                        IpPortPanel.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim = "yes"
+                        IpPortPanel.Enabled = var.CurrentValue.Trim = "yes"
                     End If
                 End If
             End If
@@ -147,7 +147,7 @@ Partial Public Class Unm4Panel
             If var Is Nothing = False Then
                 Dim IpPortPanel = DirectCast(GetControlByName("Unm4PanelPort" & i), Unm4PanelIpPort)
                 If IpPortPanel Is Nothing = False Then
-                    IpPortPanel.OutputActive = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    IpPortPanel.OutputActive = var.CurrentValue.Trim <> "Disabled"
                 End If
             End If
         Next
@@ -157,7 +157,7 @@ Partial Public Class Unm4Panel
             If var Is Nothing = False Then
                 Dim asiPortPanel = DirectCast(GetControlByName("AsiPort" & i & "Rx"), Unm4PanelAsiPort)
                 If asiPortPanel Is Nothing = False Then
-                    asiPortPanel.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    asiPortPanel.Enabled = var.CurrentValue.Trim <> "Disabled"
                 End If
             End If
 
@@ -165,7 +165,7 @@ Partial Public Class Unm4Panel
             If var Is Nothing = False Then
                 Dim asiPortPanel = DirectCast(GetControlByName("AsiPort" & i & "Tx"), Unm4PanelAsiPort)
                 If asiPortPanel Is Nothing = False Then
-                    asiPortPanel.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+                    asiPortPanel.Enabled = var.CurrentValue.Trim <> "Disabled"
                 End If
             End If
         Next
@@ -173,54 +173,54 @@ Partial Public Class Unm4Panel
         ' Port 11 is outside the 3 to 5 loop, so its Rx and Tx modes are read separately.
         var = board.Variables.Item("R11 mode")
         If var Is Nothing = False Then
-            AsiPort11Rx.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+            AsiPort11Rx.Enabled = var.CurrentValue.Trim <> "Disabled"
         End If
         var = board.Variables.Item("T11 mode")
         If var Is Nothing = False Then
-            AsiPort11Tx.Enabled = DirectCast(var, TextFileVariable).CurrentValue.Trim <> "Disabled"
+            AsiPort11Tx.Enabled = var.CurrentValue.Trim <> "Disabled"
         End If
 
         var = board.Variables.Item("Mod")
         If var Is Nothing = False Then
-            state = DirectCast(var, TextFileVariable).CurrentValue.Trim
+            state = var.CurrentValue.Trim
             pnlModulator.Enabled = (state = "enabled")
             slbMod.Enabled = pnlModulator.Enabled
         End If
 
         var = board.Variables.Item("P10 en")
         If var Is Nothing = False Then
-            pnlSTM1.Enabled = (DirectCast(var, TextFileVariable).CurrentValue.Trim = "yes")
+            pnlSTM1.Enabled = (var.CurrentValue.Trim = "yes")
         End If
 
         var = board.Variables.Item("Dem Main")
         If var Is Nothing = False Then
-            pnlDemodulatorM.Enabled = (DirectCast(var, TextFileVariable).CurrentValue.Trim = "enabled")
+            pnlDemodulatorM.Enabled = (var.CurrentValue.Trim = "enabled")
         End If
 
         var = board.Variables.Item("Dem Div")
         If var Is Nothing = False Then
-            pnlDemodulatorD.Enabled = (DirectCast(var, TextFileVariable).CurrentValue.Trim = "enabled")
+            pnlDemodulatorD.Enabled = (var.CurrentValue.Trim = "enabled")
         End If
 
         var = board.Variables.Item("Min Const")
         If var Is Nothing = False Then
             ' CInt throws on text that is not numeric, so a bad Min or Max Const value ends
             ' SetSystem here and leaves the controls after this point not updated.
-            Unm4ConstControlMod.MinConstOrder = CInt(DirectCast(var, TextFileVariable).CurrentValue.Trim)
+            Unm4ConstControlMod.MinConstOrder = CInt(var.CurrentValue.Trim)
         End If
         var = board.Variables.Item("Max Const")
         If var Is Nothing = False Then
-            Unm4ConstControlMod.MaxConstOrder = CInt(DirectCast(var, TextFileVariable).CurrentValue.Trim)
+            Unm4ConstControlMod.MaxConstOrder = CInt(var.CurrentValue.Trim)
         End If
 
         var = board.Variables.Item("Mod M")
         If var Is Nothing = False Then
-            Unm4ConstControlMod.CurrentConst = DirectCast(var, TextFileVariable).CurrentValue.Trim
+            Unm4ConstControlMod.CurrentConst = var.CurrentValue.Trim
         End If
 
         var = board.Variables.Item("Dem M")
         If var Is Nothing = False Then
-            state = DirectCast(var, TextFileVariable).CurrentValue.Trim
+            state = var.CurrentValue.Trim
             ' Any demodulator value containing QPSK or QAM counts as locked and is passed on as
             ' the constellation. Any other text is shown as the lock state itself, and the
             ' constellation control keeps its last value.
@@ -234,7 +234,7 @@ Partial Public Class Unm4Panel
 
         var = board.Variables.Item("Dem D")
         If var Is Nothing = False Then
-            state = DirectCast(var, TextFileVariable).CurrentValue.Trim
+            state = var.CurrentValue.Trim
             If state.Contains("QPSK") OrElse state.Contains("QAM") Then
                 slblDemodStateD.SetState("Locked")
                 Unm4ConstControlD.CurrentConst = state
@@ -244,16 +244,16 @@ Partial Public Class Unm4Panel
         End If
 
         ' Unlike the lookups above, these version reads have no check for a missing variable.
-        versionStr = DirectCast(board.Variables.Item("DSP"), TextFileVariable).CurrentValue.Trim
+        versionStr = board.Variables.Item("DSP").CurrentValue.Trim
         lblDSP.Text = versionStr
 
-        versionStr = DirectCast(board.Variables.Item("FPGA"), TextFileVariable).CurrentValue.Trim
+        versionStr = board.Variables.Item("FPGA").CurrentValue.Trim
         lblFPGA.Text = versionStr
 
-        versionStr = DirectCast(board.Variables.Item("CPLD"), TextFileVariable).CurrentValue.Trim
+        versionStr = board.Variables.Item("CPLD").CurrentValue.Trim
         lblCPLD.Text = versionStr
 
-        versionStr = DirectCast(board.Variables.Item("RamDisk"), TextFileVariable).CurrentValue.Trim
+        versionStr = board.Variables.Item("RamDisk").CurrentValue.Trim
         lblRamDisk.Text = versionStr
 
     End Sub

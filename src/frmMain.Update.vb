@@ -575,7 +575,7 @@ ExitPppCheck:
 
                         Else
 
-                            Dim DspRevision As String = CType(DspMenu_var, TextFile.TextFileVariable).CurrentValue.Trim
+                            Dim DspRevision As String = DspMenu_var.CurrentValue.Trim
                             ' The minor part loses its leading zeros before parsing, so "9.07"
                             ' becomes 9.7 and "10.05" becomes 10.5. The culture is fixed to
                             ' en-US so the dot parses as a decimal separator on any Windows

@@ -50,9 +50,9 @@ Partial Public Class frmMain
             ' against the edited content.
             If localFile.EndsWith("ekmfr.txt") Then
                 Dim txt As New TextFile(localFile)
-                txt.Variables("IP address").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("IP address"), TextFile.TextFileVariable).CurrentValue
-                txt.Variables("IP netmask").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("IP netmask"), TextFile.TextFileVariable).CurrentValue
-                txt.Variables("GW address").CurrentValue = CType(mfr.AssociatedFrame.MainBoard.Variables("GW address"), TextFile.TextFileVariable).CurrentValue
+                txt.Variables("IP address").CurrentValue = mfr.AssociatedFrame.MainBoard.Variables("IP address").CurrentValue
+                txt.Variables("IP netmask").CurrentValue = mfr.AssociatedFrame.MainBoard.Variables("IP netmask").CurrentValue
+                txt.Variables("GW address").CurrentValue = mfr.AssociatedFrame.MainBoard.Variables("GW address").CurrentValue
                 IO.File.Delete(localFile)
                 Dim fp As New IO.StreamWriter(localFile)
                 For Each l In txt.GetLines

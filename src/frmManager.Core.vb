@@ -162,7 +162,7 @@ Partial Public Class frmManager
             ' Signal routing is hidden for CTR/5B boards. For CTR/5C boards it is shown only when
             ' "Ctrlr Mode" is "2" after trimming. All other names show it. An empty name leaves
             ' the button as it was.
-            tsbSignalRouting.Visible = Not parentFrame.AssociatedFrame.MainBoard.BoardName.Contains("CTR/5B") AndAlso (Not parentFrame.AssociatedFrame.MainBoard.BoardName.Contains("CTR/5C") OrElse CType(parentFrame.AssociatedFrame.MainBoard.Variables("Ctrlr Mode"), MyClasses.Mainframe.TextFile.TextFileVariable).CurrentValue.Trim = "2")
+            tsbSignalRouting.Visible = Not parentFrame.AssociatedFrame.MainBoard.BoardName.Contains("CTR/5B") AndAlso (Not parentFrame.AssociatedFrame.MainBoard.BoardName.Contains("CTR/5C") OrElse parentFrame.AssociatedFrame.MainBoard.Variables("Ctrlr Mode").CurrentValue.Trim = "2")
         End If
 
     End Sub

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports MyClasses.CommunicationProtocols.SnmpManager
 
 ''' <summary>The pickers hand back node tags of the types that the log and logger panels read.</summary>
-Public Class RetypeTests
+Public Class PickerNodeTagsTests
 
     ''' <summary>Shows the dialog, closed with OK once it is up.</summary>
     Private Shared Function OkWhenShown(Of T As Form)(ByVal show As Func(Of DialogResult)) As DialogResult

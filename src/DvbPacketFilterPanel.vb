@@ -287,6 +287,7 @@ Public Class DvbPacketFilterPanel
     Public Sub Open(ByVal path As String)
         Using fs As FileStream = New FileStream(path, FileMode.Open)
             Dim bf As BinaryFormatter = New BinaryFormatter
+            bf.Binder = New OwnTypesBinder
 
             fs.Seek(0, IO.SeekOrigin.Begin)
             Items = bf.Deserialize(fs)

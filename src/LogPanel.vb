@@ -473,6 +473,7 @@ Public Class LogPanel
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim fs As IO.FileStream = IO.File.Open(OpenFileDialog1.FileName, System.IO.FileMode.Open)
             Dim bf As New BinaryFormatter
+            bf.Binder = New OwnTypesBinder
 
             Dim log As LogViewer.StructuredLog
             Try

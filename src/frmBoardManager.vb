@@ -319,6 +319,7 @@ Public Class frmBoardManager
             Dim BoardDef As BoardDef
             Dim FileStr As New FileStream(ofd.FileName, FileMode.Open)
             Dim BinForm As New BinaryFormatter()
+            BinForm.Binder = New MyClasses.OwnTypesBinder
             Try
                 'deserializza scheda
                 BoardDef = BinForm.Deserialize(FileStr)

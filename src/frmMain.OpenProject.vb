@@ -32,6 +32,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer12 As SerProject_2 = bf.Deserialize(file)
 
             'Check for password protection
@@ -265,6 +266,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer11 As SerProject = bf.Deserialize(file)
 
             'Check for password protection
@@ -494,6 +496,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer10 As SerializationProject_12 = bf.Deserialize(file)
 
             'Check for password protection
@@ -752,6 +755,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer9 As SerializationProject_11 = bf.Deserialize(file)
 
             'Check for password protection
@@ -984,6 +988,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer8 As SerializationProject_10 = bf.Deserialize(file)
 
             'Check for password protection
@@ -1200,6 +1205,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer7 As SerializationProject_9 = bf.Deserialize(file)
 
             'Check for password protection
@@ -1415,6 +1421,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer6 As SerializationProject_8 = bf.Deserialize(file)
 
             'Check for password protection
@@ -1626,6 +1633,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer5 As SerializationProject_7 = bf.Deserialize(file)
 
             'Check for password protection
@@ -1834,6 +1842,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer4 As SerializationProject_6 = bf.Deserialize(file)
 
             'Check for password protection
@@ -2041,6 +2050,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer3 As SerializationProject_5 = bf.Deserialize(file)
 
             'Check for password protection
@@ -2203,6 +2213,7 @@ Partial Public Class frmMain
 
         Try
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New MyClasses.OwnTypesBinder
             Dim ProjectVer2 As SerializationProject_4 = bf.Deserialize(file)
 
             'Check for password protection

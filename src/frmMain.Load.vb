@@ -423,6 +423,7 @@ startup:
         End If
 
         Dim fmt As New BinaryFormatter
+        fmt.Binder = New OwnTypesBinder
         Dim stream As System.IO.FileStream
 
         Try

@@ -960,6 +960,7 @@ Public Class MatrixManagerPanel
 
                     Dim fs1 As IO.FileStream = File.Open(filetoload, IO.FileMode.Open)
                     Dim bin As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    bin.Binder = New MyClasses.OwnTypesBinder
                     Dim brd As BoardDef
                     Try
                         brd = CType(bin.Deserialize(fs1), BoardDef)

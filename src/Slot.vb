@@ -275,6 +275,7 @@ Public Class Slot
 
         Dim fs As IO.FileStream = IO.File.Open(usedRDF, IO.FileMode.Open)
         Dim binary As Runtime.Serialization.Formatters.Binary.BinaryFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        binary.Binder = New MyClasses.OwnTypesBinder
         Dim Board As Object = Nothing
         Try
             Board = binary.Deserialize(fs)

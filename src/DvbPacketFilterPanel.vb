@@ -290,7 +290,12 @@ Public Class DvbPacketFilterPanel
             bf.Binder = New OwnTypesBinder
 
             fs.Seek(0, IO.SeekOrigin.Begin)
-            Items = bf.Deserialize(fs)
+            Try
+                Items = bf.Deserialize(fs)
+            Catch ex As Exception
+                MsgBox("The file is not a filtering table: " & ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
+            End Try
             fs.Close()
         End Using
 

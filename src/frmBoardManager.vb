@@ -323,6 +323,9 @@ Public Class frmBoardManager
             Try
                 'deserializza scheda
                 BoardDef = BinForm.Deserialize(FileStr)
+            Catch ex As Exception
+                MsgBox("The file is not a board definition: " & ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
             Finally
                 FileStr.Close()
             End Try

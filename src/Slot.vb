@@ -279,6 +279,9 @@ Public Class Slot
         Dim Board As Object = Nothing
         Try
             Board = binary.Deserialize(fs)
+        Catch ex As Exception
+            MsgBox("The file " & usedRDF & " is not a board definition: " & ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
         Finally
             fs.Close()
         End Try

@@ -273,6 +273,23 @@ Public Class MainWindowTests
                    Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
     End Sub
     <Fact>
+    Public Sub ProjectHoldingAForeignTypeIsRefused()
+        Dim prj As New SerProject_2 With {.Sites = New SerSite_2() {}}
+        prj.Scheduler.Events(0).Value = New Hashtable From {{"name", "value"}}
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        Using fs = File.Create(path)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, prj)
+        End Using
+        Try
+            Using answers As New DialogAnswerer
+                Assert.False(DialogDriver.Invoke(F.Main, "OpenProject", path))
+                Assert.Contains("Project format obsolete.", answers.Messages)
+            End Using
+        Finally
+            File.Delete(path)
+        End Try
+    End Sub
+    <Fact>
     Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
         Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
         Dim before = File.ReadAllBytes(usersFile)

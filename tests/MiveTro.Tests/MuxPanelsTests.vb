@@ -237,6 +237,32 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub FilteringTableFileHoldingAForeignTypeIsRefusedAndTheOwnLoads()
+        Dim t As New DialogAnswerer("OK")
+        Dim m = F.OpenManager()
+        Dim own As String = Path.GetTempFileName(), foreign As String = Path.GetTempFileName()
+        Try
+            Dim p As New DvbPacketFilterPanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            p.Save(own)
+            Dim items As New ItemCollection
+            Dim inner = CType(GetType(CollectionBase).GetProperty("InnerList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(items), ArrayList)
+            inner(0) = New Hashtable From {{"name", "value"}}
+            Using fs As FileStream = File.Create(foreign)
+                Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, items)
+            End Using
+            p.Open(foreign)
+            Assert.Contains(t.Messages, Function(s) s.StartsWith("The file is not a filtering table"))
+            p.Open(own)
+            Assert.Equal(8192, p.ListFilter.Items.Count)
+        Finally
+            m.Close()
+            t.Dispose()
+            File.Delete(own)
+            File.Delete(foreign)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TableOutWithTransmittersIsUploadedAndReadBackUnchanged()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

@@ -287,9 +287,15 @@ Public Class DvbPacketFilterPanel
     Public Sub Open(ByVal path As String)
         Using fs As FileStream = New FileStream(path, FileMode.Open)
             Dim bf As BinaryFormatter = New BinaryFormatter
+            bf.Binder = New OwnTypesBinder
 
             fs.Seek(0, IO.SeekOrigin.Begin)
-            Items = bf.Deserialize(fs)
+            Try
+                Items = bf.Deserialize(fs)
+            Catch ex As Exception
+                MsgBox("The file is not a filtering table: " & ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
+            End Try
             fs.Close()
         End Using
 

@@ -275,9 +275,13 @@ Public Class Slot
 
         Dim fs As IO.FileStream = IO.File.Open(usedRDF, IO.FileMode.Open)
         Dim binary As Runtime.Serialization.Formatters.Binary.BinaryFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        binary.Binder = New MyClasses.OwnTypesBinder
         Dim Board As Object = Nothing
         Try
             Board = binary.Deserialize(fs)
+        Catch ex As Exception
+            MsgBox("The file " & usedRDF & " is not a board definition: " & ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
         Finally
             fs.Close()
         End Try

@@ -319,9 +319,13 @@ Public Class frmBoardManager
             Dim BoardDef As BoardDef
             Dim FileStr As New FileStream(ofd.FileName, FileMode.Open)
             Dim BinForm As New BinaryFormatter()
+            BinForm.Binder = New MyClasses.OwnTypesBinder
             Try
                 'deserializza scheda
                 BoardDef = BinForm.Deserialize(FileStr)
+            Catch ex As Exception
+                MsgBox("The file is not a board definition: " & ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
             Finally
                 FileStr.Close()
             End Try

@@ -97,6 +97,7 @@ Public Class Unm4IpSwitchPanel
                             unm4port.PCP = node.Attributes("PCP").Value
                         ElseIf node.Name = "QoS" Then
                             unm4port.QosType = node.Attributes("Type").Value
+                            unm4port.EthertypePriorityList.Clear()
                             For Each EthertypeNode As XmlNode In node.ChildNodes
                                 If EthertypeNode.Name = "Ethertype" Then
                                     ' Contains compares both id and queue, so the same id with a

@@ -179,6 +179,43 @@ Public Class GatewayPanelsTests
     End Sub
 
     <Fact>
+    Public Sub IpSwitchShowsOnlyTheEthertypesOfTheConfigurationItReads()
+        Dim sw As New Unm4IpSwitchPanel(Nothing)
+        Dim doc As New Xml.XmlDocument
+        doc.LoadXml(SwitchXml)
+        sw.SetGuiFromXmlData(doc)
+        doc.LoadXml(SwitchXml.Replace("2048", "2054"))
+        sw.SetGuiFromXmlData(doc)
+        Assert.Equal({New KeyValuePair(Of Integer, Byte)(2054, 1)}, sw.Unm4Port2.EthertypePriorityList)
+    End Sub
+
+    <Fact>
+    Public Sub Gtw2DrawsNoLineForASourceThatNamesNoOutput()
+        Using f As New GatewayFrame(False, {8})
+            f.SetVariables(8, {GatewayFrame.Var("Router", "GTW BASE PLP1", "DISCRETE", "None|SFP Rx1|ASW", "ASW")})
+            Dim m As frmManager = Nothing
+            Dim p As GTW2Panel = f.OpenPanel(8, m)
+            Try
+                p.SetSystem()
+                Raise(p, "DrawRouterConnections")
+            Finally
+                m.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PlpRateLabelFillsOnlyTheShareOfItsMaximum()
+        Using l As New ValueStateLabel With {.Size = New Drawing.Size(106, 20)}, bm As New Drawing.Bitmap(106, 20), g As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
+            l.SetState("25", 100)
+            Raise(l, "OnPaintBackground", New PaintEventArgs(g, l.ClientRectangle))
+            Dim green As Integer = Drawing.Color.FromArgb(55, 217, 60).ToArgb()
+            Assert.Equal(green, bm.GetPixel(10, 3).ToArgb())
+            Assert.NotEqual(green, bm.GetPixel(90, 3).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Unm3SetsMeasurementRoutesAVcAndItsFilter()
         Using f As New GatewayFrame(False, {6})
             Dim bb As String = "Off|ASI 1 in|ASI 2 in|INT 1 in|INT 2 in|GbE|Dem Out|MPA"

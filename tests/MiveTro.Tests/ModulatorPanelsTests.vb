@@ -265,6 +265,20 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub T2PanelSetWithoutL1PreDataReportsNoChange()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        t2.BaseT2SettingsPanel.SetPanel(New Byte() {}, New Byte() {})
+        Assert.False(t2.BaseT2SettingsPanel.IsChanged)
+    End Sub
+
+    <Fact>
+    Public Sub T2PanelSetWithShortPlpDataReportsAChange()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        t2.BaseT2SettingsPanel.SetPanel(New Byte() {}, New Byte(191) {})
+        Assert.True(t2.BaseT2SettingsPanel.IsChanged)
+    End Sub
+
+    <Fact>
     Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
         Dim m As frmManager = Nothing
         Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel

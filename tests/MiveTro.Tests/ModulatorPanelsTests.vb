@@ -273,9 +273,12 @@ Public Class ModulatorPanelsTests
 
     <Fact>
     Public Sub T2PanelSetWithShortPlpDataReportsAChange()
-        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
-        t2.BaseT2SettingsPanel.SetPanel(New Byte() {}, New Byte(191) {})
-        Assert.True(t2.BaseT2SettingsPanel.IsChanged)
+        Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        Dim data() As Byte = b.GetData()
+        ' The six PLP records without the 64 bytes after them
+        b.SetPanel(data.Take(32).ToArray(), data.Skip(32).Take(192).ToArray())
+        Assert.True(b.IsChanged)
     End Sub
 
     <Fact>

@@ -146,7 +146,7 @@ Public Class Unm4IpSwitchPanel
             ofd.Filter = "IP Switch Configuration files|*.isc"
             If ofd.ShowDialog = DialogResult.OK Then
                 Try
-                    Using fs As New IO.FileStream(ofd.FileName, IO.FileMode.Open)
+                    Using fs As New IO.FileStream(ofd.FileName, IO.FileMode.Open, IO.FileAccess.Read)
                         ' With no resolver, DTDs and external entities named in the opened file
                         ' are not fetched.
                         XmlDoc.XmlResolver = Nothing

@@ -97,6 +97,7 @@ Public Class Unm4IpSwitchPanel
                             unm4port.PCP = node.Attributes("PCP").Value
                         ElseIf node.Name = "QoS" Then
                             unm4port.QosType = node.Attributes("Type").Value
+                            unm4port.EthertypePriorityList.Clear()
                             For Each EthertypeNode As XmlNode In node.ChildNodes
                                 If EthertypeNode.Name = "Ethertype" Then
                                     ' Contains compares both id and queue, so the same id with a
@@ -145,7 +146,7 @@ Public Class Unm4IpSwitchPanel
             ofd.Filter = "IP Switch Configuration files|*.isc"
             If ofd.ShowDialog = DialogResult.OK Then
                 Try
-                    Using fs As New IO.FileStream(ofd.FileName, IO.FileMode.Open)
+                    Using fs As New IO.FileStream(ofd.FileName, IO.FileMode.Open, IO.FileAccess.Read)
                         ' With no resolver, DTDs and external entities named in the opened file
                         ' are not fetched.
                         XmlDoc.XmlResolver = Nothing

@@ -265,6 +265,23 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub T2PanelSetWithoutL1PreDataReportsNoChange()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        t2.BaseT2SettingsPanel.SetPanel(New Byte() {}, New Byte() {})
+        Assert.False(t2.BaseT2SettingsPanel.IsChanged)
+    End Sub
+
+    <Fact>
+    Public Sub T2PanelSetWithShortPlpDataReportsAChange()
+        Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        Dim data() As Byte = b.GetData()
+        ' The six PLP records without the 64 bytes after them
+        b.SetPanel(data.Take(32).ToArray(), data.Skip(32).Take(192).ToArray())
+        Assert.True(b.IsChanged)
+    End Sub
+
+    <Fact>
     Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
         Dim m As frmManager = Nothing
         Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel

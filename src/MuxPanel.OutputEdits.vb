@@ -93,6 +93,9 @@ Partial Public Class MuxPanel
             ParentPMT = CType(Item, PMT)
             ElementaryPID = ParentPMT.PID
             OriginalPID = Remap(tsbIndex).GetSourcePID(OldValue, True)
+            If OriginalPID <> &H1FFF Then
+              Remap(tsbIndex)(OriginalPID).PID = ElementaryPID
+            End If
           Else
             If TypeOf Item Is PMT.ProgramClockReference Then
               Dim PCR As PMT.ProgramClockReference = CType(Item, PMT.ProgramClockReference)

@@ -262,6 +262,8 @@ NextPatProgram:
                                         'Stream Event
                                         Dim nudAssociationTag As NumericUpDown
 
+                                        ' As for carousels, a fourth or later stream event is
+                                        ' written again into slot 3, replacing its values.
                                         If Not tmpTabPage.chkStreamEvent1.Checked Then
                                             tmpTabPage.chkStreamEvent1.Checked = True
                                             tmpTabPage.nudStreamEvent1PID.Value = elementaryStream.ElementaryPID
@@ -270,7 +272,7 @@ NextPatProgram:
                                             tmpTabPage.chkStreamEvent2.Checked = True
                                             tmpTabPage.nudstreamEvent2PID.Value = elementaryStream.ElementaryPID
                                             nudAssociationTag = tmpTabPage.nudStreamEvent2AssociationTag
-                                        ElseIf Not tmpTabPage.chkStreamEvent3.Checked Then
+                                        Else
                                             tmpTabPage.chkStreamEvent3.Checked = True
                                             tmpTabPage.nudStreamEvent3PID.Value = elementaryStream.ElementaryPID
                                             nudAssociationTag = tmpTabPage.nudStreamEvent3AssociationTag

@@ -217,6 +217,28 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub ServicePidEditedOnTheOutputIsRemappedOnItsInput()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+            mp.OutputSW.ExpandPAT()
+            mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p))
+            mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "950"
+            mp.OutputSW.EditedObject.EndEdit(True)
+            ' The input's PMT 902 now goes out as 950.
+            Assert.Equal(950, CInt(Field(Of Remap())(mp, "Remap")(0)(902).PID))
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FilteredPidsAreUploadedAndReadBack()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

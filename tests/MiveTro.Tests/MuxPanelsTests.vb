@@ -239,6 +239,37 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub AFourthStreamEventIsShownWithItsOwnAssociationTag()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
+            s.PAT.TransportStreamId = 7
+            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
+            p.PCR.PID = 110
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
+            For k As Integer = 1 To 4
+                Dim d As New PMT.ProgramDefinition With {.StreamType = &HC, .ElementaryPID = CUShort(120 + k)}
+                d.Descriptors.Add(New AssociationTagDescriptor(CUShort(10 + k), 0UI, 0UI))
+                p.ProgramDefinitions.Add(d)
+            Next
+            s.PMTs.Add(p)
+            s.PAT.AssociationTable.Add(1, 100)
+            s.BuildPacketsStream()
+            Dim file As String = Path.Combine(F.Dir, "events.ts")
+            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim panel As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            panel.Open(file)
+            ' The panel has three stream-event slots: the fourth stream takes the third, PID and tag together.
+            Dim pp = CType(panel.TabControl1.TabPages(0).Controls(0), ProgPanel)
+            Assert.Equal({124, 14}, {CInt(pp.nudStreamEvent3PID.Value), CInt(pp.nudStreamEvent3AssociationTag.Value)})
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FilteredPidsAreUploadedAndReadBack()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

@@ -157,7 +157,7 @@ Partial Public Class MuxPanel
         Dim PMTPayload As Decimal = 0
         Dim ProgNumber As UInt16 = pPMT.ProgramNumber
         Dim PMTPID As UInt16 = pPMT.PID
-        Dim pid As String
+        Dim pid As String = Nothing
         If pPMT.Tag IsNot Nothing Then
           If pPMT.Tag.From IsNot Nothing Then pid = pPMT.Tag.From
         End If

@@ -239,6 +239,27 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub AServiceWithNoInputAfterAnotherIsRatedByItsOwnStreams()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            ' An empty service, as Create Empty Service makes it (no input), holding a 2 Mb/s stream.
+            Dim p As New PMT With {.PID = 960, .ProgramNumber = 5, .Tag = New PMT.PmtTag}
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 1500, .Rate = 2000000UI})
+            mp.OutputSW.OutputStream.PMTs.Add(p)
+            GetType(MuxPanel).GetMethod("RefreshRates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, Nothing)
+            Assert.Equal(2D, CDec(mp.OutRatesCtrl1.GetItem(p).Rate))
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AFourthStreamEventIsShownWithItsOwnAssociationTag()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

@@ -217,6 +217,80 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub ServicePidEditedOnTheOutputIsRemappedOnItsInput()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+            mp.OutputSW.ExpandPAT()
+            mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p))
+            mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "950"
+            mp.OutputSW.EditedObject.EndEdit(True)
+            ' The input's PMT 902 now goes out as 950.
+            Assert.Equal(950, CInt(Field(Of Remap())(mp, "Remap")(0)(902).PID))
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AServiceWithNoInputAfterAnotherIsRatedByItsOwnStreams()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            ' An empty service, as Create Empty Service makes it (no input), holding a 2 Mb/s stream.
+            Dim p As New PMT With {.PID = 960, .ProgramNumber = 5, .Tag = New PMT.PmtTag}
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 1500, .Rate = 2000000UI})
+            mp.OutputSW.OutputStream.PMTs.Add(p)
+            GetType(MuxPanel).GetMethod("RefreshRates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, Nothing)
+            Assert.Equal(2D, CDec(mp.OutRatesCtrl1.GetItem(p).Rate))
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AFourthStreamEventIsShownWithItsOwnAssociationTag()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
+            s.PAT.TransportStreamId = 7
+            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
+            p.PCR.PID = 110
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
+            For k As Integer = 1 To 4
+                Dim d As New PMT.ProgramDefinition With {.StreamType = &HC, .ElementaryPID = CUShort(120 + k)}
+                d.Descriptors.Add(New AssociationTagDescriptor(CUShort(10 + k), 0UI, 0UI))
+                p.ProgramDefinitions.Add(d)
+            Next
+            s.PMTs.Add(p)
+            s.PAT.AssociationTable.Add(1, 100)
+            s.BuildPacketsStream()
+            Dim file As String = Path.Combine(F.Dir, "events.ts")
+            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim panel As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            panel.Open(file)
+            ' The panel has three stream-event slots: the fourth stream takes the third, PID and tag together.
+            Dim pp = CType(panel.TabControl1.TabPages(0).Controls(0), ProgPanel)
+            Assert.Equal({124, 14}, {CInt(pp.nudStreamEvent3PID.Value), CInt(pp.nudStreamEvent3AssociationTag.Value)})
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FilteredPidsAreUploadedAndReadBack()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

@@ -108,7 +108,7 @@ Partial Public Class frmMain
         ' Retries until serialization succeeds or the user picks Cancel. Finally closes the stream
         ' after every attempt, so each retry opens the file again.
         While True
-            Dim fs As FileStream = File.Open(GetAppDataFolder() + "\USERS", FileMode.OpenOrCreate)
+            Dim fs As FileStream = File.Open(GetAppDataFolder() + "\USERS", FileMode.Create)
             Dim bf As New BinaryFormatter()
             Try
                 bf.Serialize(fs, eNMSUsers)

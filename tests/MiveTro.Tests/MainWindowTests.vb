@@ -304,6 +304,8 @@ Public Class MainWindowTests
                 F.Main.tsmiSecurityManagement.PerformClick()
                 Using fs = File.OpenRead(usersFile)
                     users = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs)
+                    ' The file holds the new list alone: nothing of the longer list it replaced is left.
+                    Assert.Equal(fs.Length, fs.Position)
                 End Using
             Finally
                 File.WriteAllBytes(usersFile, before)

@@ -1198,6 +1198,7 @@ GetNextSlot:
                         If CurrentKernelRev <> NewKernelRev Then
                             CMessageBox.Show("Kernel update fault.", UpdatingFrame.GraphProperties.Label, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Me.Activate()
+                            UpdateOperationSuccess = False
 
                         ElseIf UpdatePackage.Mfr2.FileSystemFile Is Nothing Then
                             Me.Activate()

@@ -73,8 +73,8 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
-            ' The manager is never shown; a failed download closes this main window only when no other manager is open.
-            If ManagerForms.Count = 0 Then Me.Close()
+            ' The manager is never shown: it is disposed, and this main window stays as it is.
+            manager.Dispose()
             Exit Sub
         End Try
         GraphicFrame.StartRefresh()

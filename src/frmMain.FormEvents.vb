@@ -355,8 +355,8 @@ Partial Public Class frmMain
             If FailedRequestesChanged Then
                 If MsgBox("Default number of failed requestes before consider the unit as offline has changed." & vbNewLine & "Change that parameter with new value for all the equipments in the current project?", vbYesNo + vbQuestion) = MsgBoxResult.Yes Then
                     For Each Site As Site In Sites
-                        ' Every equipment in each site is assigned to a GraphicMainframe variable
-                        ' here.
+                        ' Every equipment in each site, third-party units too, takes the new
+                        ' count.
                         For Each mfr As GraphicEquipment In Site.GraphicEquipments
                             mfr.AllowedSnmpFault = Common.DefaultAllowedFailedRequestes
 

@@ -218,6 +218,41 @@ Public Class FrameManagerTests
     End Sub
 
     <Fact>
+    Public Sub AHandOverWhoseFrameDoesNotAnswerLeavesTheMainWindowOpen()
+        ' The menu download of a frame on closed ports fails: its message shows and the window stays.
+        Using main As New frmMain, answers As New DialogAnswerer("Cancel")
+            Dim closing As Boolean = False
+            AddHandler main.FormClosing, Sub(s, e) closing = True
+            DialogDriver.Invoke(main, "BS_StringOK", String.Join(" ", "127.0.0.1", StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort(), StandInFrameFixture.FreePort()))
+            Assert.Single(answers.Messages)
+            Assert.False(closing)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AMainBoardUpdateWhoseKernelStaysTheOldOneIsNotReportedUpToDate()
+        ' A newer kernel and matrix: the stand-in keeps its kernel (svn1234) through the reboot.
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "mivetro-pkg-" & Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(dir)
+        File.WriteAllBytes(dir & "Kernel_1235", New Byte(4095) {})
+        File.WriteAllBytes(dir & "Matrice_2", New Byte(8191) {})
+        Using main As New frmMain, answers As New DialogAnswerer("OK")
+            Dim m As frmManager = F.OpenManager("root", "root", main)
+            Dim pkg As New UpdatePackage(m.ParentMainframe.AssociatedFrame.Slots.Count) With {.Name = "MFR2"}
+            pkg.Mfr2.ContainerFolder = dir
+            pkg.Mfr2.KernelFile = dir & "Kernel_1235"
+            pkg.Mfr2.MatrixFile = dir & "Matrice_2"
+            ' As manager_DoUpdate does, on this thread.
+            DialogDriver.SetField(main, "UpdatingFrame", m.ParentMainframe)
+            m.Close()
+            DialogDriver.Invoke(main, "DoUpdate", pkg)
+            Assert.Contains("Kernel update fault.", answers.Messages)
+            Assert.DoesNotContain(answers.Messages, Function(t) t.Contains("up to date"))
+        End Using
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
     Public Sub ASetTheFrameRefusesIsReportedAndTheCursorComesBack()
         Dim m As frmManager = F.OpenManager("root", "root")
         Dim t As New DialogAnswerer("OK")

@@ -1204,7 +1204,7 @@ Public Class LoggerPanel
             My.Computer.FileSystem.WriteAllBytes(FilePath, New Byte() {255, 255, 255, 255, 255, 255, 255, 255, 255, 255, 255, 255, 255, 255, 255}, True)
             For i As Integer = 0 To Graph.MasterPane.PaneList.Count - 1
                 Dim Pane As GraphPane = Graph.MasterPane.PaneList(i)
-                My.Computer.FileSystem.WriteAllBytes(FilePath, System.Text.Encoding.UTF8.GetBytes(Pane.Title.Text.PadRight(255)), True)
+                My.Computer.FileSystem.WriteAllBytes(FilePath, System.Text.Encoding.UTF8.GetBytes(Pane.Title.Text.PadRight(255)).Take(255).ToArray, True)
                 If Pane.Tag.Type = CurveType.Textual Then
                     My.Computer.FileSystem.WriteAllBytes(FilePath, New Byte() {1}, True)
                 Else

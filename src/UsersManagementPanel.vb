@@ -645,6 +645,16 @@ Public Class UsersManagementPanel
                         Exit Do
                     Loop
                 End If
+            Else
+                _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Users.Remove(CStr(dgvUsers.SelectedRows(0).Cells("Username").Value))
+                Try
+                    _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Users.Upload()
+                Catch ex As Exception
+                    dlg.Close()
+                    _ParentManager.EnableMenu()
+                    CMessageBox.Show(ex.Message, _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End Try
             End If
 
             For i As Integer = 0 To dgvUsers.Rows.Count - 1

@@ -443,6 +443,8 @@ Public Class ControlSettingPanel : Inherits Control
 					End If
 				Next
 			Catch ex As InvalidOperationException
+				MenuItems.Clear()
+				HierarchyList.Clear()
 				Continue Do
 			End Try
 

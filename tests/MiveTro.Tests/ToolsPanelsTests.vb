@@ -150,6 +150,52 @@ Public Class ToolsPanelsTests
     End Sub
 
     <Fact>
+    Public Sub UserDeletedOnAnMfr1FrameLeavesTheFrame()
+        Dim files As String() = {F.LiveFile("ekmfr.txt"), IO.Path.Combine(F.Dir, "user_flash", "menu", "Current", "ekmfr.txt")}
+        For Each f As String In files
+            File.WriteAllText(f, File.ReadAllText(f).Replace("EK-MFR/2", "EK-MFR/1"))
+        Next
+        Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            Dim p As UsersManagementPanel = OpenTool(Of UsersManagementPanel)(m, "tsbUsersManagement")
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest3", "pw3", "R"))
+            Invoke(p, "btnAdd_Click")
+            Assert.Contains("guest3:", FrameFile("/etc/passwd"))
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            Invoke(p, "btnRemove_Click")
+            Assert.DoesNotContain("guest3:", FrameFile("/etc/passwd"))
+        Finally
+            m.Close()
+            answers.Dispose()
+            For Each f As String In files
+                File.WriteAllText(f, File.ReadAllText(f).Replace("EK-MFR/1", "EK-MFR/2"))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CaptureFileHeaderKeepsItsSizeWithANonAsciiUnit()
+        Using logger As New LoggerPanel, host As New Form, answers As New DialogAnswerer
+            host.Controls.Add(logger)
+            ' As a new capture does: its panes only.
+            logger.Graph.MasterPane.PaneList.Clear()
+            For Each title As String In {"North:Frame:Slot 1:Temp [°C]", "North:Frame:Slot 1:State"}
+                Invoke(logger, "AddCapturePane", title, Drawing.Color.Red, LoggerPanel.CurveType.Numeric, Nothing)
+            Next
+            Dim file As String = Path.Combine(Path.GetTempPath(), "capture-" & Guid.NewGuid.ToString("N"))
+            Invoke(logger, "CreateCaptureFile", file)
+            Dim bytes As Byte() = IO.File.ReadAllBytes(file)
+            IO.File.Delete(file)
+            Assert.Empty(answers.Messages)
+            ' 32 bytes, then 256 a pane: the second title starts at 288.
+            Assert.Equal(32 + 2 * 256, bytes.Length)
+            Assert.Equal("North:Frame:Slot 1:State", Text.Encoding.UTF8.GetString(bytes, 288, 255).Trim)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OldMibCompilerReadsBackTheRowItApplied()
         ' A main board before 1.99 gets the old compiler, whose Apply writes padded rows to the frame.
         Dim files As String() = {F.LiveFile("ekmfr.txt"), IO.Path.Combine(F.Dir, "user_flash", "menu", "Current", "ekmfr.txt")}

@@ -132,6 +132,26 @@ Public Class FramePanelsTests
         Assert.Equal("258=North" & vbLf, Text.Encoding.UTF8.GetString(_Frame.DownloadFile("/user_flash/mux/slot1/TxLabels")))
     End Sub
 
+    <Fact>
+    Public Sub ControlSettingMenuRestartedByAChangedListShowsEachValueOnce()
+        Dim board As New Mainframe.Board(_Frame, CType(1, Mainframe.Board.BoardLocation))
+        For i As Integer = 0 To 1999
+            board.Variables.Add(New Mainframe.Board.MenuVariable(board, String.Join(vbTab, {"VAR", "Group " & i Mod 20, "V" & i, "TEXT", "", "-1", "", "", "x"}), i))
+        Next
+        Dim p As New ControlSettingPanel(board) With {.Size = New Drawing.Size(2000, 3000)}
+        Dim items As List(Of ControlSettingPanel.ControlSettingPanelItem) = GetType(ControlSettingPanel).GetField("MenuItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p)
+        ' A variable added to the board while the value rows are being made.
+        Dim adder As New Threading.Thread(Sub()
+                                              Do Until items.Count > 0 : Loop
+                                              board.Variables.Add(New Mainframe.Board.MenuVariable(board, String.Join(vbTab, {"VAR", "Group 0", "Late", "TEXT", "", "-1", "", "", "x"}), 2000))
+                                          End Sub) With {.IsBackground = True}
+        adder.Start()
+        p.CreateMenu()
+        adder.Join(10000)
+        Assert.Equal(2001, items.Where(Function(i) Not i.IsRoot).Count)
+        Assert.Equal(20, items.Where(Function(i) i.IsRoot).Count)
+    End Sub
+
     ''' <summary>Clicks OK on a dialog, answering the message box it opens; returns the dialog's result.</summary>
     Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
         dlg.Show()

@@ -281,12 +281,13 @@ Namespace Global.MyControls
             If Me.Width > 0 AndAlso Me.Height > 0 AndAlso Not IsOpen() Then
                 Using path As GraphicsPath = GetPath(InnerRect())
                     If _BorderWidth > 0 Then
-                        Using pn As New Pen(Color.Black, _BorderWidth + 1)
-                            path.Widen(pn)
-                        End Using
+                        ' Mono's libgdiplus has no GdipWidenPath ("NOT IMPLEMENTED", and the program
+                        ' crashed in libgdiplus after it): the border's outer edge is the shape grown by half the pen.
+                        Dim outer As RectangleF = InnerRect()
+                        outer.Inflate((_BorderWidth + 1) / 2.0!, (_BorderWidth + 1) / 2.0!)
                         Dim rg As New Region(path)
-                        Using inner As GraphicsPath = GetPath(InnerRect())
-                            rg.Union(inner)
+                        Using grown As GraphicsPath = GetPath(outer)
+                            rg.Union(grown)
                         End Using
                         Me.Region = rg
                     Else

@@ -176,6 +176,24 @@ Public Class FrameClientsTests
     End Sub
 
     <Fact>
+    Public Sub FtpCallsFromTwoThreadsOnOneSessionEachGetTheirOwnFile()
+        Dim ftp = NewFtp("root", "root")
+        ftp.UploadStream({1, 2, 3}, "/tmp/thread_a", True)
+        ftp.UploadStream({4, 5}, "/tmp/thread_b", True)
+        ' A frame's refresh thread and an open panel read through the frame's one session.
+        Dim other = Task.Run(Sub()
+                                 For i As Integer = 1 To 30
+                                     Assert.Equal(New Byte() {4, 5}, ftp.DownloadStream("/tmp/thread_b", True))
+                                 Next
+                             End Sub)
+        For i As Integer = 1 To 30
+            Assert.Equal(New Byte() {1, 2, 3}, ftp.DownloadStream("/tmp/thread_a", True))
+        Next
+        other.Wait()
+        ftp.Disconnect()
+    End Sub
+
+    <Fact>
     Public Sub FtpWrongPasswordGives530()
         Dim ex = Assert.ThrowsAny(Of Exception)(Function() NewFtp("root", "wrong").GetList("/", False))
         Assert.Contains("[530]", ex.Message)

@@ -137,22 +137,24 @@ Namespace Global.MyClasses.CommunicationProtocols.FtpClient
             _Client = Nothing
         End Sub
 
-        ''' <summary>Runs one call on the connected session, with the reply code in any error; a call that fails on a kept session the frame dropped (reboot) runs once more on a new one.</summary>
+        ''' <summary>Runs one call on the connected session, with the reply code in any error; a call that fails on a kept session the frame dropped (reboot) runs once more on a new one. Calls from several threads (a frame's refresh and a panel) take turns on the one connection.</summary>
         Private Function Run(Of T)(ByVal job As Func(Of FluentFTP.FtpClient, T), ByVal keepConnected As Boolean) As T
-            Dim kept As FluentFTP.FtpClient = _Client
-            Connect()
-            Try
-                Return job(_Client)
-            Catch ex As Exception
-                If Not _Client.IsStillConnected(Timeout) Then
-                    Dim wasKept As Boolean = _Client Is kept
-                    Disconnect()
-                    If wasKept Then Return Run(job, keepConnected)
-                End If
-                Throw WithReplyCode(ex)
-            Finally
-                If Not keepConnected Then Disconnect()
-            End Try
+            SyncLock Me
+                Dim kept As FluentFTP.FtpClient = _Client
+                Connect()
+                Try
+                    Return job(_Client)
+                Catch ex As Exception
+                    If Not _Client.IsStillConnected(Timeout) Then
+                        Dim wasKept As Boolean = _Client Is kept
+                        Disconnect()
+                        If wasKept Then Return Run(job, keepConnected)
+                    End If
+                    Throw WithReplyCode(ex)
+                Finally
+                    If Not keepConnected Then Disconnect()
+                End Try
+            End SyncLock
         End Function
 
         ''' <summary>Puts the FTP reply code ("[550] ...") in front of the message of a refused command.</summary>

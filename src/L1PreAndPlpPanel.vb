@@ -531,10 +531,10 @@ Public Class L1PreAndPlpPanel
         ' The 15-bit subslice count takes 3 bits from byte 5, all of byte 6 and 4 bits from byte
         ' 7. The three 16-bit IDs below each use a high nibble, one full byte and the next low
         ' nibble.
-        Dim SUBSLICES_PER_FRAME As Integer = ((L1PreData(7) And 15) << 11) Or (L1PreData(6) << 3) Or ((L1PreData(5) And 224) >> 5)
-        Dim CELL_ID As Integer = ((L1PreData(9) And 15) << 12) Or (L1PreData(8) << 4) Or ((L1PreData(7) And 240) >> 4)
-        Dim NETWORK_ID As Integer = ((L1PreData(11) And 15) << 12) Or (L1PreData(10) << 4) Or ((L1PreData(9) And 240) >> 4)
-        Dim T2_SYSTEM_ID As Integer = ((L1PreData(13) And 15) << 12) Or (L1PreData(12) << 4) Or ((L1PreData(11) And 240) >> 4)
+        Dim SUBSLICES_PER_FRAME As Integer = ((L1PreData(7) And 15) << 11) Or (CInt(L1PreData(6)) << 3) Or ((L1PreData(5) And 224) >> 5)
+        Dim CELL_ID As Integer = ((L1PreData(9) And 15) << 12) Or (CInt(L1PreData(8)) << 4) Or ((L1PreData(7) And 240) >> 4)
+        Dim NETWORK_ID As Integer = ((L1PreData(11) And 15) << 12) Or (CInt(L1PreData(10)) << 4) Or ((L1PreData(9) And 240) >> 4)
+        Dim T2_SYSTEM_ID As Integer = ((L1PreData(13) And 15) << 12) Or (CInt(L1PreData(12)) << 4) Or ((L1PreData(11) And 240) >> 4)
 
         nudCellId.Value = CELL_ID
         nudT2SystemId.Value = T2_SYSTEM_ID

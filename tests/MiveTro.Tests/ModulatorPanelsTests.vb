@@ -265,6 +265,22 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub T2L1PreIdsAndSubslicesAbove255ReadBack()
+        Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        CType(Ctl(b, "nudCellId"), NumericUpDown).Value = 4660
+        CType(Ctl(b, "nudNetworkId"), NumericUpDown).Value = 43981
+        CType(Ctl(b, "nudT2SystemId"), NumericUpDown).Value = 65535
+        CType(Ctl(b, "nudSubslicesPerFrame"), NumericUpDown).Value = 1000
+        Dim data() As Byte = b.GetData()
+        b.SetPanel(data.Take(32).ToArray(), data.Skip(32).ToArray())
+        Assert.Equal(4660D, CType(Ctl(b, "nudCellId"), NumericUpDown).Value)
+        Assert.Equal(43981D, CType(Ctl(b, "nudNetworkId"), NumericUpDown).Value)
+        Assert.Equal(65535D, CType(Ctl(b, "nudT2SystemId"), NumericUpDown).Value)
+        Assert.Equal(1000D, CType(Ctl(b, "nudSubslicesPerFrame"), NumericUpDown).Value)
+    End Sub
+
+    <Fact>
     Public Sub T2PanelSetWithoutL1PreDataReportsNoChange()
         Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
         t2.BaseT2SettingsPanel.SetPanel(New Byte() {}, New Byte() {})

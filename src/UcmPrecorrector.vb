@@ -85,6 +85,7 @@ Public Class UcmPrecorrector
         ' bit.
         For i = 0 To tkbG.Length - 1
             tkbG(i).Value = 0
+            OldValueG(i) = 0
         Next
         For i = 0 To tkbG.Length - 1
             SetK(i)
@@ -100,6 +101,7 @@ Public Class UcmPrecorrector
         tkbOffsetP_Scroll(Me, EventArgs.Empty)
         For i = 0 To tkbP.Length - 1
             tkbP(i).Value = 0
+            OldValueP(i) = 0
         Next
         For i = 0 To tkbP.Length - 1
             SetP(i)

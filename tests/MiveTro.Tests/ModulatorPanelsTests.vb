@@ -180,6 +180,40 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub UcmLinkedSlidersStepFromFlatAfterAReset()
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), F.EmpPort, 22, F.FtpPort, 0, F.TelnetPort, F.SnmpPort, False, 3, True)
+        Dim m As New frmManager(Nothing, gm, False)
+        Dim u As New UcmPrecorrector
+        Dim all As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        u.GetType().GetField("_ParentSlotPanel", all).SetValue(u, New SlotPanel(m, 3))
+        Try
+            ' G and P sliders 1 and 2 linked; the first moved, Reset clicked, the first moved again.
+            For Each g In {"G", "P"}
+                Dim bars() As CustomTrackBar = Enumerable.Range(0, 3).Select(Function(i) New CustomTrackBar With {.Minimum = -1000, .Maximum = 1000, .Tag = i}).ToArray()
+                u.GetType().GetField("tkb" & g, all).SetValue(u, bars)
+                u.GetType().GetField(g & "changed", all).SetValue(u, New Boolean(2) {})
+                u.GetType().GetField("OldValue" & g, all).SetValue(u, New Integer(2) {})
+                u.GetType().GetField("manuallyChecked" & g, all).SetValue(u, New Boolean() {True, True, False})
+                u.GetType().GetField(g & "VarNames", all).SetValue(u, {g & "1", g & "2", g & "3"})
+                For Each b In bars
+                    Dim ev As EventInfo = GetType(CustomTrackBar).GetEvent("ValueChanged")
+                    ev.AddEventHandler(b, [Delegate].CreateDelegate(ev.EventHandlerType, u, u.GetType().GetMethod("tkb" & g & "_ValueChanged", all)))
+                Next
+                bars(0).Value = 100
+                Assert.Equal(100, bars(1).Value)
+                Using answers As New DialogAnswerer
+                    Raise(u, If(g = "G", "btnResetK_Click", "btnResetP_Click"), Nothing, EventArgs.Empty)
+                End Using
+                Assert.Equal(0, bars(1).Value)
+                bars(0).Value = 20
+                Assert.Equal(20, bars(1).Value)
+            Next
+        Finally
+            m.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EncoderInputsMuteAndEnablesAreWrittenToTheBoard()
         Dim ins As String = "None|SFP 1 In|SFP 2 In|INT 1 In|INT 2 In|Enc1 Out|Enc2 Out|Mux Out"
         For Each n In {"SFP1", "SFP2", "INT Out", "Mpx Main In"}

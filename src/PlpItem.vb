@@ -109,7 +109,8 @@ Public Class PlpItem
     Public Sub SetItem(ByVal PLPData As Byte())
         ' Setting stops the constellation, fec type, fec block and TI length handlers from
         ' recalculating or raising FieldChanged while fields load. The other handlers still raise
-        ' it.
+        ' it. It also lets a lite 256QAM code rate load while the other field still holds the
+        ' previous PLP's value.
         Setting = True
 
         ' Byte 0 bit 0 is the enabled flag and bits 1 to 7 are ID bits 0 to 6. Byte 1 bit 0 is ID
@@ -349,7 +350,7 @@ lbl_Success:
     End Sub
 
     Private Sub cmbConstellation_SelectedIndexChanging(sender As Object, ByRef e As MyControls.ReadOnlyComboBox.SelectedIndexChangingEventArgs) Handles cmbConstellation.SelectedIndexChanging
-        If UseLiteProfile And cmbConstellation.SelectedItem = "256QAM" And (cmbCodeRate.SelectedItem = "2/3" Or cmbCodeRate.SelectedItem = "3/4") Then
+        If Not Setting And UseLiteProfile And cmbConstellation.SelectedItem = "256QAM" And (cmbCodeRate.SelectedItem = "2/3" Or cmbCodeRate.SelectedItem = "3/4") Then
             MyControls.CMessageBox.Show("Lite profile allows a maximum code rate value of 3/5 for the 256QAM constellation.", "")
             e.Cancel = True
         End If
@@ -381,7 +382,7 @@ lbl_Success:
     End Sub
 
     Private Sub cmbCodeRate_SelectedIndexChanging(sender As Object, ByRef e As MyControls.ReadOnlyComboBox.SelectedIndexChangingEventArgs) Handles cmbCodeRate.SelectedIndexChanging
-        If UseLiteProfile And cmbConstellation.SelectedItem = "256QAM" And (cmbCodeRate.SelectedItem = "2/3" Or cmbCodeRate.SelectedItem = "3/4") Then
+        If Not Setting And UseLiteProfile And cmbConstellation.SelectedItem = "256QAM" And (cmbCodeRate.SelectedItem = "2/3" Or cmbCodeRate.SelectedItem = "3/4") Then
             MyControls.CMessageBox.Show("Lite profile allows a maximum code rate value of 3/5 for the 256QAM constellation.", "")
             e.Cancel = True
         End If

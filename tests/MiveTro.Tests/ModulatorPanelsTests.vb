@@ -332,6 +332,23 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub LitePlpClearedFrom256QamGetsItsStoredCodeRateBack()
+        Dim l As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = True}.LiteT2SettingsPanel
+        l.SetPanel(New Byte() {}, New Byte() {})
+        l.Automatic = False
+        Dim rate As ComboBox = Ctl(l(1), "cmbCodeRate"), constellation As ComboBox = Ctl(l(1), "cmbConstellation")
+        Assert.Equal("3/4", rate.SelectedItem)
+        Using answers As New DialogAnswerer
+            rate.SelectedItem = "3/5"
+            constellation.SelectedItem = "256QAM"
+            l.CancelPlpChanges()
+            Assert.Equal("QPSK", constellation.SelectedItem)
+            Assert.Equal("3/4", rate.SelectedItem)
+            Assert.Empty(answers.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
         Dim m As frmManager = Nothing
         Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel

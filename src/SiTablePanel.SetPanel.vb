@@ -358,8 +358,8 @@ NextPatProgram:
                 Next
 
                 ' -1 marks an identifier as not read, and the checks further down skip fields and
-                ' messages for it. The -1 is set only on this path; on every other path the three
-                ' values start at 0.
+                ' messages for it. On every other path the three values start at 0; a network id
+                ' that no NIT gives is marked -1 below.
                 nitTSorigNetId = -1
                 nitTSnetId = -1
                 nitTStsId = -1
@@ -515,11 +515,13 @@ NextLcnService:
         ElseIf stream.SDT IsNot Nothing AndAlso stream.SDT.IsCompleted Then
 
             nitTSorigNetId = stream.SDT.OriginalNetworkId
+            nitTSnetId = -1
             nitTStsId = stream.SDT.TransportStreamId
 
         ElseIf stream.PAT IsNot Nothing AndAlso stream.PAT.IsCompleted Then
 
             nitTSorigNetId = OnlyPatOrigNetworkId
+            nitTSnetId = -1
             nitTStsId = stream.PAT.TransportStreamId
 
         Else

@@ -291,6 +291,37 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub PstSatelliteTablesWithoutANitOpenWithTheirSdtIds()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            ' A PST board's tables, satellite: a PAT and an SDT (network 318, transport stream 7) and no NIT, as the panel saves them with NIT unchecked.
+            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
+            s.PAT.TransportStreamId = 7
+            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
+            p.PCR.PID = 110
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
+            s.PMTs.Add(p)
+            s.PAT.AssociationTable.Add(1, 100)
+            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = 1}
+            sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service 1"))
+            s.SDT.Services.Add(sv)
+            s.SDT.TransportStreamId = 7
+            s.SDT.OriginalNetworkId = 318
+            s.BuildPacketsStream()
+            Dim file As String = Path.Combine(F.Dir, "satellite.ts")
+            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim panel As New SiTablePanel(Slot(m, 6), SlotPanel.BoardType.PST)
+            panel.rdbSatellite.Checked = True
+            panel.Open(file)
+            Assert.Equal({318, 7}, {CInt(panel.nudOriginalNetworkIdS.Value), CInt(panel.nudTransportStreamIdS.Value)})
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FilteredPidsAreUploadedAndReadBack()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

@@ -467,6 +467,10 @@ Public Class Gtw10Panel
                                 firstTry = False
                                 Continue Do
                             Else
+                                Try
+                                    mf.DeleteFile(filename, True)
+                                Catch
+                                End Try
                                 form.Close()
                                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                                 Throw
@@ -493,6 +497,10 @@ Public Class Gtw10Panel
                     Loop Until mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete OrElse mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0
 
                     If mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
+                        Try
+                            mf.DeleteFile(filename, True)
+                        Catch
+                        End Try
                         form.Close()
                         ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                         mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -501,6 +509,10 @@ Public Class Gtw10Panel
 
                     ' Success is recognised only by the text "Done!" in the response.
                     If Not mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
+                        Try
+                            mf.DeleteFile(filename, True)
+                        Catch
+                        End Try
                         form.Close()
                         ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                         mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()

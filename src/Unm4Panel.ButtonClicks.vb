@@ -179,6 +179,7 @@ Retry2:
                 Else
                     status.Close()
                     ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
+                    DeleteReadFile(Frame, filename)
                     Throw
                 End If
             End Try

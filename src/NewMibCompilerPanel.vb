@@ -476,7 +476,9 @@ Public Class NewMibCompilerPanel
                 NodeInfo.TrapEnabled = "YES"
                 pnlTrap.Enabled = True
 
-                SetFreeTrapNumber()
+                ' A node being added, or checked by the user, takes a free number; a node that
+                ' AfterSelect only shows (NoEvent) keeps its stored group and number.
+                If AddingTrapNode OrElse Not NoEvent Then SetFreeTrapNumber()
 
             Else
                 NodeInfo.TrapEnabled = "NO"

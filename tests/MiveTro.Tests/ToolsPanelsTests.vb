@@ -24,7 +24,7 @@ Public Class ToolsPanelsTests
         If d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.OK
     End Sub
 
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ParamArray args As Object())
+    Friend Shared Sub Invoke(ByVal o As Object, ByVal name As String, ParamArray args As Object())
         o.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, If(args.Length = 0, {Nothing, EventArgs.Empty}, args))
     End Sub
 
@@ -36,6 +36,14 @@ Public Class ToolsPanelsTests
         m.tsbShowAdvancedTools.PerformClick()
         DirectCast(GetType(frmManager).GetProperty(button, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(m), ToolStripItem).PerformClick()
         Return m.Controls.OfType(Of T).Single
+    End Function
+
+    ''' <summary>A manager of the fixture's frame, not shown, with the main board and slot 1 read: enough for a tool panel driven directly.</summary>
+    Friend Shared Function HiddenManager(ByVal F As ManagerFrameFixture) As frmManager
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, F.FtpPort, 0, F.TelnetPort, F.SnmpPort, False, 3, True)
+        gm.AssociatedFrame.MainBoard.DownloadTextFile()
+        gm.AssociatedFrame.Slots(1).DownloadTextFile()
+        Return New frmManager(Nothing, gm, False)
     End Function
 
     <Fact>
@@ -98,6 +106,29 @@ Public Class ToolsPanelsTests
             m.Close()
             answers.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrapCompilerKeepsTheGroupAndNumberOfALoadedTrap()
+        Using answers As New DialogAnswerer("Yes", "Cancel", "OK"), m As frmManager = HiddenManager(F), host As New Form, p As New NewMibCompilerPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.MakeMibTree()
+            ' As Open does with a .tsc file: two enabled traps of slot 1, groups 2 and 3, numbers 5 and 7.
+            Invoke(p, "SetTrapTreeFromFile", New Object() {New String() {"Enable=yes", "#Slot1 (EK-DTX/2-T2)",
+                "[3.4]  [YES]  [On]  [127.0.0.1]  [2]  [5]  [Meas En]",
+                "[3.7]  [YES]  [1]  [127.0.0.1]  [3]  [7]  [RF In]"}})
+            Invoke(p, "trvTrap_AfterSelect", Nothing, Nothing)
+            Dim nodes As TreeNode() = p.trvTrap.Nodes(0).Nodes.Cast(Of TreeNode).ToArray
+            ' Selecting each as the user does shows, and keeps, what the file holds.
+            For Each n As TreeNode In nodes.Concat(nodes)
+                p.trvTrap.SelectedNode = n
+            Next
+            Assert.Equal({"2 5", "3 7"}, nodes.Select(Function(n) DirectCast(n.Tag, TrapNodeInfo).TrapGroup & " " & DirectCast(n.Tag, TrapNodeInfo).TrapNumber).ToArray)
+            Assert.Equal(3D, p.nudTrapGroup.Value)
+            Assert.Equal(7D, p.nudTrapNumber.Value)
+            Assert.Empty(answers.Messages)
+        End Using
     End Sub
 
     <Fact>

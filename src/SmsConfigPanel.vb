@@ -417,10 +417,10 @@ skip:
                         Row.IpTrapDest.Add(lineData(8))
                         Row.TrapGroup = CInt(lineData(9))
                         Row.TrapNumber = CInt(lineData(10))
-                        ' This raises FirstFreeTrapNumber to the highest trap number read from the
-                        ' file.
-                        If Row.TrapNumber > FirstFreeTrapNumber Then
-                            FirstFreeTrapNumber = Row.TrapNumber
+                        ' This raises FirstFreeTrapNumber past the highest trap number read from
+                        ' the file, so a node added later takes a number not in use.
+                        If Row.TrapNumber >= FirstFreeTrapNumber Then
+                            FirstFreeTrapNumber = Row.TrapNumber + 1
                         End If
                         Row.Description = lineData(11)
                     Else

@@ -294,6 +294,23 @@ Public Class SmsToolTests
             answers.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SmsAlarmAddedAfterALoadedDatabaseTakesAFreeTrapNumber()
+        Using m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.Download()
+            p.rdbUserAlarms.Checked = True
+            ' The database holds one alarm, trap number 2 (number 1 was removed).
+            ToolsPanelsTests.Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
+                "[3.7]  [OCTECT_STRING]  [NULL]  [NULL]  [1]  [0]  [YES]  [1]  [127.0.0.1]  [1]  [2]  [RF In]"}})
+            Dim v As TreeNode = p.trvMenu.Nodes.Find("Slot1 - EK-DTX/2-T2\Info\Board Temp", True).Single
+            ToolsPanelsTests.Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Dim numbers As Integer() = p.trvMIB.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).Select(Function(n) DirectCast(n.Tag, SmsConfigPanel.MibNodeTag).Row.TrapNumber).ToArray
+            Assert.Equal({2, 3}, numbers.OrderBy(Function(x) x).ToArray)
+        End Using
+    End Sub
 End Class
 
 Public Class KeyLicenceToolTests

@@ -1090,8 +1090,8 @@ newMib:
                     nudThreshold.Minimum = Decimal.MinValue
                     nudThreshold.Maximum = Decimal.MaxValue
                     nudThreshold.Increment = 1
-                    ' Decimal places follow the scale: 0.01 gives 2.
-                    nudThreshold.DecimalPlaces = CInt(-Math.Log10(CDbl(cmbScale.SelectedItem)))
+                    ' Decimal places follow the scale's exponent: 0.01 and 100 both give 2.
+                    nudThreshold.DecimalPlaces = CInt(Math.Abs(Math.Log10(CDbl(cmbScale.SelectedItem))))
                 End If
 
                 NoEvent = False

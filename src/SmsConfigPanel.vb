@@ -984,9 +984,9 @@ skip:
                     nudThreshold.Minimum = Decimal.MinValue
                     nudThreshold.Maximum = Decimal.MaxValue
                     nudThreshold.Increment = 1
-                    ' The decimal places equal -log10 of the chosen scale, so a scale of 0.01
-                    ' gives 2 places.
-                    nudThreshold.DecimalPlaces = -Math.Log10(cmbScale.SelectedItem)
+                    ' The decimal places equal the absolute log10 of the chosen scale, so a
+                    ' scale of 0.01 or of 100 gives 2 places.
+                    nudThreshold.DecimalPlaces = Math.Abs(Math.Log10(cmbScale.SelectedItem))
                 End If
                 NoEvent = False
                 If var.Type = TextFileVariable.TextFileVariableType.Discrete Then

@@ -252,6 +252,25 @@ Public Class ToolsPanelsTests
             Next
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OldMibCompilerShowsIntegerRowsOfTextVariablesAtScaleTen()
+        Using m As frmManager = HiddenManager(F), host As New Form, p As New MibCompilerPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.Download()
+            p.trvMIB.Nodes.Clear()
+            ' As a database file holds them: two TEXT variables of slot 1 in INTEGER format, scale 10.
+            Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
+                "[3.7]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [RF In]",
+                "[3.9]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [Rot]"}})
+            For Each n As TreeNode In p.trvMIB.Nodes(0).Nodes(0).Nodes
+                p.trvMIB.SelectedNode = n
+                Assert.Equal(10D, CDec(p.cmbScale.SelectedItem))
+                Assert.Equal(1, p.nudThreshold.DecimalPlaces)
+            Next
+        End Using
+    End Sub
 End Class
 
 ''' <summary>SMS settings and key licences reboot the frame, so each has a stand-in of its own.</summary>
@@ -309,6 +328,24 @@ Public Class SmsToolTests
             ToolsPanelsTests.Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Dim numbers As Integer() = p.trvMIB.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).Select(Function(n) DirectCast(n.Tag, SmsConfigPanel.MibNodeTag).Row.TrapNumber).ToArray
             Assert.Equal({2, 3}, numbers.OrderBy(Function(x) x).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SmsShowsIntegerAlarmsOfTextVariablesAtScaleTen()
+        Using m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.Download()
+            ' Two TEXT variables of slot 1 in INTEGER format, scale 10.
+            ToolsPanelsTests.Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
+                "[3.7]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [RF In]",
+                "[3.9]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [Rot]"}})
+            For Each n As TreeNode In p.trvMIB.Nodes(0).Nodes(0).Nodes
+                p.trvMIB.SelectedNode = n
+                Assert.Equal(10D, CDec(p.cmbScale.SelectedItem))
+                Assert.Equal(1, p.nudThreshold.DecimalPlaces)
+            Next
         End Using
     End Sub
 End Class

@@ -417,10 +417,10 @@ skip:
                         Row.IpTrapDest.Add(lineData(8))
                         Row.TrapGroup = CInt(lineData(9))
                         Row.TrapNumber = CInt(lineData(10))
-                        ' This raises FirstFreeTrapNumber to the highest trap number read from the
-                        ' file.
-                        If Row.TrapNumber > FirstFreeTrapNumber Then
-                            FirstFreeTrapNumber = Row.TrapNumber
+                        ' This raises FirstFreeTrapNumber past the highest trap number read from
+                        ' the file, so a node added later takes a number not in use.
+                        If Row.TrapNumber >= FirstFreeTrapNumber Then
+                            FirstFreeTrapNumber = Row.TrapNumber + 1
                         End If
                         Row.Description = lineData(11)
                     Else
@@ -984,9 +984,9 @@ skip:
                     nudThreshold.Minimum = Decimal.MinValue
                     nudThreshold.Maximum = Decimal.MaxValue
                     nudThreshold.Increment = 1
-                    ' The decimal places equal -log10 of the chosen scale, so a scale of 0.01
-                    ' gives 2 places.
-                    nudThreshold.DecimalPlaces = -Math.Log10(cmbScale.SelectedItem)
+                    ' The decimal places equal the absolute log10 of the chosen scale, so a
+                    ' scale of 0.01 or of 100 gives 2 places.
+                    nudThreshold.DecimalPlaces = Math.Abs(Math.Log10(cmbScale.SelectedItem))
                 End If
                 NoEvent = False
                 If var.Type = TextFileVariable.TextFileVariableType.Discrete Then

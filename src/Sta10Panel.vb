@@ -341,6 +341,10 @@ Public Class Sta10Panel
                         If tries Then
                             tries = False
                         Else
+                            Try
+                                fd.DeleteFile(configFile, True)
+                            Catch
+                            End Try
                             frmLoad.Close()
                             Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                             Throw
@@ -371,6 +375,10 @@ Public Class Sta10Panel
                 Loop While Not fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete AndAlso fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length <= 0
 
                 If fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
+                    Try
+                        fd.DeleteFile(configFile, True)
+                    Catch
+                    End Try
                     frmLoad.Close()
                     Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -381,6 +389,10 @@ Public Class Sta10Panel
                 ' The reply must contain "Done!" to count as success; any other text is reported
                 ' as an error.
                 If Not fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
+                    Try
+                        fd.DeleteFile(configFile, True)
+                    Catch
+                    End Try
                     frmLoad.Close()
                     Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()

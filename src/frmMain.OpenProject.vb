@@ -566,7 +566,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -669,7 +669,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -825,7 +825,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -902,7 +902,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -1058,7 +1058,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -1119,7 +1119,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -1275,7 +1275,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -1336,7 +1336,7 @@ Partial Public Class frmMain
                     Next
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -1492,7 +1492,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -1552,7 +1552,7 @@ Partial Public Class frmMain
 
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -1704,7 +1704,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
 
@@ -1761,7 +1761,7 @@ Partial Public Class frmMain
 
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -1911,7 +1911,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
                             Dim NewEquipment As GraphicEquipment
                             If ProjectSites(i).Mainframes(j).EquipmentType = SerializationEquipmentType.Mainframe Then
@@ -1969,7 +1969,7 @@ Partial Public Class frmMain
 
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -2119,7 +2119,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
 
                             Dim NewEquipment As New GraphicMainframe(NewSite, NewNetAdd, False)
@@ -2151,7 +2151,7 @@ Partial Public Class frmMain
 
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex
@@ -2282,7 +2282,7 @@ Partial Public Class frmMain
                             NewSite.Location += New Point(0, -SiteMinLocY + 10)
                         End If
                         Sites.Add(NewSite)
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             Dim NewNetAdd As System.Net.IPAddress = ProjectSites(i).Mainframes(j).CurrentIP
 
                             Dim NewEquipment As New GraphicMainframe(NewSite, NewNetAdd, False)
@@ -2313,7 +2313,7 @@ Partial Public Class frmMain
 
 
                     For i As Byte = 0 To ProjectSites.Length - 1
-                        For j As Byte = 0 To ProjectSites(i).Mainframes.Length - 1
+                        For j As Integer = 0 To ProjectSites(i).Mainframes.Length - 1
                             If ProjectSites(i).Mainframes(j).ConnectedTo IsNot Nothing AndAlso ProjectSites(i).Mainframes(j).ConnectedTo.Count <> 0 Then
                                 For Each Coordinate As SerializationConnection In ProjectSites(i).Mainframes(j).ConnectedTo
                                     Dim SiteIndex As Byte = Coordinate.SiteIndex

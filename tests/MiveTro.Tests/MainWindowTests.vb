@@ -290,6 +290,27 @@ Public Class MainWindowTests
         End Try
     End Sub
     <Fact>
+    Public Sub OlderFormatProjectWithASiteWithoutEquipmentOpens()
+        Common.ProjectPassword = Nothing
+        Dim prj As New SerializationProject_12 With {.Sites = {New SerializationSite_12 With {.SiteName = "EMPTY SITE", .Mainframes = {}}}}
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        Using fs = File.Create(path)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, prj)
+        End Using
+        Try
+            Using answers As New DialogAnswerer
+                Assert.True(DialogDriver.Invoke(F.Main, "OpenProject", path))
+                Assert.Empty(answers.Messages)
+            End Using
+            Dim s = F.Main.Sites(F.Main.Sites.Count - 1)
+            Assert.Equal("EMPTY SITE", s.SiteName)
+            Assert.Equal(0, s.GraphicEquipments.Count)
+            F.Main.Sites.Remove(s)
+        Finally
+            File.Delete(path)
+        End Try
+    End Sub
+    <Fact>
     Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
         Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
         Dim before = File.ReadAllBytes(usersFile)

@@ -82,7 +82,7 @@ Partial Public Class frmMain
         Dim number As Integer = Common.GetM
         Dim freeIP As Boolean() = New Boolean(255) {}
         Dim curNetAddress As NetAddress
-        For i As Byte = 0 To Sites.Count - 1
+        For i As Integer = 0 To Sites.Count - 1
             If Not Sites(i).Subnet Is Nothing Then
                 If number = 8 Then
                     Dim curIpAddress As Byte = Sites(i).Subnet.GetAddressBytes()(2)
@@ -97,7 +97,9 @@ Partial Public Class frmMain
         Next
         ' The first bytes of the result are copied from the last site that has a subnet. The
         ' result for 8 is a.b.i.1 with the lowest unused i from 1 up, so third byte 0 is never
-        ' handed out.
+        ' handed out. With no site subnet yet there are no first bytes to copy, so no address is
+        ' found, as when every slot is used.
+        If curNetAddress Is Nothing Then Return Nothing
         If number = 8 Then
             For i As Byte = 1 To freeIP.Length - 1
                 If Not freeIP(i) Then

@@ -311,6 +311,16 @@ Public Class MainWindowTests
         End Try
     End Sub
     <Fact>
+    Public Sub FirstFreeSubnetIsFoundOrNothingWithoutASiteSubnet()
+        ' The stand-in frame's site holds 127.0.0.0: the next third byte is free.
+        Assert.Equal("127.0.1.1", DialogDriver.Invoke(F.Main, "GetFirstFreeIPAddressOnNewSubNet").ToString)
+        Using m As New frmMain
+            Assert.Null(DialogDriver.Invoke(m, "GetFirstFreeIPAddressOnNewSubNet"))
+            m.Sites.Add(1, m.SiteWidth)
+            Assert.Null(DialogDriver.Invoke(m, "GetFirstFreeIPAddressOnNewSubNet"))
+        End Using
+    End Sub
+    <Fact>
     Public Sub SecurityManagementWritesTheGridUsersToTheUsersFile()
         Dim usersFile = Path.Combine(Common.GetAppDataFolder(), "USERS")
         Dim before = File.ReadAllBytes(usersFile)

@@ -110,10 +110,14 @@ Partial Public Class frmMain
             Dim response As DialogResult = CInt(MsgBox("Current project has not been saved." & vbNewLine _
                             & "Do you want to save it?", vbExclamation + vbYesNoCancel))
             If response = DialogResult.Yes Then
-                ' With no file path yet, the Save As dialog is used. Answering No closes without
-                ' saving.
+                ' With no file path yet, the Save As dialog is used; cancelling it keeps the window
+                ' open with the project unsaved. Answering No closes without saving.
                 If Common.CurrentProjectFilePath Is Nothing Then
                     tsmiSaveAs_Click(Me, Nothing)
+                    If Common.CurrentProjectFilePath Is Nothing Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     tsmiSave.Enabled = False
                     tsbSave.Enabled = False
                 Else
@@ -201,9 +205,12 @@ Partial Public Class frmMain
             Dim response As DialogResult = CMessageBox.Show("Current project has not been saved." & vbNewLine & "Do you want to save it?", "eNMS", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
             If response = DialogResult.Cancel Then Exit Sub
             If response = DialogResult.Yes Then tsmiSave.PerformClick()
+            ' Save still on: its dialog was cancelled, so the unsaved project is kept.
+            If response = DialogResult.Yes AndAlso tsmiSave.Enabled Then Exit Sub
         End If
-        ' A project that already has a file path is written back before it is discarded.
-        If Common.CurrentProjectFilePath IsNot Nothing Then SaveProject(Common.CurrentProjectFilePath)
+        ' A project that already has a file path is written back before it is discarded, unless
+        ' the user chose not to save its changes (Save still on).
+        If Common.CurrentProjectFilePath IsNot Nothing AndAlso Not tsmiSave.Enabled Then SaveProject(Common.CurrentProjectFilePath)
         ' Clearing the path makes the next Save ask for a file name.
         Common.CurrentProjectFilePath = Nothing
         Me.Text = "eNMS - Unsaved Project"
@@ -314,6 +321,9 @@ Partial Public Class frmMain
                 tsmiScheduler.Enabled = Not _ReadOnly
                 tsmiEmailAlert.Enabled = Not _ReadOnly
                 tsmiAcousticAlert.Enabled = Not _ReadOnly
+            Else
+                ' A cancelled dialog saved nothing: Save stays on.
+                Exit Sub
             End If
         Else
             SaveProject(Common.CurrentProjectFilePath)

@@ -177,6 +177,8 @@ Partial Public Class frmMain
         Else
             tsmiSave.PerformClick()
         End If
+        ' With no project file (a cancelled Save dialog), there is nowhere to write the password.
+        If CurrentProjectFilePath Is Nothing Then Exit Sub
 
         ' Any result other than Cancel stores the password and writes the project at once, so
         ' nothing is left to save afterwards.

@@ -165,6 +165,64 @@ Public Class MainWindowTests
         End Using
     End Sub
     <Fact>
+    Public Sub CancelledSaveDialogKeepsTheUnsavedProject()
+        ' An unsaved project with changes: each Save dialog below is cancelled.
+        Common.CurrentProjectFilePath = Nothing
+        Common.ProjectPassword = Nothing
+        F.Main.tsmiSave.Enabled = True
+        F.Main.tsmiProjectSecurity.Enabled = True
+        Dim sites = F.Main.Sites.Count
+        Using answers As New DialogAnswerer("Yes", "Cancel")
+            F.Main.tsmiSave.PerformClick()
+            Assert.True(F.Main.tsmiSave.Enabled)
+            ' Project Security saves first; with no file it asks no password.
+            Dim asked As Boolean
+            answers.WhenShown(Of dlgProjectSecurity)(Sub(d)
+                                                         asked = True
+                                                         d.txtPassword1.Text = "pw"
+                                                         d.txtPassword2.Text = "pw"
+                                                         d.OK_Button.PerformClick()
+                                                     End Sub)
+            F.Main.tsmiProjectSecurity.PerformClick()
+            Assert.False(asked)
+            ' New Project and closing the window, answered Yes (save it), keep the project.
+            F.Main.tsmiNewProject.PerformClick()
+            Assert.Equal(sites, F.Main.Sites.Count)
+            Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            DialogDriver.Invoke(F.Main, "frmMain_FormClosing", F.Main, closing)
+            Assert.True(closing.Cancel)
+            Assert.True(F.Main.tsmiSave.Enabled)
+        End Using
+        F.Main.tsmiSave.Enabled = False
+    End Sub
+    <Fact>
+    Public Sub NewProjectAnsweredNoLeavesTheProjectFileAsItWas()
+        Common.ProjectPassword = Nothing
+        Dim kept = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        Dim saved = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        F.Main.SaveProject(kept)
+        Try
+            File.WriteAllBytes(saved, {1, 2, 3})
+            Common.CurrentProjectFilePath = saved
+            F.Main.tsmiSave.Enabled = True
+            Using answers As New DialogAnswerer("No")
+                F.Main.tsmiNewProject.PerformClick()
+                Assert.Contains("Do you want to save it?", answers.Messages.Single)
+            End Using
+            Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(saved))
+            Assert.Equal(0, F.Main.Sites.Count)
+        Finally
+            ' The window's project comes back for the other tests.
+            Common.CurrentProjectFilePath = Nothing
+            F.Main.Sites.Clear()
+            Using answers As New DialogAnswerer
+                Assert.True(DialogDriver.Invoke(F.Main, "OpenProject", kept))
+            End Using
+            File.Delete(kept)
+            File.Delete(saved)
+        End Try
+    End Sub
+    <Fact>
     Public Sub SiteIsRenamedFoundInTheBrowserAndRemoved()
         Common.Scheduler = Nothing ' as in a project with no scheduled events
         F.Main.Sites.Add(9, F.Main.SiteWidth)

@@ -229,12 +229,12 @@ Public Class Site
     End Sub
 
     Private Sub tsmitemDelete_Click(sender As Object, e As EventArgs) Handles tsmitemDelete.Click
-        ' One message is shown however many units are updating. RemovingSite is raised afterwards
-        ' in every case.
+        ' One message is shown however many units are updating, and the site is then kept.
+        ' RemovingSite is raised only when no unit is updating.
         For Each ge As GraphicEquipment In _GraphicEquipments
             If TypeOf ge Is GraphicMainframe AndAlso DirectCast(ge, GraphicMainframe).Updating Then
                 MsgBox("Frame unit update in progress.", MsgBoxStyle.Exclamation)
-                Exit For
+                Exit Sub
             End If
         Next
 

@@ -263,6 +263,24 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub SiteDeleteWhileAFrameIsUpdatingWarnsAndKeepsTheSite()
+        Dim s As New Site(300)
+        Dim g As New GraphicMainframe(s, New NetAddress("127.0.0.1"), True) With {.Updating = True}
+        s.GraphicEquipments.Add(g)
+        Dim removing As Integer
+        AddHandler s.RemovingSite, Sub(x) removing += 1
+        Using answers As New DialogAnswerer
+            s.tsmitemDelete.PerformClick()
+            Assert.Equal({"Frame unit update in progress."}, answers.Messages)
+            Assert.Equal(0, removing)
+            ' Once the update is over, Delete goes on to remove the site.
+            g.Updating = False
+            s.tsmitemDelete.PerformClick()
+            Assert.Equal(1, removing)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackupThenRestoreOfAnOlderFrameMergesMenusKeepingTheAddressAndRebootsIt()
         Dim flash As String = Path.Combine(_Frame.Dir, "user_flash/menu/Current")
         Dim ebf As String = Path.Combine(Path.GetTempPath(), "mivetro-" & Guid.NewGuid.ToString("N") & ".ebf")

@@ -204,7 +204,7 @@ Public Class UsersManagementPanel
                                     passedRequireLine = True
                                 ElseIf passedRequireLine AndAlso contentArray(i).Contains("""require"" =>") Then
                                     Dim splittedString() As String = contentArray(i).Split(">")
-                                    Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split("|"c)
+                                    Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                                     contentArray(i) = splittedString(0) & "> """
                                     For Each value As String In userNames
                                         If value.Split("="c)(1) <> "super_user" AndAlso value.Split("="c)(1) <> dlgNewUser.txtUsername.Text Then
@@ -391,7 +391,7 @@ Public Class UsersManagementPanel
                                 passedRequireLine = True
                             ElseIf passedRequireLine AndAlso contentArray(i).Contains("""require"" =>") Then
                                 Dim splittedString() As String = contentArray(i).Split(">")
-                                Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split("|"c)
+                                Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                                 contentArray(i) = splittedString(0) & "> """
                                 For Each value As String In userNames
                                     If value.Split("="c)(1) <> "super_user" AndAlso value.Split("="c)(1) <> row.Cells("Username").Value AndAlso value.Split("="c)(1) <> dlgNewUser.txtUsername.Text Then
@@ -546,7 +546,7 @@ Public Class UsersManagementPanel
                                 passedRequireLine = True
                             ElseIf passedRequireLine AndAlso contentArray(i).Contains("""require"" =>") Then
                                 Dim splittedString() As String = contentArray(i).Split(">")
-                                Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split("|"c)
+                                Dim userNames() As String = splittedString(1).Trim.TrimEnd(","c).Trim(""""c).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                                 contentArray(i) = splittedString(0) & "> """
                                 For Each value As String In userNames
                                     If value.Split("="c)(1).Length <> 0 AndAlso value.Split("="c)(1) <> userToRemove.Username Then

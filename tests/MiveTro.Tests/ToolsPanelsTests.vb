@@ -126,6 +126,9 @@ Public Class ToolsPanelsTests
 
     <Fact>
     Public Sub UsersAreAddedModifiedAndDeleted()
+        Dim conf As String = Path.Combine(F.Dir, "etc", "lighttpd.conf")
+        Dim original As String = File.ReadAllText(conf)
+        Dim requireLine = Function() FrameFile("/etc/lighttpd.conf").Split(ChrW(10)).Single(Function(l) l.Contains("""require"" =>")).Trim
         Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
@@ -143,9 +146,26 @@ Public Class ToolsPanelsTests
             Invoke(p, "btnRemove_Click")
             Assert.DoesNotContain("guest2:", FrameFile("/etc/passwd"))
             Assert.DoesNotContain(p.dgvUsers.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "guest2")
+
+            ' The web server's require list as deleting its last listed user leaves it.
+            File.WriteAllLines(conf, original.Split(ChrW(10)).Select(Function(l) If(l.Contains("""require"" =>"), "    ""require"" => """",", l)))
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest4", "pw4", "R"))
+            Invoke(p, "btnAdd_Click")
+            Assert.Equal("""require"" => ""user=guest4"",", requireLine())
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest5", "pw5", "R"))
+            Invoke(p, "btnModify_Click")
+            Assert.Equal("""require"" => ""user=guest5"",", requireLine())
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            Invoke(p, "btnRemove_Click")
+            Assert.Equal("""require"" => """",", requireLine())
+            Assert.DoesNotContain("guest5:", FrameFile("/etc/passwd"))
         Finally
             m.Close()
             answers.Dispose()
+            File.WriteAllText(conf, original)
         End Try
     End Sub
 

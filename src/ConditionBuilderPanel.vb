@@ -784,7 +784,7 @@ TryRm2:
                     ci = cf._ConditionItems(cf._ConditionItems.Count - 1)
                 End If
 
-                Dim TargetSlot As Integer = CInt(IPADD.Substring(20, IPADD.LastIndexOf(".") - 20)) - 2
+                Dim TargetSlot As Integer = CInt(OID.Substring(20, OID.LastIndexOf(".") - 20)) - 2
                 Dim ListIndexer As Integer = 0
                 If Not TargetSlot = -1 Then
 
@@ -872,6 +872,10 @@ TryRm2:
                             ci.txtSrcValue.Text = FORCE
                         Else
                             ci.SourceType = MyClasses.Mainframe.Board.VariableType.Discrete
+                            If FORCE.StartsWith("!") Then
+                                ci.btnIfD.Text = "If Not"
+                                FORCE = FORCE.Remove(0, 1)
+                            End If
 
                             ci.cmbSrcValue.Text = FORCE
                         End If

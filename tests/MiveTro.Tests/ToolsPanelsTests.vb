@@ -72,6 +72,22 @@ Public Class ToolsPanelsTests
             Assert.Equal(1, p.Conditions.Count)
             Assert.Equal(4, p.Conditions(0)._ConditionItems.Count)
             Assert.Equal("abc", p.Conditions(0)._ConditionItems(3).txtSrcValue.Text)
+
+            ' A legacy (SnmpEkDataBase.txt) row, as Open Configuration reads it into an empty panel:
+            ' if slot 1 "Meas En" is not On, set slot 1 "Tx Freq" to 10.
+            Dim board = m.ParentMainframe.AssociatedFrame.Slots.Board(1)
+            Dim legacy As String = String.Join(vbTab, "[127.0.0.1]", "[" & board.Variables("Meas En").OID & "]", "[!On]", "[NULL]",
+                                               "[" & board.Variables("Tx Freq").OID & "]", "[10.0]", "[STRING]", "[negated]")
+            p.Conditions.Clear()
+            p.Clear()
+            Using d As New dlgConnecting
+                Invoke(p, "OpenFile", New String() {"#IP SRC", legacy}, d)
+            End Using
+            Dim ci As ConditionItem = p.Conditions.Single._ConditionItems.Last
+            Assert.Equal("Meas En", ci.cmbSrcVariable.SelectedItem)
+            Assert.Equal("If Not", ci.btnIfD.Text)
+            Assert.Equal("On", ci.cmbSrcValue.Text)
+            Assert.Equal("negated", ci.txtDescription.Text)
         Finally
             m.Close()
             answers.Dispose()

@@ -1213,7 +1213,9 @@ TryRm2:
 
                 Dim OID_DST As String
                 If ci.cmbSlot.SelectedIndex = 0 Then
-                    OID_DST = ci.Mainframe.MainBoard.Variables.Item(ci.cmbVariable.SelectedItem.ToString).OID
+                    ' "CB Info" names no variable on a main board without it (an EMP frame's, which
+                    ' is sent the m2 file instead): its row then names no OID.
+                    OID_DST = ci.Mainframe.MainBoard.Variables.Item(ci.cmbVariable.SelectedItem.ToString)?.OID
                 Else
                     OID_DST = ci.Mainframe.Slots.Board(ci.Slot).Variables.Item(ci.cmbVariable.SelectedItem.ToString).OID
                 End If

@@ -152,7 +152,15 @@ Public Class ConfigurationItem
             ' The parameter is looked up by its displayed name.
             Dim varIndex As Integer = Mainframe.MainBoard.Variables.IndexOf(cmbVariable.Text)
 
-            If Mainframe.MainBoard.Variables(varIndex).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
+            If varIndex = -1 Then
+                ' "CB Info" is listed for every frame with the m2 database, also where the main
+                ' board has no such variable; it then takes a free text value.
+                TargetType = Mainframe.Board.VariableType.Text
+                For Each cond In _ConditionItems
+                    cond.txtValue.Clear()
+                    cond.pnlTarget.Visible = True
+                Next
+            ElseIf Mainframe.MainBoard.Variables(varIndex).Type = Mainframe.TextFile.TextFileVariable.TextFileVariableType.Discrete Then
                 ' A discrete parameter whose value list is exactly two "!" entries is handled as a
                 ' Board_ target with a free-text value, not a list.
                 If Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList.Length = 2 AndAlso Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList(0) = "!" AndAlso Mainframe.MainBoard.Variables(varIndex).DiscreteProperties.ValuesList(1) = "!" Then

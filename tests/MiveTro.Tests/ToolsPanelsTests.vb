@@ -88,6 +88,19 @@ Public Class ToolsPanelsTests
             Assert.Equal("If Not", ci.btnIfD.Text)
             Assert.Equal("On", ci.cmbSrcValue.Text)
             Assert.Equal("negated", ci.txtDescription.Text)
+
+            ' "CB Info" set on a main board that has no such variable, as an EMP frame's may be:
+            ' Apply builds the legacy rows first, then the m2 rows.
+            m.ParentMainframe.AssociatedFrame.MainBoard.Variables.RemoveAll(Function(v) v.Name = "CB Info")
+            p.tsbNewItem.PerformClick()
+            Dim info As ConfigurationItem = p.Conditions.Last
+            info.cmbSlot.SelectedIndex = 0
+            info.cmbVariable.SelectedItem = "CB Info"
+            info._ConditionItems(0).IsForced = True
+            info._ConditionItems(0).txtValue.Text = "note"
+            Dim contents = Function(name As String) CStr(GetType(ConditionBuilderPanel).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, Nothing))
+            Assert.StartsWith("#IP SRC", contents("GetFileContents"))
+            Assert.Contains("[NULL][NULL][FORCE][FORCE][Main][CBInfo][note]", contents("GetFilem2Contents").Replace(" ", ""))
         Finally
             m.Close()
             answers.Dispose()

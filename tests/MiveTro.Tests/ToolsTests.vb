@@ -46,6 +46,28 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub CbInfoTargetOnAMainBoardWithoutThatVariableTakesText()
+        ' ConditionBuilderPanel offers "CB Info" on every EMP frame; this main board has no such variable.
+        Dim f As Mainframe = Frame()
+        f.MainBoard.Variables.RemoveAll(Function(v) v.Name = "CB Info")
+        Dim was As Boolean = CbModule.Enable_Delay_CbAlarm_Visible
+        CbModule.Enable_Delay_CbAlarm_Visible = True
+        Try
+            Dim item As New ConfigurationItem(f)
+            Dim forced As New ConditionItem With {.Index = 0, .IsForceItem = True}
+            item.AddCondition(forced)
+            item.AddCondition()
+            item.cmbSlot.SelectedIndex = 0
+            Assert.Contains("CB Info", item.cmbVariable.Items.Cast(Of String))
+            item.cmbVariable.SelectedItem = "CB Info"
+            Assert.Equal(Mainframe.Board.VariableType.Text, item._ConditionItems(1).TargetType)
+            Assert.Equal("", item._ConditionItems(1).txtValue.Text)
+        Finally
+            CbModule.Enable_Delay_CbAlarm_Visible = was
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GeneratedMibNamesTheOidTheFrameAnswers()
         ' A MIB tree node as NewMibCompilerPanel builds it: "slotN" holding variable nodes tagged with MibNodeInfo.
         Dim f As Mainframe = Frame()

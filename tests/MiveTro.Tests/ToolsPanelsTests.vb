@@ -80,6 +80,35 @@ Public Class ToolsPanelsTests
             Assert.Equal(1, p.Conditions.Count)
             Assert.Equal(4, p.Conditions(0)._ConditionItems.Count)
             Assert.Equal("abc", p.Conditions(0)._ConditionItems(3).txtSrcValue.Text)
+
+            ' A legacy (SnmpEkDataBase.txt) row, as Open Configuration reads it into an empty panel:
+            ' if slot 1 "Meas En" is not On, set slot 1 "Tx Freq" to 10.
+            Dim board = m.ParentMainframe.AssociatedFrame.Slots.Board(1)
+            Dim legacy As String = String.Join(vbTab, "[127.0.0.1]", "[" & board.Variables("Meas En").OID & "]", "[!On]", "[NULL]",
+                                               "[" & board.Variables("Tx Freq").OID & "]", "[10.0]", "[STRING]", "[negated]")
+            p.Conditions.Clear()
+            p.Clear()
+            Using d As New dlgConnecting
+                Invoke(p, "OpenFile", New String() {"#IP SRC", legacy}, d)
+            End Using
+            Dim ci As ConditionItem = p.Conditions.Single._ConditionItems.Last
+            Assert.Equal("Meas En", ci.cmbSrcVariable.SelectedItem)
+            Assert.Equal("If Not", ci.btnIfD.Text)
+            Assert.Equal("On", ci.cmbSrcValue.Text)
+            Assert.Equal("negated", ci.txtDescription.Text)
+
+            ' "CB Info" set on a main board that has no such variable, as an EMP frame's may be:
+            ' Apply builds the legacy rows first, then the m2 rows.
+            m.ParentMainframe.AssociatedFrame.MainBoard.Variables.RemoveAll(Function(v) v.Name = "CB Info")
+            p.tsbNewItem.PerformClick()
+            Dim info As ConfigurationItem = p.Conditions.Last
+            info.cmbSlot.SelectedIndex = 0
+            info.cmbVariable.SelectedItem = "CB Info"
+            info._ConditionItems(0).IsForced = True
+            info._ConditionItems(0).txtValue.Text = "note"
+            Dim contents = Function(name As String) CStr(GetType(ConditionBuilderPanel).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, Nothing))
+            Assert.StartsWith("#IP SRC", contents("GetFileContents"))
+            Assert.Contains("[NULL][NULL][FORCE][FORCE][Main][CBInfo][note]", contents("GetFilem2Contents").Replace(" ", ""))
         Finally
             m.Close()
             answers.Dispose()
@@ -157,6 +186,9 @@ Public Class ToolsPanelsTests
 
     <Fact>
     Public Sub UsersAreAddedModifiedAndDeleted()
+        Dim conf As String = Path.Combine(F.Dir, "etc", "lighttpd.conf")
+        Dim original As String = File.ReadAllText(conf)
+        Dim requireLine = Function() FrameFile("/etc/lighttpd.conf").Split(ChrW(10)).Single(Function(l) l.Contains("""require"" =>")).Trim
         Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")
         Try
@@ -174,9 +206,26 @@ Public Class ToolsPanelsTests
             Invoke(p, "btnRemove_Click")
             Assert.DoesNotContain("guest2:", FrameFile("/etc/passwd"))
             Assert.DoesNotContain(p.dgvUsers.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "guest2")
+
+            ' The web server's require list as deleting its last listed user leaves it.
+            File.WriteAllLines(conf, original.Split(ChrW(10)).Select(Function(l) If(l.Contains("""require"" =>"), "    ""require"" => """",", l)))
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest4", "pw4", "R"))
+            Invoke(p, "btnAdd_Click")
+            Assert.Equal("""require"" => ""user=guest4"",", requireLine())
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest5", "pw5", "R"))
+            Invoke(p, "btnModify_Click")
+            Assert.Equal("""require"" => ""user=guest5"",", requireLine())
+            p.dgvUsers.ClearSelection()
+            p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
+            Invoke(p, "btnRemove_Click")
+            Assert.Equal("""require"" => """",", requireLine())
+            Assert.DoesNotContain("guest5:", FrameFile("/etc/passwd"))
         Finally
             m.Close()
             answers.Dispose()
+            File.WriteAllText(conf, original)
         End Try
     End Sub
 

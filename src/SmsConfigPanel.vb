@@ -690,7 +690,7 @@ skip:
             End If
 
             If cmbFormat.SelectedIndex = 0 Then
-                If txtThreshold.Text.Length = 0 Then
+                If txtThreshold.Visible AndAlso txtThreshold.Text.Length = 0 Then
                     result = False
                     If showUI Then
                         txtThreshold.Select()

@@ -40,6 +40,8 @@ Public Class ToolsPanelsTests
 
     ''' <summary>A manager of the fixture's frame, not shown, with the main board and slot 1 read: enough for a tool panel driven directly.</summary>
     Friend Shared Function HiddenManager(ByVal F As ManagerFrameFixture) As frmManager
+        ' The program's start (frmMain) makes the application-data folder that the tools download into.
+        IO.Directory.CreateDirectory(Common.GetAppDataFolder())
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), StandInFrameFixture.FreePort(), 22, F.FtpPort, 0, F.TelnetPort, F.SnmpPort, False, 3, True)
         gm.AssociatedFrame.MainBoard.DownloadTextFile()
         gm.AssociatedFrame.Slots(1).DownloadTextFile()
@@ -377,6 +379,25 @@ Public Class SmsToolTests
             ToolsPanelsTests.Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Dim numbers As Integer() = p.trvMIB.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).Select(Function(n) DirectCast(n.Tag, SmsConfigPanel.MibNodeTag).Row.TrapNumber).ToArray
             Assert.Equal({2, 3}, numbers.OrderBy(Function(x) x).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SmsDiscreteAlarmCanBeLeftForAnother()
+        Using answers As New DialogAnswerer("OK"), m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.Download()
+            p.chkEnabled.Checked = True
+            p.rdbUserAlarms.Checked = True
+            ' A DISCRETE alarm shown, its threshold in the combo; then the user moves on to another alarm.
+            ToolsPanelsTests.Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
+                "[3.7]  [OCTECT_STRING]  [NULL]  [NULL]  [1]  [0]  [YES]  [1]  [127.0.0.1]  [1]  [2]  [RF In]",
+                "[3.4]  [OCTECT_STRING]  [NULL]  [NULL]  [1]  [0]  [YES]  [On]  [127.0.0.1]  [1]  [1]  [Meas En]"}})
+            Dim alarms As TreeNode() = p.trvMIB.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).OrderBy(Function(n) n.Text).ToArray
+            p.trvMIB.SelectedNode = alarms(0)
+            p.trvMIB.SelectedNode = alarms(1)
+            Assert.Same(alarms(1), p.trvMIB.SelectedNode)
         End Using
     End Sub
 

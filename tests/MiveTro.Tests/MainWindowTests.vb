@@ -330,14 +330,19 @@ Public Class MainWindowTests
         Assert.All(F.Main.Sites.Cast(Of Site).SelectMany(Function(s) s.GraphicEquipments.Cast(Of GraphicEquipment)),
                    Sub(g) Assert.Equal(n, g.AllowedSnmpFault))
     End Sub
-    <Fact>
-    Public Sub ProjectHoldingAForeignTypeIsRefused()
-        Dim prj As New SerProject_2 With {.Sites = New SerSite_2() {}}
-        prj.Scheduler.Events(0).Value = New Hashtable From {{"name", "value"}}
+    ''' <summary>Writes a project object to a new temporary .epf file, as a saved project holds it.</summary>
+    Private Shared Function ProjectFile(ByVal prj As Object) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
         Using fs = File.Create(path)
             Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, prj)
         End Using
+        Return path
+    End Function
+    <Fact>
+    Public Sub ProjectHoldingAForeignTypeIsRefused()
+        Dim prj As New SerProject_2 With {.Sites = New SerSite_2() {}}
+        prj.Scheduler.Events(0).Value = New Hashtable From {{"name", "value"}}
+        Dim path = ProjectFile(prj)
         Try
             Using answers As New DialogAnswerer
                 Assert.False(DialogDriver.Invoke(F.Main, "OpenProject", path))
@@ -350,11 +355,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub OlderFormatProjectWithASiteWithoutEquipmentOpens()
         Common.ProjectPassword = Nothing
-        Dim prj As New SerializationProject_12 With {.Sites = {New SerializationSite_12 With {.SiteName = "EMPTY SITE", .Mainframes = {}}}}
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
-        Using fs = File.Create(path)
-            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, prj)
-        End Using
+        Dim path = ProjectFile(New SerializationProject_12 With {.Sites = {New SerializationSite_12 With {.SiteName = "EMPTY SITE", .Mainframes = {}}}})
         Try
             Using answers As New DialogAnswerer
                 Assert.True(DialogDriver.Invoke(F.Main, "OpenProject", path))

@@ -311,16 +311,20 @@ Public Class ToolsPanelsTests
             host.Show()
             p.Download()
             p.trvMIB.Nodes.Clear()
-            ' As a database file holds them: two TEXT variables of slot 1 in INTEGER format, scale 10.
-            Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
-                "[3.7]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [RF In]",
-                "[3.9]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [Rot]"}})
-            For Each n As TreeNode In p.trvMIB.Nodes(0).Nodes(0).Nodes
-                p.trvMIB.SelectedNode = n
-                Assert.Equal(10D, CDec(p.cmbScale.SelectedItem))
-                Assert.Equal(1, p.nudThreshold.DecimalPlaces)
-            Next
+            AssertScaleTenIntegerRowsShowOneDecimal(p, p.trvMIB, p.cmbScale, p.nudThreshold)
         End Using
+    End Sub
+
+    ''' <summary>Loads two TEXT variables of slot 1 in INTEGER format at scale 10, as a database file holds them, and selects each.</summary>
+    Friend Shared Sub AssertScaleTenIntegerRowsShowOneDecimal(ByVal p As Control, ByVal tree As TreeView, ByVal scale As ComboBox, ByVal threshold As NumericUpDown)
+        Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
+            "[3.7]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [RF In]",
+            "[3.9]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [Rot]"}})
+        For Each n As TreeNode In tree.Nodes(0).Nodes(0).Nodes
+            tree.SelectedNode = n
+            Assert.Equal(10D, CDec(scale.SelectedItem))
+            Assert.Equal(1, threshold.DecimalPlaces)
+        Next
     End Sub
 End Class
 
@@ -407,15 +411,7 @@ Public Class SmsToolTests
             host.Controls.Add(p)
             host.Show()
             p.Download()
-            ' Two TEXT variables of slot 1 in INTEGER format, scale 10.
-            ToolsPanelsTests.Invoke(p, "SetMibTreeFromFile", New Object() {New String() {"#Slot1 - EK-DTX/2-T2",
-                "[3.7]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [RF In]",
-                "[3.9]  [INTEGER]  [NULL]  [NULL]  [10]  [0]  [NO]  [0]  []  [0]  [0]  [Rot]"}})
-            For Each n As TreeNode In p.trvMIB.Nodes(0).Nodes(0).Nodes
-                p.trvMIB.SelectedNode = n
-                Assert.Equal(10D, CDec(p.cmbScale.SelectedItem))
-                Assert.Equal(1, p.nudThreshold.DecimalPlaces)
-            Next
+            ToolsPanelsTests.AssertScaleTenIntegerRowsShowOneDecimal(p, p.trvMIB, p.cmbScale, p.nudThreshold)
         End Using
     End Sub
 End Class

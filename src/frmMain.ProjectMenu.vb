@@ -382,11 +382,11 @@ NextSite:
         If AcousticAlertEnable = True Then
             For Each Site As Site In Sites
                 For Each GEquipment As GraphicEquipment In Site.GraphicEquipments
-                    ' Only mainframes are checked for alarms. Exit Sub after the first alarm
-                    ' restarts the sound and returns before the SaveProject call at the end.
+                    ' Only mainframes are checked for alarms. The first alarm restarts the sound
+                    ' and goes on to the SaveProject call at the end.
                     If TypeOf GEquipment Is GraphicMainframe AndAlso DirectCast(GEquipment, GraphicMainframe).IsAlarmed = True Then
                         StartAcousticAlert()
-                        Exit Sub
+                        GoTo SaveSettings
                     End If
                 Next
             Next
@@ -395,6 +395,7 @@ NextSite:
 
         End If
 
+SaveSettings:
         SaveProject(CurrentProjectFilePath)
     End Sub
 #End Region

@@ -983,6 +983,7 @@ GetNextSlot:
                 If UpdatingFrame.BackupResult = False Then
                     SetLastLineOnTerminal(d.TerminalPane1, "Backing up unit ... fault")
                     skip = True
+                    CloseForm(d)
                     GoTo MainframeError
 
                 Else
@@ -1005,6 +1006,7 @@ GetNextSlot:
                     Case -1
                         'error during update
                         skip = True
+                        CloseForm(d)
                         GoTo MainframeError
 
                     Case 0
@@ -1334,7 +1336,10 @@ ExitKernelCheck:
 
                         ' A failed restore goes straight to the common exit without the second
                         ' reboot.
-                        If UpdatingFrame.RestoreResult = False Then GoTo MainframeError
+                        If UpdatingFrame.RestoreResult = False Then
+                            CloseForm(d)
+                            GoTo MainframeError
+                        End If
 
                         ' Old file systems (below 1.99) and matrix-only updates also need the
                         ' controller menu values pushed back from OldMFR2TextFile. Errors in

@@ -317,6 +317,65 @@ Public Class MainWindowTests
         listener.Stop()
     End Sub
     <Fact>
+    Public Sub AcousticAlertAppliedWhileAFrameIsAlarmedIsSaved()
+        ' The frame is held in alarm (its polling paused); Apply sounds the alert and writes the project.
+        Dim frame = F.Main.Sites(0).GraphicEquipments(0)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "mivetro-project-" & Guid.NewGuid.ToString("N") & ".epf")
+        Common.CurrentProjectFilePath = path
+        Common.ProjectPassword = Nothing
+        DialogDriver.SetField(frame, "SuspendRefresh", True)
+        DialogDriver.SetField(frame, "_IsAlarmed", True)
+        Try
+            Using answers As New DialogAnswerer
+                answers.WhenShown(Of dlgAcousticAlert)(Sub(d)
+                                                           d.chkEnable.Checked = True
+                                                           d.rdbUsePcBuzzer.Checked = True
+                                                           d.btnApply.PerformClick()
+                                                           d.btnClose.PerformClick()
+                                                       End Sub)
+                F.Main.tsmiAcousticAlert.PerformClick()
+            End Using
+            Assert.True(DialogDriver.Field(F.Main, "AcousticAlertActive"))
+            Using fs = File.OpenRead(path)
+                Dim prj = DirectCast(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), SerProject_2)
+                Assert.True(prj.AcousticAlert.Enabled)
+                Assert.True(prj.AcousticAlert.UserPcBuzzer)
+            End Using
+        Finally
+            DialogDriver.Invoke(F.Main, "StopAcousticAlert")
+            DialogDriver.SetField(F.Main, "AcousticAlertEnable", False)
+            DialogDriver.SetField(frame, "_IsAlarmed", False)
+            DialogDriver.SetField(frame, "SuspendRefresh", False)
+            Common.CurrentProjectFilePath = Nothing
+            File.Delete(path)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub AControllerUpdateWhoseBackupFailsClosesItsUpdateDialog()
+        ' An older-generation frame on the stand-in's FTP, Telnet and SNMP ports; a folder stands where the
+        ' backup file goes, so the backup taken before the controller's flash fails.
+        Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), 0, 22, FrameStandInFixture.FtpPort, 0, FrameStandInFixture.TelnetPort, FrameStandInFixture.SnmpPort, False, 3, True)
+        gm.AssociatedFrame.MainBoard.DownloadTextFile()
+        Dim blocked = Common.GetAppDataFolder() & "\127.0.0.1.ebf"
+        Directory.CreateDirectory(blocked)
+        Dim pkg As New UpdatePackage(gm.AssociatedFrame.Slots.Count) With {.Name = "MFR2"}
+        pkg.Mfr2.KernelFile = "Kernel_1235"
+        Try
+            Using answers As New DialogAnswerer("OK")
+                ' As manager_DoUpdate does, on this thread.
+                DialogDriver.SetField(F.Main, "UpdatingFrame", gm)
+                DialogDriver.Invoke(F.Main, "DoUpdate", pkg)
+                Assert.Contains(answers.Messages, Function(t) t.StartsWith("Error creating backup file"))
+            End Using
+            Assert.Empty(Application.OpenForms.OfType(Of dlgUpdate))
+        Finally
+            For Each d In Application.OpenForms.OfType(Of dlgUpdate).ToList
+                d.Close()
+            Next
+            Directory.Delete(blocked)
+        End Try
+    End Sub
+    <Fact>
     Public Sub OptionsApplyANewFailedRequestCountToEveryUnit()
         Dim n = If(Common.DefaultAllowedFailedRequestes = 4, 3, 4)
         Using answers As New DialogAnswerer("Yes")

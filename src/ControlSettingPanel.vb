@@ -465,8 +465,8 @@ Public Class ControlSettingPanel : Inherits Control
 		Calculate()
 
 		' Too narrow: nested roots are collapsed first, starting from the last child of the last
-		' root, with a re-check after each step. Then top-level roots are collapsed from the last
-		' one.
+		' root, with a re-check after each step. Then, while it still does not fit, top-level roots
+		' are collapsed from the last one.
 		If LeftBlankSpacing < MIN_LEFT_BLANK_SPACING Then
 			Dim roots As List(Of ControlSettingPanelItem) = GetRoots()
 
@@ -483,6 +483,7 @@ Public Class ControlSettingPanel : Inherits Control
 			Next
 
 			For i As Integer = roots.Count - 1 To 0 Step -1
+				If LeftBlankSpacing >= MIN_LEFT_BLANK_SPACING Then Exit For
 				roots(i).IsRootCollapsed = True
 
 				Calculate()
@@ -890,6 +891,8 @@ Public Class ControlSettingPanel : Inherits Control
 								End If
 
 								' The drop-down is never shown for these three variables.
+								RaiseEvent EndEdit()
+								CancelEditing()
 								Exit Sub
 							End If
 						End If

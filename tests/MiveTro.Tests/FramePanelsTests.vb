@@ -152,6 +152,50 @@ Public Class FramePanelsTests
         Assert.Equal(20, items.Where(Function(i) i.IsRoot).Count)
     End Sub
 
+    <Fact>
+    Public Sub ControlSettingNarrowedCollapsesNoMoreRootsThanItNeeds()
+        Dim board As New Mainframe.Board(_Frame, CType(1, Mainframe.Board.BoardLocation))
+        ' A (2 values) with its nested N (20 values), then B (3 values).
+        Dim paths = {"A", "A"}.Concat(Enumerable.Repeat("A\N", 20)).Concat({"B", "B", "B"}).ToArray
+        For i As Integer = 0 To paths.Length - 1
+            board.Variables.Add(New Mainframe.Board.MenuVariable(board, String.Join(vbTab, {"VAR", paths(i), "V" & i, "TEXT", "", "-1", "", "", "x"}), i))
+        Next
+        Dim p As New ControlSettingPanel(board) With {.Size = New Drawing.Size(400, 340)}
+        p.CreateMenu()
+        ' Narrowed to one column: collapsing N alone makes the rows fit, B's among them.
+        p.Width = 320
+        Dim items As List(Of ControlSettingPanel.ControlSettingPanelItem) = GetType(ControlSettingPanel).GetField("MenuItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p)
+        Assert.True(items.First(Function(i) i.Label = "N").IsRootCollapsed)
+        Assert.False(items.First(Function(i) i.Label = "B").IsRootCollapsed)
+    End Sub
+
+    <Fact>
+    Public Sub ControlSettingNetworkDialogConfirmedEndsTheEdit()
+        Dim board As New Mainframe.Board(_Frame, CType(1, Mainframe.Board.BoardLocation))
+        For Each v As String In {"IP address|127.0.0.5", "IP netmask|255.0.0.0", "GW address|127.0.0.1"}
+            board.Variables.Add(New Mainframe.Board.MenuVariable(board, String.Join(vbTab, {"VAR", "Network", v.Split("|"c)(0), "IP", "", "-1", "", "", v.Split("|"c)(1)}), board.Variables.Count))
+        Next
+        Using f As New Form With {.Size = New Drawing.Size(500, 300)}
+            Dim p As New ControlSettingPanel(board) With {.Dock = DockStyle.Fill}
+            f.Controls.Add(p)
+            f.Show()
+            p.CreateMenu()
+            Application.DoEvents()
+            Dim ended As Integer = 0
+            AddHandler p.EndEdit, Sub() ended += 1
+            Dim items As List(Of ControlSettingPanel.ControlSettingPanelItem) = GetType(ControlSettingPanel).GetField("MenuItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p)
+            Dim box As Drawing.Rectangle = items.First(Function(i) i.Label = "IP address").TextBoxRectangle
+            ' The user clicks the address and confirms the dialog as it stands.
+            Cursor.Position = p.PointToScreen(New Drawing.Point(box.X + box.Width \ 2, box.Y + box.Height \ 2))
+            Using answers As New DialogAnswerer
+                answers.WhenShown(Of dlgEditNetwork)(Sub(d) d.OK_Button.PerformClick())
+                GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+            End Using
+            Assert.False(p.Editing)
+            Assert.Equal(1, ended)
+        End Using
+    End Sub
+
     ''' <summary>Clicks OK on a dialog, answering the message box it opens; returns the dialog's result.</summary>
     Private Shared Function ClickOk(ByVal dlg As Form, ByVal ok As Button) As DialogResult
         dlg.Show()

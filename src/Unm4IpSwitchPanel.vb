@@ -177,8 +177,9 @@ Public Class Unm4IpSwitchPanel
     ''' <summary>
     ''' VIDsPanel.VIDs is compared with Unm4Router1.VIDs position by position, as sbtVIDs_Click
     ''' copied it. A positive entry renames the old VID at the same index on every PVID and trunk
-    ''' list. A zero marks it for removal, and entries past the old count are new VIDs. Example: old
-    ''' [10,20,30] and panel [10,25,0,40] rename 20 to 25, drop 30 and append 40, giving [10,25,40].
+    ''' list. A zero marks it for removal (from the list and every trunk list), and entries past the
+    ''' old count are new VIDs. Example: old [10,20,30] and panel [10,25,0,40] rename 20 to 25, drop
+    ''' 30 and append 40, giving [10,25,40].
     ''' </summary>
     Private Sub VIDsPanel_ApplyButtonClick() Handles VIDsPanel.ApplyButtonClick
         Dim modifiedVIDsList As New List(Of Integer)
@@ -211,6 +212,9 @@ Public Class Unm4IpSwitchPanel
         ' while renaming.
         For Each removedVID In removedVIDsList
             Unm4Router1.VIDs.Remove(removedVID)
+            For Each port In Unm4Router1.Ports
+                If port.PortMode = "trunk" Then port.AllowedVIDs.Remove(removedVID)
+            Next
         Next
         'Mando via la conferma soltanto se ho cancellato qualche VID
         For i = VIDsPanel.VIDs.Count - 1 To 0 Step -1

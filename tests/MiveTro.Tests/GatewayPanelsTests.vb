@@ -190,6 +190,22 @@ Public Class GatewayPanelsTests
     End Sub
 
     <Fact>
+    Public Sub IpSwitchVidRemovedFromTheListLeavesTheTrunk()
+        Dim sw As New Unm4IpSwitchPanel(Nothing)
+        Dim doc As New Xml.XmlDocument
+        ' The trunk also allows VID 30, which no access port uses.
+        doc.LoadXml(SwitchXml.Replace("<VID id='20'/>", "<VID id='20'/><VID id='30'/>"))
+        sw.SetGuiFromXmlData(doc)
+        Press(sw.sbtVIDs)
+        Dim vids As Unm4VIDsPanel = GetType(Unm4IpSwitchPanel).GetField("_VIDsPanel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sw)
+        vids.lsbVIDs.SelectedIndex = 2
+        vids.btnRemove.PerformClick()
+        vids.btnApply.PerformClick()
+        Dim trunk = doc.SelectNodes("/Switch/Port[@Index='7']/VLAN/VID").Cast(Of Xml.XmlNode).Select(Function(n) n.Attributes("id").Value)
+        Assert.Equal({"10", "20"}, trunk.ToArray)
+    End Sub
+
+    <Fact>
     Public Sub Gtw2DrawsNoLineForASourceThatNamesNoOutput()
         Using f As New GatewayFrame(False, {8})
             f.SetVariables(8, {GatewayFrame.Var("Router", "GTW BASE PLP1", "DISCRETE", "None|SFP Rx1|ASW", "ASW")})

@@ -313,6 +313,7 @@ Public Class L1PreAndPlpPanel
         If Loaded = False OrElse SettingPanel Then Return
         SetDataSymbolsPerFrameRange()
         CalculateTotCells()
+        CalculateT2FrameDuration()
         OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub

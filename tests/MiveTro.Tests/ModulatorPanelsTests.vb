@@ -296,6 +296,10 @@ Public Class ModulatorPanelsTests
         Assert.Equal(data, other.BaseT2SettingsPanel.GetData())
         CType(Ctl(b, "nudCellId"), NumericUpDown).Value = 77
         Assert.True(b.IsChanged)
+        ' Shown, the panel follows the bandwidth: the same 41 symbols at 6 MHz take 8/6 as long.
+        Raise(b, "T2SettingsPanel_Load", Nothing, EventArgs.Empty)
+        CType(Ctl(b, "cmbBandwidth"), ComboBox).SelectedItem = "6 MHz"
+        Assert.Equal(0.080192 * 8 / 6, b.T2FrameDuration, 6)
     End Sub
 
     <Fact>

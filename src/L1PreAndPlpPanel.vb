@@ -264,6 +264,8 @@ Public Class L1PreAndPlpPanel
     Public Sub CancelPlpChanges()
         Clearing = True
         SetPlpControls()
+        ' The restored IDs are checked again, as the handlers skip it while Clearing.
+        CheckForPlpIds()
         Clearing = False
     End Sub
 
@@ -759,6 +761,12 @@ Public Class L1PreAndPlpPanel
             Dim PlpItem As PlpItem = DirectCast(GetControlByName("PlpItem" & i), PlpItem)
             ' Disabled PLPs are neither compared nor recoloured.
             If PlpItem.PlpEnabled = False Then Continue For
+            ' Each enabled ID starts unmarked, so one with no enabled PLP left to compare with
+            ' loses the red of a former duplicate.
+            If Not PlpChecked.Contains(i) Then
+                PlpItem.nudID.BackColor = SystemColors.Window
+                PlpItem.nudID.ForeColor = SystemColors.WindowText
+            End If
             For x = 1 To 6
                 'Go on with the iteration if:
                 ' this ID was checked or the current ID is the same ID (comparing index)

@@ -353,6 +353,23 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub T2PlpIdLeftWithoutItsDuplicateIsNoLongerMarked()
+        Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        ' PLP 2 enabled with PLP 1's ID, then disabled again (clicks on its title)
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        CType(Ctl(b(2), "nudID"), NumericUpDown).Value = 1
+        Assert.False(b.ArePlpIdsOk)
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        Assert.True(b.ArePlpIdsOk)
+        ' The same pair undone by Clear Changes
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        Assert.False(b.ArePlpIdsOk)
+        b.CancelPlpChanges()
+        Assert.True(b.ArePlpIdsOk)
+    End Sub
+
+    <Fact>
     Public Sub Dtx2IModulatorSetPanelWritesTheAppliedValue()
         Dim m As frmManager = Nothing
         Dim p As DTX2IPanel = F.OpenSlot(0, m).GraphicPanel

@@ -347,12 +347,13 @@ Public Class L1PreAndPlpPanel
         End If
 
         ' The pilot pattern list depends on the rebuilt guard interval list, and the cell count
-        ' depends on the pilot pattern, so this order matters.
+        ' depends on the pilot pattern, so this order matters. Automatic mode derives the PLP
+        ' fields from the new cell count and duration, so OnFieldChanged comes after them.
         SetPilotPatternList()
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
         SetDataSymbolsPerFrameRange()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 
@@ -364,10 +365,10 @@ Public Class L1PreAndPlpPanel
     Private Sub cmbGuardInterval_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbGuardInterval.SelectedIndexChanged
         If Loaded = False OrElse SettingPanel Then Return
         SetPilotPatternList()
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
         SetDataSymbolsPerFrameRange()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 
@@ -386,9 +387,9 @@ Public Class L1PreAndPlpPanel
 
     Private Sub nudDataSymbolsPerFrame_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudDataSymbolsPerFrame.ValueChanged
         If Loaded = False OrElse SettingPanel Then Return
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 

@@ -303,6 +303,19 @@ Public Class ModulatorPanelsTests
     End Sub
 
     <Fact>
+    Public Sub T2AutomaticPlpKeepsItsBitrateAcrossAGuardIntervalChange()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        Dim b As L1PreAndPlpPanel = t2.BaseT2SettingsPanel
+        t2.LiteT2SettingsPanel.SetPanel(New Byte() {}, New Byte() {})
+        b.SetPanel(New Byte() {}, New Byte() {})
+        Raise(b, "T2SettingsPanel_Load", Nothing, EventArgs.Empty)
+        CType(Ctl(b(1), "nudBitrate"), NumericUpDown).Value = 10
+        ' 1/8 lengthens the frame (41 to 122 symbols): the PLP's FEC blocks follow the new frame.
+        CType(Ctl(b, "cmbGuardInterval"), ComboBox).SelectedItem = "1/8"
+        Assert.Equal(10.0, t2(1).MaxBitrate, 0)
+    End Sub
+
+    <Fact>
     Public Sub T2L1PreIdsAndSubslicesAbove255ReadBack()
         Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
         b.SetPanel(New Byte() {}, New Byte() {})

@@ -264,6 +264,8 @@ Public Class L1PreAndPlpPanel
     Public Sub CancelPlpChanges()
         Clearing = True
         SetPlpControls()
+        ' The restored IDs are checked again, as the handlers skip it while Clearing.
+        CheckForPlpIds()
         Clearing = False
     End Sub
 
@@ -313,6 +315,7 @@ Public Class L1PreAndPlpPanel
         If Loaded = False OrElse SettingPanel Then Return
         SetDataSymbolsPerFrameRange()
         CalculateTotCells()
+        CalculateT2FrameDuration()
         OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
@@ -344,12 +347,13 @@ Public Class L1PreAndPlpPanel
         End If
 
         ' The pilot pattern list depends on the rebuilt guard interval list, and the cell count
-        ' depends on the pilot pattern, so this order matters.
+        ' depends on the pilot pattern, so this order matters. Automatic mode derives the PLP
+        ' fields from the new cell count and duration, so OnFieldChanged comes after them.
         SetPilotPatternList()
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
         SetDataSymbolsPerFrameRange()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 
@@ -361,10 +365,10 @@ Public Class L1PreAndPlpPanel
     Private Sub cmbGuardInterval_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbGuardInterval.SelectedIndexChanged
         If Loaded = False OrElse SettingPanel Then Return
         SetPilotPatternList()
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
         SetDataSymbolsPerFrameRange()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 
@@ -383,9 +387,9 @@ Public Class L1PreAndPlpPanel
 
     Private Sub nudDataSymbolsPerFrame_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudDataSymbolsPerFrame.ValueChanged
         If Loaded = False OrElse SettingPanel Then Return
-        OnFieldChanged()
         CalculateTotCells()
         CalculateT2FrameDuration()
+        OnFieldChanged()
         RaiseEvent FieldChanged(False)
     End Sub
 
@@ -758,6 +762,12 @@ Public Class L1PreAndPlpPanel
             Dim PlpItem As PlpItem = DirectCast(GetControlByName("PlpItem" & i), PlpItem)
             ' Disabled PLPs are neither compared nor recoloured.
             If PlpItem.PlpEnabled = False Then Continue For
+            ' Each enabled ID starts unmarked, so one with no enabled PLP left to compare with
+            ' loses the red of a former duplicate.
+            If Not PlpChecked.Contains(i) Then
+                PlpItem.nudID.BackColor = SystemColors.Window
+                PlpItem.nudID.ForeColor = SystemColors.WindowText
+            End If
             For x = 1 To 6
                 'Go on with the iteration if:
                 ' this ID was checked or the current ID is the same ID (comparing index)

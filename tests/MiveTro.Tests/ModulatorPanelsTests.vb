@@ -296,6 +296,23 @@ Public Class ModulatorPanelsTests
         Assert.Equal(data, other.BaseT2SettingsPanel.GetData())
         CType(Ctl(b, "nudCellId"), NumericUpDown).Value = 77
         Assert.True(b.IsChanged)
+        ' Shown, the panel follows the bandwidth: the same 41 symbols at 6 MHz take 8/6 as long.
+        Raise(b, "T2SettingsPanel_Load", Nothing, EventArgs.Empty)
+        CType(Ctl(b, "cmbBandwidth"), ComboBox).SelectedItem = "6 MHz"
+        Assert.Equal(0.080192 * 8 / 6, b.T2FrameDuration, 6)
+    End Sub
+
+    <Fact>
+    Public Sub T2AutomaticPlpKeepsItsBitrateAcrossAGuardIntervalChange()
+        Dim t2 As New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}
+        Dim b As L1PreAndPlpPanel = t2.BaseT2SettingsPanel
+        t2.LiteT2SettingsPanel.SetPanel(New Byte() {}, New Byte() {})
+        b.SetPanel(New Byte() {}, New Byte() {})
+        Raise(b, "T2SettingsPanel_Load", Nothing, EventArgs.Empty)
+        CType(Ctl(b(1), "nudBitrate"), NumericUpDown).Value = 10
+        ' 1/8 lengthens the frame (41 to 122 symbols): the PLP's FEC blocks follow the new frame.
+        CType(Ctl(b, "cmbGuardInterval"), ComboBox).SelectedItem = "1/8"
+        Assert.Equal(10.0, t2(1).MaxBitrate, 0)
     End Sub
 
     <Fact>
@@ -346,6 +363,23 @@ Public Class ModulatorPanelsTests
             Assert.Equal("3/4", rate.SelectedItem)
             Assert.Empty(answers.Messages)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub T2PlpIdLeftWithoutItsDuplicateIsNoLongerMarked()
+        Dim b As L1PreAndPlpPanel = New T2SettingsPanel With {.BaseEnabled = True, .LiteEnabled = False}.BaseT2SettingsPanel
+        b.SetPanel(New Byte() {}, New Byte() {})
+        ' PLP 2 enabled with PLP 1's ID, then disabled again (clicks on its title)
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        CType(Ctl(b(2), "nudID"), NumericUpDown).Value = 1
+        Assert.False(b.ArePlpIdsOk)
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        Assert.True(b.ArePlpIdsOk)
+        ' The same pair undone by Clear Changes
+        Raise(b(2), "pnlTop_MouseClick", Nothing, Nothing)
+        Assert.False(b.ArePlpIdsOk)
+        b.CancelPlpChanges()
+        Assert.True(b.ArePlpIdsOk)
     End Sub
 
     <Fact>

@@ -170,6 +170,7 @@ Public Class ConditionBuilderPanel
     ''' configuration as changed.
     ''' </summary>
     Public Sub Clear()
+        _Conditions.Clear()
         Panel1.Controls.Clear()
         _ConditionsLoaded = False
     End Sub

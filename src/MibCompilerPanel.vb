@@ -59,7 +59,7 @@ Public Class MibCompilerPanel
         Set(ByVal value As Boolean)
             _ReadOnly = value
 
-            btnRemove.Enabled = Not value
+            btnRemove.Enabled = trvMIB.SelectedNode IsNot Nothing And Not value
             btnCreateNew.Enabled = Not value
             btnApply.Enabled = Not value
             pnlSettings.Enabled = Not value
@@ -909,7 +909,7 @@ next_:
     End Sub
 
     Private Sub trvMIB_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles trvMIB.AfterSelect
-        btnRemove.Enabled = Not _ReadOnly
+        btnRemove.Enabled = Me.trvMIB.SelectedNode IsNot Nothing And Not _ReadOnly
 
         Dim n As TreeNode = Me.trvMIB.SelectedNode
         Dim showSettings As Boolean = True
@@ -1025,15 +1025,16 @@ next_:
     Private Sub btnCreateNew_Click(sender As Object, e As System.EventArgs) Handles btnCreateNew.Click
         If MsgBox("Do you want to clear the current MIB Tree and create a new one?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 newMib:
-            MibName = InputBox("Enter a MIB name, with no spaces.", "MIB Name")
-            If MibName.Length = 0 Then Exit Sub
+            Dim sName As String = InputBox("Enter a MIB name, with no spaces.", "MIB Name")
+            If sName.Length = 0 Then Exit Sub
             ' Names containing a space are refused and the prompt repeats. An empty answer, which
             ' Cancel also returns, leaves everything unchanged.
-            If MibName.Split(" ").Length > 1 Then
+            If sName.Split(" ").Length > 1 Then
                 MsgBox("Entered name is not valid.", MsgBoxStyle.Exclamation)
                 GoTo newMib
             End If
 
+            MibName = sName
             Me.Text = "MIB Compiler - " & MibName
 
             trvMIB.Nodes.Clear()

@@ -1413,6 +1413,7 @@ skip:
         ' tree alone do not reboot.
         If RebootRequired Then
             _ParentManager.ParentMainframe.DoRebootAsync(_ParentManager)
+            RebootRequired = False
         End If
         _ParentManager.EnableMenu()
         _ParentManager.Activate()

@@ -88,7 +88,6 @@ Public Class ToolsPanelsTests
             Dim board = m.ParentMainframe.AssociatedFrame.Slots.Board(1)
             Dim legacy As String = String.Join(vbTab, "[127.0.0.1]", "[" & board.Variables("Meas En").OID & "]", "[!On]", "[NULL]",
                                                "[" & board.Variables("Tx Freq").OID & "]", "[10.0]", "[STRING]", "[negated]")
-            p.Conditions.Clear()
             p.Clear()
             Using d As New dlgConnecting
                 Invoke(p, "OpenFile", New String() {"#IP SRC", legacy}, d)
@@ -290,6 +289,11 @@ Public Class ToolsPanelsTests
             Dim slot1 As TreeNode = p.trvMenu.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("Slot1"))
             Dim v As TreeNode = slot1.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = "Bit Rate")
             Invoke(p, "trvMIB_DragDrop", p.trvMIB, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            ' Create New confirmed, then its name prompt cancelled: the loaded MIB keeps its name.
+            Using answers As New DialogAnswerer("Yes")
+                answers.WhenShown(Of Form)(Sub(f) f.Close())
+                p.btnCreateNew.PerformClick()
+            End Using
             Invoke(p, "btnApply_Click")
             Assert.Contains("[Bit Rate]", FrameFile("/tmp/user_ram/SnmpDataBase/SnmpVirtualSlotDataBase_MC"))
             Dim key As String = v.FullPath
@@ -312,6 +316,24 @@ Public Class ToolsPanelsTests
             p.Download()
             p.trvMIB.Nodes.Clear()
             AssertScaleTenIntegerRowsShowOneDecimal(p, p.trvMIB, p.cmbScale, p.nudThreshold)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OldMibCompilerOffersRemoveOnlyForASelectedNode()
+        Using answers As New DialogAnswerer("Yes"), m As frmManager = HiddenManager(F), host As New Form, p As New MibCompilerPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            ' As the manager sets it before Download, which leaves it so when the frame has no database.
+            p.ReadOnly = False
+            Assert.False(p.btnRemove.Enabled)
+            ' A database loaded with no node selected, then Delete pressed in the tree.
+            p.Download()
+            p.trvMIB.SelectedNode = Nothing
+            Invoke(p, "trvMIB_AfterSelect", Nothing, Nothing)
+            Assert.False(p.btnRemove.Enabled)
+            Invoke(p, "trvMIB_KeyUp", p.trvMIB, New KeyEventArgs(Keys.Delete))
+            Assert.Empty(answers.Messages)
         End Using
     End Sub
 
@@ -363,6 +385,9 @@ Public Class SmsToolTests
             Assert.Contains("enabled = yes", conf)
             Assert.Contains("number = +390000000002", conf)
             WaitForReboot(m)
+            ' A second Apply with no settings changed since does not reboot again.
+            p.GetType.GetMethod("btnApply_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {Nothing, EventArgs.Empty})
+            Assert.False(m.ParentMainframe.Rebooting)
         Finally
             m.Close()
             answers.Dispose()

@@ -414,7 +414,9 @@ ApplyError_Handle:
             If TableInRawBuffer.Length = 0 Then
                 Return ret
             ElseIf TableInRawBuffer.Length / 256 <> Int(TableInRawBuffer.Length / 256) Then
-                '''Bad file header'''
+                ' A file not yet complete goes to RefreshInputs, which reads it again once silently
+                ' and then offers Retry or Cancel.
+                Throw New Exception("Bad file header")
             Else
                 Exit Do
             End If

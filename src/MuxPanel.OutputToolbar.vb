@@ -426,6 +426,7 @@ Partial Public Class MuxPanel
                 selectedPmt.AITPacket = New Packet(Buffer)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
             End Try
 
 
@@ -532,7 +533,8 @@ Partial Public Class MuxPanel
             If pmtDef.ParentPMT.AITPacket IsNot Nothing AndAlso pmtDef.ParentPMT.AITPacket.PID = pmtDef.ElementaryPID Then
                 pmtDef.ParentPMT.AITPacket = Nothing
             Else
-                Dim inpName As String = pmtDef.ParentPMT.Tag.From
+                ' A stream with no input of its own comes from its service's input.
+                Dim inpName As String = If(inputName, pmtDef.ParentPMT.Tag.From)
 
                 Dim elementaryStillUsed As Boolean = False
                 For Each otherPmt As PMT In OutputSW.OutputStream.PMTs
@@ -545,7 +547,7 @@ Partial Public Class MuxPanel
                 Next
 
                 If Not elementaryStillUsed Then
-                    Dim index As Integer = TabStrip1.Items.IndexOfKey("tsb" & inputName.Replace(" ", ""))
+                    Dim index As Integer = TabStrip1.Items.IndexOfKey("tsb" & inpName.Replace(" ", ""))
                     Remap(index).Item(pmtDef.ElementaryPID).EnablePacketOut = False
                     ' The PID is reset to the source so that no remapping remains for a stream
                     ' that is no longer output.

@@ -338,14 +338,13 @@ NextPatProgram:
                         If stream.SDT IsNot Nothing AndAlso stream.SDT.IsCompleted Then
                             For Each ServiceDesc As ServiceDescriptionCls In stream.SDT.Services
                                 If tmpTabPage.nudProgN.Value = ServiceDesc.ServiceId Then
-                                    If ServiceDesc.Descriptors.Count <= 0 Then
+                                    If Not ServiceDesc.Descriptors.OfType(Of Descriptors.ServiceDescriptor).Any Then
                                         tmpTabPage.txtServiceName.Text = ""
                                         tmpTabPage.txtProviderName.Text = ""
                                     Else
-                                        ' The first descriptor of the service must be a
-                                        ' ServiceDescriptor; any other type makes this cast throw
-                                        ' InvalidCastException.
-                                        Dim tmpDesc As Descriptors.ServiceDescriptor = CType(ServiceDesc.Descriptors(0), Descriptors.ServiceDescriptor)
+                                        ' The names come from the service's service descriptor,
+                                        ' wherever it stands among the other descriptors.
+                                        Dim tmpDesc As Descriptors.ServiceDescriptor = ServiceDesc.Descriptors.OfType(Of Descriptors.ServiceDescriptor).First
                                         tmpTabPage.txtServiceName.Text = tmpDesc.ServiceName
                                         tmpTabPage.txtProviderName.Text = tmpDesc.ServiceProviderName
                                     End If

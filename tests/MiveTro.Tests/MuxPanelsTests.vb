@@ -239,6 +239,58 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub ATableInThatStaysShortIsOfferedRetryOrCancel()
+        Dim file As String = Path.Combine(F.Dir, "tmp/user_ram/mux/slot3/TableIn1")
+        Dim whole As Byte() = IO.File.ReadAllBytes(file)
+        Dim t As New DialogAnswerer("Cancel", "Yes", "OK")
+        Dim m = F.OpenManager()
+        Dim back As Threading.Timer = Nothing
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            ' 300 bytes, not whole 256-byte records; the file is laid back whole after 3 s, which alone would end an endless read.
+            IO.File.WriteAllBytes(file, whole.Take(300).ToArray)
+            back = New Threading.Timer(Sub() IO.File.WriteAllBytes(file, whole), Nothing, 3000, Threading.Timeout.Infinite)
+            mp.SetSystem()
+            Assert.Contains("Error downloading TableIn1 file : Bad file header", t.Messages)
+        Finally
+            back?.Dispose()
+            IO.File.WriteAllBytes(file, whole)
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStreamOfTheServiceInputIsRemovedAfterOneOfItsOwnWasSelected()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+            ' Service 201's audio stream, dropped from ASI 2 on service 102, has an input of its own.
+            Dim d As New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0).ProgramDefinitions.GetByPID(2011), inp2)
+            d.DataOptions.ToPMT = p
+            mp.OutputSW.DoDrop(d)
+            mp.OutputSW.ExpandPAT()
+            Dim rows = mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes
+            ' Clicked, it enables Remove; the arrow key then selects the service's own audio stream (1021), which came with the service.
+            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(2011)).Selected = True
+            GetType(MuxPanel).GetMethod("OutputSW_ItemActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, {mp.OutputSW, EventArgs.Empty})
+            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(2011)).Selected = False
+            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(1021)).Selected = True
+            mp.tsbRemoveElementaryStream.PerformClick()
+            Assert.Null(p.ProgramDefinitions.GetByPID(1021))
+            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AServiceWithNoInputAfterAnotherIsRatedByItsOwnStreams()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
@@ -284,6 +336,38 @@ Public Class MuxPanelsTests
             ' The panel has three stream-event slots: the fourth stream takes the third, PID and tag together.
             Dim pp = CType(panel.TabControl1.TabPages(0).Controls(0), ProgPanel)
             Assert.Equal({124, 14}, {CInt(pp.nudStreamEvent3PID.Value), CInt(pp.nudStreamEvent3AssociationTag.Value)})
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AServiceWhoseFirstDescriptorIsOfAnotherTypeOpensWithItsNames()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
+            s.PAT.TransportStreamId = 7
+            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
+            p.PCR.PID = 110
+            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
+            s.PMTs.Add(p)
+            s.PAT.AssociationTable.Add(1, 100)
+            ' A private data specifier before the service descriptor.
+            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = 1}
+            sv.Descriptors.Add(New Descriptor(&H5F))
+            sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service 1"))
+            s.SDT.Services.Add(sv)
+            s.SDT.TransportStreamId = 7
+            s.SDT.OriginalNetworkId = 318
+            s.BuildPacketsStream()
+            Dim file As String = Path.Combine(F.Dir, "specifier.ts")
+            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim panel As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
+            panel.Open(file)
+            Dim pp = CType(panel.TabControl1.TabPages(0).Controls(0), ProgPanel)
+            Assert.Equal({"Service 1", "Provider"}, {pp.txtServiceName.Text, pp.txtProviderName.Text})
         Finally
             m.Close()
             t.Dispose()

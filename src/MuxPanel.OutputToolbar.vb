@@ -501,7 +501,10 @@ Partial Public Class MuxPanel
                 ' the input name with spaces removed.
                 Dim tsbRemapName As String = "tsb" & inputName.Replace(" ", "")
                 Dim index As Integer = TabStrip1.Items.IndexOfKey(tsbRemapName)
-                Remap(index).Item(pidPtr).EnablePacketOut = False
+                ' Remap is indexed by the source PID, which an edit of the output PID leaves behind.
+                Dim sourcePid As UShort = Remap(index).GetSourcePID(pidPtr, True)
+                Remap(index).Item(sourcePid).EnablePacketOut = False
+                Remap(index).Item(sourcePid).PID = sourcePid
             End If
 
 
@@ -548,10 +551,13 @@ Partial Public Class MuxPanel
 
                 If Not elementaryStillUsed Then
                     Dim index As Integer = TabStrip1.Items.IndexOfKey("tsb" & inpName.Replace(" ", ""))
-                    Remap(index).Item(pmtDef.ElementaryPID).EnablePacketOut = False
+                    ' Remap is indexed by the source PID, which an edit of the output PID leaves
+                    ' behind.
+                    Dim sourcePid As UShort = Remap(index).GetSourcePID(pmtDef.ElementaryPID, True)
+                    Remap(index).Item(sourcePid).EnablePacketOut = False
                     ' The PID is reset to the source so that no remapping remains for a stream
                     ' that is no longer output.
-                    Remap(index).Item(pmtDef.ElementaryPID).PID = pmtDef.ElementaryPID
+                    Remap(index).Item(sourcePid).PID = sourcePid
                 End If
             End If
 

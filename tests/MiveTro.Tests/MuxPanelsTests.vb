@@ -291,6 +291,40 @@ Public Class MuxPanelsTests
     End Sub
 
     <Fact>
+    Public Sub AStreamWhosePidWasEditedIsRemovedFromItsSourcePid()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
+            ' Service 201 may already be on the output, read back from an earlier Apply.
+            If mp.OutputSW.OutputStream.PMTs.GetByProgramN(201).Count = 0 Then mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0), inp2))
+            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(201)(0)
+            Dim d As New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0).ProgramDefinitions.GetByPID(1021), inp)
+            d.DataOptions.ToPMT = p
+            mp.OutputSW.DoDrop(d)
+            mp.OutputSW.ExpandPAT()
+            Dim es As PMT.ProgramDefinition = p.ProgramDefinitions.GetByPID(1021)
+            ' ASI 1's stream 1021 goes out as 1500, then is removed.
+            mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is es))
+            mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "1500"
+            mp.OutputSW.EditedObject.EndEdit(True)
+            Assert.Equal(1500, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
+            mp.OutputSW.ExpandPAT()
+            mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is es).Selected = True
+            GetType(MuxPanel).GetMethod("OutputSW_ItemActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, {mp.OutputSW, EventArgs.Empty})
+            mp.tsbRemoveElementaryStream.PerformClick()
+            Assert.Null(p.ProgramDefinitions.GetByPID(1500))
+            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
+            Assert.Equal(1021, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AServiceWithNoInputAfterAnotherIsRatedByItsOwnStreams()
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()

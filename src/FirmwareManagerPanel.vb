@@ -20,7 +20,7 @@ Public Class FirmwareManagerPanel
         ' Add any initialization after the InitializeComponent() call.
         _ParentManager = parent
         Dim baseLastUpdFolder As String = GetAppDataFolder() & "\FW Updates\"
-        Dim verDirs As String() = System.IO.Directory.GetDirectories(baseLastUpdFolder)
+        Dim verDirs As String() = If(System.IO.Directory.Exists(baseLastUpdFolder), System.IO.Directory.GetDirectories(baseLastUpdFolder), New String() {})
         Dim maxVerInt As Integer = 0
         If verDirs.Length > 0 Then
             For Each verDir In verDirs
@@ -295,7 +295,7 @@ endItem:            names.Add(subm.Name) : curRevs.Add(curRev) : updRevs.Add(upd
         Dim updAvailable As Boolean = False
         If MainItem.NeedUpdate Then updAvailable = True : Dim tsmi As New ToolStripMenuItem("Update main " & MainItem.Title.Substring(7)) : tsmi.Tag = -1 : AddHandler tsmi.Click, AddressOf tsbUpdateBoard : tsddbBoard.DropDownItems.Add(tsmi)
         For ii = 0 To SlotItems.Count - 1
-            If SlotItems(ii).NeedUpdate Then updAvailable = True : Dim tsmi As New ToolStripMenuItem("Update Slot " & ii) : tsmi.Tag = ii : AddHandler tsmi.Click, AddressOf tsbUpdateBoard : tsddbBoard.DropDownItems.Add(tsmi)
+            If SlotItems(ii).NeedUpdate Then updAvailable = True : Dim tsmi As New ToolStripMenuItem("Update Slot " & SlotItems(ii).Slot) : tsmi.Tag = ii : AddHandler tsmi.Click, AddressOf tsbUpdateBoard : tsddbBoard.DropDownItems.Add(tsmi)
         Next
         tsbUpdateFrame.Enabled = updAvailable
         tsddbBoard.Enabled = tsddbBoard.DropDownItems.Count > 0
@@ -359,7 +359,7 @@ endItem:            names.Add(subm.Name) : curRevs.Add(curRev) : updRevs.Add(upd
 
     Private Sub BoardDoUpdate(ByVal sender As SlotUpdateItem)
         If Not Me.PanelUnlocked AndAlso Not ShowPasswordDialog() Then Return
-        If Me.MainItem.NeedUpdate Then CMessageBox.Show(Me.MainItem.Title & " is not up to date." & vbCrLf & "Update it before proceed.", Me.ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Return
+        If sender IsNot Me.MainItem AndAlso Me.MainItem.NeedUpdate Then CMessageBox.Show(Me.MainItem.Title & " is not up to date." & vbCrLf & "Update it before proceed.", Me.ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Return
         If sender.Slot = -1 Then
             If CMessageBox.Show(sender.Title.Substring(7) & " main board will be now updated." & vbCrLf & "Continue?", Me.ParentManager.Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Return
         Else

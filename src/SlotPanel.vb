@@ -1063,8 +1063,10 @@ mainboard:
                 End If
 
 
-' Retries DownloadTextFile every 1 s, with no retry limit, until the mainboard answers at its new
-' address. The waiting dialog stays open until then.
+                Dim failedTries As Integer = 0
+' Retries DownloadTextFile every 1 s until the mainboard answers at its new address, with the
+' waiting dialog open. Every 10 failed tries the user is asked whether to keep waiting; Cancel
+' stops waiting.
 pingnewipaddress:
 
                 mdlWait.Wait(1000)
@@ -1072,7 +1074,8 @@ pingnewipaddress:
                 Try
                     _ParentManager.ParentMainframe.AssociatedFrame.MainBoard.DownloadTextFile()
                 Catch
-                    GoTo pingnewipaddress
+                    failedTries += 1
+                    If failedTries Mod 10 <> 0 OrElse MsgBox("The mainframe does not answer at " & value.ToString & "." & vbCrLf & "Keep waiting?", MsgBoxStyle.Exclamation Or MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then GoTo pingnewipaddress
                 End Try
 
                 dlgWaitingForConnection.Close()

@@ -87,6 +87,7 @@ Public Class UsersManagementPanel
             If _ParentManager.ParentMainframe.AssociatedFrame.UseEmp Then
                 If _ParentManager.ParentMainframe.AssociatedFrame.Users.User(dlgNewUser.txtUsername.Text) IsNot Nothing Then
                     dlg.Close()
+                    _ParentManager.EnableMenu()
                     CMessageBox.Show("User " & dlgNewUser.txtUsername.Text & " already exists.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Continue Do
                 Else
@@ -102,6 +103,7 @@ Public Class UsersManagementPanel
             Else
                 If _ParentManager.ParentMainframe.AssociatedFrame.Mfr2Compatibility.Users.User(dlgNewUser.txtUsername.Text) IsNot Nothing Then
                     dlg.Close()
+                    _ParentManager.EnableMenu()
                     CMessageBox.Show("User " & dlgNewUser.txtUsername.Text & " already exists.", _ParentManager.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Continue Do
                 Else

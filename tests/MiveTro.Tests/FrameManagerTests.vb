@@ -166,6 +166,63 @@ Public Class FrameManagerTests
     End Sub
 
     <Fact>
+    Public Sub FirmwareManagerOpensOnAFirstRunWithNoUpdateFolder()
+        Dim updates As String = Path.Combine(Common.GetAppDataFolder(), "FW Updates")
+        If Directory.Exists(updates) Then Directory.Move(updates, updates & ".aside")
+        Dim main As New frmMain
+        Dim m As frmManager = F.OpenManager("root", "root", main)
+        Try
+            ' No package yet: the panel shows the frame's own revisions.
+            Dim panel As FirmwareManagerPanel = OpenView(Of FirmwareManagerPanel)(m, m.tsbFirmwareManager)
+            Assert.Contains(panel.pnlItems.Controls.OfType(Of SlotUpdateItem), Function(r) r.Slot = -1)
+        Finally
+            m.Close()
+            main.Dispose()
+            If Directory.Exists(updates & ".aside") Then Directory.Move(updates & ".aside", updates)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareManagerBoardMenuUpdatesTheMainBoardThatNeedsIt()
+        ' A package with a newer kernel for the main board (the stand-in runs svn1234 and file system 2.05) and a newer
+        ' FPGA for the DTR/2 of slot 3, on a frame whose slot 2 is empty.
+        Dim pkg As String = Path.Combine(Common.GetAppDataFolder(), "FW Updates", "99999")
+        Directory.CreateDirectory(Path.Combine(pkg, "MFR2"))
+        File.WriteAllBytes(Path.Combine(pkg, "MFR2", "Kernel_1235"), New Byte(255) {})
+        File.WriteAllBytes(Path.Combine(pkg, "MFR2", "MFR2_2.05.squashfs"), New Byte(255) {})
+        Directory.CreateDirectory(Path.Combine(pkg, "DTR2"))
+        File.WriteAllBytes(Path.Combine(pkg, "DTR2", "FPGA_1.05.bin"), New Byte(255) {})
+        Dim slot2 As String() = {F.LiveFile("slot2.txt"), Path.Combine(F.Dir, "user_flash", "menu", "Current", "slot2.txt")}
+        Dim slot2Text As String() = slot2.Select(Function(f) File.ReadAllText(f)).ToArray
+        For Each f As String In slot2
+            File.Delete(f)
+        Next
+        Dim main As New frmMain
+        Dim m As frmManager = F.OpenManager("root", "root", main)
+        Try
+            Dim handed As Object = Nothing
+            AddHandler m.DoUpdate, Sub(s, p) handed = p
+            Dim panel As FirmwareManagerPanel = OpenView(Of FirmwareManagerPanel)(m, m.tsbFirmwareManager)
+            Dim mainRow As SlotUpdateItem = panel.pnlItems.Controls.OfType(Of SlotUpdateItem).Single(Function(r) r.Slot = -1)
+            Assert.True(mainRow.NeedUpdate)
+            ' The menu names each board by its slot.
+            Assert.Contains(panel.tsddbBoard.DropDownItems.Cast(Of ToolStripItem), Function(i) i.Text = "Update Slot 3")
+            Using answers As New DialogAnswerer("Yes")
+                panel.tsddbBoard.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text.StartsWith("Update main")).PerformClick()
+                Assert.DoesNotContain(answers.Messages, Function(t) t.Contains("is not up to date"))
+            End Using
+            Assert.Same(mainRow.UpdatePkg, handed)
+        Finally
+            m.Close()
+            main.Dispose()
+            Directory.Delete(pkg, True)
+            For i As Integer = 0 To 1
+                File.WriteAllText(slot2(i), slot2Text(i))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ALoneManagersFrameStopsPollingWhenItsManagerCloses()
         ' A second copy's "manager 127.0.0.1 <ftp> <snmp> <telnet>", handed over: its frame lies on no site. The
         ' user logs in at the prompt a moment later, once the frame's first poll is over.
@@ -265,6 +322,34 @@ Public Class FrameManagerTests
         Finally
             m.Close()
             t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AMainBoardAddressThatDoesNotAnswerLetsTheUserStopWaiting()
+        ' The stand-in takes the new address but keeps answering on 127.0.0.1 only.
+        Dim live As String = File.ReadAllText(F.LiveFile("ekmfr.txt"))
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim t As New DialogAnswerer("Cancel", "OK")
+        ' Gives the frame back at its old address should the wait go on past the question's time.
+        Dim rescue As New Timer With {.Interval = 40000}
+        AddHandler rescue.Tick, Sub()
+                                    rescue.Stop()
+                                    CType(m.ParentMainframe.Equipment, MainframeEquipment).IpAddress = "127.0.0.1"
+                                End Sub
+        Try
+            Dim main As Mainframe.Board = m.ParentMainframe.AssociatedFrame.MainBoard
+            Dim panel As SlotPanel = m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = Mainframe.Board.BoardLocation.card_Main)
+            Dim setVariable = GetType(SlotPanel).GetMethod("SetVariable", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            rescue.Start()
+            setVariable.Invoke(panel, {main.Variables("IP address"), "127.0.0.2"})
+            Assert.Contains("The mainframe does not answer at 127.0.0.2." & vbCrLf & "Keep waiting?", t.Messages)
+            Assert.Empty(Application.OpenForms.OfType(Of dlgStatus))
+        Finally
+            rescue.Dispose()
+            m.Close()
+            t.Dispose()
+            File.WriteAllText(F.LiveFile("ekmfr.txt"), live)
         End Try
     End Sub
 

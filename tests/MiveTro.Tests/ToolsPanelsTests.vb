@@ -198,6 +198,12 @@ Public Class ToolsPanelsTests
             answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest", "pw1", "R"))
             Invoke(p, "btnAdd_Click")
             Assert.Contains(FrameFile("/etc/passwd").Split(ChrW(10)), Function(l) l.StartsWith("guest:") AndAlso l.Split(":"c)(3) = "200")
+            ' The same name again is refused; Cancel on the dialog shown once more gives the manager's menus back.
+            answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest", "pw1", "R"))
+            answers.WhenShown(Of dlgNewUser)(Sub(d) d.Cancel_Button.PerformClick())
+            Invoke(p, "btnAdd_Click")
+            Assert.Contains("User guest already exists.", answers.Messages)
+            Assert.True(m.ToolStrip1.Enabled AndAlso m.ToolStrip2.Enabled AndAlso m.TabControl.Enabled)
             p.dgvUsers.ClearSelection()
             p.dgvUsers.Rows(p.dgvUsers.Rows.Count - 1).Selected = True
             answers.WhenShown(Of dlgNewUser)(Sub(d) FillNewUser(d, "guest2", "pw2", "F"))

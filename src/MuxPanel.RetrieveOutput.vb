@@ -170,10 +170,10 @@ Step3:
                                 If OutputSW.OutputStream.SDT Is Nothing = False Then
                                     For Each service As MyClasses.DTVStream.DVBTables.SDT.ServiceDescriptionCls In OutputSW.OutputStream.SDT.Services
                                         If service.ServiceId = ProgramNumber Then
-                                            ' Only the first descriptor is read as the service
-                                            ' descriptor.
-                                            If service.Descriptors.Count AndAlso TypeOf service.Descriptors(0) Is ServiceDescriptor Then
-                                                Dim descSer As ServiceDescriptor = service.Descriptors(0)
+                                            ' The names come from the service's service descriptor,
+                                            ' wherever it stands among the other descriptors.
+                                            If service.Descriptors.OfType(Of ServiceDescriptor).Any Then
+                                                Dim descSer As ServiceDescriptor = service.Descriptors.OfType(Of ServiceDescriptor).First
                                                 ServiceName = descSer.ServiceName
                                                 ProviderName = descSer.ServiceProviderName
                                                 service.Tag = PMT

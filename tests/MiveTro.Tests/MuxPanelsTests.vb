@@ -152,6 +152,8 @@ Public Class MuxPanelsTests
             ' Apply first asks for the output tables: terrestrial, Italy, network 12300, TS 5, channel 21.
             Dim mp As MuxPanel = DropAndApply(m, 3, 101, 201)
             Assert.Equal(2, mp.ASI1InputSW.InputStream.PMTs.Count)
+            ' Service 201 goes out with a private data specifier before its service descriptor.
+            mp.OutputSW.OutputStream.SDT.Services.First(Function(s) s.ServiceId = 201).Descriptors.Insert(0, New Descriptor(&H5F))
             Dim tb = Field(Of DvbOutputTables)(mp, "_pnlDvbOutTables")
             Assert.True(tb.Visible)
             tb.SystemType = DvbOutputTables.SystemTypes.Terrestrial
@@ -177,6 +179,7 @@ Public Class MuxPanelsTests
             Dim mp2 As MuxPanel = Slot(m2, 3).MuxPanel
             mp2.SetSystem()
             Assert.Equal({"101 ASI 1", "201 ASI 2"}, mp2.OutputSW.OutputStream.PMTs.Cast(Of PMT).Select(Function(p) p.ProgramNumber & " " & p.Tag.From).ToArray)
+            Assert.Equal({"Service 101 Provider", "Service 201 Provider"}, mp2.OutputSW.OutputStream.PMTs.Cast(Of PMT).Select(Function(p) p.Tag.ServiceName & " " & p.Tag.ProviderName).ToArray)
             Assert.Equal(12300, CInt(Field(Of DvbOutputTables)(mp2, "_pnlDvbOutTables").NetworkId))
         Finally
             m2.Close()

@@ -119,6 +119,43 @@ Public Class MuxPanelsTests
         Return m.SlotPanels.First(Function(p) p IsNot Nothing AndAlso p.BoardLocation = n)
     End Function
 
+    ''' <summary>Writes the tables of transport stream 7 (network 318) in the frame's folder: service 1 (PMT 100, video
+    ''' PID 110), whose SDT entry holds the given descriptors in their order. Returns the file's path.</summary>
+    Private Function WriteOneServiceTables(ByVal name As String, ByVal ParamArray descriptors As Descriptor()) As String
+        Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
+        s.PAT.TransportStreamId = 7
+        Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
+        p.PCR.PID = 110
+        p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
+        s.PMTs.Add(p)
+        s.PAT.AssociationTable.Add(1, 100)
+        Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = 1}
+        sv.Descriptors.AddRange(descriptors)
+        s.SDT.Services.Add(sv)
+        s.SDT.TransportStreamId = 7
+        s.SDT.OriginalNetworkId = 318
+        s.BuildPacketsStream()
+        Dim file As String = Path.Combine(F.Dir, name)
+        IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+        Return file
+    End Function
+
+    ''' <summary>Drops stream <paramref name="pid"/> of an input's service <paramref name="service"/> on the output service <paramref name="target"/>, as the user drags it.</summary>
+    Private Shared Sub DropStream(ByVal mp As MuxPanel, ByVal input As InputStream, ByVal service As UShort, ByVal pid As UShort, ByVal target As PMT)
+        Dim d As New MyControls.StreamView.StreamView.DragData(input.PMTs.GetByProgramN(service)(0).ProgramDefinitions.GetByPID(pid), input)
+        d.DataOptions.ToPMT = target
+        mp.OutputSW.DoDrop(d)
+    End Sub
+
+    ''' <summary>Shows the output's services expanded and selects the row of <paramref name="item"/> in service <paramref name="p"/>, as a click does; returns the row.</summary>
+    Private Shared Function ClickOutputRow(ByVal mp As MuxPanel, ByVal p As PMT, ByVal item As Object) As MyControls.TreeListView.TreeListNode
+        mp.OutputSW.ExpandPAT()
+        Dim row = mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is item)
+        row.Selected = True
+        GetType(MuxPanel).GetMethod("OutputSW_ItemActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, {mp.OutputSW, EventArgs.Empty})
+        Return row
+    End Function
+
     ''' <summary>Once the manager has finished showing, opens the slot's tab and its page of that title, as the user does.</summary>
     Private Function Open(ByVal m As frmManager, ByVal n As Integer, ByVal title As String) As SlotPanel
         For i As Integer = 1 To 20
@@ -274,16 +311,11 @@ Public Class MuxPanelsTests
             mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
             Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
             ' Service 201's audio stream, dropped from ASI 2 on service 102, has an input of its own.
-            Dim d As New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0).ProgramDefinitions.GetByPID(2011), inp2)
-            d.DataOptions.ToPMT = p
-            mp.OutputSW.DoDrop(d)
-            mp.OutputSW.ExpandPAT()
-            Dim rows = mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes
+            DropStream(mp, inp2, 201, 2011, p)
             ' Clicked, it enables Remove; the arrow key then selects the service's own audio stream (1021), which came with the service.
-            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(2011)).Selected = True
-            GetType(MuxPanel).GetMethod("OutputSW_ItemActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, {mp.OutputSW, EventArgs.Empty})
-            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(2011)).Selected = False
-            rows.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(1021)).Selected = True
+            Dim row = ClickOutputRow(mp, p, p.ProgramDefinitions.GetByPID(2011))
+            row.Selected = False
+            row.ParentNode.Nodes.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(1021)).Selected = True
             mp.tsbRemoveElementaryStream.PerformClick()
             Assert.Null(p.ProgramDefinitions.GetByPID(1021))
             Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
@@ -304,9 +336,7 @@ Public Class MuxPanelsTests
             ' Service 201 may already be on the output, read back from an earlier Apply.
             If mp.OutputSW.OutputStream.PMTs.GetByProgramN(201).Count = 0 Then mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0), inp2))
             Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(201)(0)
-            Dim d As New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0).ProgramDefinitions.GetByPID(1021), inp)
-            d.DataOptions.ToPMT = p
-            mp.OutputSW.DoDrop(d)
+            DropStream(mp, inp, 102, 1021, p)
             mp.OutputSW.ExpandPAT()
             Dim es As PMT.ProgramDefinition = p.ProgramDefinitions.GetByPID(1021)
             ' ASI 1's stream 1021 goes out as 1500, then is removed.
@@ -314,9 +344,7 @@ Public Class MuxPanelsTests
             mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "1500"
             mp.OutputSW.EditedObject.EndEdit(True)
             Assert.Equal(1500, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
-            mp.OutputSW.ExpandPAT()
-            mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is es).Selected = True
-            GetType(MuxPanel).GetMethod("OutputSW_ItemActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, {mp.OutputSW, EventArgs.Empty})
+            ClickOutputRow(mp, p, es)
             mp.tsbRemoveElementaryStream.PerformClick()
             Assert.Null(p.ProgramDefinitions.GetByPID(1500))
             Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
@@ -384,23 +412,8 @@ Public Class MuxPanelsTests
         Dim t As New DialogAnswerer("Yes", "OK")
         Dim m = F.OpenManager()
         Try
-            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
-            s.PAT.TransportStreamId = 7
-            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
-            p.PCR.PID = 110
-            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
-            s.PMTs.Add(p)
-            s.PAT.AssociationTable.Add(1, 100)
             ' A private data specifier before the service descriptor.
-            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = 1}
-            sv.Descriptors.Add(New Descriptor(&H5F))
-            sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service 1"))
-            s.SDT.Services.Add(sv)
-            s.SDT.TransportStreamId = 7
-            s.SDT.OriginalNetworkId = 318
-            s.BuildPacketsStream()
-            Dim file As String = Path.Combine(F.Dir, "specifier.ts")
-            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim file As String = WriteOneServiceTables("specifier.ts", New Descriptor(&H5F), New ServiceDescriptor(1, "Provider", "Service 1"))
             Dim panel As New SiTablePanel(Slot(m, 5), SlotPanel.BoardType.CDC)
             panel.Open(file)
             Dim pp = CType(panel.TabControl1.TabPages(0).Controls(0), ProgPanel)
@@ -417,21 +430,7 @@ Public Class MuxPanelsTests
         Dim m = F.OpenManager()
         Try
             ' A PST board's tables, satellite: a PAT and an SDT (network 318, transport stream 7) and no NIT, as the panel saves them with NIT unchecked.
-            Dim s As New OutputStream With {.Standard = DTVStandard.DVB}
-            s.PAT.TransportStreamId = 7
-            Dim p As New PMT With {.PID = 100, .ProgramNumber = 1}
-            p.PCR.PID = 110
-            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 110})
-            s.PMTs.Add(p)
-            s.PAT.AssociationTable.Add(1, 100)
-            Dim sv As New SDT.ServiceDescriptionCls With {.ServiceId = 1}
-            sv.Descriptors.Add(New ServiceDescriptor(1, "Provider", "Service 1"))
-            s.SDT.Services.Add(sv)
-            s.SDT.TransportStreamId = 7
-            s.SDT.OriginalNetworkId = 318
-            s.BuildPacketsStream()
-            Dim file As String = Path.Combine(F.Dir, "satellite.ts")
-            IO.File.WriteAllBytes(file, s.Packets.GetBytes)
+            Dim file As String = WriteOneServiceTables("satellite.ts", New ServiceDescriptor(1, "Provider", "Service 1"))
             Dim panel As New SiTablePanel(Slot(m, 6), SlotPanel.BoardType.PST)
             panel.rdbSatellite.Checked = True
             panel.Open(file)

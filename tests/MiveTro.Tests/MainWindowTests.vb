@@ -357,6 +357,8 @@ Public Class MainWindowTests
         Dim gm As New GraphicMainframe(New Site(800), New NetAddress("127.0.0.1"), 0, 22, FrameStandInFixture.FtpPort, 0, FrameStandInFixture.TelnetPort, FrameStandInFixture.SnmpPort, False, 3, True)
         gm.AssociatedFrame.MainBoard.DownloadTextFile()
         Dim blocked = Common.GetAppDataFolder() & "\127.0.0.1.ebf"
+        ' A backup an earlier test took of the stand-in is there as a file.
+        File.Delete(blocked)
         Directory.CreateDirectory(blocked)
         Dim pkg As New UpdatePackage(gm.AssociatedFrame.Slots.Count) With {.Name = "MFR2"}
         pkg.Mfr2.KernelFile = "Kernel_1235"
@@ -375,6 +377,7 @@ Public Class MainWindowTests
             Directory.Delete(blocked)
         End Try
     End Sub
+
     <Fact>
     Public Sub OptionsApplyANewFailedRequestCountToEveryUnit()
         Dim n = If(Common.DefaultAllowedFailedRequestes = 4, 3, 4)

@@ -467,10 +467,7 @@ Public Class Gtw10Panel
                                 firstTry = False
                                 Continue Do
                             Else
-                                Try
-                                    mf.DeleteFile(filename, True)
-                                Catch
-                                End Try
+                                Unm4Panel.DeleteReadFile(mf, filename)
                                 form.Close()
                                 ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                                 Throw
@@ -497,10 +494,7 @@ Public Class Gtw10Panel
                     Loop Until mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete OrElse mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0
 
                     If mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
-                        Try
-                            mf.DeleteFile(filename, True)
-                        Catch
-                        End Try
+                        Unm4Panel.DeleteReadFile(mf, filename)
                         form.Close()
                         ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                         mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -509,10 +503,7 @@ Public Class Gtw10Panel
 
                     ' Success is recognised only by the text "Done!" in the response.
                     If Not mf.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
-                        Try
-                            mf.DeleteFile(filename, True)
-                        Catch
-                        End Try
+                        Unm4Panel.DeleteReadFile(mf, filename)
                         form.Close()
                         ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                         mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -525,10 +516,7 @@ Public Class Gtw10Panel
                 Try
                     data = mf.DownloadFile(filename)
                 Catch ex As Exception
-                    Try
-                        mf.DeleteFile(filename, True)
-                    Catch
-                    End Try
+                    Unm4Panel.DeleteReadFile(mf, filename)
                     form.Close()
                     ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     mf.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()

@@ -341,10 +341,7 @@ Public Class Sta10Panel
                         If tries Then
                             tries = False
                         Else
-                            Try
-                                fd.DeleteFile(configFile, True)
-                            Catch
-                            End Try
+                            Unm4Panel.DeleteReadFile(fd, configFile)
                             frmLoad.Close()
                             Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                             Throw
@@ -375,10 +372,7 @@ Public Class Sta10Panel
                 Loop While Not fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncComplete AndAlso fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length <= 0
 
                 If fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncErrorMessage.Length > 0 Then
-                    Try
-                        fd.DeleteFile(configFile, True)
-                    Catch
-                    End Try
+                    Unm4Panel.DeleteReadFile(fd, configFile)
                     frmLoad.Close()
                     Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -389,10 +383,7 @@ Public Class Sta10Panel
                 ' The reply must contain "Done!" to count as success; any other text is reported
                 ' as an error.
                 If Not fd.Mfr2Compatibility.Telnet.PrimarySession.AsyncResponse.Contains("Done!") Then
-                    Try
-                        fd.DeleteFile(configFile, True)
-                    Catch
-                    End Try
+                    Unm4Panel.DeleteReadFile(fd, configFile)
                     frmLoad.Close()
                     Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                     fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()
@@ -406,10 +397,7 @@ Public Class Sta10Panel
             Try
                 byFull = fd.DownloadFile(configFile)
             Catch ex As Exception
-                Try
-                    fd.DeleteFile(configFile, True)
-                Catch
-                End Try
+                Unm4Panel.DeleteReadFile(fd, configFile)
                 frmLoad.Close()
                 Me.ParentSlotPanel.ParentManager.StartRemoteMenuAcquisition()
                 If Not fd.UseEmp Then fd.Mfr2Compatibility.Telnet.PrimarySession.Disconnect()

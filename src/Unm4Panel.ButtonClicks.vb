@@ -278,7 +278,7 @@ Retry2:
         status.Close()
         Return doc
     End Function
-    Private Sub DeleteReadFile(ByVal Frame As MyClasses.Mainframe, ByVal fileName As String)
+    Friend Shared Sub DeleteReadFile(ByVal Frame As MyClasses.Mainframe, ByVal fileName As String)
         Try
             Frame.DeleteFile(fileName, True)
         Catch ex As Exception

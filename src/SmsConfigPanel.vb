@@ -749,6 +749,10 @@ skip:
     Private Sub rdbAllAlarms_CheckedChanged(sender As Object, e As EventArgs) Handles rdbAllAlarms.CheckedChanged
         TableLayoutPanel1.Enabled = rdbUserAlarms.Checked
         VerifyApplyButton(False)
+        If Not Internal AndAlso ParentManager IsNot Nothing Then
+            RebootRequired = True
+            _ConfigChanged = True
+        End If
     End Sub
 
     Private Sub txtPhoneNumber_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPhoneNumber.KeyPress
@@ -1409,8 +1413,8 @@ skip:
         Wait(50)
         dlg.Close()
 
-        ' Only changes to smsd.conf fields or chkEnabled set RebootRequired. Changes to the trap
-        ' tree alone do not reboot.
+        ' Only changes to smsd.conf fields, chkEnabled or the all/user alarms choice set
+        ' RebootRequired. Changes to the trap tree alone do not reboot.
         If RebootRequired Then
             _ParentManager.ParentMainframe.DoRebootAsync(_ParentManager)
             RebootRequired = False

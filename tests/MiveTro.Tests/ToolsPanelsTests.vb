@@ -401,6 +401,29 @@ Public Class SmsToolTests
     End Sub
 
     <Fact>
+    Public Sub SmsSwitchFromUserToAllAlarmsCountsAsAChangeAndReboots()
+        Dim answers As New DialogAnswerer("Yes", "OK")
+        Dim conf As String = Path.Combine(F.Dir, "usr", "etc", "smsd.conf")
+        File.WriteAllText(conf, File.ReadAllText(conf).Replace("enabled = no", "enabled = trap").Replace("enabled = yes", "enabled = trap"))
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Try
+            m.tsbShowAdvancedTools.PerformClick()
+            m.tsbSMSConfig.PerformClick()
+            Dim p As SmsConfigPanel = m.Controls.OfType(Of SmsConfigPanel).Single
+            Assert.True(p.rdbUserAlarms.Checked)
+            p.rdbAllAlarms.Checked = True
+            Assert.True(p.ConfigChanged)
+            p.GetType.GetMethod("btnApply_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {Nothing, EventArgs.Empty})
+            Assert.Contains("enabled = yes", File.ReadAllText(conf))
+            Assert.True(m.ParentMainframe.Rebooting)
+        Finally
+            WaitForReboot(m)
+            m.Close()
+            answers.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SmsAlarmAddedAfterALoadedDatabaseTakesAFreeTrapNumber()
         Using m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
             host.Controls.Add(p)

@@ -729,8 +729,9 @@ skip:
             result = True
         End If
 
-        ' Apply also respects ReadOnly; Save depends only on validity.
-        btnApply.Enabled = result And Not _ReadOnly
+        ' Apply also respects ReadOnly and needs the downloaded smsd.conf; Save depends only on
+        ' validity.
+        btnApply.Enabled = result And Not _ReadOnly And lines IsNot Nothing
         btnSave.Enabled = result
 
         Return result

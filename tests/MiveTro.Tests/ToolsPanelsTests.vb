@@ -424,6 +424,24 @@ Public Class SmsToolTests
     End Sub
 
     <Fact>
+    Public Sub SmsApplyIsOffWhenTheSettingsFileWasNotRead()
+        Dim conf As String = Path.Combine(F.Dir, "usr", "etc", "smsd.conf")
+        File.Move(conf, conf & ".away")
+        Try
+            Using answers As New DialogAnswerer("Cancel"), m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
+                host.Controls.Add(p)
+                host.Show()
+                ' The download fails and the user cancels it; Apply has no settings file to write back.
+                p.Download()
+                p.btnApply.PerformClick()
+                Assert.False(p.btnApply.Enabled)
+            End Using
+        Finally
+            File.Move(conf & ".away", conf)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SmsAlarmAddedAfterALoadedDatabaseTakesAFreeTrapNumber()
         Using m As frmManager = ToolsPanelsTests.HiddenManager(F), host As New Form, p As New SmsConfigPanel(m)
             host.Controls.Add(p)

@@ -688,15 +688,19 @@ TryRm2:
 
         Application.DoEvents()
 
-        Dim rows() As String = System.IO.File.ReadAllLines(OpenFileDialog1.FileName)
-        ' Files written by GetFilem2Contents always begin with "Enable=". Any other first line is
-        ' read as the legacy format, which has no enable flag, so the service is switched on.
-        If rows(0).StartsWith("Enable=") Then
-            OpenFilem2(rows, frmConnecting)
-        Else
-            chkEnable.Checked = True
-            OpenFile(rows, frmConnecting)
-        End If
+        Try
+            Dim rows() As String = System.IO.File.ReadAllLines(OpenFileDialog1.FileName)
+            ' Files written by GetFilem2Contents always begin with "Enable=". Any other first line is
+            ' read as the legacy format, which has no enable flag, so the service is switched on.
+            If rows(0).StartsWith("Enable=") Then
+                OpenFilem2(rows, frmConnecting)
+            Else
+                chkEnable.Checked = True
+                OpenFile(rows, frmConnecting)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
+        End Try
 
         frmConnecting.Close()
         Panel1.Height = Panel.Height - Panel1.Top - 1
@@ -1360,11 +1364,11 @@ TryRm2:
     End Function
 
     ''' <summary>
-    ''' Shows the write error and returns False, so no success message follows.
+    ''' Shows the error building or writing the file and returns False, so no success message follows.
     ''' </summary>
     Private Function SaveFilem2(file As String) As Boolean
-        Dim contents As String = GetFilem2Contents()
         Try
+            Dim contents As String = GetFilem2Contents()
             System.IO.File.WriteAllText(file, contents)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)

@@ -117,6 +117,51 @@ Public Class ToolsPanelsTests
     End Sub
 
     <Fact>
+    Public Sub ConditionBuilderOpeningAnEmptyFileShowsAMessageAndRestoresThePanel()
+        Dim answers As New DialogAnswerer("Open", "OK")
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".cbf")
+        IO.File.WriteAllText(file, "")
+        Try
+            Dim p As ConditionBuilderPanel = OpenTool(Of ConditionBuilderPanel)(m, "tsbConditionBuilder")
+            p.OpenFileDialog1.FileName = file
+            p.tsbOpen.PerformClick()
+            Assert.Single(answers.Messages, Function(s) s.Contains("outside the bounds"))
+            Assert.False(Application.OpenForms.OfType(Of dlgConnecting).Any(Function(d) d.Visible))
+            Assert.Equal(Cursors.Default, p.Cursor)
+            Assert.True(p.Panel1.Height > 1)
+        Finally
+            m.Close()
+            answers.Dispose()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConditionBuilderSavingAConditionWithNoSourceSlotShowsAMessage()
+        Dim answers As New DialogAnswerer("Save", "OK")
+        Dim m As frmManager = F.OpenManager("root", "root")
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".cbf")
+        Try
+            Dim p As ConditionBuilderPanel = OpenTool(Of ConditionBuilderPanel)(m, "tsbConditionBuilder")
+            p.tsbNewItem.PerformClick()
+            Dim item As ConfigurationItem = p.Conditions(0)
+            item.cmbSlot.SelectedIndex = 0
+            item.cmbVariable.SelectedItem = "IP address"
+            item.AddCondition()
+            p.SaveFileDialog1.FileName = file
+            p.tsbSave.PerformClick()
+            Assert.Contains(answers.Messages, Function(s) s.StartsWith("Object reference"))
+            Assert.DoesNotContain(answers.Messages, Function(s) s.Contains("successfully"))
+            Assert.False(IO.File.Exists(file))
+            Assert.Equal(Cursors.Default, p.Cursor)
+        Finally
+            m.Close()
+            answers.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TrapCompilerAppliesATrapToTheFrame()
         Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")

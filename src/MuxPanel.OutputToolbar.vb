@@ -478,7 +478,8 @@ Partial Public Class MuxPanel
             If MsgBox("Selected PCR will be removed from " & pmtName & "." & vbNewLine & "Are you sure?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
 
-            Dim inputName As String = pcr.Tag.From
+            ' A PCR with no input of its own comes from its service's input.
+            Dim inputName As String = If(pcr.Tag.From, pcr.ParentPMT.Tag.From)
             Dim pidPtr As UShort = pcr.PID
             ' PID 0 is used here as "no PCR". It is cleared before the search below so that this
             ' service no longer matches itself.

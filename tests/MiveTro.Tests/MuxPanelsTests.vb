@@ -41,14 +41,15 @@ Public Class MuxFrameFixture
         WriteInput(1, {401}, 4)
     End Sub
 
-    ''' <summary>The input's tables (PAT, PMTs, SDT, or on slot 4 an ATSC TVCT) as the board writes TableIn (256-byte records, byte pairs swapped) and its PID meter.</summary>
-    Private Sub WriteInput(ByVal n As Integer, ByVal programs As UInt16(), Optional ByVal slot As Integer = 3)
+    ''' <summary>The input's tables (PAT, PMTs, SDT, or on slot 4 an ATSC TVCT) as the board writes TableIn (256-byte records, byte pairs swapped) and its PID meter;
+    ''' each service's PCR is on its video PID plus <paramref name="pcrOffset"/>.</summary>
+    Friend Sub WriteInput(ByVal n As Integer, ByVal programs As UInt16(), Optional ByVal slot As Integer = 3, Optional ByVal pcrOffset As Integer = 0)
         Dim s As New OutputStream With {.Standard = If(slot = 4, DTVStandard.ATSC, DTVStandard.DVB)}
         s.PAT.TransportStreamId = 7
         If slot = 4 Then s.TVCT = New TVCT With {.TransportStreamId = 7}
         For Each pn As UInt16 In programs
             Dim p As New PMT With {.PID = CUShort(800 + pn), .ProgramNumber = pn}
-            p.PCR.PID = CUShort(pn * 10)
+            p.PCR.PID = CUShort(pn * 10 + pcrOffset)
             p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = CUShort(pn * 10)})
             p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H4, .ElementaryPID = CUShort(pn * 10 + 1)})
             s.PMTs.Add(p)
@@ -320,6 +321,34 @@ Public Class MuxPanelsTests
             Assert.Null(p.ProgramDefinitions.GetByPID(1021))
             Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
         Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APcrOfTheServiceInputIsRemovedAfterAStreamOfItsOwnWasSelected()
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            ' ASI 1's services carry their PCR on a PID of its own (service 102: 1025).
+            F.WriteInput(1, {101, 102}, pcrOffset:=5)
+            mp.SetSystem()
+            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
+            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+            DropStream(mp, inp2, 201, 2011, p)
+            ' Clicked, the ASI 2 stream enables Remove; the arrow key then selects the PCR, which came with the service.
+            Dim row = ClickOutputRow(mp, p, p.ProgramDefinitions.GetByPID(2011))
+            row.Selected = False
+            row.ParentNode.Nodes.First(Function(n) n.Tag Is p.PCR).Selected = True
+            Assert.True(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
+            mp.tsbRemoveElementaryStream.PerformClick()
+            Assert.Equal(0, CInt(p.PCR.PID))
+            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
+        Finally
+            F.WriteInput(1, {101, 102})
             m.Close()
             t.Dispose()
         End Try

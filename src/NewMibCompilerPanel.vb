@@ -1046,11 +1046,15 @@ ReturnTargetNode:
     End Sub
     Private Sub SetFreeTrapNumber()
         ' Picks the lowest number from 1 to 65535 not used by another enabled node in the current
-        ' group. If all are used, it stays at 65535.
+        ' group. If all are used, it stays at 65535. NoEvent keeps the number's handler from
+        ' showing the duplicate message for each number tried.
+        Dim WasNoEvent As Boolean = NoEvent
+        NoEvent = True
         For i = 1 To UShort.MaxValue
             nudTrapNumber.Value = i
             If VerifyTrapGroupAndNumber(False) Then Exit For
         Next
+        NoEvent = WasNoEvent
         ' ValueChanged fires only on a change, so both handlers are called directly to store the
         ' values in the selected node.
         nudTrapNumber_ValueChanged(Nothing, Nothing)

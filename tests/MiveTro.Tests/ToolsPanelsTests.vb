@@ -162,6 +162,25 @@ Public Class ToolsPanelsTests
     End Sub
 
     <Fact>
+    Public Sub TrapCompilerEnablesATrapOnAFreeNumberWithoutWarnings()
+        Using answers As New DialogAnswerer("Yes", "Cancel", "OK"), m As frmManager = HiddenManager(F), host As New Form, p As New NewMibCompilerPanel(m)
+            host.Controls.Add(p)
+            host.Show()
+            p.MakeMibTree()
+            ' Three variables of slot 1 dropped into group 1 take numbers 1, 2 and 3.
+            For i = 0 To 2
+                Dim v As TreeNode = p.trvTrapMib.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "slot1").Nodes(i)
+                Invoke(p, "trvTrap_DragDrop", p.trvTrap, New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", v), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Next
+            ' The user disables the third and enables it again: it takes 3 back, passing 1 and 2 silently.
+            p.chkTrapEnable.Checked = False
+            p.chkTrapEnable.Checked = True
+            Assert.Equal(3, DirectCast(p.trvTrap.SelectedNode.Tag, TrapNodeInfo).TrapNumber)
+            Assert.Empty(answers.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PppAndNtpSettingsReachTheFrame()
         Dim answers As New DialogAnswerer("Yes", "Cancel", "OK")
         Dim m As frmManager = F.OpenManager("root", "root")

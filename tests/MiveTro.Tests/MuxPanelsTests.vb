@@ -157,6 +157,18 @@ Public Class MuxPanelsTests
         Return row
     End Function
 
+    ''' <summary>Drops ASI 1's service 102 on the output and ASI 2's stream 2011 on it, which has an input of its own; clicks that stream, which enables Remove, then moves the selection as the arrow key does to the row <paramref name="target"/> picks. Returns the service.</summary>
+    Private Shared Function SelectByArrowAfterAStreamOfItsOwn(ByVal mp As MuxPanel, ByVal target As Func(Of PMT, Object)) As PMT
+        Dim inp = mp.ASI1InputSW.InputStream
+        mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+        Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+        DropStream(mp, mp.ASI2InputSW.InputStream, 201, 2011, p)
+        Dim row = ClickOutputRow(mp, p, p.ProgramDefinitions.GetByPID(2011))
+        row.Selected = False
+        row.ParentNode.Nodes.First(Function(n) n.Tag Is target(p)).Selected = True
+        Return p
+    End Function
+
     ''' <summary>Once the manager has finished showing, opens the slot's tab and its page of that title, as the user does.</summary>
     Private Function Open(ByVal m As frmManager, ByVal n As Integer, ByVal title As String) As SlotPanel
         For i As Integer = 1 To 20
@@ -308,15 +320,8 @@ Public Class MuxPanelsTests
         Try
             Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
             mp.SetSystem()
-            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
-            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
-            ' Service 201's audio stream, dropped from ASI 2 on service 102, has an input of its own.
-            DropStream(mp, inp2, 201, 2011, p)
-            ' Clicked, it enables Remove; the arrow key then selects the service's own audio stream (1021), which came with the service.
-            Dim row = ClickOutputRow(mp, p, p.ProgramDefinitions.GetByPID(2011))
-            row.Selected = False
-            row.ParentNode.Nodes.First(Function(n) n.Tag Is p.ProgramDefinitions.GetByPID(1021)).Selected = True
+            ' The service's own audio stream (1021) came with the service.
+            Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.ProgramDefinitions.GetByPID(1021))
             mp.tsbRemoveElementaryStream.PerformClick()
             Assert.Null(p.ProgramDefinitions.GetByPID(1021))
             Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
@@ -335,14 +340,8 @@ Public Class MuxPanelsTests
             ' ASI 1's services carry their PCR on a PID of its own (service 102: 1025).
             F.WriteInput(1, {101, 102}, pcrOffset:=5)
             mp.SetSystem()
-            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
-            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
-            DropStream(mp, inp2, 201, 2011, p)
-            ' Clicked, the ASI 2 stream enables Remove; the arrow key then selects the PCR, which came with the service.
-            Dim row = ClickOutputRow(mp, p, p.ProgramDefinitions.GetByPID(2011))
-            row.Selected = False
-            row.ParentNode.Nodes.First(Function(n) n.Tag Is p.PCR).Selected = True
+            ' The PCR came with the service.
+            Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.PCR)
             Assert.True(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
             mp.tsbRemoveElementaryStream.PerformClick()
             Assert.Equal(0, CInt(p.PCR.PID))

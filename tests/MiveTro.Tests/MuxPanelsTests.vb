@@ -182,6 +182,20 @@ Public Class MuxPanelsTests
         Return sp
     End Function
 
+    ''' <summary>Opens the manager, answering its messages with Yes and OK, and its slot 3 Multiplexing page with the inputs read; runs <paramref name="test"/> on the mux panel, then closes the manager.</summary>
+    Private Sub OnMultiplexing(ByVal test As Action(Of MuxPanel))
+        Dim t As New DialogAnswerer("Yes", "OK")
+        Dim m = F.OpenManager()
+        Try
+            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
+            mp.SetSystem()
+            test(mp)
+        Finally
+            m.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>On the slot's multiplexing page, drops the programs of these numbers from the inputs that carry them and clicks Apply.</summary>
     Private Function DropAndApply(ByVal m As frmManager, ByVal n As Integer, ByVal ParamArray programs As UInt16()) As MuxPanel
         Dim mp As MuxPanel = Open(m, n, "Multiplexing").MuxPanel
@@ -271,24 +285,18 @@ Public Class MuxPanelsTests
 
     <Fact>
     Public Sub ServicePidEditedOnTheOutputIsRemappedOnItsInput()
-        Dim t As New DialogAnswerer("Yes", "OK")
-        Dim m = F.OpenManager()
-        Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            Dim inp = mp.ASI1InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
-            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
-            mp.OutputSW.ExpandPAT()
-            mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p))
-            mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "950"
-            mp.OutputSW.EditedObject.EndEdit(True)
-            ' The input's PMT 902 now goes out as 950.
-            Assert.Equal(950, CInt(Field(Of Remap())(mp, "Remap")(0)(902).PID))
-        Finally
-            m.Close()
-            t.Dispose()
-        End Try
+        OnMultiplexing(
+            Sub(mp)
+                Dim inp = mp.ASI1InputSW.InputStream
+                mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+                Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(102)(0)
+                mp.OutputSW.ExpandPAT()
+                mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p))
+                mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "950"
+                mp.OutputSW.EditedObject.EndEdit(True)
+                ' The input's PMT 902 now goes out as 950.
+                Assert.Equal(950, CInt(Field(Of Remap())(mp, "Remap")(0)(902).PID))
+            End Sub)
     End Sub
 
     <Fact>
@@ -315,93 +323,72 @@ Public Class MuxPanelsTests
 
     <Fact>
     Public Sub AStreamOfTheServiceInputIsRemovedAfterOneOfItsOwnWasSelected()
-        Dim t As New DialogAnswerer("Yes", "OK")
-        Dim m = F.OpenManager()
-        Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            ' The service's own audio stream (1021) came with the service.
-            Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.ProgramDefinitions.GetByPID(1021))
-            mp.tsbRemoveElementaryStream.PerformClick()
-            Assert.Null(p.ProgramDefinitions.GetByPID(1021))
-            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
-        Finally
-            m.Close()
-            t.Dispose()
-        End Try
+        OnMultiplexing(
+            Sub(mp)
+                ' The service's own audio stream (1021) came with the service.
+                Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.ProgramDefinitions.GetByPID(1021))
+                mp.tsbRemoveElementaryStream.PerformClick()
+                Assert.Null(p.ProgramDefinitions.GetByPID(1021))
+                Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub APcrOfTheServiceInputIsRemovedAfterAStreamOfItsOwnWasSelected()
-        Dim t As New DialogAnswerer("Yes", "OK")
-        Dim m = F.OpenManager()
+        ' ASI 1's services carry their PCR on a PID of its own (service 102: 1025).
+        F.WriteInput(1, {101, 102}, pcrOffset:=5)
         Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            ' ASI 1's services carry their PCR on a PID of its own (service 102: 1025).
-            F.WriteInput(1, {101, 102}, pcrOffset:=5)
-            mp.SetSystem()
-            ' The PCR came with the service.
-            Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.PCR)
-            Assert.True(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
-            mp.tsbRemoveElementaryStream.PerformClick()
-            Assert.Equal(0, CInt(p.PCR.PID))
-            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
+            OnMultiplexing(
+                Sub(mp)
+                    ' The PCR came with the service.
+                    Dim p As PMT = SelectByArrowAfterAStreamOfItsOwn(mp, Function(s) s.PCR)
+                    Assert.True(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
+                    mp.tsbRemoveElementaryStream.PerformClick()
+                    Assert.Equal(0, CInt(p.PCR.PID))
+                    Assert.False(Field(Of Remap())(mp, "Remap")(0)(1025).EnablePacketOut)
+                End Sub)
         Finally
             F.WriteInput(1, {101, 102})
-            m.Close()
-            t.Dispose()
         End Try
     End Sub
 
     <Fact>
     Public Sub AStreamWhosePidWasEditedIsRemovedFromItsSourcePid()
-        Dim t As New DialogAnswerer("Yes", "OK")
-        Dim m = F.OpenManager()
-        Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
-            ' Service 201 may already be on the output, read back from an earlier Apply.
-            If mp.OutputSW.OutputStream.PMTs.GetByProgramN(201).Count = 0 Then mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0), inp2))
-            Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(201)(0)
-            DropStream(mp, inp, 102, 1021, p)
-            mp.OutputSW.ExpandPAT()
-            Dim es As PMT.ProgramDefinition = p.ProgramDefinitions.GetByPID(1021)
-            ' ASI 1's stream 1021 goes out as 1500, then is removed.
-            mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is es))
-            mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "1500"
-            mp.OutputSW.EditedObject.EndEdit(True)
-            Assert.Equal(1500, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
-            ClickOutputRow(mp, p, es)
-            mp.tsbRemoveElementaryStream.PerformClick()
-            Assert.Null(p.ProgramDefinitions.GetByPID(1500))
-            Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
-            Assert.Equal(1021, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
-        Finally
-            m.Close()
-            t.Dispose()
-        End Try
+        OnMultiplexing(
+            Sub(mp)
+                Dim inp = mp.ASI1InputSW.InputStream, inp2 = mp.ASI2InputSW.InputStream
+                ' Service 201 may already be on the output, read back from an earlier Apply.
+                If mp.OutputSW.OutputStream.PMTs.GetByProgramN(201).Count = 0 Then mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp2.PMTs.GetByProgramN(201)(0), inp2))
+                Dim p As PMT = mp.OutputSW.OutputStream.PMTs.GetByProgramN(201)(0)
+                DropStream(mp, inp, 102, 1021, p)
+                mp.OutputSW.ExpandPAT()
+                Dim es As PMT.ProgramDefinition = p.ProgramDefinitions.GetByPID(1021)
+                ' ASI 1's stream 1021 goes out as 1500, then is removed.
+                mp.OutputSW.BeginEditPID(mp.OutputSW.Nodes("PAT").Nodes.First(Function(n) n.Tag Is p).Nodes.First(Function(n) n.Tag Is es))
+                mp.OutputSW.Controls.OfType(Of TextBox).First.Text = "1500"
+                mp.OutputSW.EditedObject.EndEdit(True)
+                Assert.Equal(1500, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
+                ClickOutputRow(mp, p, es)
+                mp.tsbRemoveElementaryStream.PerformClick()
+                Assert.Null(p.ProgramDefinitions.GetByPID(1500))
+                Assert.False(Field(Of Remap())(mp, "Remap")(0)(1021).EnablePacketOut)
+                Assert.Equal(1021, CInt(Field(Of Remap())(mp, "Remap")(0)(1021).PID))
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub AServiceWithNoInputAfterAnotherIsRatedByItsOwnStreams()
-        Dim t As New DialogAnswerer("Yes", "OK")
-        Dim m = F.OpenManager()
-        Try
-            Dim mp As MuxPanel = Open(m, 3, "Multiplexing").MuxPanel
-            mp.SetSystem()
-            Dim inp = mp.ASI1InputSW.InputStream
-            mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
-            ' An empty service, as Create Empty Service makes it (no input), holding a 2 Mb/s stream.
-            Dim p As New PMT With {.PID = 960, .ProgramNumber = 5, .Tag = New PMT.PmtTag}
-            p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 1500, .Rate = 2000000UI})
-            mp.OutputSW.OutputStream.PMTs.Add(p)
-            GetType(MuxPanel).GetMethod("RefreshRates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, Nothing)
-            Assert.Equal(2D, CDec(mp.OutRatesCtrl1.GetItem(p).Rate))
-        Finally
-            m.Close()
-            t.Dispose()
-        End Try
+        OnMultiplexing(
+            Sub(mp)
+                Dim inp = mp.ASI1InputSW.InputStream
+                mp.OutputSW.DoDrop(New MyControls.StreamView.StreamView.DragData(inp.PMTs.GetByProgramN(102)(0), inp))
+                ' An empty service, as Create Empty Service makes it (no input), holding a 2 Mb/s stream.
+                Dim p As New PMT With {.PID = 960, .ProgramNumber = 5, .Tag = New PMT.PmtTag}
+                p.ProgramDefinitions.Add(New PMT.ProgramDefinition With {.StreamType = &H2, .ElementaryPID = 1500, .Rate = 2000000UI})
+                mp.OutputSW.OutputStream.PMTs.Add(p)
+                GetType(MuxPanel).GetMethod("RefreshRates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mp, Nothing)
+                Assert.Equal(2D, CDec(mp.OutRatesCtrl1.GetItem(p).Rate))
+            End Sub)
     End Sub
 
     <Fact>
